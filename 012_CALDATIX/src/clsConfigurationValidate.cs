@@ -1,0 +1,40 @@
+using System;
+using System.Collections.Generic;
+using System.Data.SqlClient;
+using BELNETIX;
+using TALMEVIKShared;
+
+namespace CALDATIX
+{
+	/// <summary>
+	/// Validates a configuration row. The row is not inspected; only prior messages decide the
+	/// result.
+	/// </summary>
+	public class clsConfigurationValidate
+	{
+        public bool ValidateConfiguration(dstConfiguration.tblConfigurationRow vdrConfiguration, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool flag = true;
+
+            try
+            {
+                // Any message already present, from any earlier check, makes this return false. A
+                // null list throws and the exception is rethrown.
+                if (rlsBLLMessage.Count > 0)
+                    flag = false;
+            }
+            catch (SqlException ex)
+            {
+                flag = false;
+                throw ex;
+            }
+            catch (Exception ex)
+            {
+                flag = false;
+                throw ex;
+            }
+
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,40 @@
+using System;
+using System.Collections.Generic;
+using System.Data.SqlClient;
+using BELNETIX;
+using TALMEVIKShared;
+
+namespace CALDATIX
+{
+	/// <summary>
+	/// Validates an addition or deduction row. Only the message list is checked here; the row
+	/// itself is not read.
+	/// </summary>
+	public class clsEmployeeAdditionDeductionValidate
+	{
+        public bool ValidateEmployeeAdditionDeduction(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool flag = true;
+
+            try
+            {
+                // Returns false whenever the list already holds any message, including messages
+                // left over from earlier checks. A null list throws.
+                if (rlsBLLMessage.Count > 0)
+                    flag = false;
+            }
+            catch (SqlException ex)
+            {
+                flag = false;
+                throw ex;
+            }
+            catch (Exception ex)
+            {
+                flag = false;
+                throw ex;
+            }
+
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,46 @@
+using System;
+using System.Collections.Generic;
+using BELNETIX;
+
+namespace CALDATIX
+{
+    /// <summary>
+    /// Validator for SMP rows. The row itself is not inspected; it fails only when the message list
+    /// already holds entries.
+    /// </summary>
+    public class clsEmployeeSMPValidate
+    {
+        #region public Methods
+
+        public bool ValidateEmployeeSMP(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool bln = true;
+
+            try
+            {
+                // Any message added by an earlier check makes this validation fail, even when the
+                // row itself is fine.
+                if (rlsBLLMessage.Count > 0)
+                {
+                    bln = false;
+                }
+            }
+            catch (System.Data.SqlClient.SqlException exc)
+            {
+                bln = false;
+
+                throw exc;
+            }
+            catch (Exception exc)
+            {
+                bln = false;
+
+                throw exc;
+            }
+
+            return bln;
+        }
+
+        #endregion public Methods
+    }
+}

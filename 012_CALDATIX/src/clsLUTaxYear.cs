@@ -1,0 +1,374 @@
+namespace CALDATIX
+{
+	#region Using Directives
+		using System;
+		using System.Data.SqlClient;
+		using System.Collections.Generic;
+			
+		using BELNETIX;
+	#endregion
+
+	#region public class clsLUTaxYear
+	/// <summary>
+	/// Business-layer wrapper over the tax-year lookup data layer, following the same pattern:
+	/// false for not found or not done, and exceptions passed on to the caller.
+	/// </summary>
+	public class clsLUTaxYear
+	{
+      #region Get single row
+		public bool GetLUTaxYearRow(int vintPK, ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear)
+		{
+			bool blnRecordFound = true;
+			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			try
+			{
+				blnRecordFound = obj.SelectRow(vintPK, ref rdtLUTaxYear);
+			}
+			catch (SqlException vexSQLExceptionError)
+			{
+				blnRecordFound = false;
+				throw vexSQLExceptionError;
+			}
+			catch (Exception vexException)
+			{
+				blnRecordFound = false;
+				throw vexException;
+			}
+			return blnRecordFound;
+		}
+		#endregion
+			
+		#region Get all rows
+		public bool GetLUTaxYearRows(ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear)
+		{
+			bool blnRecordFound = true;
+			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			try
+			{
+				blnRecordFound = obj.SelectRows(ref rdtLUTaxYear);
+			}
+			catch (SqlException vexSQLExceptionError)
+			{
+				blnRecordFound = false;
+				throw vexSQLExceptionError;
+			}
+			catch (Exception vexException)
+			{
+				blnRecordFound = false;
+				throw vexException;
+			}
+			return blnRecordFound;
+		}
+		#endregion
+		
+		#region Delete single row
+		public bool DeleteLUTaxYearRow(int vintPK)
+		{
+			bool blnDeleteWorked = true;
+			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			try
+			{
+				//use Datalayer to delete
+				blnDeleteWorked = obj.DeleteRow(vintPK);
+			}
+			catch (SqlException vexSQLExceptionError)
+			{
+				blnDeleteWorked = false;
+				throw vexSQLExceptionError;
+			}
+			catch (Exception vexException)
+			{
+				blnDeleteWorked = false;
+				throw vexException;
+			}
+			return blnDeleteWorked;
+		}
+		#endregion
+		
+		#region Delete all rows
+		public bool DeleteLUTaxYearRows()
+		{
+			bool blnDeleteWorked = true;
+			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			try
+			{
+				//use Datalayer to delete
+				blnDeleteWorked = obj.DeleteRows();
+			}
+			catch (SqlException vexSQLExceptionError)
+			{
+				blnDeleteWorked = false;
+				throw vexSQLExceptionError;
+			}
+			catch (Exception vexException)
+			{
+				blnDeleteWorked = false;
+				throw vexException;
+			}
+			return blnDeleteWorked;
+		}
+		#endregion
+		
+		
+		#region INSERT
+      #region Insert using direct sql (must use this this procedure if the table has a column of type byte[]
+      public bool InsertRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
+      {
+      	bool blnInsertSuccessful = true;
+         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
+         try
+         {
+            //validate the parameters inputted By User(returns a rlsBLLMessage)
+            if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
+            {
+               //Call the Method in the DAL
+               blnInsertSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted); 
+            }
+            else
+            {
+            	blnInsertSuccessful = false;
+            }            
+         }
+         catch (SqlException vexSQLException)
+         {
+         	blnInsertSuccessful = false;
+            throw vexSQLException;
+         }
+         catch (Exception vexException)
+         {
+         	blnInsertSuccessful = false;
+            throw vexException;
+         }
+      	 return blnInsertSuccessful;
+      }
+
+
+      //for doing transactions
+      public bool InsertRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, 
+							ref int rintPKRowJustInserted, 
+							ref List<clsBLLMessage> rlsBLLMessage,
+							ref SqlConnection rcnn, 
+							ref SqlTransaction rtrn)
+      {
+      	bool blnInsertSuccessful = true;
+         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
+         try
+         {
+            //validate the parameters inputted By User(returns a rlsBLLMessage)
+            if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
+            {
+               //Call the Method in the DAL
+               blnInsertSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+            }
+            else
+            {
+            	blnInsertSuccessful = false;
+            }            
+         }
+         catch (SqlException vexSQLException)
+         {
+         	blnInsertSuccessful = false;
+            throw vexSQLException;
+         }
+         catch (Exception vexException)
+         {
+         	blnInsertSuccessful = false;
+            throw vexException;
+         }
+      	 return blnInsertSuccessful;
+      }
+      #endregion
+      #endregion
+      
+		
+		#region Update
+      #region Update using direct sql (must use this this procedure if the table has a column of type byte[]
+      public bool UpdateRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, ref List<clsBLLMessage> rlsBLLMessage)
+      {
+      	bool blnUpdateSuccessful = true;
+         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
+         try
+         {
+            //validate the parameters inputted By User (returns a rlsBLLMessage)
+            if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
+            {
+               //Call the Method in the DAL
+               blnUpdateSuccessful = obj.UpdateRow(vdrLUTaxYear);
+            }
+            else
+            {
+            	blnUpdateSuccessful = false;
+            }
+         }
+         catch (SqlException vexSQLException)
+         {
+         	blnUpdateSuccessful = false;
+            throw vexSQLException;
+         }
+         catch (Exception vexException)
+         {
+         	blnUpdateSuccessful = false;
+            throw vexException;
+         }
+      	 return blnUpdateSuccessful;
+      }      
+      
+      
+      //for doing transactions
+      public bool UpdateRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, 
+							ref List<clsBLLMessage> rlsBLLMessage,
+							ref SqlConnection rcnn, 
+							ref SqlTransaction rtrn)
+      {
+      	bool blnUpdateSuccessful = true;
+         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
+         try
+         {
+            //validate the parameters inputted By User (returns a rlsBLLMessage)
+            if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
+            {
+               //Call the Method in the DAL
+               blnUpdateSuccessful = obj.UpdateRow(vdrLUTaxYear, ref rcnn, ref rtrn);
+            }
+            else
+            {
+            	blnUpdateSuccessful = false;
+            }
+         }
+         catch (SqlException vexSQLException)
+         {
+         	blnUpdateSuccessful = false;
+            throw vexSQLException;
+         }
+         catch (Exception vexException)
+         {
+         	blnUpdateSuccessful = false;
+            throw vexException;
+         }
+      	 return blnUpdateSuccessful;
+      }
+      #endregion
+		#endregion
+			
+		#region Save
+      #region Save using direct sql (must use this this procedure if the table has a column of type byte[]
+      public bool SaveRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
+      {
+      	bool blnSaveSuccessful = true;
+         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         try
+         {
+            //Determine whether to do an update or an insert
+            if (vdrLUTaxYear.lngPKLUTaxYear > 0)
+            {
+               //Call the Method in the DAL
+               blnSaveSuccessful = obj.UpdateRow(vdrLUTaxYear);
+            }
+            else
+            {
+               //Call the Method in the DAL
+               blnSaveSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted);
+            }
+         }
+         catch (SqlException vexSQLException)
+         {
+         	blnSaveSuccessful = false;
+            throw vexSQLException;
+         }
+         catch (Exception vexException)
+         {
+         	blnSaveSuccessful = false;
+            throw vexException;
+         }
+      	 return blnSaveSuccessful;
+      }
+      
+      
+      //for doing transactions
+      public bool SaveRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, 
+							ref int rintPKRowJustInserted, 
+							ref List<clsBLLMessage> rlsBLLMessage,
+							ref SqlConnection rcnn, 
+							ref SqlTransaction rtrn)
+      {
+      	bool blnSaveSuccessful = true;
+         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         try
+         {
+            //Determine whether to do an update or an insert
+            if (vdrLUTaxYear.lngPKLUTaxYear > 0)
+            {
+               //Call the Method in the DAL
+               blnSaveSuccessful = obj.UpdateRow(vdrLUTaxYear, ref rcnn, ref rtrn);
+            }
+            else
+            {
+               //Call the Method in the DAL
+               blnSaveSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+            }
+         }
+         catch (SqlException vexSQLException)
+         {
+         	blnSaveSuccessful = false;
+            throw vexSQLException;
+         }
+         catch (Exception vexException)
+         {
+         	blnSaveSuccessful = false;
+            throw vexException;
+         }
+      	 return blnSaveSuccessful;
+      }
+      #endregion
+		#endregion
+		
+		#region MANUALLY ADDED STUFF
+
+		#region GetPKFromTaxYearName
+		/// <summary>
+		/// Fills rdtLUTaxYear with the rows matching the tax-year name and writes the key to
+		/// rlngPKLUTaxYear only when something is found. When nothing is found, the caller's value
+		/// is left as it was, so check the return value before using it.
+		/// </summary>
+		public bool GetPKFromTaxYearName(ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear, string vstrTaxYear, ref Int32 rlngPKLUTaxYear)
+		{
+			bool blnRecordFound;
+			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear;
+			try
+			{
+				blnRecordFound = obj.SelectPKFromTaxYear(ref rdtLUTaxYear, vstrTaxYear);
+				if(blnRecordFound)
+				{					
+					// Takes the first row only; if several rows share the name, the rest are
+					// ignored and their order depends on the query.
+					vdrLUTaxYear = (dstLUTaxYear.tblLUTaxYearRow)rdtLUTaxYear.Rows[0];
+					// The key is read into an Int32 out-parameter; the lng prefix does not mean a
+					// 64-bit value here.
+					rlngPKLUTaxYear = vdrLUTaxYear.lngPKLUTaxYear;
+				}
+			}
+			catch (SqlException vexSQLExceptionError)
+			{
+				blnRecordFound = false;
+				// A bare throw keeps the original stack trace, unlike "throw ex" in the other
+				// methods. The flag set just above is never returned.
+				throw ;
+			}
+			catch (Exception vexException)
+			{
+				blnRecordFound = false;
+				throw ;
+			}
+			return blnRecordFound;
+		}
+		#endregion
+
+		#endregion
+	}
+	#endregion
+}

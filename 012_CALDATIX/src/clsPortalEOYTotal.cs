@@ -1,0 +1,211 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using QTACShared;
+    using System;
+    using System.Collections.Generic;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// Copies year-end totals from the portal view into local year-end records.
+    /// </summary>
+    public class clsPortalEOYTotal
+    {
+        /// <summary>
+        /// Only lngFKCompany is copied; a null portal company becomes 0 rather than leaving the
+        /// target unchanged.
+        /// </summary>
+        public bool TransferPortalEOYTotalToEOYTotal(ref dstxPortalEOYTotal.vwPortalEOYTotalRow rdrEOYTotalPortal, ref dstEOYTotal.tblEOYTotalRow rdrEOYTotal)
+        {
+            bool flag = true;
+            try
+            {
+                // The null test is needed because reading a null column through the typed property
+                // throws.
+                if (!rdrEOYTotalPortal.IsNull("lngFKCompany"))
+                {
+                    rdrEOYTotal.lngFKCompany = rdrEOYTotalPortal.lngFKCompany;
+                }
+                else
+                {
+                    rdrEOYTotal.lngFKCompany = 0;
+                }
+            }
+            catch (SqlException)
+            {
+                flag = false;
+                throw;
+            }
+            catch (Exception)
+            {
+                flag = false;
+                throw;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Loads or creates the local year-end row, copies portal values into it and saves it
+        /// inside one transaction. Returns false with a Critical message when the stored portal key
+        /// differs from the incoming one.
+        /// </summary>
+        public bool SavePortalEOYTotal(dstxPortalEOYTotal.vwPortalEOYTotalRow vdrPortalEOYTotal, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool flag = true;
+            clsDALEOYTotal total = new clsDALEOYTotal();
+            clsEOYTotal total2 = new clsEOYTotal();
+            clsConnection connection = new clsConnection();
+            dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal = new dstEOYTotal.tblEOYTotalDataTable();
+            dstEOYTotal.tblEOYTotalRow rdrEOYTotal = null;
+            string rstrConnectionString = "";
+            SqlTransaction rtrn = null;
+            int rintPKRowJustInserted = 0;
+            int num2 = 0;
+            bool flag2 = false;
+            try
+            {
+                connection.GetConnectionString(ref rstrConnectionString);
+                // The connection is not disposed on the exception path; only the success path
+                // reaches Close.
+                SqlConnection rcnn = new SqlConnection(rstrConnectionString);
+                SqlCommand command = rcnn.CreateCommand();
+                rcnn.Open();
+                // The transaction lets SaveRow's writes be committed or rolled back as one unit.
+                rtrn = rcnn.BeginTransaction();
+                command.Transaction = rtrn;
+                if (vdrPortalEOYTotal.lngPKEOYTotal > 0L)
+                {
+                    num2 = vdrPortalEOYTotal.lngPKEOYTotal;
+                    // This read goes through clsEOYTotal without rcnn or rtrn, so it is outside
+                    // the transaction just begun.
+                    total2.GetEOYTotalRow(num2, ref rdtEOYTotal);
+                    // Assumes the key exists; an empty result makes Rows[0] throw, which the catch
+                    // turns into a rollback and rethrow.
+                    rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.Rows[0];
+                    // A stored portal key of zero or less counts as unset and is overwritten; only
+                    // two different positive keys are refused. Example: stored 5, incoming 7 is
+                    // refused; stored 0, incoming 7 is copied.
+                    if ((rdrEOYTotal.lngWPKEOYTotal != vdrPortalEOYTotal.lngWPKEOYTotal) && (rdrEOYTotal.lngWPKEOYTotal > 0L))
+                    {
+                        rlsBLLMessage.Add(new clsBLLMessage("Error: The Portal EOYTotal Keys do not match. ", clsEnum.enmMessageType.Critical));
+                        // On a key mismatch no save, commit or rollback happens here; the
+                        // transaction is left open until the connection closes.
+                        flag = false;
+                    }
+                    else
+                    {
+                        flag = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
+                    }
+                }
+                else
+                {
+                    flag2 = true;
+                    // NewRow creates a detached row; SaveRow sees its key as not positive and
+                    // inserts it.
+                    rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.NewRow();
+                    this.SetDefaultsForNewEOYTotal(ref rdrEOYTotal);
+                    flag = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
+                }
+                if (flag)
+                {
+                    // The shared rcnn and rtrn make the save part of this method's transaction.
+                    if (total2.SaveRow(rdrEOYTotal, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn))
+                    {
+                        rtrn.Commit();
+                        flag = true;
+                    }
+                    else
+                    {
+                        rtrn.Rollback();
+                        flag = false;
+                    }
+                }
+                rcnn.Close();
+            }
+            catch (SqlException)
+            {
+                // rtrn is null when the failure happens before BeginTransaction, such as a bad
+                // connection string or Open failing.
+                if (rtrn != null)
+                {
+                    rtrn.Rollback();
+                }
+                flag = false;
+                throw;
+            }
+            catch (Exception)
+            {
+                if (rtrn != null)
+                {
+                    rtrn.Rollback();
+                }
+                flag = false;
+                throw;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Hook for initialising a new year-end row before portal values are copied in; it
+        /// currently sets nothing and always returns true.
+        /// </summary>
+        public bool SetDefaultsForNewEOYTotal(ref dstEOYTotal.tblEOYTotalRow rdrEOYTotal)
+        {
+            bool flag = true;
+            try
+            {
+            }
+            catch (SqlException exception)
+            {
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                throw exception2;
+            }
+            return flag;
+        }
+
+        public bool GetPortalEOYTotalRow(int vintPK, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
+        {
+            bool flag = true;
+            clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
+            try
+            {
+                flag = total.SelectRow(vintPK, ref rdtPortalEOYTotal);
+            }
+            catch (SqlException)
+            {
+                flag = false;
+                throw;
+            }
+            catch (Exception)
+            {
+                flag = false;
+                throw;
+            }
+            return flag;
+        }
+
+        public bool GetPortalEOYTotalRows(ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
+        {
+            bool flag = true;
+            clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
+            try
+            {
+                flag = total.SelectRows(ref rdtPortalEOYTotal);
+            }
+            catch (SqlException)
+            {
+                flag = false;
+                throw;
+            }
+            catch (Exception)
+            {
+                flag = false;
+                throw;
+            }
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,395 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using QTACShared;
+    using System;
+    using System.Collections.Generic;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// Business-layer wrapper over clsDALReportEPSPayrollStatus; each method creates its own DAL
+    /// object, returns the DAL's bool and lets exceptions propagate to the caller.
+    /// </summary>
+    public class clsReportEPSPayrollStatus
+    {
+        public bool GetReportEPSPayrollStatusRow(int vintPK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
+        {
+            // Starts true but is only ever replaced by the DAL result; the false set in the catch
+            // blocks is never returned because the exception is rethrown.
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                // "throw exception" resets the stack trace to this line, so callers see the
+                // failure as raised here rather than inside the DAL.
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        public bool GetReportEPSPayrollStatusRows(ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.SelectRows(ref rdtReportEPSPayrollStatus);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        public bool DeleteReportEPSPayrollStatusRow(int vintPK)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.DeleteRow(vintPK);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        public bool DeleteReportEPSPayrollStatusRows()
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.DeleteRows();
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Validates before inserting; on failure nothing is written and the reasons are appended
+        /// to rlsBLLMessage, which must be non-null.
+        /// </summary>
+        public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            try
+            {
+                // Validation messages are added to the caller's list, so repeated calls with the
+                // same list accumulate messages.
+                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                {
+                    // The DAL writes the new key into rintPKRowJustInserted; it keeps its incoming
+                    // value when validation fails.
+                    flag = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                }
+                else
+                {
+                    flag = false;
+                }
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Same as the plain InsertRow but runs on the caller's connection and transaction, so the
+        /// caller owns Commit, Rollback and Close.
+        /// </summary>
+        public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            try
+            {
+                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                {
+                    flag = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                }
+                else
+                {
+                    flag = false;
+                }
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Validated update; a false result can mean either failed validation or a DAL update that
+        /// reported false, and only the message list tells them apart.
+        /// </summary>
+        public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            try
+            {
+                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                {
+                    flag = status2.UpdateRow(vdrReportEPSPayrollStatus);
+                }
+                else
+                {
+                    flag = false;
+                }
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Transactional update; the caller must already have opened rcnn and begun rtrn on it.
+        /// </summary>
+        public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            try
+            {
+                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                {
+                    flag = status2.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                }
+                else
+                {
+                    flag = false;
+                }
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Insert-or-update chosen by the primary key: any key above zero updates, zero or negative
+        /// inserts. Unlike InsertRow and UpdateRow, no validation runs here and rlsBLLMessage is
+        /// left untouched.
+        /// </summary>
+        public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                // A row that is new but carries a positive key left over from another record would
+                // be sent as an update instead of an insert.
+                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
+                {
+                    flag = status.UpdateRow(vdrReportEPSPayrollStatus);
+                }
+                else
+                {
+                    flag = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                }
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Transactional form of SaveRow; also skips validation, so callers needing checks must
+        /// validate first.
+        /// </summary>
+        public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
+                {
+                    flag = status.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                }
+                else
+                {
+                    flag = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                }
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        public bool GetRowsByFKCompany(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        public bool GetRowsByFKUser(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Removes every status row for the given company in one DAL call.
+        /// </summary>
+        public bool DeleteRowsByFKCompany(int vintFK)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.DeleteByFKCompany(vintFK);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+
+        /// <summary>
+        /// Removes every status row for the given user in one DAL call.
+        /// </summary>
+        public bool DeleteRowsByFKUser(int vintFK)
+        {
+            bool flag = true;
+            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            try
+            {
+                flag = status.DeleteByFKUser(vintFK);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,38 @@
+using System;
+using System.Collections.Generic;
+
+namespace CALDATIX
+{
+	public class clsReportFPSSubmissionValidate
+	{
+		/// <summary>
+		/// No rule checks the row itself. The result is false only when rlsBLLMessage already
+		/// contains messages passed in by the caller.
+		/// </summary>
+		public Boolean ValidateReportFPSSubmission(BELNETIX.dstReportFPSSubmission.tblReportFPSSubmissionRow vdrReportFPSSubmission, ref List<clsBLLMessage> rlsBLLMessage)
+		{
+			Boolean booReturn = true;
+			try
+			{
+
+                if (rlsBLLMessage.Count > 0)
+                {
+                    booReturn = false;
+                }
+            }
+
+			catch (System.Data.SqlClient.SqlException ex)
+			{
+				booReturn = false;
+				throw ex;
+			}
+			catch (Exception ex)
+			{
+				booReturn = false;
+				throw ex;
+			}
+
+			return booReturn;
+		}
+    }
+}

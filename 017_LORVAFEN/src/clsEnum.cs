@@ -1,0 +1,14 @@
+using OBROTOR;
+using DraleRix;
+
+namespace LORVAFEN
+{
+    /// <summary>
+    /// Public with a public constructor, so any layer can instantiate it.
+    /// </summary>
+    public class clsEnum
+    {
+        public clsEnum()
+        { }
+    }
+}

@@ -1,0 +1,133 @@
+using Newtonsoft.Json;
+using OBROTOR;
+using OBROTOR.Classes;
+using OBROTOR.Classes.WebAPI.Responses;
+using DraleRix.Generic;
+using System;
+using System.Collections.Generic;
+using System.Net;
+
+namespace CyteFen
+{
+    public class clsMain
+    {
+        /// <summary>
+        /// Logs in with the stored portal credentials and records the attempt with
+        /// CreateNewTransactionInTalmevik. Returns false if the credentials are missing, the
+        /// response is not "SUCCESS", the record cannot be written, or validation fails. The
+        /// reasons are added to rlsMessage. If the submit itself returns false, this still returns
+        /// true, and any messages are whatever SubmitAuthenticateToPortal added.
+        /// </summary>
+        public static bool AuthenticateOnPortal(
+          int lngFKUser,
+          ref List<clsMessage> rlsMessage,
+          ref clsUserSession robjUserSession)
+        {
+            string URL = "/User/Authenticate";
+            string strRequestParam = "";
+            string strResponse = "";
+            string strResponseBody = "";
+
+            bool blnResult = true;
+            clsPortalTransaction robjPortalTransaction = new OBROTOR.clsPortalTransaction();
+
+            object strResponseTmp = new object();
+
+            clsAuthenticateResponse objAuthResult = new clsAuthenticateResponse();
+
+            try
+            {
+                string strPortalUsername = "";
+                string strPortalPassword = "";
+                JsonSerializerSettings settings;
+
+                if (clsAccount.GetLoginForPortal(ref strPortalUsername, ref strPortalPassword))
+                {
+                    // Ignores nulls and members unknown to clsAuthenticateResponse, so extra or
+                    // absent fields in the reply do not make deserialisation throw.
+                    settings = new JsonSerializerSettings
+                    {
+                        NullValueHandling = NullValueHandling.Ignore,
+                        MissingMemberHandling = MissingMemberHandling.Ignore
+                    };
+
+                    if (clsWebApi.SubmitAuthenticateToPortal(URL, strPortalUsername, strPortalPassword, ref strResponseTmp, ref strResponseBody, ref rlsMessage))
+                    {
+                        objAuthResult = JsonConvert.DeserializeObject<clsAuthenticateResponse>((string)strResponseTmp, settings);
+
+                        // Success is judged from strResponseBody, which is separate from the
+                        // objResult.strStatus checked below. Both must be "SUCCESS" for a true
+                        // result.
+                        if (strResponseBody == "SUCCESS")
+                        {
+                            // robjUserSession is replaced only on success, and the token logged
+                            // next is read from it.
+                            robjUserSession = objAuthResult.objUserSession;
+
+                            // On success a failed transaction insert sets false without adding a
+                            // message of its own.
+                            if (!robjPortalTransaction.CreateNewTransactionInTalmevik(
+                                robjUserSession.strSessionToken,
+                                URL,
+                                strRequestParam,
+                                strResponse,
+                                lngFKUser,
+                                ref rlsMessage))
+                            {
+                                blnResult = false;
+                            }
+
+
+                            // validate the response for successful authentication
+                            if (!clsValidation.ValidateResponse(objAuthResult.objResult.strStatus,
+                                objAuthResult.objResult.strMessage,
+                                ref rlsMessage))
+                            {
+                                blnResult = false;
+                            }
+                        }
+                        else
+                        {
+                            // On failure there is no session token, so the attempt is logged under
+                            // the literal "No Session".
+                            if (!robjPortalTransaction.CreateNewTransactionInTalmevik(
+                                "No Session",
+                                URL,
+                                strRequestParam,
+                                strResponse,
+                                lngFKUser,
+                                ref rlsMessage))
+                            {
+                                rlsMessage.Add(new clsMessage("Login Failed", "Authenticate",
+                                "Unable to insert transaction record.", DraleRix.Generic.Enums.MessageType.Exception));
+                            }
+
+
+                            // Assumes the failed response still deserialised with objResult
+                            // present.
+                            rlsMessage.Add(new clsMessage("Login Failed", "Authenticate",
+                                objAuthResult.objResult.strMessage, DraleRix.Generic.Enums.MessageType.Exception));
+                            blnResult = false;
+                        }
+                    }
+                }
+                else
+                {
+                    clsMessage robjMessage = new clsMessage();
+
+                    robjMessage.MessageTitle = "Authentication Error";
+                    robjMessage.MessageDescription = "Portal credentials not found. Please ensure that they have been provided.";
+                    robjMessage.MessageType = DraleRix.Generic.Enums.MessageType.Exception;
+                    rlsMessage.Add(robjMessage);
+                    blnResult = false;
+                }
+            }
+            catch (WebException)
+            {
+                throw;
+            }
+
+            return blnResult;
+        }
+    }
+}
