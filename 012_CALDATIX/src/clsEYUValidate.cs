@@ -2,9 +2,9 @@ using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
 using System.Windows.Forms;
-using QTACShared;
+using DraleRix;
 using BELNETIX;
-using QPAYE1516;
+using CALLENEX;
 using Newtonsoft.Json;
 
 namespace CALDATIX

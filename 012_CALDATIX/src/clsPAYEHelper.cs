@@ -4,7 +4,7 @@ using System.Data.SqlClient;
 
 using BELNETIX;
 
-using QPAYE1516;
+using CALLENEX;
 
 namespace CALDATIX
 {

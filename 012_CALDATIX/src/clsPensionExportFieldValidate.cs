@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Windows.Forms;
 
 using BELNETIX;
-using QPAYE1516;
+using CALLENEX;
 
 namespace CALDATIX
 {

@@ -4,12 +4,12 @@ using CALDATIX.Messages;
 using System.Data.SqlClient;
 using BELNETIX;
 using System.Windows.Forms;
-using TALMEVIKShared.Generic.FileExportConstants;
-using TALMEVIKShared.Generic.Constants;
-using TALMEVIKShared.Payroll;
-using TALMEVIKShared.AutoEnrolment.Enums;
-using TALMEVIKShared.AutoEnrolment.Letters;
-using TALMEVIKShared.Pensions.Enums;
+using DraleRix.Generic;
+using DraleRix.Generic.Constants;
+using DraleRix.Payroll; using Enums = DraleRix.Payroll.Enums;
+using DraleRix.AutoEnrolment.Enums;
+using DraleRix.AutoEnrolment;
+using DraleRix.Pensions.Enums;
 
 namespace CALDATIX
 {
@@ -1752,13 +1752,13 @@ namespace CALDATIX
             clsCompanyMonth objCompanyMonth = new clsCompanyMonth();
             int intDaysDiff = 0;
             clsPay objPay = new clsPay();
-            DateTime dtmPayDefaultDate = TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START;
-            DateTime dtmPayReferencePeriodDefaultEnd = TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START;
+            DateTime dtmPayDefaultDate = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart;
+            DateTime dtmPayReferencePeriodDefaultEnd = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart;
             Enums.PayFrequency vlngPayFrequency = Enums.PayFrequency.MONTHLY;
             int vlngTaxWM = 0;
             bool blnPrevTaxYearChecked = false;
-            DateTime dtmPRPStart = TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START;
-            DateTime dtmPRPEnd = TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START;
+            DateTime dtmPRPStart = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart;
+            DateTime dtmPRPEnd = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart;
 
             try
             {
@@ -1808,7 +1808,7 @@ namespace CALDATIX
                                 // later decrement. The date used is the tax year start constant
                                 // plus one year, plus 6 days, plus 2 × 7 days.
                                 vlngTaxPeriod -= 52;
-                                dtmPayReferencePeriodDefaultEnd = TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START;
+                                dtmPayReferencePeriodDefaultEnd = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart;
                                 dtmPayReferencePeriodDefaultEnd = dtmPayReferencePeriodDefaultEnd.AddYears(1);
                                 dtmPayDefaultDate = dtmPayReferencePeriodDefaultEnd.AddDays(6);
                                 vlngTaxPeriod = vlngTaxPeriod - 1;
@@ -1831,7 +1831,7 @@ namespace CALDATIX
                                 // This converts the worked date into the period number within the
                                 // next tax year. That number, not the reduced vlngTaxPeriod, is
                                 // what drives the dates below.
-                                objPay.GetTaxWMForNextYearFromPayslipDate(dtmPayDefaultDate, TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1), vlngPayFrequency, ref vlngTaxWM);
+                                objPay.GetTaxWMForNextYearFromPayslipDate(dtmPayDefaultDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1), vlngPayFrequency, ref vlngTaxWM);
                                 // The flag is reset before the start/end call, so the converted
                                 // period number is read as a plain period in that year.
                                 blnPrevTaxYearChecked = false;
@@ -1885,12 +1885,12 @@ namespace CALDATIX
                                 // is the tax year start constant plus one year, plus one month,
                                 // plus one month.
                                 vlngTaxPeriod -= 12;
-                                dtmPayReferencePeriodDefaultEnd = TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START;
+                                dtmPayReferencePeriodDefaultEnd = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart;
                                 dtmPayReferencePeriodDefaultEnd = dtmPayReferencePeriodDefaultEnd.AddYears(1);
                                 dtmPayDefaultDate = dtmPayReferencePeriodDefaultEnd.AddMonths(1);
                                 vlngTaxPeriod = vlngTaxPeriod - 1;
                                 dtmPayDefaultDate = dtmPayDefaultDate.AddMonths(vlngTaxPeriod);
-                                objPay.GetTaxWMForNextYearFromPayslipDate(dtmPayDefaultDate, TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1), vlngPayFrequency, ref vlngTaxWM);
+                                objPay.GetTaxWMForNextYearFromPayslipDate(dtmPayDefaultDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1), vlngPayFrequency, ref vlngTaxWM);
                                 blnPrevTaxYearChecked = false;
 
                                 objPay.GetStartAndEndOfTaxPeriod(vlngTaxWM, strPayFrequencyDescription, blnPrevTaxYearChecked, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -2760,7 +2760,7 @@ namespace CALDATIX
 
             try
             {
-                QPAYE1516.PAYEX objPAYEX = new QPAYE1516.PAYEX();
+                CALLENEX.PAYEX objPAYEX = new CALLENEX.PAYEX();
                 objPAYEX.PIN = "YOUR_PAYE_PIN";
                 // The first four characters of the year string give 2015.
                 objPAYEX.TaxYear = short.Parse("2015-2016".Substring(0, 4));

@@ -4,7 +4,7 @@ using System.Data.OleDb;
 
 using BELNETIX;
 using Newtonsoft.Json.Linq;
-using QPAYE1516;
+using CALLENEX;
 using System.Collections.Generic;
 using System.Windows.Forms;
 using Newtonsoft.Json;

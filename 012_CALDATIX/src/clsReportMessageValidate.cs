@@ -1,8 +1,8 @@
 using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
-using QTACShared1516;
-using QPAYE1516;
+using DraleRix;
+using CALLENEX;
 using BELNETIX;
 
 namespace CALDATIX

@@ -1,7 +1,7 @@
 using System;
 using System.Collections.Generic;
 using BELNETIX;
-using QPAYE1516;
+using CALLENEX;
 
 namespace CALDATIX
 {

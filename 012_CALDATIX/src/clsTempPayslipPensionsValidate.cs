@@ -2,9 +2,9 @@ using System;
 using System.Collections.Generic;
 using System.Windows.Forms;
 
-using QTACShared1516;
+using DraleRix;
 using BELNETIX;
-using QPAYE1516;
+using CALLENEX;
 
 namespace CALDATIX
 {
