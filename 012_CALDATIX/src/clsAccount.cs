@@ -11,11 +11,11 @@ using BELNETIX.dstAccount;
 using BELNETIX.dstCredential;
 using BELNETIX.dstAccountCompany;
 
-using TALMEVIKShared.Payroll.Enums;
-using TALMEVIKShared.Generic.Enums;
+using DraleRix.Payroll.Enums;
+using static DraleRix.Generic.Enums;
 
 using BELNETIX.dstxSelectAccountsByCompany;
-using TALMEVIKShared.Payroll.EnumConversion;
+using DraleRix.Payroll.EnumConversion;
 
 using BELNETIX.dstAccountBureau;
 using BELNETIX.dstxSelectAccountsByBureau;
@@ -890,7 +890,7 @@ namespace CALDATIX
             spxSelectPensionSyncIntermediaryDataTable dtbPensionSyncIntermediary = new spxSelectPensionSyncIntermediaryDataTable();
             spxSelectPensionSyncIntermediaryRow drowPensionSyncIntermediary;
 
-            TALMEVIKShared.clsGeneric oclsGeneric = new TALMEVIKShared.clsGeneric();
+            DraleRix.clsGeneric oclsGeneric = new DraleRix.clsGeneric();
             clsConfiguration oclsConfiguration = new clsConfiguration();
 
             try
@@ -898,7 +898,7 @@ namespace CALDATIX
 
                 // The fixed value is used only when both checks pass: the developer check and the
                 // Dev feature set. Every other case reads the database.
-                if (oclsGeneric.IsTalmevikDeveloper() == true && (oclsConfiguration.GetFeatureSet() == TALMEVIKShared.Generic.Enums.FeatureSet.Dev))
+                if (oclsGeneric.IsTalmevikDeveloper() == true && (oclsConfiguration.GetFeatureSet() == DraleRix.Generic.Enums.FeatureSet.Dev))
                 {
                     //return the demo identifier for development web site
                     rintIntermediaryID = "YOUR_DEMO_INTERMEDIARY_ID";

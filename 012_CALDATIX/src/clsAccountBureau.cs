@@ -1,7 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data; using System.Data.SqlClient;
-using BELNETIX; using TALMEVIKShared; using System.Transactions;
+using BELNETIX; using DraleRix; using System.Transactions;
 
 namespace CALDATIX
 {

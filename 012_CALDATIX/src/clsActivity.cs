@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Data.SqlClient;
 using BELNETIX;
 using System.Linq;
-using TALMEVIKShared;
+using DraleRix;
 
 
 namespace CALDATIX
@@ -713,7 +713,7 @@ namespace CALDATIX
             Boolean blnRetVal = true;
             
             //instantiate objects
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
             clsCompanyMonth objCompMonth = new clsCompanyMonth();
             clsCompanyWeek objCompWeek = new clsCompanyWeek();
             clsCompanyTwoWeek objCompTwoWeek = new clsCompanyTwoWeek();
@@ -811,7 +811,7 @@ namespace CALDATIX
         {
             Boolean blnRetVal = true;
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             try
             {
@@ -899,15 +899,15 @@ namespace CALDATIX
                     break;
                 //Weekly
                 case 2:
-                    blnRetVal = createWeeklyActivities(dtmSeedDate, TALMEVIKShared.Payroll.Enums.PayFrequency.Weekly, 7, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
+                    blnRetVal = createWeeklyActivities(dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency.Weekly, 7, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //2-Weekly
                 case 3:
-                    blnRetVal = createWeeklyActivities(dtmSeedDate, TALMEVIKShared.Payroll.Enums.PayFrequency.TwoWeekly, 14, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
+                    blnRetVal = createWeeklyActivities(dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency.TwoWeekly, 14, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //4-Weekly
                 case 4:
-                    blnRetVal = createWeeklyActivities(dtmSeedDate, TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeekly, 28, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
+                    blnRetVal = createWeeklyActivities(dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency.FourWeekly, 28, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //Quarterly
                 case 5:
@@ -937,7 +937,7 @@ namespace CALDATIX
         /// <param name="vdrCompanyActivity"></param>
         /// <param name="lsBLLMessages"></param>
         /// <returns></returns>
-        private bool createWeeklyActivities(DateTime dtmSeedDate, TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency, Int32 intDays, dstActivity.tblActivityRow vdrActivity, dstCompanyActivity.tblCompanyActivityRow vdrCompanyActivity, ref List<clsBLLMessage> lsBLLMessages)
+        private bool createWeeklyActivities(DateTime dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency venmPayFrequency, Int32 intDays, dstActivity.tblActivityRow vdrActivity, dstCompanyActivity.tblCompanyActivityRow vdrCompanyActivity, ref List<clsBLLMessage> lsBLLMessages)
         {
             bool blnRetVal = true;
             
@@ -954,7 +954,7 @@ namespace CALDATIX
            
             //Instantiate objects            
             clsPay objPay = new clsPay();
-            TALMEVIKShared.Payroll.clsPayFrequency objPayFrequency = new TALMEVIKShared.Payroll.clsPayFrequency();
+            DraleRix.Payroll.clsPayFrequency objPayFrequency = new DraleRix.Payroll.clsPayFrequency();
 
             DateTime dtmPayslipDate;
 
@@ -1087,14 +1087,14 @@ namespace CALDATIX
             Int32 intPayWM = vdrActivity.lngPayWM;
             
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
             
             clsActivity objActivity = new clsActivity();
             DateTime dtmSaveDate = vdtmSeedDate;
             
 
             clsPay objPay = new clsPay();
-            TALMEVIKShared.Payroll.clsPayFrequency objPayFrequency = new TALMEVIKShared.Payroll.clsPayFrequency();
+            DraleRix.Payroll.clsPayFrequency objPayFrequency = new DraleRix.Payroll.clsPayFrequency();
 
             try
             {
@@ -1119,7 +1119,7 @@ namespace CALDATIX
                     intPeriod = intPeriod + vintMonthlyIncrement;
                     // The advanced save date is passed so the month number moves in step with the
                     // period being numbered next; month 12 wraps to the step size.
-                    intPayWM = IncrementPayWM(intPayWM, dtmSaveDate, TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
+                    intPayWM = IncrementPayWM(intPayWM, dtmSaveDate, DraleRix.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
                     
                     //update the activity row
                     vdrActivity.lngPayWM = intPayWM;
@@ -1161,12 +1161,12 @@ namespace CALDATIX
             DateTime dtmRecurringActivityDate = vdtmSeedDate;
             Int32 intPeriod = 0;
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             DateTime dtmPayslipDateReportingVariable = vdtmSeedDate;
 
             clsPay objPay = new clsPay();
-            TALMEVIKShared.Payroll.clsPayFrequency objPayFrequency = new TALMEVIKShared.Payroll.clsPayFrequency();
+            DraleRix.Payroll.clsPayFrequency objPayFrequency = new DraleRix.Payroll.clsPayFrequency();
 
 
             try
@@ -1194,7 +1194,7 @@ namespace CALDATIX
                     dtmRecurringActivityDate = dtmRecurringActivityDate.AddMonths(vintMonthlyIncrement);
                     dtmPayslipDateReportingVariable = dtmPayslipDateReportingVariable.AddMonths(vintMonthlyIncrement);
                     intPeriod = intPeriod + vintMonthlyIncrement;
-                    intPayWM = IncrementPayWM(intPayWM, dtmPayslipDateReportingVariable, TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
+                    intPayWM = IncrementPayWM(intPayWM, dtmPayslipDateReportingVariable, DraleRix.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
 
                     //update the activity row
                     vdrActivity.lngPayWM = intPayWM;
@@ -1237,12 +1237,12 @@ namespace CALDATIX
             Int32 intPeriod = 0;
             Int32 intPayWM = vdrActivity.lngPayWM;
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             DateTime dtmPayslipDate = vdtmSeedDate;
 
             clsPay objPay = new clsPay();
-            TALMEVIKShared.Payroll.clsPayFrequency objPayFrequency = new TALMEVIKShared.Payroll.clsPayFrequency();
+            DraleRix.Payroll.clsPayFrequency objPayFrequency = new DraleRix.Payroll.clsPayFrequency();
 
 
             try
@@ -1263,7 +1263,7 @@ namespace CALDATIX
                     dtmRecurringActivityDate = dtmRecurringActivityDate.AddMonths(vintMonthlyIncrement);
                     dtmPayslipDate = dtmPayslipDate.AddMonths(vintMonthlyIncrement);
                     intPeriod = intPeriod + vintMonthlyIncrement;
-                    intPayWM = IncrementPayWM(intPayWM, dtmPayslipDate, TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
+                    intPayWM = IncrementPayWM(intPayWM, dtmPayslipDate, DraleRix.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
 
                     //update the activity row
                     vdrActivity.lngPayWM = intPayWM;
@@ -1294,7 +1294,7 @@ namespace CALDATIX
         /// <param name="vdrCompanyActivity"></param>
         /// <param name="lsBLLMessages"></param>
         /// <returns></returns>
-        private Boolean createActivitiesOnSpecifiedWeekAndDayInMonth(DateTime vdtmSeedDate, TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth venmWeekInMonth, TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek venmDayOfTheWeek, Int32 vintMonthlyIncrement, dstActivity.tblActivityRow vdrActivity, dstCompanyActivity.tblCompanyActivityRow vdrCompanyActivity, ref List<clsBLLMessage> lsBLLMessages)
+        private Boolean createActivitiesOnSpecifiedWeekAndDayInMonth(DateTime vdtmSeedDate, DraleRix.Payroll.Calendar.Enums.WeekInMonth venmWeekInMonth, DraleRix.Payroll.Calendar.Enums.DayOfWeek venmDayOfTheWeek, Int32 vintMonthlyIncrement, dstActivity.tblActivityRow vdrActivity, dstCompanyActivity.tblCompanyActivityRow vdrCompanyActivity, ref List<clsBLLMessage> lsBLLMessages)
         {
 
             bool blnRetVal = true;
@@ -1304,12 +1304,12 @@ namespace CALDATIX
             Int32 intPeriod = 0;
             Int32 intPayWM = vdrActivity.lngPayWM;
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             DateTime dtmPayslipDate = vdtmSeedDate;
 
             clsPay objPay = new clsPay();
-            TALMEVIKShared.Payroll.clsPayFrequency objPayFrequency = new TALMEVIKShared.Payroll.clsPayFrequency();
+            DraleRix.Payroll.clsPayFrequency objPayFrequency = new DraleRix.Payroll.clsPayFrequency();
 
 
             try
@@ -1330,7 +1330,7 @@ namespace CALDATIX
                     // previous payslip date and uses the incremented pay month number.
                     dtmRecurringActivityDate = dtmRecurringActivityDate.AddMonths(vintMonthlyIncrement);
                     intPeriod = intPeriod + vintMonthlyIncrement;
-                    intPayWM = IncrementPayWM(intPayWM, dtmPayslipDate, TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
+                    intPayWM = IncrementPayWM(intPayWM, dtmPayslipDate, DraleRix.Payroll.Enums.PayFrequency.Monthly, vintMonthlyIncrement);
 
                     //update the activity row
                     vdrActivity.lngPayWM = intPayWM;
@@ -1357,14 +1357,14 @@ namespace CALDATIX
         /// increment 1, week 52 dated before the next tax year start becomes 53, and week 52 dated
         /// on or after it becomes 1.
         /// </summary>
-        private Int32 IncrementPayWM(Int32 vintPayWM, DateTime vdtmDate, TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency, Int32 vintIncrement)
+        private Int32 IncrementPayWM(Int32 vintPayWM, DateTime vdtmDate, DraleRix.Payroll.Enums.PayFrequency venmPayFrequency, Int32 vintIncrement)
         {
             Int32 intPayWM = vintPayWM;
 
             switch (venmPayFrequency)
             {
                 //2-Weekly
-                case TALMEVIKShared.Payroll.Enums.PayFrequency.TwoWeekly:
+                case DraleRix.Payroll.Enums.PayFrequency.TwoWeekly:
                     if (intPayWM < 52)
                     {
                         intPayWM = intPayWM + vintIncrement;
@@ -1372,7 +1372,7 @@ namespace CALDATIX
                     else
                     {
                         //means there has been an overflow into the tax year. Reset
-                        if (vdtmDate >= TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1))
+                        if (vdtmDate >= DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                         {
                             intPayWM = vintIncrement;
                         }
@@ -1383,7 +1383,7 @@ namespace CALDATIX
 
                     }
                     break;
-                case TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeekly:
+                case DraleRix.Payroll.Enums.PayFrequency.FourWeekly:
                     //4-Weekly
                     if (intPayWM < 52)
                     {
@@ -1392,7 +1392,7 @@ namespace CALDATIX
                     else
                     {
                         //means there has been an overflow into the tax year. Reset
-                        if (vdtmDate >= TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1))
+                        if (vdtmDate >= DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                         {
                             intPayWM = vintIncrement;
                         }
@@ -1404,7 +1404,7 @@ namespace CALDATIX
                     }
                     break;
                 //monthly
-                case TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly:
+                case DraleRix.Payroll.Enums.PayFrequency.Monthly:
                     //means there has been an overflow into the tax year. Reset
                     if (intPayWM < 12)
                     {
@@ -1415,11 +1415,11 @@ namespace CALDATIX
                         intPayWM = vintIncrement;
                     }
                     break;
-                case TALMEVIKShared.Payroll.Enums.PayFrequency.Quarterly:
+                case DraleRix.Payroll.Enums.PayFrequency.Quarterly:
                     //Quarterly
                     //Intentionally does nothing becauise 12 iterations all use the same PayWM as they are different tax months and the PayWM must align with the tax month.
                     break;
-                case TALMEVIKShared.Payroll.Enums.PayFrequency.Weekly:
+                case DraleRix.Payroll.Enums.PayFrequency.Weekly:
                     //weekly
                     if (intPayWM < 52)
                     {
@@ -1428,7 +1428,7 @@ namespace CALDATIX
                     else
                     {
                         //means there has been an overflow into the tax year. Reset
-                        if (vdtmDate >= TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1))
+                        if (vdtmDate >= DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                         {
                             intPayWM = vintIncrement;
                         }
@@ -1509,7 +1509,7 @@ namespace CALDATIX
         {
             var objActivity = new clsActivity();
             var dtActivity = new dstActivity.tblActivityDataTable();
-            var objDate = new TALMEVIKShared.Generic.clsDate();
+            var objDate = new DraleRix.Generic.clsDate();
             var dtNewData = new dstActivity.tblActivityDataTable();
 
             try
@@ -1542,7 +1542,7 @@ namespace CALDATIX
             Int32 intPeriod = 1;
             string strPayFrequency = "";
             clsLUPayFrequency objLUPayFrequency = new clsLUPayFrequency();
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             try
             {     
@@ -1613,9 +1613,9 @@ namespace CALDATIX
                 }
                 else if (vdtActivity[0].lngenmRecurringType == 4)
                 {
-                    var objEnumConversion = new TALMEVIKShared.Payroll.Calendar.EnumConversion.clsEnumConversion();
-                    TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeek = new TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek();
-                    TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth enmWeekInMonth = new TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth();
+                    var objEnumConversion = new DraleRix.Payroll.Calendar.EnumConversion.clsEnumConversion();
+                    DraleRix.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeek = new DraleRix.Payroll.Calendar.Enums.DayOfWeek();
+                    DraleRix.Payroll.Calendar.Enums.WeekInMonth enmWeekInMonth = new DraleRix.Payroll.Calendar.Enums.WeekInMonth();
                     
                     // The stored integers are turned into the calendar enums that
                     // GetDateOfSpecifiedWeekAndDayInTheWeekOfThatMonth expects. The conversion
@@ -1688,7 +1688,7 @@ namespace CALDATIX
             // six-monthly and yearly, and weeks for weekly, 2-weekly and 4-weekly. Any enum value
             // not listed keeps the default of 1.
             Boolean blnRetVal = true;
-            TALMEVIKShared.Payroll.Enums.PayFrequency enmPayFrequency = new TALMEVIKShared.Payroll.Enums.PayFrequency();
+            DraleRix.Payroll.Enums.PayFrequency enmPayFrequency = new DraleRix.Payroll.Enums.PayFrequency();
             clsLUPayFrequency objPayFrequency = new clsLUPayFrequency();
             Int32 intRetVal = 1;
 
@@ -1700,25 +1700,25 @@ namespace CALDATIX
                 {
                     switch (enmPayFrequency)
                     {
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.TwoWeekly:
+                        case DraleRix.Payroll.Enums.PayFrequency.TwoWeekly:
                             intRetVal = 2;
                             break;
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeekly:
+                        case DraleRix.Payroll.Enums.PayFrequency.FourWeekly:
                             intRetVal = 4;
                             break;
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.Yearly:
+                        case DraleRix.Payroll.Enums.PayFrequency.Yearly:
                             intRetVal = 12;
                             break;
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.SixMonthly:
+                        case DraleRix.Payroll.Enums.PayFrequency.SixMonthly:
                             intRetVal = 6;
                             break;
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly:
+                        case DraleRix.Payroll.Enums.PayFrequency.Monthly:
                             intRetVal = 1;
                             break;
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.Quarterly:
+                        case DraleRix.Payroll.Enums.PayFrequency.Quarterly:
                             intRetVal = 3;
                             break;
-                        case TALMEVIKShared.Payroll.Enums.PayFrequency.Weekly:
+                        case DraleRix.Payroll.Enums.PayFrequency.Weekly:
                             intRetVal = 1;
                             break;                        
                     }
@@ -1751,9 +1751,9 @@ namespace CALDATIX
 
             clsCompany objCompany = new clsCompany();
             dstCompany.tblCompanyDataTable dtCompany = new dstCompany.tblCompanyDataTable();
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
-            TALMEVIKShared.Payroll.Calendar.EnumConversion.clsEnumConversion objEnumConv = new TALMEVIKShared.Payroll.Calendar.EnumConversion.clsEnumConversion();
+            DraleRix.Payroll.Calendar.EnumConversion.clsEnumConversion objEnumConv = new DraleRix.Payroll.Calendar.EnumConversion.clsEnumConversion();
             
             try
             {
@@ -1762,8 +1762,8 @@ namespace CALDATIX
 
                 if (blnRetVal == true)
                 {
-                    TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeek = new TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek();
-                    TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth enmWeekInMonth = new TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth();
+                    DraleRix.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeek = new DraleRix.Payroll.Calendar.Enums.DayOfWeek();
+                    DraleRix.Payroll.Calendar.Enums.WeekInMonth enmWeekInMonth = new DraleRix.Payroll.Calendar.Enums.WeekInMonth();
 
                     // Both conversions overwrite blnRetVal, so only the second result survives.
                     // These values matter only for setting 2.
@@ -1810,7 +1810,7 @@ namespace CALDATIX
         private void TransferValuesToNewDataTable(dstActivity.tblActivityDataTable vdtActivity, ref dstActivity.tblActivityDataTable rdtActivityNewValues)
         {
             //get a new row
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
             dstActivity.tblActivityRow drTarget = (dstActivity.tblActivityRow)rdtActivityNewValues.NewRow();
             drTarget.blnRecurringActivity = vdtActivity[0].blnRecurringActivity;
             drTarget.dblActualDuration = 0;

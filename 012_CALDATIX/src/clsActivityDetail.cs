@@ -3,9 +3,9 @@ using System.Collections.Generic;
 using System.Data.SqlClient;
 using BELNETIX;
 using System.Linq;
-using TALMEVIKShared.WorkManagement;
-using TALMEVIKShared.Generic;
-using TALMEVIKShared.Generic.Constants;
+using Enums = DraleRix.WorkManagement.Enums;
+using DraleRix.Generic;
+using clsDefaultColumnValues = DraleRix.Generic.Constants.clsDefaultColumnValues;
 
 namespace CALDATIX
 {

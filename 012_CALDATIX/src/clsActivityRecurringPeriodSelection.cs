@@ -26,9 +26,9 @@ namespace CALDATIX
         public int intDayNumberOfMonth { get; set; }
         public int intPayWM { get; set; }
         public string strSpecificDayOfMonth { get; set; }
-        public TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth enmWeekOfMonth { get; set; }
-        public TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeekInMonth { get; set; }
+        public DraleRix.Payroll.Calendar.Enums.WeekInMonth enmWeekOfMonth { get; set; }
+        public DraleRix.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeekInMonth { get; set; }
 
-        public TALMEVIKShared.WorkManagement.Enums.ActivityRecurringType enmRecurringType { get; set; }
+        public DraleRix.WorkManagement.Enums.ActivityRecurringType enmRecurringType { get; set; }
     }
 }

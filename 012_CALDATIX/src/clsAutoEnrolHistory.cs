@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using BELNETIX;
-using TALMEVIKShared.AutoEnrolment;
+using Enums = DraleRix.AutoEnrolment.Enums;
 
 namespace CALDATIX
 {
@@ -179,32 +179,32 @@ namespace CALDATIX
             {
                 // The numbers in the trailing comments restate the enum values. Going by the code,
                 // the (int) cast is what is actually compared.
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.BelowEarningsTresholdWhereOptNotRecSent:  // 4: 
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.BelowEarningsTresholdWhereOptNotRecSent:  // 4: 
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.
                     AutomaticEnrolmentWhereOptNotRecOrRecNotSent:    // 3:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployerStatusCodeField_SetToR:    //  9:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployerStatusCodeField_SetToR:    //  9:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.Transitional:  // 8:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.Transitional:  // 8:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.NEW:   // 0:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.NEW:   // 0:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EXISTING:  // 1:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EXISTING:  // 1:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.
                     UPDATED_DUE_TO_TERMINATION_OF_EMPLOYMENT:    // 10:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.
                     EmployerStatusCodeField_SetToO:    // 7:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EnterpriseEnroll:  // 11:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EnterpriseEnroll:  // 11:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeElectsToOptIn:    // 2:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeElectsToOptIn:    // 2:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeElectsToOptOut:    // 6:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeElectsToOptOut:    // 6:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeInetntionalNonContributor: // 5:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeInetntionalNonContributor: // 5:
                     return false;
                 // An unknown type is treated as not enrolled, so a new enrolling activity must be
                 // added to this switch explicitly.
@@ -231,32 +231,32 @@ namespace CALDATIX
             // activity is added or reclassified.
             switch (vlngAutoEnrolType)
             {
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.BelowEarningsTresholdWhereOptNotRecSent:  // 4: 
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.BelowEarningsTresholdWhereOptNotRecSent:  // 4: 
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.
                     AutomaticEnrolmentWhereOptNotRecOrRecNotSent:    // 3:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployerStatusCodeField_SetToR:    //  9:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployerStatusCodeField_SetToR:    //  9:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.Transitional:  // 8:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.Transitional:  // 8:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.NEW:   // 0:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.NEW:   // 0:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EXISTING:  // 1:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EXISTING:  // 1:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.
                     UPDATED_DUE_TO_TERMINATION_OF_EMPLOYMENT:    // 10:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.
                     EmployerStatusCodeField_SetToO:    // 7:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EnterpriseEnroll:  // 11:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EnterpriseEnroll:  // 11:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeElectsToOptIn:    // 2:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeElectsToOptIn:    // 2:
                     return true;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeElectsToOptOut:    // 6:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeElectsToOptOut:    // 6:
                     return false;
-                case (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeInetntionalNonContributor: // 5:
+                case (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeInetntionalNonContributor: // 5:
                     return false;
                 // An unlisted or out-of-range value gives not enrolled.
                 default:
@@ -309,7 +309,7 @@ namespace CALDATIX
                     foreach (BELNETIX.dstAutoEnrolHistory.tblAutoEnrolHistoryRow drAutoEnrolHistory in dtAutoEnrolHistory.Rows)
                     {
                         // Pension Ceased type
-                        if (drAutoEnrolHistory.lngAutoEnrolType == (int)TALMEVIKShared.AutoEnrolment.Enums.Activities.EmployeeElectsToOptOut)
+                        if (drAutoEnrolHistory.lngAutoEnrolType == (int)DraleRix.AutoEnrolment.Enums.Activities.EmployeeElectsToOptOut)
                         {
                             // Check Date
                             if (drAutoEnrolHistory.dtmTypeDate >= dtmPayReferencePeriodStart &&

@@ -735,7 +735,7 @@ namespace CALDATIX
         /// <returns></returns>
         public bool GetCompanyEmailDeliveryMethod(
             int vintPKCompany,
-            ref TALMEVIKShared.Email.Enums.EmailDeliveryMethod renmEmailDeliveryMethod)
+            ref DraleRix.Email.Enums.EmailDeliveryMethod renmEmailDeliveryMethod)
         {
             // The return value stays false on every path, so callers must take the result from
             // renmEmailDeliveryMethod rather than from the bool.
@@ -758,7 +758,7 @@ namespace CALDATIX
                 // The stored integer is cast straight to the enum; a value with no matching member
                 // is kept as that raw number.
                 renmEmailDeliveryMethod =
-                    (TALMEVIKShared.Email.Enums.EmailDeliveryMethod)drowCompany.lngEmailDeliveryMethodEnum;
+                    (DraleRix.Email.Enums.EmailDeliveryMethod)drowCompany.lngEmailDeliveryMethodEnum;
 
             }
             catch (Exception Ex)
@@ -791,11 +791,11 @@ namespace CALDATIX
                 // no third case.
                 if (vblnPRPalignedToTaxperiod)
                 {
-                    rlngenmPRPDefinition = (int)TALMEVIKShared.Payroll.Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod;
+                    rlngenmPRPDefinition = (int)DraleRix.Payroll.Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod;
                 }
                 else
                 {
-                    rlngenmPRPDefinition = (int)TALMEVIKShared.Payroll.Enums.PRPDefinitionEnum.PRPBetweenSubmissions;
+                    rlngenmPRPDefinition = (int)DraleRix.Payroll.Enums.PRPDefinitionEnum.PRPBetweenSubmissions;
                 }
 
             }
@@ -834,7 +834,7 @@ namespace CALDATIX
                 // EmployeeType.ALL counts every employee type, so any employee at all makes this
                 // true.
                 if (clsEmployee.EmployeeCount(dtblEmployee, 
-                    TALMEVIKShared.Payroll.Enums.EmployeeType.ALL) > 0)
+                    DraleRix.Payroll.Enums.EmployeeType.ALL) > 0)
                 {
                     blnSuccess = true;
                 }                   
@@ -881,7 +881,7 @@ namespace CALDATIX
                 clsEmployee.GetRowsByFKCompany(vdrCompany.lngPKCompany, ref dtblEmployee);
 
                 if (clsEmployee.EmployeeCount(dtblEmployee,
-                    TALMEVIKShared.Payroll.Enums.EmployeeType.ALL) > 0)
+                    DraleRix.Payroll.Enums.EmployeeType.ALL) > 0)
                 {
                     blnSuccess = true;
                 }
@@ -1053,7 +1053,7 @@ namespace CALDATIX
                 ref dstxSelectIRPaymentsTotalsUsingtblSelectionKey
                 .spxSelectIRPaymentsTotalsUsingtblSelectionKeyDataTable
                 rdtSelectSubContractorTotalsUsingtblSelectionKey,
-             TALMEVIKShared.Payroll.clsSelectionIRRemittance vobjSelection)
+             DraleRix.Payroll.clsSelectionIRRemittance vobjSelection)
         {
             bool blnSuccess = true;
             BELNETIX.clsDALCompany clsDALCompany = new BELNETIX.clsDALCompany();

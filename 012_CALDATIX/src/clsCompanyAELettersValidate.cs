@@ -1,11 +1,11 @@
 using System;
 using System.Collections.Generic;
-using TALMEVIKShared.Generic;
-using TALMEVIKShared.Generic.StructClasses;
+using DraleRix.Generic;
+using DraleRix.Generic;
 using BELNETIX;
 using System.Data.SqlClient;
 using System.Windows.Forms;
-using TALMEVIKShared.Staff;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -6,8 +6,8 @@ using BELNETIX.dstCompanyAutomatedReport;
 using BELNETIX.dstxCompanyAutomatedReport;
 using System.Collections.Generic;
 using BELNETIX.dstGlobalAutomatedReport;
-using TALMEVIKShared.Reports.Enums;
-using TALMEVIKShared.Payroll.EnumConversion;
+using DraleRix.Reports.Enums;
+using DraleRix.Payroll.EnumConversion;
 
 namespace CALDATIX
 {

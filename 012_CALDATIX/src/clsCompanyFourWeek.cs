@@ -108,7 +108,7 @@ namespace CALDATIX
         {
             bool blnRtn = true;
             CALDATIX.clsCompanyFourWeek bllCompanyFourWeek = new CALDATIX.clsCompanyFourWeek();
-            TALMEVIKShared.Generic.clsDate clsDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate clsDate = new DraleRix.Generic.clsDate();
 
             int intTaxWeek = 0;
 
@@ -124,7 +124,7 @@ namespace CALDATIX
 
                 // Dates on or after the start of the next tax year skip the schedule and use the
                 // input date plus 28 days.
-                if (dtmDateInPeriod >= Convert.ToDateTime(TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1)))
+                if (dtmDateInPeriod >= Convert.ToDateTime(DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1)))
                 {
                     dtmPayslipDate = dtmDateInPeriod.AddDays(28);
                 }
@@ -193,7 +193,7 @@ namespace CALDATIX
         /// Returns the pay date of the four-week period before the given pay period by looking up
         /// stored rows for week number vintPayPeriod - 4.
         /// </summary>
-        public bool GetPayslipDateForPreviousFourWeekFromPayPeriod(int vlngPKCompany, int vintPayPeriod, TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency, ref DateTime rdtmPayslipDate)
+        public bool GetPayslipDateForPreviousFourWeekFromPayPeriod(int vlngPKCompany, int vintPayPeriod, DraleRix.Payroll.Enums.PayFrequency venmPayFrequency, ref DateTime rdtmPayslipDate)
         {
             bool blnRtn = true;
             try
@@ -202,7 +202,7 @@ namespace CALDATIX
                 CALDATIX.clsCompanyFourWeek bllCompanyFourWeek = new CALDATIX.clsCompanyFourWeek();
                 BELNETIX.dstCompanyFourWeek.tblCompanyFourWeekDataTable dtCompanyFourWeek = new BELNETIX.dstCompanyFourWeek.tblCompanyFourWeekDataTable();
                 BELNETIX.dstCompanyFourWeek.tblCompanyFourWeekRow drCompanyFourWeek;
-                TALMEVIKShared.Payroll.EnumConversion.clsEnumConversion enumConversion = new TALMEVIKShared.Payroll.EnumConversion.clsEnumConversion();
+                DraleRix.Payroll.EnumConversion.clsEnumConversion enumConversion = new DraleRix.Payroll.EnumConversion.clsEnumConversion();
 
                 int intPeriodIncrement = 0;
 
@@ -212,7 +212,7 @@ namespace CALDATIX
                 // A frequency other than Monthly makes the result false, yet the lookup below
                 // still runs and may overwrite the out date; a later branch can also reset the
                 // flag.
-                if (venmPayFrequency != TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly)
+                if (venmPayFrequency != DraleRix.Payroll.Enums.PayFrequency.Monthly)
                 {
                     blnRtn = false;
                 }

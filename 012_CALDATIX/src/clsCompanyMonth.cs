@@ -3,10 +3,10 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Data.SqlClient;
 
-using TALMEVIKShared.Payroll;
-using TALMEVIKShared.Payroll.Enums;
+using DraleRix.Payroll;
+using DraleRix.Payroll.Enums;
 using BELNETIX; 
-using TALMEVIKShared.Payroll.EnumConversion;
+using DraleRix.Payroll.EnumConversion;
 
 namespace CALDATIX
 {
@@ -101,7 +101,7 @@ namespace CALDATIX
                 // Any date on or after one year past the tax year start skips the table entirely
                 // and is returned one month later, time included. For example, a date in the
                 // second month of the following year returns a date in its third month.
-                if (dtmDateInPeriod >= Convert.ToDateTime(clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1)))
+                if (dtmDateInPeriod >= Convert.ToDateTime(clsConstTaxYear.dtmTaxYearStart.AddYears(1)))
                 {
                     //if the date is in the next tax year, just add a month.
                     //since if the next year is in question, that month's payroll

@@ -7,8 +7,8 @@ using CALDATIX;
 using System.Data.SqlClient;
 using BELNETIX;
 using BELNETIX.Tables;
-using TALMEVIKShared.Generic;
-using TALMEVIKShared.Payroll.Enums;
+using DraleRix.Generic;
+using DraleRix.Payroll.Enums;
 
 namespace CALDATIX
 {
@@ -139,7 +139,7 @@ namespace CALDATIX
                 }
 
                 // use new HMRC rules which are calendar monthly, weekly (or 2 week).
-                if (dtmDateInPeriod >= Convert.ToDateTime(TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1))) 
+                if (dtmDateInPeriod >= Convert.ToDateTime(DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))) 
                 {
                     // From one year after the tax year start, the calendar table is not used: the
                     // payslip date is simply 14 days after the given date.
@@ -227,7 +227,7 @@ namespace CALDATIX
         /// Gives the payslip date of the fortnight before pay period vintPayPeriod. vintPayPeriod
         /// is matched against the stored week number.
         /// </summary>
-        public bool GetPayslipDateForPreviousTwoWeekFromPayPeriod(int vlngPKCompany, int vintPayPeriod, TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency, ref DateTime rdtmPayslipDate)
+        public bool GetPayslipDateForPreviousTwoWeekFromPayPeriod(int vlngPKCompany, int vintPayPeriod, DraleRix.Payroll.Enums.PayFrequency venmPayFrequency, ref DateTime rdtmPayslipDate)
         {
             bool flblnreturn = true;
                   
@@ -238,14 +238,14 @@ namespace CALDATIX
              clsCompanyTwoWeek flCompanyTWoWeek=new clsCompanyTwoWeek();
                BELNETIX.dstCompanyTwoWeek.tblCompanyTwoWeekDataTable flDTCompanyTwoWeek =new BELNETIX.dstCompanyTwoWeek.tblCompanyTwoWeekDataTable();
                BELNETIX.dstCompanyTwoWeek.tblCompanyTwoWeekRow flDRNextPayRow;
-               TALMEVIKShared.Payroll.EnumConversion.clsEnumConversion fldecConverter = new TALMEVIKShared.Payroll.EnumConversion.clsEnumConversion();
+               DraleRix.Payroll.EnumConversion.clsEnumConversion fldecConverter = new DraleRix.Payroll.EnumConversion.clsEnumConversion();
             int intMonths=0;
             int intPreviousPayPeriod = vintPayPeriod - 1;
                     
 
                 // Monthly frequency marks the result false but does not stop the method, so the
                 // branches below still run and can set rdtmPayslipDate.
-                if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly)
+                if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Monthly)
                 {
                     flblnreturn = false;
                  

@@ -4,10 +4,10 @@ using System.Data;
 using System.Data.SqlClient;
 using System.Collections.Generic;
 using BELNETIX;
-using TALMEVIKShared.Payroll;
-using TALMEVIKShared.Payroll.EnumConversion;
-using TALMEVIKShared.Payroll.Enums;
-using TALMEVIKShared.Generic;
+using DraleRix.Payroll;
+using DraleRix.Payroll.EnumConversion;
+using DraleRix.Payroll.Enums;
+using DraleRix.Generic;
 
 namespace CALDATIX
 {
@@ -470,7 +470,7 @@ namespace CALDATIX
                 }
                 // Dates on or after the start of the next tax year skip the table. The payslip
                 // date is simply the input plus 7 days, with its full time kept.
-                if (dtmDateInPeriod >= Convert.ToDateTime(clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1)))
+                if (dtmDateInPeriod >= Convert.ToDateTime(clsConstTaxYear.dtmTaxYearStart.AddYears(1)))
                 {
                     dtmPayslipDate = dtmDateInPeriod.AddDays(7);
                 }

@@ -2,9 +2,9 @@ using System;
 using System.Collections.Generic;
 using BELNETIX;
 using System.Data.SqlClient;
-using TALMEVIKShared.Generic.StructClasses;
+using DraleRix.Generic;
 using System.Windows.Forms;
-using TALMEVIKShared.Generic;
+using DraleRix.Generic;
 
 namespace CALDATIX
 {
@@ -19,7 +19,7 @@ namespace CALDATIX
         /// Returns the feature set held on the first configuration row; when the read reports
         /// false, the enum's default value is returned instead.
         /// </summary>
-        public TALMEVIKShared.Generic.Enums.FeatureSet GetFeatureSet()
+        public DraleRix.Generic.Enums.FeatureSet GetFeatureSet()
         {
             bool blnRetVal = true;
 
@@ -29,7 +29,7 @@ namespace CALDATIX
 
             BELNETIX.dstConfiguration.tblConfigurationRow drConfiguration;
 
-            TALMEVIKShared.Generic.Enums.FeatureSet enmFeaturesetRetVal = default(TALMEVIKShared.Generic.Enums.FeatureSet);
+            DraleRix.Generic.Enums.FeatureSet enmFeaturesetRetVal = default(DraleRix.Generic.Enums.FeatureSet);
 
             try
             {
@@ -43,7 +43,7 @@ namespace CALDATIX
 
                     // The stored number is cast straight to the enum, so a value with no named
                     // member still comes back without error.
-                    enmFeaturesetRetVal = (TALMEVIKShared.Generic.Enums.FeatureSet)drConfiguration.lngEnumFeatureSet;
+                    enmFeaturesetRetVal = (DraleRix.Generic.Enums.FeatureSet)drConfiguration.lngEnumFeatureSet;
                 }
 
             }

@@ -1,8 +1,8 @@
 using System;
 using BELNETIX;
-using TALMEVIKShared.Generic.StructClasses;
+using DraleRix.Generic;
 using System.Data.SqlClient;
-using TALMEVIKShared.Generic;
+using DraleRix.Generic;
 
 namespace CALDATIX
 {

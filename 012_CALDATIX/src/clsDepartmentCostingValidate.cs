@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Windows.Forms;
 using System.Data.SqlClient;
 using BELNETIX;
-using TALMEVIKShared;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using BELNETIX;
 using System.Windows.Forms;
-using TALMEVIKShared;
+using DraleRix;
 
 namespace CALDATIX
 {

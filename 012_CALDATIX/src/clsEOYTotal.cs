@@ -194,7 +194,7 @@ namespace CALDATIX
         /// Passes through to the company class; the table parameter name mentions subcontractors
         /// but it holds IR payment totals.
         /// </summary>
-        public bool GetIRPaymentsTotalsUsingtblSelectionKey(ref  BELNETIX.dstxSelectIRPaymentsTotalsUsingtblSelectionKey.spxSelectIRPaymentsTotalsUsingtblSelectionKeyDataTable rdtSelectSubContractorTotalsUsingtblSelectionKey, TALMEVIKShared.Payroll.clsSelectionIRRemittance vobjSelection)
+        public bool GetIRPaymentsTotalsUsingtblSelectionKey(ref  BELNETIX.dstxSelectIRPaymentsTotalsUsingtblSelectionKey.spxSelectIRPaymentsTotalsUsingtblSelectionKeyDataTable rdtSelectSubContractorTotalsUsingtblSelectionKey, DraleRix.Payroll.clsSelectionIRRemittance vobjSelection)
         {
             bool bln = true;
 

@@ -4,7 +4,7 @@ using System.Data.SqlClient;
 using BELNETIX;
 using BELNETIX.dstEYUNITableAdapters;
 using System.Windows.Forms;
-using TALMEVIKShared.Messages;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -6,12 +6,12 @@ using System.Data.SqlClient;
 using System.Windows.Forms;
 
 using BELNETIX;
-using TALMEVIKShared.Generic;
-using TALMEVIKShared.Generic.Constants;
-using TALMEVIKShared.Payroll;
-using TALMEVIKShared.Payroll.Enums;
-using TALMEVIKShared.Pensions.Enums;
-using TALMEVIKShared.AutoEnrolment.Enums;
+using DraleRix.Generic;
+using clsDefaultColumnValues = DraleRix.Generic.Constants.clsDefaultColumnValues;
+using DraleRix.Payroll;
+using DraleRix.Payroll.Enums;
+using DraleRix.Pensions.Enums;
+using DraleRix.AutoEnrolment.Enums;
 
 namespace CALDATIX
 {
@@ -1072,7 +1072,7 @@ namespace CALDATIX
         /// postponement or the company row is not found.
         /// </summary>
         public bool GetPostponementType(dstEmployee.tblEmployeeRow vdrEmployee,
-            ref TALMEVIKShared.Pensions.Enums.AutoEnrolmentPostponementType renmAutoEnrolPostponementType)
+            ref DraleRix.Pensions.Enums.AutoEnrolmentPostponementType renmAutoEnrolPostponementType)
         {
             bool blnRetVal = true;
             clsAutoEnrolHistory objAutoEnrolHistory = new clsAutoEnrolHistory();
@@ -1212,14 +1212,14 @@ namespace CALDATIX
                     // duty start before the year start is seeded from 6 April of the prior or
                     // current year. The two seeded cases are then moved on by
                     // GetFirstOtherTaxYearDateAfterDutyStart.
-                    if (vdtCompany[0].dtmDutyStart > clsConstTaxYear.dtmTAX_YEAR_END)
+                    if (vdtCompany[0].dtmDutyStart > clsConstTaxYear.dtmTaxYearEnd)
                     {
                         blnTaxYearEndOrPost = true;
-                        dtmSeedDate = new DateTime(clsConstTaxYear.dtmTAX_YEAR_END.Year, 4, 6);
+                        dtmSeedDate = new DateTime(clsConstTaxYear.dtmTaxYearEnd.Year, 4, 6);
 
                         blnRetVal = objPay.GetTaxWMFromPayslipDate(dtmSeedDate, venmPayFrequency, ref intTaxYr);
                     }
-                    else if (vdtCompany[0].dtmDutyStart.CompareTo(clsConstTaxYear.dtmTAX_YEAR_START) >= 0)
+                    else if (vdtCompany[0].dtmDutyStart.CompareTo(clsConstTaxYear.dtmTaxYearStart) >= 0)
                     {
                         blnRetVal = objPay.GetTaxWMFromPayslipDate(vdtCompany[0].dtmDutyStart, venmPayFrequency, ref intTaxYr);
                     }
@@ -1230,14 +1230,14 @@ namespace CALDATIX
                         // When the first test holds, the month is April or earlier, so the second
                         // test also holds. Only January to April duty starts take the earlier
                         // year's 6 April.
-                        if (vdtCompany[0].dtmDutyStart.Month <= (int)TALMEVIKShared.Generic.Enums.Month.April &&
-                            vdtCompany[0].dtmDutyStart.Month < (int)TALMEVIKShared.Generic.Enums.Month.June)
+                        if (vdtCompany[0].dtmDutyStart.Month <= (int)DraleRix.Generic.Enums.Month.April &&
+                            vdtCompany[0].dtmDutyStart.Month < (int)DraleRix.Generic.Enums.Month.June)
                         {
-                            dtmSeedDate = new DateTime(clsConstTaxYear.dtmTAX_YEAR_END.Year - 1, 4, 6);
+                            dtmSeedDate = new DateTime(clsConstTaxYear.dtmTaxYearEnd.Year - 1, 4, 6);
                         }
                         else
                         {
-                            dtmSeedDate = new DateTime(clsConstTaxYear.dtmTAX_YEAR_END.Year, 4, 6);
+                            dtmSeedDate = new DateTime(clsConstTaxYear.dtmTaxYearEnd.Year, 4, 6);
                         }
 
                         blnRetVal = objPay.GetTaxWMFromPayslipDate(dtmSeedDate, venmPayFrequency, ref intTaxYr);
@@ -1379,14 +1379,14 @@ namespace CALDATIX
             {
                 // The join date is compared with the tax year bounds here, where the staging
                 // version uses the company duty start.
-                if (vdtmJoinDate > clsConstTaxYear.dtmTAX_YEAR_END)
+                if (vdtmJoinDate > clsConstTaxYear.dtmTaxYearEnd)
                 {
                     blnTaxYearEndOrPost = true;
-                    dtmSeedDate = new DateTime(clsConstTaxYear.dtmTAX_YEAR_END.Year, 4, 6);
+                    dtmSeedDate = new DateTime(clsConstTaxYear.dtmTaxYearEnd.Year, 4, 6);
 
                     blnRetVal = objPay.GetTaxWMFromPayslipDate(dtmSeedDate, venmPayFrequency, ref intTaxYr);
                 }
-                else if (vdtmJoinDate.CompareTo(clsConstTaxYear.dtmTAX_YEAR_START) >= 0)
+                else if (vdtmJoinDate.CompareTo(clsConstTaxYear.dtmTaxYearStart) >= 0)
                 {
                     //true tax year or after tax year start
                     blnRetVal = objPay.GetTaxWMFromPayslipDate(vdtmJoinDate, venmPayFrequency, ref intTaxYr);
@@ -1395,14 +1395,14 @@ namespace CALDATIX
                 {
                     blnTaxYearEndOrPost = true;
 
-                    if (vdtmJoinDate.Month <= (int)TALMEVIKShared.Generic.Enums.Month.April &&
-                        vdtmJoinDate.Month < (int)TALMEVIKShared.Generic.Enums.Month.June)
+                    if (vdtmJoinDate.Month <= (int)DraleRix.Generic.Enums.Month.April &&
+                        vdtmJoinDate.Month < (int)DraleRix.Generic.Enums.Month.June)
                     {
-                        dtmSeedDate = new DateTime(clsConstTaxYear.dtmTAX_YEAR_END.Year - 1, 4, 6);
+                        dtmSeedDate = new DateTime(clsConstTaxYear.dtmTaxYearEnd.Year - 1, 4, 6);
                     }
                     else
                     {
-                        dtmSeedDate = new DateTime(clsConstTaxYear.dtmTAX_YEAR_END.Year, 4, 6);
+                        dtmSeedDate = new DateTime(clsConstTaxYear.dtmTaxYearEnd.Year, 4, 6);
                     }
 
                     blnRetVal = objPay.GetTaxWMFromPayslipDate(dtmSeedDate, venmPayFrequency, ref intTaxYr);
@@ -1518,7 +1518,7 @@ namespace CALDATIX
 
             int intPeriodIncrement = 0;
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
                         
             try
             {
@@ -2020,7 +2020,7 @@ namespace CALDATIX
                 }
                 else // male
                 {
-                    TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+                    DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
                     // Men born from 05/04/1968 onward skip the table and get 68.
                     if (vdtmDOB < Convert.ToDateTime("06/12/1953"))
@@ -2168,7 +2168,7 @@ namespace CALDATIX
                 }
                 else // male
                 {
-                    TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+                    DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
                     if (vdtmDOB < Convert.ToDateTime("06/12/1953"))
                     {

@@ -3,7 +3,7 @@
 using System;
 using System.Collections.Generic;
 using BELNETIX;
-using QTACShared;
+using DraleRix;
 
 #endregion
 

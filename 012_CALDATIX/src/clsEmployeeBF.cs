@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Data.SqlClient;
 using System.Windows.Forms;
 using BELNETIX;
-using TALMEVIKShared;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using BELNETIX;
-using TALMEVIKShared.Generic.Constants;
+using clsDefaultColumnValues = DraleRix.Generic.Constants.clsDefaultColumnValues;
 
 namespace CALDATIX
 {

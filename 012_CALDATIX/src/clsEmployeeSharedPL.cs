@@ -2,9 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
 using BELNETIX;
-using BELNETIX.dstEmployeeSharedPLTableAdapters;
 using System.Windows.Forms;
-using TALMEVIKShared.Messages;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -4,7 +4,7 @@ using System.Linq;
 using System.Data.SqlClient;
 using System.Data;
 using BELNETIX;
-using TALMEVIKShared.Payroll;
+using DraleRix.Payroll; using Enums = DraleRix.Payroll.Enums;
 
 namespace CALDATIX
 {

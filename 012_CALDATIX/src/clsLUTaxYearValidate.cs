@@ -7,7 +7,7 @@ using System.Windows.Forms;
 namespace CALDATIX
 {
     using BELNETIX;
-    using QTACShared1516;
+    using DraleRix;
     
     /// <summary>
     /// Tax year validator following the same pattern as the other validators.

@@ -3,7 +3,7 @@
 using System;
 using BELNETIX;
 using System.Collections.Generic;
-using QTACShared.Products;
+using DraleRix;
 
 #endregion
 

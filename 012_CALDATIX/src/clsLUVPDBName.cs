@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Data;
 using System.Data.SqlClient;
-using TALMEVIKShared;
+using DraleRix;
 using BELNETIX;
 
 namespace CALDATIX

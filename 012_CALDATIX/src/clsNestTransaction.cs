@@ -2,7 +2,7 @@
 
 using System;
 using System.Collections.Generic;
-using QTACShared.Pensions.Enums;
+using DraleRix.Pensions.Enums;
 using BELNETIX;
 
 #endregion

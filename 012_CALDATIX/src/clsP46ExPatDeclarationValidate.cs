@@ -2,7 +2,7 @@ using System.Collections.Generic;
 using System;
 using System.Data.SqlClient;
 using BELNETIX;
-using TALMEVIKShared;
+using DraleRix;
 
 namespace CALDATIX
 {

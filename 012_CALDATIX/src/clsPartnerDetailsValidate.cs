@@ -2,7 +2,7 @@ using System;
 using System.Data.SqlClient;
 using System.Collections.Generic;
 using BELNETIX;
-using QTACShared;
+using DraleRix;
 using System.Windows.Forms;
 
 ///<summary>

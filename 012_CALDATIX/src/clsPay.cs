@@ -3770,7 +3770,7 @@ namespace CALDATIX
         /// selection into a fresh clsPay, because the private overload reads the filter values from
         /// instance properties.
         /// </summary>
-        public bool GetMostPopularPayPeriod(ref int rintMostPopularPayPeriod, TALMEVIKShared.Payroll.clsSelection vobjSelection)
+        public bool GetMostPopularPayPeriod(ref int rintMostPopularPayPeriod, DraleRix.Payroll.clsSelection vobjSelection)
         {
             bool retValue = false;
             clsPay objPay = new clsPay();
@@ -3783,7 +3783,7 @@ namespace CALDATIX
             BELNETIX.dstxLUPayFrequencyKeyFields.vwLUPayFrequencyKeyFieldsRow drLUPayFrequencyKeyFields;
             BELNETIX.dstxLUPayFrequencyKeyFields.vwLUPayFrequencyKeyFieldsDataTable dtLUPayFrequencyKeyFields =
                 new BELNETIX.dstxLUPayFrequencyKeyFields.vwLUPayFrequencyKeyFieldsDataTable();
-            TALMEVIKShared.Payroll.clsPayFrequency objPayFrequency = new TALMEVIKShared.Payroll.clsPayFrequency();
+            DraleRix.Payroll.clsPayFrequency objPayFrequency = new DraleRix.Payroll.clsPayFrequency();
             string strPayFrequency = "";
 
             try
@@ -4158,13 +4158,13 @@ namespace CALDATIX
             // So week 53 of the combined range means week 1 of the following year.
             if (blnNextTaxYear)
             {
-                DateTime dtmTaxYearStart = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                DateTime dtmTaxYearStart = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
                 retValue = dtmTaxYearStart.AddYears(1);
                 vintTaxWM -= 52;
             }
             else
             {
-                retValue = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                retValue = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
             }
 
             return(retValue.AddDays((vintTaxWM * 7) - (vintIncrement * 7)));
@@ -4176,13 +4176,13 @@ namespace CALDATIX
 
             if (blnNextTaxYear)
             {
-                DateTime dtmTaxYearStart = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                DateTime dtmTaxYearStart = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
                 retValue = dtmTaxYearStart.AddYears(1);
                 vintTaxWM -= 52;
             }
             else
             {
-                retValue = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                retValue = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
             }
 
             // The end of week N is the base date plus N*7 - 1 days. Example: week 1 ends 6 days
@@ -4200,13 +4200,13 @@ namespace CALDATIX
 
             if (blnNextTaxYear)
             {
-                DateTime dtmTaxYearStart = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                DateTime dtmTaxYearStart = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
                 retValue = dtmTaxYearStart.AddYears(1);
                 vintTaxWM -= 12;
             }
             else
             {
-                retValue = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);                
+                retValue = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);                
             }
 
             return(retValue.AddMonths(vintTaxWM-1));
@@ -4218,13 +4218,13 @@ namespace CALDATIX
 
             if (blnNextTaxYear)
             {
-                DateTime dtmTaxYearStart = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                DateTime dtmTaxYearStart = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
                 retValue = dtmTaxYearStart.AddYears(1);
                 vintTaxWM -= 12;
             }
             else
             {
-                retValue = (TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START);
+                retValue = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
             }
 
             // The end of tax month N is one day before the start of month N+1. Example: month 1
@@ -4289,7 +4289,7 @@ namespace CALDATIX
                     case "2-weekly":
                     case "4-weekly":
 
-                        if (lngenmPRPDefinition == (int)TALMEVIKShared.Payroll.Enums.
+                        if (lngenmPRPDefinition == (int)DraleRix.Payroll.Enums.
                             PayReferencePeriodDefinition.Tax)
                         {
                             GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequency,
@@ -4328,7 +4328,7 @@ namespace CALDATIX
                     case "Half-Yearly":
                     case "Annual":
 
-                        if (lngenmPRPDefinition == (int)TALMEVIKShared.Payroll.Enums.
+                        if (lngenmPRPDefinition == (int)DraleRix.Payroll.Enums.
                             PayReferencePeriodDefinition.Tax)
                         {
                             GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequency,
@@ -4429,7 +4429,7 @@ namespace CALDATIX
 
         #region Payslip Date Functions
         public bool GetTaxWMFromPayslipDate(DateTime vdtmDateToCheck,
-                                            TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency,
+                                            DraleRix.Payroll.Enums.PayFrequency venmPayFrequency,
                                             ref int rlngTaxPeriod)
         {
             bool retValue = true;
@@ -4439,9 +4439,9 @@ namespace CALDATIX
                 // Week-based frequencies count 7-day weeks from the fixed date 06/04/2015, so the
                 // result is only right for dates in the tax year that starts on that date.
                 // Example: 20/04/2015 is 14 days on, so 14 / 7 = 2 and the result is period 3.
-                if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Week ||
-                    venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight ||
-                    venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek)
+                if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Week ||
+                    venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight ||
+                    venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek)
                 {
                     // Convert.ToDateTime reads "06/04/2015" using the current culture. Under a
                     // day-first culture such as en-GB it is 6 April; under a month-first culture
@@ -4451,12 +4451,12 @@ namespace CALDATIX
 
                     // A fortnightly period is rounded up to the even week number that ends its
                     // fortnight. Example: week 5 becomes 6.
-                    if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight &&
+                    if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight &&
                         rlngTaxPeriod % 2 != 0)
                     {
                         rlngTaxPeriod = rlngTaxPeriod + 1;
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek &&
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek &&
                              rlngTaxPeriod % 4 != 0)
                     {
                         // A four-weekly period is rounded up to the next multiple of 4. Examples:
@@ -4479,12 +4479,12 @@ namespace CALDATIX
                     // Week 53 is moved to the period that closes the last fortnight (54) or the
                     // last four-week block (56). The same 54 and 56 are used as base period
                     // numbers when building next-year dates.
-                    if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight &&
+                    if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight &&
                         rlngTaxPeriod == 53)
                     {
                         rlngTaxPeriod = 54;
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek &&
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek &&
                              rlngTaxPeriod == 53)
                     {
                         rlngTaxPeriod = 56;
@@ -4517,7 +4517,7 @@ namespace CALDATIX
                     // Quarterly rounds up to a quarter end (3, 6, 9 or 12). Example: 4 is even, so
                     // it becomes 5, but 5 is not a multiple of 3. The results only land on a
                     // quarter end for some inputs.
-                    if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Quarterly &&
+                    if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Quarterly &&
                         rlngTaxPeriod % 3 != 0)
                     {
                         if (rlngTaxPeriod % 2 == 0)
@@ -4529,7 +4529,7 @@ namespace CALDATIX
                             rlngTaxPeriod = rlngTaxPeriod + 2;
                         }
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.HalfYearly &&
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.HalfYearly &&
                              rlngTaxPeriod % 6 != 0)
                     {
                         // Half-yearly is decided by the date alone: before 6 October of the 2015
@@ -4545,7 +4545,7 @@ namespace CALDATIX
                             rlngTaxPeriod = 12;
                         }
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Annual)
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Annual)
                     {
                         rlngTaxPeriod = 12;
                     }
@@ -4568,25 +4568,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetTaxWMForNextYearFromPayslipDate(DateTime vdtmDateToCheck,
                                                 DateTime dtmTaxYearStartNextYear,
-                                                TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency, 
+                                                DraleRix.Payroll.Enums.PayFrequency venmPayFrequency, 
                                                 ref int rlngTaxPeriod)
         {
             bool retValue = true;
 
             try
             {
-                if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Week ||
-                    venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight ||
-                    venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek)
+                if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Week ||
+                    venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight ||
+                    venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek)
                 {
                     rlngTaxPeriod = (int)Math.Truncate((vdtmDateToCheck - dtmTaxYearStartNextYear).TotalDays / 7) + 1;
 
-                    if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight &&
+                    if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight &&
                         rlngTaxPeriod % 2 != 0)
                     {
                         rlngTaxPeriod = rlngTaxPeriod + 1;
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek &&
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek &&
                              rlngTaxPeriod % 4 != 0)
                     {
                         if (rlngTaxPeriod % 4 == 3)
@@ -4603,12 +4603,12 @@ namespace CALDATIX
                         }
                     }
 
-                    if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight &&
+                    if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight &&
                         rlngTaxPeriod == 53)
                     {
                         rlngTaxPeriod = 54;
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek &&
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek &&
                              rlngTaxPeriod == 53)
                     {
                         rlngTaxPeriod = 56;
@@ -4632,7 +4632,7 @@ namespace CALDATIX
                         rlngTaxPeriod = rlngTaxPeriod - 1;
                     }
 
-                    if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Quarterly &&
+                    if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Quarterly &&
                         rlngTaxPeriod % 3 != 0)
                     {
                         if (rlngTaxPeriod % 2 == 0)
@@ -4644,7 +4644,7 @@ namespace CALDATIX
                             rlngTaxPeriod = rlngTaxPeriod + 2;
                         }
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.HalfYearly &&
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.HalfYearly &&
                              rlngTaxPeriod % 6 != 0)
                     {
                         // The half-yearly split point is 6 October in the calendar year of the
@@ -4658,7 +4658,7 @@ namespace CALDATIX
                             rlngTaxPeriod = 12;
                         }
                     }
-                    else if (venmPayFrequency == TALMEVIKShared.Payroll.Enums.PayFrequency.Annual)
+                    else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Annual)
                     {
                         rlngTaxPeriod = 12;
                     }
@@ -4679,7 +4679,7 @@ namespace CALDATIX
         /// The calendar table is chosen by frequency. Monthly, quarterly, half-yearly and annual
         /// all read the company month calendar. Any other enum value returns false.
         /// </summary>
-        public bool GetPreviousPeriodPayslipDate(int vlngPKCompany, TALMEVIKShared.Payroll.Enums.PayFrequency venmPayFrequency,
+        public bool GetPreviousPeriodPayslipDate(int vlngPKCompany, DraleRix.Payroll.Enums.PayFrequency venmPayFrequency,
                                                  int vintPayPeriod, ref DateTime rdtmPayslipDate)
         {
             bool retValue = true;
@@ -4692,32 +4692,32 @@ namespace CALDATIX
             {
                 switch (venmPayFrequency)
                 {
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek:
+                    case DraleRix.Payroll.Enums.PayFrequency.FourWeek:
                         retValue = objCompanyFourWeek.GetPayslipDateForPreviousFourWeekFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
 
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight:
+                    case DraleRix.Payroll.Enums.PayFrequency.Fortnight:
                         retValue = objCompanyTwoWeek.GetPayslipDateForPreviousTwoWeekFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.HalfYearly:
+                    case DraleRix.Payroll.Enums.PayFrequency.HalfYearly:
                         retValue = objCompanyMonth.GetPayslipDateForPreviousMonthFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.Monthly:
+                    case DraleRix.Payroll.Enums.PayFrequency.Monthly:
                         retValue = objCompanyMonth.GetPayslipDateForPreviousMonthFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.Quarterly:
+                    case DraleRix.Payroll.Enums.PayFrequency.Quarterly:
                         retValue = objCompanyMonth.GetPayslipDateForPreviousMonthFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.Annual:
+                    case DraleRix.Payroll.Enums.PayFrequency.Annual:
                         retValue = objCompanyMonth.GetPayslipDateForPreviousMonthFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
-                    case TALMEVIKShared.Payroll.Enums.PayFrequency.Week:
+                    case DraleRix.Payroll.Enums.PayFrequency.Week:
                         retValue = objCompanyWeek.GetPayslipDateForPreviousWeekFromPayPeriod(vlngPKCompany,
                                    vintPayPeriod, venmPayFrequency, ref rdtmPayslipDate);
                         break;
@@ -5393,7 +5393,7 @@ namespace CALDATIX
         {
             bool retValue = true;
             clsBLLMessage obClsBLLMessage = new clsBLLMessage();
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             try
             {
@@ -5401,7 +5401,7 @@ namespace CALDATIX
                     vstrPayFrequency == "2-weekly" ||
                     vstrPayFrequency == "4-weekly")
                 {
-                    if (dtmPeriodDate > TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1))
+                    if (dtmPeriodDate > DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                     {
                         retValue = GetNextPayslipDate(vlngPKCompany, vstrPayFrequency, dtmPeriodDate, ref dtmPayDate);
                     }
@@ -5414,18 +5414,18 @@ namespace CALDATIX
                 {
                     BELNETIX.dstCompany.tblCompanyRow drCompany = GetCompanyRow(vlngPKCompany);
 
-                    if (dtmPeriodDate > TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1))
+                    if (dtmPeriodDate > DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                     {
                         if (drCompany.lngenmMonthlyPayslipDateSetting == 
-                            (int)TALMEVIKShared.Payroll.Enums.MonthlyPayslipDateSetting.WeekInMonthAndDayOfWeek)
+                            (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.WeekInMonthAndDayOfWeek)
                         {
                             dtmPayDate = objDate.GetDateOfSpecifiedWeekAndDayInTheWeekOfThatMonth(
-                            (TALMEVIKShared.Payroll.Calendar.Enums.WeekInMonth)drCompany.lngenmWeekInMonth,
-                            (TALMEVIKShared.Payroll.Calendar.Enums.DayOfWeek)drCompany.lngenmDayOfWeek,
+                            (DraleRix.Payroll.Calendar.Enums.WeekInMonth)drCompany.lngenmWeekInMonth,
+                            (DraleRix.Payroll.Calendar.Enums.DayOfWeek)drCompany.lngenmDayOfWeek,
                             dtmPeriodDate);
                         }
                         else if (drCompany.lngenmMonthlyPayslipDateSetting == 
-                            (int)TALMEVIKShared.Payroll.Enums.MonthlyPayslipDateSetting.DayOfMonth)
+                            (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.DayOfMonth)
                         {
                             // DayOfMonth builds the date directly. A configured day past the
                             // month's length, such as 31 in April, throws
@@ -5433,7 +5433,7 @@ namespace CALDATIX
                             dtmPayDate = new DateTime(dtmPeriodDate.Year, dtmPeriodDate.Month, (int)drCompany.lngDayOfMonth);
                         }
                         else if (drCompany.lngenmMonthlyPayslipDateSetting == 
-                            (int)TALMEVIKShared.Payroll.Enums.MonthlyPayslipDateSetting.LastDayOfMonth)
+                            (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.LastDayOfMonth)
                         {
                             dtmPayDate = objDate.GetDateOfLastDayOfTheMonth(dtmPeriodDate);
                         }
@@ -5507,7 +5507,7 @@ namespace CALDATIX
         {
             bool retValue = true;
             int intIncrement = 1;
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             clsCompanyMonth objCompanyMonth = new clsCompanyMonth();
             clsCompanyWeek objCompanyWeek = new clsCompanyWeek();
@@ -5547,8 +5547,8 @@ namespace CALDATIX
                         // The result of the last-row lookup is overwritten at once by the period
                         // calculation. If no last row exists, dtCompanyWeek[0] below throws.
                         retValue = objCompanyWeek.GetLastCompanyWeekRowByDate(intPKCompany, vdtmDate, ref dtCompanyWeek);
-                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1),
-                                                           TALMEVIKShared.Payroll.Enums.PayFrequency.Week, ref intIncrement);
+                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1),
+                                                           DraleRix.Payroll.Enums.PayFrequency.Week, ref intIncrement);
 
                         if (retValue)
                         {
@@ -5580,8 +5580,8 @@ namespace CALDATIX
                         retValue = objCompanyTwoWeek.GetLastCompanyTwoWeekRowByDate(intPKCompany, vdtmDate, ref dtCompanyTwoWeek);
                         // The fortnight increment is already rounded up to an even week number. So
                         // 7 * intIncrement still counts weeks, not fortnights.
-                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1),
-                                                          TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight, ref intIncrement);
+                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1),
+                                                          DraleRix.Payroll.Enums.PayFrequency.Fortnight, ref intIncrement);
 
                         if (retValue)
                         {
@@ -5610,8 +5610,8 @@ namespace CALDATIX
                         retValue = objCompanyFourWeek.GetLastCompanyFourWeekRowByDate(intPKCompany, vdtmDate, 
                                                                                       ref dtCompanyFourWeek);
                         retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, 
-                                                          TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1),
-                                                          TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek, ref intIncrement);
+                                                          DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1),
+                                                          DraleRix.Payroll.Enums.PayFrequency.FourWeek, ref intIncrement);
 
                         if (retValue)
                         {
@@ -5719,7 +5719,7 @@ namespace CALDATIX
         {
             bool retValue = true;
             int intIncrement = 1;
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             clsCompanyMonth objCompanyMonth = new clsCompanyMonth();
             clsCompanyWeek objCompanyWeek = new clsCompanyWeek();
@@ -5755,8 +5755,8 @@ namespace CALDATIX
                     if (retValue == false)
                     {
                         retValue = objCompanyWeek.GetLastCompanyWeekRowByDate(intPKCompany, vdtmDate, ref dtCompanyWeek);
-                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1),
-                                                           TALMEVIKShared.Payroll.Enums.PayFrequency.Week, ref intIncrement);
+                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1),
+                                                           DraleRix.Payroll.Enums.PayFrequency.Week, ref intIncrement);
 
                         if (retValue)
                         {
@@ -5783,8 +5783,8 @@ namespace CALDATIX
                     if (!retValue)
                     {
                         retValue = objCompanyTwoWeek.GetLastCompanyTwoWeekRowByDate(intPKCompany, vdtmDate, ref dtCompanyTwoWeek);
-                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1),
-                                                  TALMEVIKShared.Payroll.Enums.PayFrequency.Fortnight, ref intIncrement);
+                        retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1),
+                                                  DraleRix.Payroll.Enums.PayFrequency.Fortnight, ref intIncrement);
 
                         if (retValue)
                         {
@@ -5813,8 +5813,8 @@ namespace CALDATIX
                         retValue = objCompanyFourWeek.GetLastCompanyFourWeekRowByDate(intPKCompany, vdtmDate,
                                                                                       ref dtCompanyFourWeek);
                         retValue = GetTaxWMForNextYearFromPayslipDate(vdtmDate, 
-                                                          TALMEVIKShared.Payroll.clsConstTaxYear.dtmTAX_YEAR_START.AddYears(1),
-                                                          TALMEVIKShared.Payroll.Enums.PayFrequency.FourWeek, ref intIncrement);
+                                                          DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1),
+                                                          DraleRix.Payroll.Enums.PayFrequency.FourWeek, ref intIncrement);
 
                         if (retValue)
                         {
@@ -5922,7 +5922,7 @@ namespace CALDATIX
         {
             bool retValue = true;
 
-            TALMEVIKShared.Generic.clsDate objDate = new TALMEVIKShared.Generic.clsDate();
+            DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
             clsCompanyMonth objCompanyMonth = new clsCompanyMonth();
             clsCompanyWeek objCompanyWeek = new clsCompanyWeek();

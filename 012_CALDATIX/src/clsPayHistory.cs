@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
 using System.Windows.Forms;
-using QTACSHR;
+using DraleRix;
 using BELNETIX;
 
 namespace CALDATIX

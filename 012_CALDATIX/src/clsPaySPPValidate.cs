@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using BELNETIX;
 using BELNETIX.dstPaySPPTableAdapters;
-using TALMEVIKShared;
+using DraleRix;
 using System.Data.SqlClient;
 
 

@@ -8,7 +8,7 @@ using System.Windows.Forms;
 namespace CALDATIX
 {
     using BELNETIX;
-    using QTACShared1516;
+    using DraleRix;
     // clsBLLPayTaxCredit
     public class clsPayTaxCredit
     {

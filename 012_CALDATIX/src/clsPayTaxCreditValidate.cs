@@ -1,7 +1,7 @@
 using System;
 using System.Collections.Generic;
 using BELNETIX;
-using TALMEVIKShared;
+using DraleRix;
 using System.Data.SqlClient;
 
 

@@ -5,7 +5,7 @@ using System.Data.SqlClient;
 using BELNETIX;
 using System.Windows.Forms;
 using DraleRix.Generic;
-using DraleRix.Generic.Constants;
+using clsDefaultColumnValues = DraleRix.Generic.Constants.clsDefaultColumnValues;
 using DraleRix.Payroll; using Enums = DraleRix.Payroll.Enums;
 using DraleRix.AutoEnrolment.Enums;
 using DraleRix.AutoEnrolment;

@@ -3,7 +3,7 @@ using System.Collections.Generic;
 using BELNETIX;
 using BELNETIX.dstPensionFundtoCredentialTableAdapters;
 using System.Data.SqlClient;
-using TALMEVIKShared;
+using DraleRix;
 
 namespace CALDATIX
 {

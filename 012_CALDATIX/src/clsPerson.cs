@@ -19,7 +19,7 @@ namespace CALDATIX
         /// <param name="vlngContactType">The contact type as agreed between facility and QTAC</param>
         /// <returns>True if succeded false otherwise</returns>
         public bool GetPersonForCompanyByContactType(
-            QTACShared.Generic.Enums.ContactType vlngenmContactType,
+            DraleRix.Generic.Enums.ContactType vlngenmContactType,
             int vlngPKCompany,
             ref BELNETIX.dstPerson.tblPersonDataTable rdtPerson)
         {
@@ -57,7 +57,7 @@ namespace CALDATIX
         /// <returns>True if succeeded false otherwise</returns>
         public bool SaveContact(
             BELNETIX.dstPerson.tblPersonRow drPerson, 
-            QTACShared.Generic.Enums.ContactType enmContactType,
+            DraleRix.Generic.Enums.ContactType enmContactType,
             ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Returned value

@@ -1,7 +1,7 @@
 using System;
 using System.Collections.Generic;
-using QTACShared;
-using QPayeGlobal1516;
+using DraleRix;
+using DraleRix;
 using BELNETIX;
 
 namespace CALDATIX

@@ -1,8 +1,8 @@
 using System;
 using System.Collections.Generic;
-using QTACShared;
+using DraleRix;
 using BELNETIX;
-using QPayeGlobal1516;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -2,7 +2,7 @@ using System;
 using System.Data.SqlClient;
 using System.Collections.Generic;
 using BELNETIX;
-using TALMEVIKShared;
+using DraleRix;
 
 namespace CALDATIX
 {

@@ -1,7 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
-using TALMEVIKShared;
+using DraleRix;
 using BELNETIX;
 
 namespace CALDATIX

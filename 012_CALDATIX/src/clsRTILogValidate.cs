@@ -1,6 +1,6 @@
 using System;
 using System.Collections.Generic;
-using QTACShared.Common;
+using DraleRix;
 
 namespace CALDATIX
 {

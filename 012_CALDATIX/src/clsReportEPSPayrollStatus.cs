@@ -1,7 +1,7 @@
 namespace CALDATIX
 {
     using BELNETIX;
-    using QTACShared;
+    using DraleRix;
     using System;
     using System.Collections.Generic;
     using System.Data.SqlClient;

@@ -2,8 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Data; 
 using System.Data.SqlClient;
-using QTACShared;
-using QTACShared.Payroll;
+using Enums = DraleRix.Payroll.Enums;
+using DraleRix.Payroll;
 
 namespace CALDATIX
 {

@@ -17,7 +17,7 @@ namespace CALDATIX
         /// VariantTypeNull when either lookup reports false, and exceptions from either lookup
         /// reach the caller.
         /// </summary>
-        public QTACShared.Payroll.Enums.VariantType GetVariantType()
+        public DraleRix.Payroll.Enums.VariantType GetVariantType()
         {
             #region variable declarations
             Boolean booSuccessful = true;
@@ -27,7 +27,7 @@ namespace CALDATIX
             clsVariant clsVariant = new clsVariant();
             dstVariant.tblVariantDataTable dtbVariant = new dstVariant.tblVariantDataTable();
             dstVariant.tblVariantRow dtrVariant;
-            QTACShared.Payroll.Enums.VariantType enmVariantType = QTACShared.Payroll.Enums.VariantType.VariantTypeNull;
+            DraleRix.Payroll.Enums.VariantType enmVariantType = DraleRix.Payroll.Enums.VariantType.VariantTypeNull;
 
             /**********************************************
              * Job Name:        Get the Variant type.
@@ -61,7 +61,7 @@ namespace CALDATIX
                         dtrVariant = (dstVariant.tblVariantRow)dtbVariant.Rows[0];
                         // The stored number is cast straight to the enum. C# allows any integer in
                         // this cast, so a value with no matching member is returned, not rejected.
-                        enmVariantType = (QTACShared.Payroll.Enums.VariantType)dtrVariant.lngVariantType;
+                        enmVariantType = (DraleRix.Payroll.Enums.VariantType)dtrVariant.lngVariantType;
                     }
                 }
             }

@@ -8,8 +8,8 @@ using System.IO;
 using System.Xml;
 using Newtonsoft.Json;
 using System.Xml.Serialization;
-using TALMEVIKShared.WebService.Enums;
-using TALMEVIKShared.WebService.EnumConversion;
+using DraleRix.WebService.Enums;
+using DraleRix.WebService.EnumConversion;
 
 namespace CALDATIX
 {
@@ -70,7 +70,7 @@ namespace CALDATIX
             string strAcceptType = "";
             string strContentType = "";
             HttpWebRequest objWebrequest;
-            TALMEVIKShared.WebService.EnumConversion.clsEnumConversion objConversion = new TALMEVIKShared.WebService.EnumConversion.clsEnumConversion();
+            DraleRix.WebService.EnumConversion.clsEnumConversion objConversion = new DraleRix.WebService.EnumConversion.clsEnumConversion();
 
             try
             {

@@ -1,7 +1,7 @@
 using System;
 using BELNETIX;
-using TALMEVIKShared;
-using TALMEVIKShared.Payroll;
+using Enums = DraleRix.Payroll.Enums;
+using DraleRix.Payroll;
 using CALDATIX;
 using System.Data;
 

@@ -11,5 +11,6 @@ namespace DraleRix.WorkManagement.Enums
         Waiting_On_Customer = 4,
         Waiting_On_Support = 5,
         Complete = 6,
+        Assigned = 7,
     }
 }
