@@ -1,7 +1,7 @@
 using System;
 using System.Data.SqlClient;
 using System.Data;
-namespace QUAVOLIX
+namespace BELNETIX
 {
 
     internal class clsDALCompanyFourWeekParameter
@@ -11,7 +11,7 @@ namespace QUAVOLIX
         /// parameters of these names already present. A null column is sent as a default, never as
         /// DBNull. Returns true when every parameter was added.
         /// </summary>
-        public bool SetParameter(ref System.Data.SqlClient.SqlCommand rcmd, QUAVOLIX.Datasets.Standard.dstCompanyFourWeek.tblCompanyFourWeekRow vdrCompanyFourWeek, clsEnum.enmSQLOperation venmSQLOperation)
+        public bool SetParameter(ref System.Data.SqlClient.SqlCommand rcmd, dstCompanyFourWeek.tblCompanyFourWeekRow vdrCompanyFourWeek, clsEnum.enmSQLOperation venmSQLOperation)
         {
 
             bool SetParameterRet = default(bool);

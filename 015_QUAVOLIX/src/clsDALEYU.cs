@@ -2,10 +2,10 @@ using System;
 using System.Linq;
 using System.Data.SqlClient;
 using System.Data;
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Data access for EYU records through stored procedures. Methods that take a connection and

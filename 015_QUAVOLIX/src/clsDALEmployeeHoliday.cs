@@ -2,9 +2,9 @@ using System;
 using System.Linq;
 using System.Data.SqlClient;
 using System.Data;
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Data access for employee holiday records through stored procedures. Methods that take a

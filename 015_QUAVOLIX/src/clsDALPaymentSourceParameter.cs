@@ -2,10 +2,9 @@ using System;
 using System.Data.SqlClient;
 using System.Data;
 
-using QUAVOLIX.Datasets.Standard;
-using QUAVOLIX.Datasets.Standard.dstPaymentSourceTableAdapters;
+using BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Adds the payment-source parameters to a command that the caller has already set up.

@@ -4,14 +4,14 @@ using System.Data.SqlTypes;
 using System.Data;
 
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Each method builds its own connection per call, so no state is kept between calls.
     /// </summary>
     public class clsDALPortalAdditionDeduction
     {
-        public bool SelectRow(Int32 vintPK, ref Datasets.Extended.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
+        public bool SelectRow(Int32 vintPK, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
         {
             bool blnRetVal = true;
             string strSPName = "";
@@ -66,7 +66,7 @@ namespace QUAVOLIX
             return blnRetVal;
         }
 
-        public bool SelectRows(ref Datasets.Extended.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
+        public bool SelectRows(ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
         {
             bool blnRetVal = true;
             string strSPName = "";
@@ -114,7 +114,7 @@ namespace QUAVOLIX
         /// Loads one company's records still pending upload; exceptions reach the caller unchanged.
         /// </summary>
         public bool SelectRowsPendingUploadByCompany(Int32 vlngFKCompany, 
-            ref Datasets.Extended.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
+            ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
         {
             bool blnRetVal = true;
             string strSPName = "";

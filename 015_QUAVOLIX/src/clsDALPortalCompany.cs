@@ -3,10 +3,9 @@ using System.Data;
 using System.Data.SqlClient;
 
 
-using QUAVOLIX.Datasets.Extended.dstxPortalCompanyTableAdapters;
-using QUAVOLIX.Datasets.Extended;
+using BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Reads portal company records through stored procedures. Each method builds and opens its own
@@ -118,11 +117,10 @@ namespace QUAVOLIX
 
 
         /// <summary>
-        /// Fills the standard tblPortalCompany table from the section-filtered procedure, not the
-        /// extended view table the other methods use. The procedure's result columns must match
-        /// that table.
+        /// Fills the extended view table from the section-filtered procedure, like the other
+        /// methods.
         /// </summary>
-        public bool SelectRowsPendingUploadBySection(int vlngFKSection, ref IxneRex.Datasets.Standard.dstPortalCompany.tblPortalCompanyDataTable rdtPortalCompany)
+        public bool SelectRowsPendingUploadBySection(int vlngFKSection, ref dstxPortalCompany.vwPortalCompanyDataTable rdtPortalCompany)
         {
             bool flgSuccess = true;
 

@@ -1,15 +1,9 @@
 using System;
-using MELDANIX_Framework;
-using TALMEVIK_BusinessLogicLibrary;
-using TALMEVIK_Framework.Common;
-using IxneRex;
-using IxneRex.DataSets;
+using BELNETIX;
 using System.Data.SqlClient;
 using System.Data;
-using IxneRex.DataSets.Extended;
-using QUAVOLIX.Datasets.Extended;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Reads portal department rows waiting to be uploaded. Each call builds and opens its own SQL

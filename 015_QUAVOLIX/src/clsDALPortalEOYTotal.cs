@@ -1,6 +1,6 @@
 using System;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Reads end-of-year total rows through stored procedures into the caller's typed table. Each
@@ -10,7 +10,7 @@ namespace QUAVOLIX
     {
         public bool SelectRow(
         int vintPK,
-        ref Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
+        ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn;
             string strSQL = "";
@@ -66,7 +66,7 @@ namespace QUAVOLIX
         /// Loads all end-of-year totals; the procedure takes no parameters.
         /// </summary>
         public bool SelectRows(
-        ref Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
+        ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn;
             string strSQL = "";
@@ -118,7 +118,7 @@ namespace QUAVOLIX
         /// </summary>
         public bool SelectRowsPendingUploadByWFKPortalCompany(
             long vlngWFKPortalCompany,
-            ref Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalOYTotal)
+            ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalOYTotal)
         {
             bool blnReturn;
             string strSQL = "";
@@ -169,7 +169,7 @@ namespace QUAVOLIX
 
         public bool SelectRowsPendingUploadByCompany(
             int vlngFKCompany,
-            ref Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotals)
+            ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotals)
         {
             bool blnReturn;
             string strSQL = "";

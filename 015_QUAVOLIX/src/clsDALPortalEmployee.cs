@@ -1,9 +1,9 @@
 using System;
 using System.Data.SqlClient;
-using QUAVOLIX.Datasets.Extended;
-using PortalDALDatasets = IxneRex.Datasets.Standard;
+using BELNETIX;
+using PortalDALDatasets = BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Data access for employee records. Each method opens its own connection and runs one stored
@@ -65,9 +65,9 @@ namespace QUAVOLIX
         }
 
         /// <summary>
-        /// Fills the standard employee table for one company, not the extended view table.
+        /// Fills the extended view table with the employees of one company.
         /// </summary>
-        public bool SelectRowsByCompany(int vintPKCompany, ref PortalDALDatasets.dstPortalEmployee.tblPortalEmployeeDataTable rdtPortalEmployee)
+        public bool SelectRowsByCompany(int vintPKCompany, ref dstxPortalEmployee.vwPortalEmployeeDataTable rdtPortalEmployee)
         {
             var blnSuccess = true;
             var strErrorMessage = "";
@@ -163,7 +163,7 @@ namespace QUAVOLIX
         /// <summary>
         /// Loads the pending-upload employees for one section key instead of one company.
         /// </summary>
-        public bool SelectRowsPendingUploadBySection(int vlngFKSection, ref PortalDALDatasets.dstPortalEmployee.tblPortalEmployeeDataTable rdtPortalEmployee)
+        public bool SelectRowsPendingUploadBySection(int vlngFKSection, ref dstxPortalEmployee.vwPortalEmployeeDataTable rdtPortalEmployee)
         {
             var blnSuccess = true;
             var strErrorMessage = "";

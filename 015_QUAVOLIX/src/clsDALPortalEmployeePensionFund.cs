@@ -1,8 +1,7 @@
 using System;
 using System.Linq;
-using DraleRix.DTO;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Each method gets a connection string from clsConnection, runs one stored procedure, loads
@@ -14,7 +13,7 @@ namespace QUAVOLIX
         /// <summary>
         /// Select the PortalEmployeePensionFund - using the primary key - pk.
         /// </summary>
-        public bool SelectRow(int vintPK, ref Datasets.Extended.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
+        public bool SelectRow(int vintPK, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
         {
             bool blnFoundRecord = true;
             string strSQL = "";
@@ -69,7 +68,7 @@ namespace QUAVOLIX
         /// <summary>
         /// Select all PortalEmployeePensionFund from the database.
         /// </summary>
-        public bool SelectRows(ref Datasets.Extended.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
+        public bool SelectRows(ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
         {
             bool blnFoundRecord = true;
             string strSQL = "";
@@ -113,7 +112,7 @@ namespace QUAVOLIX
         /// <summary>
         /// Select all pending PortalEmployeePensionFund from the database.
         /// </summary>
-        public bool SelectRowsPendingUploadByEmployee( int vlngFKEmployee, ref Datasets.Extended.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
+        public bool SelectRowsPendingUploadByEmployee( int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
         {
             bool blnFoundRecord = true;
             string strSQL = "";
@@ -158,7 +157,7 @@ namespace QUAVOLIX
         /// <summary>
         /// Select all pending PortalEmployeePensionFund from the database.
         /// </summary>
-        public bool SelectRowsPendingUploadByCompany(int vlngFKCompany, ref Datasets.Extended.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
+        public bool SelectRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
         {
             bool blnFoundRecord = true;
             string strSQL = "";

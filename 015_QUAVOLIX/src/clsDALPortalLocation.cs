@@ -1,6 +1,6 @@
 using System;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Reads portal location rows, and end-of-year total rows by key, through stored procedures.
@@ -11,7 +11,7 @@ namespace QUAVOLIX
     {
         public bool SelectRow(
         int vintPK,
-        ref Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
+        ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn;
             string strSQL = "";
@@ -73,7 +73,7 @@ namespace QUAVOLIX
         /// parameters.
         /// </summary>
         public bool SelectRows(
-        ref Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
+        ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn;
             string strSQL = "";
@@ -125,7 +125,7 @@ namespace QUAVOLIX
         /// </summary>
         public bool SelectRowsPendingUploadByCompany(
             int vlngFKCompany,
-            ref Datasets.Extended.dstxPortalLocation.vwPortalLocationDataTable rdtPortalLocation)
+            ref dstxPortalLocation.vwPortalLocationDataTable rdtPortalLocation)
         {
             bool blnReturn;
             string strSQL = "";
@@ -180,7 +180,7 @@ namespace QUAVOLIX
         /// </summary>
         public bool SelectRowsPendingUploadByWFKPortalCompany(
             long vlngWFKPortalCompany,
-            ref Datasets.Extended.dstxPortalLocation.vwPortalLocationDataTable rdtPortalLocation)
+            ref dstxPortalLocation.vwPortalLocationDataTable rdtPortalLocation)
         {
             bool blnReturn;
             string strSQL = "";

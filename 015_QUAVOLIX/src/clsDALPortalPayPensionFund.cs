@@ -2,9 +2,9 @@ using System;
 using System.Data.SqlClient;
 using System.Data;
 
-using QUAVOLIX.Datasets.Extended;
+using BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Reads pension-fund entries tied to pay records through stored procedures. Each method opens

@@ -1,10 +1,9 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
-using QUAVOLIX;
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Read-only access to the payment view shown in the applicant portal; this class only selects
@@ -17,7 +16,7 @@ namespace QUAVOLIX
         /// <summary>
         /// SelectRow:   Selects one row from the vwPortalPaySMP view
         /// </summary>
-        public bool SelectRow(int vintPK, ref QUAVOLIX.Datasets.Extended.dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
+        public bool SelectRow(int vintPK, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
             bool bol = true;
             string strStoredProcedure = "";
@@ -67,7 +66,7 @@ namespace QUAVOLIX
      
       
 
-        public bool SelectRowByPay(int vintFK, ref QUAVOLIX.Datasets.Extended.dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
+        public bool SelectRowByPay(int vintFK, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
             bool bol = true;
             string strStoredProcedure = "";
@@ -113,7 +112,7 @@ namespace QUAVOLIX
         /// <summary>
         /// SelectRows:   Selects all of the rows from the vwPortalPaySMP view
         /// </summary>
-        public bool SelectRows(ref QUAVOLIX.Datasets.Extended.dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
+        public bool SelectRows(ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
             bool bol = true;
             string strStoredProcedure = "";

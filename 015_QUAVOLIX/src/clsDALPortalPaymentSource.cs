@@ -1,8 +1,8 @@
 using System;
 using System.Data.SqlClient;
-using QUAVOLIX.Datasets.Extended;
+using BELNETIX;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Data access for payment sources and pension funds. Each method opens its own connection for

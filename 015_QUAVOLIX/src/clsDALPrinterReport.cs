@@ -1,12 +1,11 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
-using QUAVOLIX;
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 
 
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Data access for tblPrinterReport. Each method without a connection argument opens its own

@@ -1,10 +1,9 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
-using QUAVOLIX.Datasets.Extended;
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 using DraleRix;
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Fills the parameters of a portal-transaction stored procedure from one typed row. Null

@@ -2,10 +2,10 @@ using System;
 using System.Data.SqlClient;
 using System.Data;
 
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 using DraleRix.Payroll.Enums;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Saved selection keys for each user. Methods that take a connection and a transaction run

@@ -1,10 +1,10 @@
 using System;
 using System.Data;
 using System.Data.SqlClient;
-using QUAVOLIX.Datasets.Standard;
-using clsEnum = IxneRex.Business_Types.clsEnum;
+using BELNETIX;
+using clsEnum = BELNETIX.clsEnum;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     /// <summary>
     /// Maps one tblTempUpdate row onto the named parameters of a SqlCommand, for both the insert

@@ -1,6 +1,6 @@
 using System;
 
-namespace QUAVOLIX
+namespace BELNETIX
 {
     public class clsDefaultColumnValues
     {

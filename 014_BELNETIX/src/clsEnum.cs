@@ -1,0 +1,53 @@
+namespace BELNETIX
+{
+    /// <summary>
+    /// Enumerations of the data layer. Members are those that callers name; the values follow the
+    /// order of declaration.
+    /// </summary>
+    public class clsEnum
+    {
+        /// <summary>
+        /// Which statement a parameter class fills: only Update sends the key.
+        /// </summary>
+        public enum enmSQLOperation
+        {
+            Insert,
+            Update
+        }
+
+        public enum enmCompanyKeyFieldsOrder
+        {
+            CompanyName_Asc
+        }
+
+        public enum enmUserKeyFieldsOrder
+        {
+            enmLastnameFirstnameUsername
+        }
+
+        public enum enmRecurringType
+        {
+            enmWeeklyOnSetDays
+        }
+
+        public enum enmProgress
+        {
+            enmNotYetStarted
+        }
+
+        public enum enmState
+        {
+            enmNew
+        }
+
+        public enum enmDayOfWeek
+        {
+            enmTuesday
+        }
+
+        public enum enmWeekInMonth
+        {
+            enmSecond
+        }
+    }
+}
