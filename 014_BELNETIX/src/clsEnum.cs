@@ -20,6 +20,11 @@ namespace BELNETIX
             CompanyName_Asc
         }
 
+        public enum enmDivisionKeyFieldsOrder
+        {
+            DivisionName_Asc
+        }
+
         public enum enmUserKeyFieldsOrder
         {
             enmLastnameFirstnameUsername

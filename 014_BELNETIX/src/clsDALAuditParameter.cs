@@ -1,0 +1,57 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+    /// <summary>
+    /// Fills the tblAudit procedure parameters from one typed row. A null column is sent as
+    /// 0, an empty string, false or the default date, never as DBNull.
+    /// </summary>
+    internal class clsDALAuditParameter
+    {
+        /// <summary>
+        /// Returns true once all parameters are added; failures are thrown.
+        /// </summary>
+        public bool SetParameter(ref SqlCommand rcmd, dstAudit.tblAuditRow vdrAudit, clsEnum.enmSQLOperation venmSQLOperation)
+        {
+            bool blnFunctionOK = true;
+            try
+            {
+                // Only Update sends the key; the insert procedure does not declare @lngPK.
+                if (venmSQLOperation == clsEnum.enmSQLOperation.Update)
+                {
+                    rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrAudit.lngPKAudit;
+                }
+                if (vdrAudit.IsNull("lngFKCompany"))
+                {
+                    rcmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vdrAudit.lngFKCompany;
+                }
+                if (vdrAudit.IsNull("lngFKEmployee"))
+                {
+                    rcmd.Parameters.Add("@lngFKEmployee", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKEmployee", SqlDbType.Int).Value = vdrAudit.lngFKEmployee;
+                }
+            }
+            catch (SqlException err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+            catch (Exception err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+
+            return blnFunctionOK;
+        }
+    }
+}

@@ -1,0 +1,306 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+	/// <summary>
+	/// Data access for tblLUAEOIssuingBody through its stored procedures. Methods without connection arguments
+	/// open and close their own connection from clsConnection; the overloads taking rcnn and rtrn
+	/// run on the caller's connection and transaction. Errors are rethrown to the caller.
+	/// </summary>
+	public class clsDALLUAEOIssuingBody
+	{
+		public bool SelectRow(int vintPK, ref dstLUAEOIssuingBody.tblLUAEOIssuingBodyDataTable rdtLUAEOIssuingBody)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelect1LUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtLUAEOIssuingBody.Load(cmd.ExecuteReader());
+				if (rdtLUAEOIssuingBody.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool SelectRows(ref dstLUAEOIssuingBody.tblLUAEOIssuingBodyDataTable rdtLUAEOIssuingBody)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectAllLUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtLUAEOIssuingBody.Load(cmd.ExecuteReader());
+				if (rdtLUAEOIssuingBody.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteRow(int vintPK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDelete1LUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool DeleteRows()
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteAllLUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstLUAEOIssuingBody.tblLUAEOIssuingBodyRow vdrLUAEOIssuingBody, ref int rintPKRowJustInserted)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			clsDALLUAEOIssuingBodyParameter objParam = new clsDALLUAEOIssuingBodyParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertLUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLUAEOIssuingBody, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = conn;
+				conn.Open();
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstLUAEOIssuingBody.tblLUAEOIssuingBodyRow vdrLUAEOIssuingBody, ref int rintPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			clsDALLUAEOIssuingBodyParameter objParam = new clsDALLUAEOIssuingBodyParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertLUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLUAEOIssuingBody, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstLUAEOIssuingBody.tblLUAEOIssuingBodyRow vdrLUAEOIssuingBody)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			clsDALLUAEOIssuingBodyParameter objParam = new clsDALLUAEOIssuingBodyParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdateLUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLUAEOIssuingBody, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstLUAEOIssuingBody.tblLUAEOIssuingBodyRow vdrLUAEOIssuingBody, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			int intRowsAffected = 0;
+			clsDALLUAEOIssuingBodyParameter objParam = new clsDALLUAEOIssuingBodyParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdateLUAEOIssuingBody";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLUAEOIssuingBody, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+	}
+}

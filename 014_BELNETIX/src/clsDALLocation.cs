@@ -1,0 +1,383 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+	/// <summary>
+	/// Data access for tblLocation through its stored procedures. Methods without connection arguments
+	/// open and close their own connection from clsConnection; the overloads taking rcnn and rtrn
+	/// run on the caller's connection and transaction. Errors are rethrown to the caller.
+	/// </summary>
+	public class clsDALLocation
+	{
+		public bool SelectRow(int vintPK, ref dstLocation.tblLocationDataTable rdtLocation)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelect1Location";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtLocation.Load(cmd.ExecuteReader());
+				if (rdtLocation.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool SelectRows(ref dstLocation.tblLocationDataTable rdtLocation)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectAllLocation";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtLocation.Load(cmd.ExecuteReader());
+				if (rdtLocation.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteRow(int vintPK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDelete1Location";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool DeleteRows()
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteAllLocation";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstLocation.tblLocationRow vdrLocation, ref int rintPKRowJustInserted)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			clsDALLocationParameter objParam = new clsDALLocationParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertLocation";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLocation, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = conn;
+				conn.Open();
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstLocation.tblLocationRow vdrLocation, ref int rintPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			clsDALLocationParameter objParam = new clsDALLocationParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertLocation";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLocation, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstLocation.tblLocationRow vdrLocation)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			clsDALLocationParameter objParam = new clsDALLocationParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdateLocation";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLocation, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstLocation.tblLocationRow vdrLocation, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			int intRowsAffected = 0;
+			clsDALLocationParameter objParam = new clsDALLocationParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdateLocation";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrLocation, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool SelectByFKCompany(int vintFK, ref dstLocation.tblLocationDataTable rdtLocation)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectByFKForLocationByCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtLocation.Load(cmd.ExecuteReader());
+				if (rdtLocation.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteByFKCompany(int vintFK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteByFKForLocationByCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+	}
+}

@@ -1,0 +1,383 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+	/// <summary>
+	/// Data access for tblPayAbsence through its stored procedures. Methods without connection arguments
+	/// open and close their own connection from clsConnection; the overloads taking rcnn and rtrn
+	/// run on the caller's connection and transaction. Errors are rethrown to the caller.
+	/// </summary>
+	public class clsDALPayAbsence
+	{
+		public bool SelectRow(int vintPK, ref dstPayAbsence.tblPayAbsenceDataTable rdtPayAbsence)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelect1PayAbsence";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtPayAbsence.Load(cmd.ExecuteReader());
+				if (rdtPayAbsence.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool SelectRows(ref dstPayAbsence.tblPayAbsenceDataTable rdtPayAbsence)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectAllPayAbsence";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtPayAbsence.Load(cmd.ExecuteReader());
+				if (rdtPayAbsence.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteRow(int vintPK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDelete1PayAbsence";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool DeleteRows()
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteAllPayAbsence";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstPayAbsence.tblPayAbsenceRow vdrPayAbsence, ref int rintPKRowJustInserted)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			clsDALPayAbsenceParameter objParam = new clsDALPayAbsenceParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertPayAbsence";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrPayAbsence, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = conn;
+				conn.Open();
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstPayAbsence.tblPayAbsenceRow vdrPayAbsence, ref int rintPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			clsDALPayAbsenceParameter objParam = new clsDALPayAbsenceParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertPayAbsence";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrPayAbsence, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstPayAbsence.tblPayAbsenceRow vdrPayAbsence)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			clsDALPayAbsenceParameter objParam = new clsDALPayAbsenceParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdatePayAbsence";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrPayAbsence, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstPayAbsence.tblPayAbsenceRow vdrPayAbsence, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			int intRowsAffected = 0;
+			clsDALPayAbsenceParameter objParam = new clsDALPayAbsenceParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdatePayAbsence";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrPayAbsence, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool SelectByFKPay(int vintFK, ref dstPayAbsence.tblPayAbsenceDataTable rdtPayAbsence)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectByFKForPayAbsenceByPay";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtPayAbsence.Load(cmd.ExecuteReader());
+				if (rdtPayAbsence.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteByFKPay(int vintFK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteByFKForPayAbsenceByPay";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+	}
+}

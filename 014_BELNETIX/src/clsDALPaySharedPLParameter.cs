@@ -1,0 +1,57 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+    /// <summary>
+    /// Fills the tblPaySharedPL procedure parameters from one typed row. A null column is sent as
+    /// 0, an empty string, false or the default date, never as DBNull.
+    /// </summary>
+    internal class clsDALPaySharedPLParameter
+    {
+        /// <summary>
+        /// Returns true once all parameters are added; failures are thrown.
+        /// </summary>
+        public bool SetParameter(ref SqlCommand rcmd, dstPaySharedPL.tblPaySharedPLRow vdrPaySharedPL, clsEnum.enmSQLOperation venmSQLOperation)
+        {
+            bool blnFunctionOK = true;
+            try
+            {
+                // Only Update sends the key; the insert procedure does not declare @lngPK.
+                if (venmSQLOperation == clsEnum.enmSQLOperation.Update)
+                {
+                    rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrPaySharedPL.lngPKPaySharedPL;
+                }
+                if (vdrPaySharedPL.IsNull("lngFKPartnerDetails"))
+                {
+                    rcmd.Parameters.Add("@lngFKPartnerDetails", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKPartnerDetails", SqlDbType.Int).Value = vdrPaySharedPL.lngFKPartnerDetails;
+                }
+                if (vdrPaySharedPL.IsNull("lngFKPay"))
+                {
+                    rcmd.Parameters.Add("@lngFKPay", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKPay", SqlDbType.Int).Value = vdrPaySharedPL.lngFKPay;
+                }
+            }
+            catch (SqlException err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+            catch (Exception err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+
+            return blnFunctionOK;
+        }
+    }
+}

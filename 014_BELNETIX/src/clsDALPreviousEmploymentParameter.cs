@@ -1,0 +1,57 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+    /// <summary>
+    /// Fills the tblPreviousEmployment procedure parameters from one typed row. A null column is sent as
+    /// 0, an empty string, false or the default date, never as DBNull.
+    /// </summary>
+    internal class clsDALPreviousEmploymentParameter
+    {
+        /// <summary>
+        /// Returns true once all parameters are added; failures are thrown.
+        /// </summary>
+        public bool SetParameter(ref SqlCommand rcmd, dstPreviousEmployment.tblPreviousEmploymentRow vdrPreviousEmployment, clsEnum.enmSQLOperation venmSQLOperation)
+        {
+            bool blnFunctionOK = true;
+            try
+            {
+                // Only Update sends the key; the insert procedure does not declare @lngPK.
+                if (venmSQLOperation == clsEnum.enmSQLOperation.Update)
+                {
+                    rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrPreviousEmployment.lngPKPreviousEmployment;
+                }
+                if (vdrPreviousEmployment.IsNull("lngFKEmployee"))
+                {
+                    rcmd.Parameters.Add("@lngFKEmployee", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKEmployee", SqlDbType.Int).Value = vdrPreviousEmployment.lngFKEmployee;
+                }
+                if (vdrPreviousEmployment.IsNull("lngFKTaxDistrict"))
+                {
+                    rcmd.Parameters.Add("@lngFKTaxDistrict", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKTaxDistrict", SqlDbType.Int).Value = vdrPreviousEmployment.lngFKTaxDistrict;
+                }
+            }
+            catch (SqlException err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+            catch (Exception err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+
+            return blnFunctionOK;
+        }
+    }
+}

@@ -1,0 +1,73 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+    /// <summary>
+    /// Fills the tblReportIRRemittance procedure parameters from one typed row. A null column is sent as
+    /// 0, an empty string, false or the default date, never as DBNull.
+    /// </summary>
+    internal class clsDALReportIRRemittanceParameter
+    {
+        /// <summary>
+        /// Returns true once all parameters are added; failures are thrown.
+        /// </summary>
+        public bool SetParameter(ref SqlCommand rcmd, dstReportIRRemittance.tblReportIRRemittanceRow vdrReportIRRemittance, clsEnum.enmSQLOperation venmSQLOperation)
+        {
+            bool blnFunctionOK = true;
+            try
+            {
+                // Only Update sends the key; the insert procedure does not declare @lngPK.
+                if (venmSQLOperation == clsEnum.enmSQLOperation.Update)
+                {
+                    rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrReportIRRemittance.lngPKReportIRRemittance;
+                }
+                if (vdrReportIRRemittance.IsNull("lngFKCompany"))
+                {
+                    rcmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vdrReportIRRemittance.lngFKCompany;
+                }
+                if (vdrReportIRRemittance.IsNull("lngFKLUPayFrequency"))
+                {
+                    rcmd.Parameters.Add("@lngFKLUPayFrequency", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKLUPayFrequency", SqlDbType.Int).Value = vdrReportIRRemittance.lngFKLUPayFrequency;
+                }
+                if (vdrReportIRRemittance.IsNull("lngFKLUTaxYear"))
+                {
+                    rcmd.Parameters.Add("@lngFKLUTaxYear", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKLUTaxYear", SqlDbType.Int).Value = vdrReportIRRemittance.lngFKLUTaxYear;
+                }
+                if (vdrReportIRRemittance.IsNull("lngFKUser"))
+                {
+                    rcmd.Parameters.Add("@lngFKUser", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKUser", SqlDbType.Int).Value = vdrReportIRRemittance.lngFKUser;
+                }
+            }
+            catch (SqlException err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+            catch (Exception err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+
+            return blnFunctionOK;
+        }
+    }
+}

@@ -1,0 +1,65 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+    /// <summary>
+    /// Fills the tblTempPayslipAdditions procedure parameters from one typed row. A null column is sent as
+    /// 0, an empty string, false or the default date, never as DBNull.
+    /// </summary>
+    internal class clsDALTempPayslipAdditionsParameter
+    {
+        /// <summary>
+        /// Returns true once all parameters are added; failures are thrown.
+        /// </summary>
+        public bool SetParameter(ref SqlCommand rcmd, dstTempPayslipAdditions.tblTempPayslipAdditionsRow vdrTempPayslipAdditions, clsEnum.enmSQLOperation venmSQLOperation)
+        {
+            bool blnFunctionOK = true;
+            try
+            {
+                // Only Update sends the key; the insert procedure does not declare @lngPK.
+                if (venmSQLOperation == clsEnum.enmSQLOperation.Update)
+                {
+                    rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrTempPayslipAdditions.lngPKTempPayslipAdditions;
+                }
+                if (vdrTempPayslipAdditions.IsNull("lngFKEmployee"))
+                {
+                    rcmd.Parameters.Add("@lngFKEmployee", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKEmployee", SqlDbType.Int).Value = vdrTempPayslipAdditions.lngFKEmployee;
+                }
+                if (vdrTempPayslipAdditions.IsNull("lngFKPay"))
+                {
+                    rcmd.Parameters.Add("@lngFKPay", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKPay", SqlDbType.Int).Value = vdrTempPayslipAdditions.lngFKPay;
+                }
+                if (vdrTempPayslipAdditions.IsNull("lngFKUser"))
+                {
+                    rcmd.Parameters.Add("@lngFKUser", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKUser", SqlDbType.Int).Value = vdrTempPayslipAdditions.lngFKUser;
+                }
+            }
+            catch (SqlException err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+            catch (Exception err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+
+            return blnFunctionOK;
+        }
+    }
+}

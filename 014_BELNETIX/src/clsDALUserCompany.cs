@@ -1,0 +1,460 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+
+namespace BELNETIX
+{
+	/// <summary>
+	/// Data access for tblUserCompany through its stored procedures. Methods without connection arguments
+	/// open and close their own connection from clsConnection; the overloads taking rcnn and rtrn
+	/// run on the caller's connection and transaction. Errors are rethrown to the caller.
+	/// </summary>
+	public class clsDALUserCompany
+	{
+		public bool SelectRow(int vintPK, ref dstUserCompany.tblUserCompanyDataTable rdtUserCompany)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelect1UserCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtUserCompany.Load(cmd.ExecuteReader());
+				if (rdtUserCompany.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool SelectRows(ref dstUserCompany.tblUserCompanyDataTable rdtUserCompany)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectAllUserCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtUserCompany.Load(cmd.ExecuteReader());
+				if (rdtUserCompany.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteRow(int vintPK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDelete1UserCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool DeleteRows()
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteAllUserCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstUserCompany.tblUserCompanyRow vdrUserCompany, ref int rintPKRowJustInserted)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			clsDALUserCompanyParameter objParam = new clsDALUserCompanyParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertUserCompany";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrUserCompany, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = conn;
+				conn.Open();
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool InsertRow(dstUserCompany.tblUserCompanyRow vdrUserCompany, ref int rintPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			clsDALUserCompanyParameter objParam = new clsDALUserCompanyParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spInsertUserCompany";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrUserCompany, clsEnum.enmSQLOperation.Insert);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstUserCompany.tblUserCompanyRow vdrUserCompany)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			clsDALUserCompanyParameter objParam = new clsDALUserCompanyParameter();
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdateUserCompany";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrUserCompany, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool UpdateRow(dstUserCompany.tblUserCompanyRow vdrUserCompany, ref SqlConnection rcnn, ref SqlTransaction rtrn)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			int intRowsAffected = 0;
+			clsDALUserCompanyParameter objParam = new clsDALUserCompanyParameter();
+			try
+			{
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spUpdateUserCompany";
+				cmd.CommandText = strObjectName;
+				objParam.SetParameter(ref cmd, vdrUserCompany, clsEnum.enmSQLOperation.Update);
+				cmd.Connection = rcnn;
+				cmd.Transaction = rtrn;
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool SelectByFKCompany(int vintFK, ref dstUserCompany.tblUserCompanyDataTable rdtUserCompany)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectByFKForUserCompanyByCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtUserCompany.Load(cmd.ExecuteReader());
+				if (rdtUserCompany.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool SelectByFKUser(int vintFK, ref dstUserCompany.tblUserCompanyDataTable rdtUserCompany)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spSelectByFKForUserCompanyByUser";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtUserCompany.Load(cmd.ExecuteReader());
+				if (rdtUserCompany.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool DeleteByFKCompany(int vintFK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteByFKForUserCompanyByCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+
+		public bool DeleteByFKUser(int vintFK)
+		{
+			bool blnSuccess = true;
+			string strObjectName = "";
+			string strConnString = "";
+			int intRowsAffected = 0;
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnSuccess = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spDeleteByFKForUserCompanyByUser";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+				cmd.Connection = conn;
+				conn.Open();
+				intRowsAffected = cmd.ExecuteNonQuery();
+				if (intRowsAffected == 0)
+				{
+					blnSuccess = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnSuccess = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnSuccess = false;
+				throw;
+			}
+
+			return blnSuccess;
+		}
+	}
+}

@@ -1,0 +1,9 @@
+namespace BELNETIX {
+    
+    
+    /// <summary>
+    ///Represents a strongly typed in-memory cache of data.
+    ///</summary>
+    public partial class dstGlobalAutomatedReport : global::System.Data.DataSet {
+    }
+}

@@ -1,0 +1,111 @@
+-- tblConfiguration: the configuration rows, with the procedures of clsDALConfiguration.
+
+CREATE TABLE [dbo].[tblConfiguration](
+    [lngPKConfiguration] [int] IDENTITY(1,1) NOT NULL,
+    [lngFKUserOfSubmitter] [int] NOT NULL DEFAULT 0,
+    [lngFKVariant] [int] NOT NULL DEFAULT 0,
+    [lngEnumFeatureSet] [int] NOT NULL DEFAULT 0,
+    [strVersion] [nvarchar](255) NOT NULL DEFAULT '',
+    CONSTRAINT [lngPKConfiguration] PRIMARY KEY ([lngPKConfiguration])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1Configuration]
+    @lngPK [int]
+AS
+SELECT lngPKConfiguration,
+       lngFKUserOfSubmitter,
+       lngFKVariant,
+       lngEnumFeatureSet,
+       strVersion
+FROM [dbo].[tblConfiguration]
+WHERE lngPKConfiguration = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllConfiguration]
+AS
+SELECT lngPKConfiguration,
+       lngFKUserOfSubmitter,
+       lngFKVariant,
+       lngEnumFeatureSet,
+       strVersion
+FROM [dbo].[tblConfiguration]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1Configuration]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblConfiguration]
+WHERE lngPKConfiguration = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllConfiguration]
+AS
+DELETE FROM [dbo].[tblConfiguration]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertConfiguration]
+    @lngFKUserOfSubmitter [int],
+    @lngFKVariant [int],
+    @lngEnumFeatureSet [int],
+    @strVersion [nvarchar](255)
+AS
+INSERT INTO [dbo].[tblConfiguration] (lngFKUserOfSubmitter, lngFKVariant, lngEnumFeatureSet, strVersion)
+VALUES (@lngFKUserOfSubmitter, @lngFKVariant, @lngEnumFeatureSet, @strVersion)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdateConfiguration]
+    @lngPK [int],
+    @lngFKUserOfSubmitter [int],
+    @lngFKVariant [int],
+    @lngEnumFeatureSet [int],
+    @strVersion [nvarchar](255)
+AS
+UPDATE [dbo].[tblConfiguration]
+SET lngFKUserOfSubmitter = @lngFKUserOfSubmitter,
+    lngFKVariant = @lngFKVariant,
+    lngEnumFeatureSet = @lngEnumFeatureSet,
+    strVersion = @strVersion
+WHERE lngPKConfiguration = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForConfigurationByUserOfSubmitter]
+    @lngFK [int]
+AS
+SELECT lngPKConfiguration,
+       lngFKUserOfSubmitter,
+       lngFKVariant,
+       lngEnumFeatureSet,
+       strVersion
+FROM [dbo].[tblConfiguration]
+WHERE lngFKUserOfSubmitter = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForConfigurationByVariant]
+    @lngFK [int]
+AS
+SELECT lngPKConfiguration,
+       lngFKUserOfSubmitter,
+       lngFKVariant,
+       lngEnumFeatureSet,
+       strVersion
+FROM [dbo].[tblConfiguration]
+WHERE lngFKVariant = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForConfigurationByUserOfSubmitter]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblConfiguration]
+WHERE lngFKUserOfSubmitter = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForConfigurationByVariant]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblConfiguration]
+WHERE lngFKVariant = @lngFK
+GO

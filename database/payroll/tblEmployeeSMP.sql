@@ -1,0 +1,71 @@
+-- tblEmployeeSMP: the employee SMP rows, with the procedures of clsDALEmployeeSMP.
+
+CREATE TABLE [dbo].[tblEmployeeSMP](
+    [lngPKEmployeeSMP] [int] IDENTITY(1,1) NOT NULL,
+    [lngFKEmployee] [int] NOT NULL DEFAULT 0,
+    CONSTRAINT [lngPKEmployeeSMP] PRIMARY KEY ([lngPKEmployeeSMP])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1EmployeeSMP]
+    @lngPK [int]
+AS
+SELECT lngPKEmployeeSMP,
+       lngFKEmployee
+FROM [dbo].[tblEmployeeSMP]
+WHERE lngPKEmployeeSMP = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllEmployeeSMP]
+AS
+SELECT lngPKEmployeeSMP,
+       lngFKEmployee
+FROM [dbo].[tblEmployeeSMP]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1EmployeeSMP]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblEmployeeSMP]
+WHERE lngPKEmployeeSMP = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllEmployeeSMP]
+AS
+DELETE FROM [dbo].[tblEmployeeSMP]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertEmployeeSMP]
+    @lngFKEmployee [int]
+AS
+INSERT INTO [dbo].[tblEmployeeSMP] (lngFKEmployee)
+VALUES (@lngFKEmployee)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdateEmployeeSMP]
+    @lngPK [int],
+    @lngFKEmployee [int]
+AS
+UPDATE [dbo].[tblEmployeeSMP]
+SET lngFKEmployee = @lngFKEmployee
+WHERE lngPKEmployeeSMP = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForEmployeeSMPByEmployee]
+    @lngFK [int]
+AS
+SELECT lngPKEmployeeSMP,
+       lngFKEmployee
+FROM [dbo].[tblEmployeeSMP]
+WHERE lngFKEmployee = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForEmployeeSMPByEmployee]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblEmployeeSMP]
+WHERE lngFKEmployee = @lngFK
+GO

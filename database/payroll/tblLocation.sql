@@ -1,0 +1,78 @@
+-- tblLocation: the location rows, with the procedures of clsDALLocation.
+
+CREATE TABLE [dbo].[tblLocation](
+    [lngPKLocation] [int] IDENTITY(1,1) NOT NULL,
+    [lngFKCompany] [int] NOT NULL DEFAULT 0,
+    [strLocationName] [nvarchar](255) NOT NULL DEFAULT '',
+    CONSTRAINT [lngPKLocation] PRIMARY KEY ([lngPKLocation])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1Location]
+    @lngPK [int]
+AS
+SELECT lngPKLocation,
+       lngFKCompany,
+       strLocationName
+FROM [dbo].[tblLocation]
+WHERE lngPKLocation = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllLocation]
+AS
+SELECT lngPKLocation,
+       lngFKCompany,
+       strLocationName
+FROM [dbo].[tblLocation]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1Location]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblLocation]
+WHERE lngPKLocation = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllLocation]
+AS
+DELETE FROM [dbo].[tblLocation]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertLocation]
+    @lngFKCompany [int],
+    @strLocationName [nvarchar](255)
+AS
+INSERT INTO [dbo].[tblLocation] (lngFKCompany, strLocationName)
+VALUES (@lngFKCompany, @strLocationName)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdateLocation]
+    @lngPK [int],
+    @lngFKCompany [int],
+    @strLocationName [nvarchar](255)
+AS
+UPDATE [dbo].[tblLocation]
+SET lngFKCompany = @lngFKCompany,
+    strLocationName = @strLocationName
+WHERE lngPKLocation = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForLocationByCompany]
+    @lngFK [int]
+AS
+SELECT lngPKLocation,
+       lngFKCompany,
+       strLocationName
+FROM [dbo].[tblLocation]
+WHERE lngFKCompany = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForLocationByCompany]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblLocation]
+WHERE lngFKCompany = @lngFK
+GO

@@ -1,0 +1,71 @@
+-- tblPaySMP: the pay SMP rows, with the procedures of clsDALPaySMP.
+
+CREATE TABLE [dbo].[tblPaySMP](
+    [lngPKPaySMP] [int] IDENTITY(1,1) NOT NULL,
+    [lngFKPay] [int] NOT NULL DEFAULT 0,
+    CONSTRAINT [lngPKPaySMP] PRIMARY KEY ([lngPKPaySMP])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1PaySMP]
+    @lngPK [int]
+AS
+SELECT lngPKPaySMP,
+       lngFKPay
+FROM [dbo].[tblPaySMP]
+WHERE lngPKPaySMP = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllPaySMP]
+AS
+SELECT lngPKPaySMP,
+       lngFKPay
+FROM [dbo].[tblPaySMP]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1PaySMP]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblPaySMP]
+WHERE lngPKPaySMP = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllPaySMP]
+AS
+DELETE FROM [dbo].[tblPaySMP]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertPaySMP]
+    @lngFKPay [int]
+AS
+INSERT INTO [dbo].[tblPaySMP] (lngFKPay)
+VALUES (@lngFKPay)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdatePaySMP]
+    @lngPK [int],
+    @lngFKPay [int]
+AS
+UPDATE [dbo].[tblPaySMP]
+SET lngFKPay = @lngFKPay
+WHERE lngPKPaySMP = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForPaySMPByPay]
+    @lngFK [int]
+AS
+SELECT lngPKPaySMP,
+       lngFKPay
+FROM [dbo].[tblPaySMP]
+WHERE lngFKPay = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForPaySMPByPay]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblPaySMP]
+WHERE lngFKPay = @lngFK
+GO

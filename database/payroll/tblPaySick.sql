@@ -1,0 +1,71 @@
+-- tblPaySick: the pay sick rows, with the procedures of clsDALPaySick.
+
+CREATE TABLE [dbo].[tblPaySick](
+    [lngPKPaySick] [int] IDENTITY(1,1) NOT NULL,
+    [lngFKPay] [int] NOT NULL DEFAULT 0,
+    CONSTRAINT [lngPKPaySick] PRIMARY KEY ([lngPKPaySick])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1PaySick]
+    @lngPK [int]
+AS
+SELECT lngPKPaySick,
+       lngFKPay
+FROM [dbo].[tblPaySick]
+WHERE lngPKPaySick = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllPaySick]
+AS
+SELECT lngPKPaySick,
+       lngFKPay
+FROM [dbo].[tblPaySick]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1PaySick]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblPaySick]
+WHERE lngPKPaySick = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllPaySick]
+AS
+DELETE FROM [dbo].[tblPaySick]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertPaySick]
+    @lngFKPay [int]
+AS
+INSERT INTO [dbo].[tblPaySick] (lngFKPay)
+VALUES (@lngFKPay)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdatePaySick]
+    @lngPK [int],
+    @lngFKPay [int]
+AS
+UPDATE [dbo].[tblPaySick]
+SET lngFKPay = @lngFKPay
+WHERE lngPKPaySick = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForPaySickByPay]
+    @lngFK [int]
+AS
+SELECT lngPKPaySick,
+       lngFKPay
+FROM [dbo].[tblPaySick]
+WHERE lngFKPay = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForPaySickByPay]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblPaySick]
+WHERE lngFKPay = @lngFK
+GO

@@ -1,0 +1,149 @@
+-- tblReportIRRemittance: the report IR remittance rows, with the procedures of clsDALReportIRRemittance.
+
+CREATE TABLE [dbo].[tblReportIRRemittance](
+    [lngPKReportIRRemittance] [int] IDENTITY(1,1) NOT NULL,
+    [lngFKCompany] [int] NOT NULL DEFAULT 0,
+    [lngFKLUPayFrequency] [int] NOT NULL DEFAULT 0,
+    [lngFKLUTaxYear] [int] NOT NULL DEFAULT 0,
+    [lngFKUser] [int] NOT NULL DEFAULT 0,
+    CONSTRAINT [lngPKReportIRRemittance] PRIMARY KEY ([lngPKReportIRRemittance])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1ReportIRRemittance]
+    @lngPK [int]
+AS
+SELECT lngPKReportIRRemittance,
+       lngFKCompany,
+       lngFKLUPayFrequency,
+       lngFKLUTaxYear,
+       lngFKUser
+FROM [dbo].[tblReportIRRemittance]
+WHERE lngPKReportIRRemittance = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllReportIRRemittance]
+AS
+SELECT lngPKReportIRRemittance,
+       lngFKCompany,
+       lngFKLUPayFrequency,
+       lngFKLUTaxYear,
+       lngFKUser
+FROM [dbo].[tblReportIRRemittance]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1ReportIRRemittance]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblReportIRRemittance]
+WHERE lngPKReportIRRemittance = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllReportIRRemittance]
+AS
+DELETE FROM [dbo].[tblReportIRRemittance]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertReportIRRemittance]
+    @lngFKCompany [int],
+    @lngFKLUPayFrequency [int],
+    @lngFKLUTaxYear [int],
+    @lngFKUser [int]
+AS
+INSERT INTO [dbo].[tblReportIRRemittance] (lngFKCompany, lngFKLUPayFrequency, lngFKLUTaxYear, lngFKUser)
+VALUES (@lngFKCompany, @lngFKLUPayFrequency, @lngFKLUTaxYear, @lngFKUser)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdateReportIRRemittance]
+    @lngPK [int],
+    @lngFKCompany [int],
+    @lngFKLUPayFrequency [int],
+    @lngFKLUTaxYear [int],
+    @lngFKUser [int]
+AS
+UPDATE [dbo].[tblReportIRRemittance]
+SET lngFKCompany = @lngFKCompany,
+    lngFKLUPayFrequency = @lngFKLUPayFrequency,
+    lngFKLUTaxYear = @lngFKLUTaxYear,
+    lngFKUser = @lngFKUser
+WHERE lngPKReportIRRemittance = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForReportIRRemittanceByCompany]
+    @lngFK [int]
+AS
+SELECT lngPKReportIRRemittance,
+       lngFKCompany,
+       lngFKLUPayFrequency,
+       lngFKLUTaxYear,
+       lngFKUser
+FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKCompany = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForReportIRRemittanceByLUPayFrequency]
+    @lngFK [int]
+AS
+SELECT lngPKReportIRRemittance,
+       lngFKCompany,
+       lngFKLUPayFrequency,
+       lngFKLUTaxYear,
+       lngFKUser
+FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKLUPayFrequency = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForReportIRRemittanceByLUTaxYear]
+    @lngFK [int]
+AS
+SELECT lngPKReportIRRemittance,
+       lngFKCompany,
+       lngFKLUPayFrequency,
+       lngFKLUTaxYear,
+       lngFKUser
+FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKLUTaxYear = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectByFKForReportIRRemittanceByUser]
+    @lngFK [int]
+AS
+SELECT lngPKReportIRRemittance,
+       lngFKCompany,
+       lngFKLUPayFrequency,
+       lngFKLUTaxYear,
+       lngFKUser
+FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKUser = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForReportIRRemittanceByCompany]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKCompany = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForReportIRRemittanceByLUPayFrequency]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKLUPayFrequency = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForReportIRRemittanceByLUTaxYear]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKLUTaxYear = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteByFKForReportIRRemittanceByUser]
+    @lngFK [int]
+AS
+DELETE FROM [dbo].[tblReportIRRemittance]
+WHERE lngFKUser = @lngFK
+GO

@@ -1,0 +1,55 @@
+-- tblVariant: the variant rows, with the procedures of clsDALVariant.
+
+CREATE TABLE [dbo].[tblVariant](
+    [lngPKVariant] [int] IDENTITY(1,1) NOT NULL,
+    [lngVariantType] [int] NOT NULL DEFAULT 0,
+    CONSTRAINT [lngPKVariant] PRIMARY KEY ([lngPKVariant])
+)
+GO
+
+CREATE PROCEDURE [dbo].[spSelect1Variant]
+    @lngPK [int]
+AS
+SELECT lngPKVariant,
+       lngVariantType
+FROM [dbo].[tblVariant]
+WHERE lngPKVariant = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spSelectAllVariant]
+AS
+SELECT lngPKVariant,
+       lngVariantType
+FROM [dbo].[tblVariant]
+GO
+
+CREATE PROCEDURE [dbo].[spDelete1Variant]
+    @lngPK [int]
+AS
+DELETE FROM [dbo].[tblVariant]
+WHERE lngPKVariant = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spDeleteAllVariant]
+AS
+DELETE FROM [dbo].[tblVariant]
+GO
+
+CREATE PROCEDURE [dbo].[spInsertVariant]
+    @lngVariantType [int]
+AS
+INSERT INTO [dbo].[tblVariant] (lngVariantType)
+VALUES (@lngVariantType)
+
+-- The data layer reads the new key as an int.
+SELECT CAST(SCOPE_IDENTITY() AS [int])
+GO
+
+CREATE PROCEDURE [dbo].[spUpdateVariant]
+    @lngPK [int],
+    @lngVariantType [int]
+AS
+UPDATE [dbo].[tblVariant]
+SET lngVariantType = @lngVariantType
+WHERE lngPKVariant = @lngPK
+GO
