@@ -6,27 +6,27 @@ using System.Linq;
 
 using CALDATIX;
 using BELNETIX;
-using BELNETIX.dstAccount;
+using static BELNETIX.dstAccount;
 
-using BELNETIX.dstCredential;
-using BELNETIX.dstAccountCompany;
+using static BELNETIX.dstCredential;
+using static BELNETIX.dstAccountCompany;
 
 using DraleRix.Payroll.Enums;
 using static DraleRix.Generic.Enums;
 
-using BELNETIX.dstxSelectAccountsByCompany;
+using static BELNETIX.dstxSelectAccountsByCompany;
 using DraleRix.Payroll.EnumConversion;
 
-using BELNETIX.dstAccountBureau;
-using BELNETIX.dstxSelectAccountsByBureau;
+using static BELNETIX.dstAccountBureau;
+using static BELNETIX.dstxSelectAccountsByBureau;
 
-using BELNETIX.dstAccountDB;
-using BELNETIX.dstxSelectAccountsByDB;
+using static BELNETIX.dstAccountDB;
+using static BELNETIX.dstxSelectAccountsByDB;
 
-using BELNETIX.dstxAccountLoginByAccountTypeForCompany;
-using BELNETIX.dstxAccountLoginForPortal;
+using static BELNETIX.dstxAccountLoginByAccountTypeForCompany;
+using static BELNETIX.dstxAccountLoginForPortal;
 
-using BELNETIX.dstxSelectPensionSyncIntermediary;
+using static BELNETIX.dstxSelectPensionSyncIntermediary;
 
 
 namespace CALDATIX

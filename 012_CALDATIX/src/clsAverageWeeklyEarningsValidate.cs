@@ -2,7 +2,7 @@ using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
 using BELNETIX;
-using BELNETIX.dstAverageWeeklyEarnings;
+using static BELNETIX.dstAverageWeeklyEarnings;
 
 namespace CALDATIX
 {

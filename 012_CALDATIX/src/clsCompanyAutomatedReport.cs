@@ -2,10 +2,10 @@ using System;
 using System.Data;
 using System.Data.SqlClient;
 using BELNETIX;
-using BELNETIX.dstCompanyAutomatedReport;
-using BELNETIX.dstxCompanyAutomatedReport;
+using static BELNETIX.dstCompanyAutomatedReport;
+using static BELNETIX.dstxCompanyAutomatedReport;
 using System.Collections.Generic;
-using BELNETIX.dstGlobalAutomatedReport;
+using static BELNETIX.dstGlobalAutomatedReport;
 using DraleRix.Reports.Enums;
 using DraleRix.Payroll.EnumConversion;
 

@@ -1,7 +1,7 @@
 using System;
 using System.Data.SqlClient;
 using System.Collections.Generic;
-using BELNETIX.dstCompanyExtension;
+using static BELNETIX.dstCompanyExtension;
 
 namespace CALDATIX
 {

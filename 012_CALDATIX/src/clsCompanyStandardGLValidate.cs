@@ -1,7 +1,7 @@
 using System;
 using System.Data.SqlClient;
 using System.Collections.Generic;
-using BELNETIX.dstCompanyStandardGL;
+using static BELNETIX.dstCompanyStandardGL;
 
 namespace CALDATIX
 {

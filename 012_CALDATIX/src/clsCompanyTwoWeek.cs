@@ -1,12 +1,10 @@
 using System;
 using System.Collections.Generic;
 using System.Linq;
-using BELNETIX.dstCompanyTwoWeekTableAdapters;
 using System.Windows.Forms;
 using CALDATIX;
 using System.Data.SqlClient;
 using BELNETIX;
-using BELNETIX.Tables;
 using DraleRix.Generic;
 using DraleRix.Payroll.Enums;
 

@@ -1,5 +1,5 @@
 using System;
-using BELNETIX.dstContact;
+using static BELNETIX.dstContact;
 using BELNETIX;
 using System.Data.SqlClient;
 using System.Collections.Generic;

@@ -461,7 +461,7 @@ namespace CALDATIX
         /// </summary>
         public bool GetDivisionRowsForKeyFields(
             ref dstDivisionKeyFields.vwDivisionKeyFieldsDataTable rdtDivision,
-            clsEnum.enmDivisionKeyFieldsOrder enmOrder)
+            BELNETIX.clsEnum.enmDivisionKeyFieldsOrder enmOrder)
         {
             bool blnRecordFound = true;
 

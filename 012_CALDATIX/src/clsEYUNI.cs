@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.Data.SqlClient;
 using BELNETIX;
-using BELNETIX.dstEYUNITableAdapters;
 using System.Windows.Forms;
 using DraleRix;
 

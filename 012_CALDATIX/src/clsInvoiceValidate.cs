@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using BELNETIX;
 //Table specific
-using BELNETIX.dstInvoiceTableAdapters;
 
 namespace CALDATIX
 {

@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using BELNETIX;
-using BELNETIX.dstPaySPPTableAdapters;
 using DraleRix;
 using System.Data.SqlClient;
 

@@ -1,6 +1,5 @@
 using System;
 using System.Collections.Generic;
-using CALDATIX.Messages;
 using System.Data.SqlClient;
 using BELNETIX;
 using System.Windows.Forms;

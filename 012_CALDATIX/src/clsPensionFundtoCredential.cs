@@ -1,7 +1,6 @@
 using System;
 using System.Collections.Generic;
 using BELNETIX;
-using BELNETIX.dstPensionFundtoCredentialTableAdapters;
 using System.Data.SqlClient;
 using DraleRix;
 

@@ -26,7 +26,7 @@ namespace CALDATIX
 			{
                 // Fills the supplied table with the row for this key. Exceptions pass through to
                 // the caller.
-                blnRtn = clsDALPortalAdditionDeduction.SelectRow(intPK: vintPK, rdtPortalAdditionDeduction: ref rdtPortalAdditionDeduction);
+                blnRtn = clsDALPortalAdditionDeduction.SelectRow(vintPK: vintPK, rdtPortalAdditionDeduction: ref rdtPortalAdditionDeduction);
 			}
 			catch (SqlException)
             {

@@ -231,11 +231,11 @@ namespace CALDATIX
 
                 if (rdrCompanyPortal.IsNull("blnAllowQtacToAssessWorkers"))
                 {
-                    rdrCompany.blnAllowQtacToAssessWorkers = false; 
+                    rdrCompany.blnAllowTalmevikToAssessWorkers = false; 
                 }
                 else
                 {
-                    rdrCompany.blnAllowQtacToAssessWorkers = rdrCompanyPortal.blnAllowQtacToAssessWorkers; 
+                    rdrCompany.blnAllowTalmevikToAssessWorkers = rdrCompanyPortal.blnAllowQtacToAssessWorkers; 
                 }
 
                 if (rdrCompanyPortal.IsNull("lngFKAEPensionSchemeType"))

@@ -230,7 +230,7 @@ namespace CALDATIX
             {
                 // Fills the supplied table with the row for this key. The result flag comes from
                 // the data layer, and exceptions pass through to the caller.
-                blnRtn = clsDALPortalEmployeePensionFund.SelectRow(intPK: vintPK, rdtPortalEmployeePensionFund: ref rdtPortalEmployeePensionFund);
+                blnRtn = clsDALPortalEmployeePensionFund.SelectRow(vintPK: vintPK, rdtPortalEmployeePensionFund: ref rdtPortalEmployeePensionFund);
             }
             catch (SqlException)
             {
