@@ -122,13 +122,13 @@ namespace CALDATIX
                     // The table is emptied so that, on return, it holds at most the single chosen
                     // row. A caller that wants the full history cannot reuse this table
                     // afterwards.
+                    object[] aobjChosen = drAutoEnrolHistory?.ItemArray;
                     rdtAutoEnrolHistory.Rows.Clear();
                     if (drAutoEnrolHistory != null)
                     {
-                        // The row was taken from this same table just before Rows.Clear. Re-adding
-                        // it depends on ADO.NET detaching a row on Clear, because
-                        // DataRowCollection.Add throws if the row still belongs to a table.
-                        rdtAutoEnrolHistory.Rows.Add(drAutoEnrolHistory);
+                        // The row was taken from this same table, and Rows.Clear drops the values
+                        // of its rows, so the chosen row's values are added back.
+                        rdtAutoEnrolHistory.Rows.Add(aobjChosen);
                     }
                 }
 

@@ -1462,8 +1462,8 @@ namespace CALDATIX
                                         {
                                             rdtmPayReferencePeriodStart = rdtmPayReferencePeriodEnd.AddMonths(-6);
                                             rdtmPayReferencePeriodStart = rdtmPayReferencePeriodStart.AddDays(1);
-                                            blnOK = true;
                                         }
+                                        blnOK = true;
                                         break;
                                     case "Annual":
                                         // There is no month-end special case here. For example, 31
@@ -1685,8 +1685,8 @@ namespace CALDATIX
                                         {
                                             rdtmPayReferencePeriodStart = vdtmPayDate.AddMonths(-6);
                                             rdtmPayReferencePeriodStart = rdtmPayReferencePeriodStart.AddDays(1);
-                                            blnOK = true;
                                         }
+                                        blnOK = true;
                                         break;
                                     case "Annual":
                                         rdtmPayReferencePeriodStart = vdtmPayDate.AddMonths(-12);
@@ -1956,8 +1956,8 @@ namespace CALDATIX
                                             {
                                                 rdtmPayReferencePeriodStart = vdtmPayDate.AddMonths(-6);
                                                 rdtmPayReferencePeriodStart = rdtmPayReferencePeriodStart.AddDays(1);
-                                                blnOK = true;
                                             }
+                                            blnOK = true;
                                             break;
                                         case "Annual":
                                             rdtmPayReferencePeriodStart = vdtmPayDate.AddMonths(-12);

@@ -1,4 +1,7 @@
 -- tblPensionFund: the pension fund rows, with the procedures of clsDALPensionFund.
+-- Each letter view takes the auto enrol history rows of its own letter: the auto-enrolment letter
+-- and insert the types that clsAutoEnrolHistory counts as enrolled (0, 1, 2, 3, 10, 11), the
+-- non-enrolment letter type 4 (below the earnings threshold), the postponement letter type 5.
 
 CREATE TABLE [dbo].[tblPensionFund](
     [lngPKPensionFund] [int] IDENTITY(1,1) NOT NULL,
@@ -328,7 +331,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS l
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
     UNION ALL
     SELECT i.*, 'Insert' AS strDocument
     FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
@@ -337,7 +341,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS i) AS vwAutoEnrolmentLetters
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
 WHERE lngFKEmployee = @lngPKEmployee
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -353,7 +358,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS l
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
     UNION ALL
     SELECT i.*, 'Insert' AS strDocument
     FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
@@ -362,7 +368,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS i) AS vwAutoEnrolmentLetters
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
 WHERE lngenmLetterStatus = 0 AND ',' + REPLACE(@strPKCompanies, ' ', '') + ',' LIKE '%,' + CAST(lngFKCompany AS nvarchar(20)) + ',%'
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -380,7 +387,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS l
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
     UNION ALL
     SELECT i.*, 'Insert' AS strDocument
     FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
@@ -389,7 +397,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS i) AS vwAutoEnrolmentLetters
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
 WHERE lngenmLetterStatus = 0 AND lngFKCompany = @lngPKCompany AND lngFKLUPayFrequency = @lngFKLUPayFrequency AND lngPayWM = @lngPayWM
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -405,7 +414,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS l
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
     UNION ALL
     SELECT i.*, 'Insert' AS strDocument
     FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
@@ -414,7 +424,8 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             FROM [dbo].[tblAutoEnrolHistory] h
             INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
             INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS i) AS vwAutoEnrolmentLetters
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
 WHERE lngenmLetterStatus = 0 AND lngFKSection = @lngFKSection
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -429,7 +440,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentInsert
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentInsert
 WHERE lngPKAutoEnrolHistory = @lngPKAutoEnrolHistory
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -444,7 +456,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentInsert
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentInsert
 WHERE ',' + REPLACE(@strEmployeePKs, ' ', '') + ',' LIKE '%,' + CAST(lngFKEmployee AS nvarchar(20)) + ',%'
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -459,7 +472,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentInsert
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentInsert
 WHERE lngFKCompany = @lngPKCompany
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -474,7 +488,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentInsert
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentInsert
 WHERE lngFKCompany = @lngPKCompany AND lngenmLetterStatus = 0
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -491,7 +506,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentInsert
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentInsert
 WHERE lngFKCompany = @lngPKCompany AND lngPayWM = @lngPayWM AND lngFKLUPayFrequency = @lngFKLUPayFrequency
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -506,7 +522,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentLetter
 WHERE lngPKAutoEnrolHistory = @lngPKAutoEnrolHistory
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -521,7 +538,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentLetter
 WHERE ',' + REPLACE(@strEmployeePKs, ' ', '') + ',' LIKE '%,' + CAST(lngFKEmployee AS nvarchar(20)) + ',%'
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -536,7 +554,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentLetter
 WHERE lngFKCompany = @lngPKCompany
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -551,7 +570,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentLetter
 WHERE lngFKCompany = @lngPKCompany AND lngenmLetterStatus = 0
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -568,7 +588,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwAutoEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS vwAutoEnrolmentLetter
 WHERE lngFKCompany = @lngPKCompany AND lngPayWM = @lngPayWM AND lngFKLUPayFrequency = @lngFKLUPayFrequency
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -841,7 +862,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwNonEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 4) AS vwNonEnrolmentLetter
 WHERE lngPKAutoEnrolHistory = @lngPKAutoEnrolHistory
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -856,7 +878,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwNonEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 4) AS vwNonEnrolmentLetter
 WHERE ',' + REPLACE(@strEmployeePKs, ' ', '') + ',' LIKE '%,' + CAST(lngFKEmployee AS nvarchar(20)) + ',%'
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -871,7 +894,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwNonEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 4) AS vwNonEnrolmentLetter
 WHERE lngFKCompany = @lngPKCompany
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -888,7 +912,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwNonEnrolmentLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 4) AS vwNonEnrolmentLetter
 WHERE lngFKCompany = @lngPKCompany AND lngPayWM = @lngPayWM AND lngFKLUPayFrequency = @lngFKLUPayFrequency
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -1018,7 +1043,7 @@ FROM (SELECT e.lngPKEmployee, e.lngFKCompany, e.strStaffNo, e.strNINumber, e.str
     INNER JOIN [dbo].[tblPay] p ON p.lngFKEmployee = e.lngPKEmployee
     INNER JOIN [dbo].[tblPayPensionFund] pf ON pf.lngFKPay = p.lngPKPay) AS vwPapdis
 WHERE (@lngFKCompany = 0 OR lngFKCompany = @lngFKCompany) AND (@lngFKPensionFund = 0 OR lngFKPensionFund = @lngFKPensionFund)
-    AND dtmAESchemeJoinDate IS NULL
+    AND dtmAESchemeJoinDate <= '19000101'
 ORDER BY strSurname, strForenames, lngPayWM
 GO
 
@@ -1150,7 +1175,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwPostponementLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 5) AS vwPostponementLetter
 WHERE lngPKAutoEnrolHistory = @lngPKAutoEnrolHistory
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -1165,7 +1191,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwPostponementLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 5) AS vwPostponementLetter
 WHERE ',' + REPLACE(@strEmployeePKs, ' ', '') + ',' LIKE '%,' + CAST(lngFKEmployee AS nvarchar(20)) + ',%'
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -1180,7 +1207,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwPostponementLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 5) AS vwPostponementLetter
 WHERE lngFKCompany = @lngPKCompany
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
@@ -1197,7 +1225,8 @@ FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtm
     FROM [dbo].[tblAutoEnrolHistory] h
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
     INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
-    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay) AS vwPostponementLetter
+    LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+    WHERE h.lngAutoEnrolType = 5) AS vwPostponementLetter
 WHERE lngFKCompany = @lngPKCompany AND lngPayWM = @lngPayWM AND lngFKLUPayFrequency = @lngFKLUPayFrequency
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
