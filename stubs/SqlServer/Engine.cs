@@ -34,6 +34,8 @@ namespace SqlServerStandIn
         readonly Dictionary<string, List<ColMeta>> colCache = new(StringComparer.OrdinalIgnoreCase);
         long schemaVersion = -1;
         static readonly ConcurrentDictionary<string, TSqlFragment> parsed = new();
+        /// <summary>The session that holds a transaction open on each database file.</summary>
+        static readonly ConcurrentDictionary<string, Session> holders = new(StringComparer.OrdinalIgnoreCase);
 
         public Session(string dir, int spid, TdsWriter w) { this.dir = dir; Spid = spid; Out = w; }
 
@@ -51,7 +53,7 @@ namespace SqlServerStandIn
 
         void Open(string db)
         {
-            Conn?.Dispose();
+            Hold(false); Conn?.Dispose();
             Conn = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = FileOf(dir, db), ForeignKeys = true, Pooling = false, DefaultTimeout = 30 }.ToString());
             Conn.Open();
             Catalog.Register(Conn, this);
@@ -67,7 +69,31 @@ namespace SqlServerStandIn
             Open(LoginDb); NoCount = false; Mdy = false;
         }
 
-        public void Dispose() { try { if (TranCount > 0) Raw("ROLLBACK"); } catch (SqliteException) { } Conn?.Dispose(); }
+        public void Dispose() { try { if (TranCount > 0) Raw("ROLLBACK"); } catch (SqliteException) { } Hold(false); Conn?.Dispose(); }
+
+        void Hold(bool on)
+        {
+            if (Db == null) return;
+            if (on) holders[FileOf(dir, Db)] = this; else holders.TryRemove(new KeyValuePair<string, Session>(FileOf(dir, Db), this));
+        }
+
+        /// <summary>
+        /// Runs a request. SQLite lets one connection write at a time, while SQL Server locks only what a transaction
+        /// touches, so there another connection may still write other tables. A request made outside a transaction while
+        /// another session holds one open on the same database therefore runs on that session's connection, inside its
+        /// transaction.
+        /// </summary>
+        void Run(Action act)
+        {
+            var own = Conn;
+            var conn = TranCount == 0 && holders.TryGetValue(FileOf(dir, Db), out var h) && h != this ? h.Conn : own;
+            lock (conn)
+            {
+                Conn = conn;
+                try { act(); }
+                finally { Conn = own; }
+            }
+        }
 
         // ---------- requests ----------
         void BeginRequest()
@@ -80,11 +106,14 @@ namespace SqlServerStandIn
         public void ExecBatch(string sql)
         {
             var f = new Frame(this, true, 0);
-            try { BeginRequest(); RunScript(sql, f); }
-            catch (Exception e) { Fail(e, 0xFD); }
+            Run(() =>
+            {
+                try { BeginRequest(); RunScript(sql, f); }
+                catch (Exception e) { Fail(e, 0xFD); }
+            });
         }
 
-        public void ExecRpc(string name, List<ProcArg> args)
+        public void ExecRpc(string name, List<ProcArg> args) => Run(() =>
         {
             try
             {
@@ -95,7 +124,7 @@ namespace SqlServerStandIn
                 Out.Done(0xFE, 0, 0xE0, 0);
             }
             catch (Exception e) { Fail(e, 0xFE); }
-        }
+        });
 
         /// <summary>Runs a script of GO-separated batches outside any client (the --create folders).</summary>
         public void RunFile(string sql) { BeginRequest(); RunScript(sql, new Frame(this, true, 0)); }
@@ -584,21 +613,21 @@ namespace SqlServerStandIn
 
         public void BeginTran()
         {
-            if (TranCount == 0) { Raw("BEGIN IMMEDIATE"); tranId++; Out.EnvChange(8, Descriptor(), Array.Empty<byte>()); }
+            if (TranCount == 0) { Raw("BEGIN IMMEDIATE"); Hold(true); tranId++; Out.EnvChange(8, Descriptor(), Array.Empty<byte>()); }
             TranCount++;
         }
 
         public void Commit()
         {
             if (TranCount == 0) throw new TsqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-            if (--TranCount == 0) { Raw("COMMIT"); savepoints.Clear(); Out.EnvChange(9, Array.Empty<byte>(), Descriptor()); }
+            if (--TranCount == 0) { Raw("COMMIT"); Hold(false); savepoints.Clear(); Out.EnvChange(9, Array.Empty<byte>(), Descriptor()); }
         }
 
         public void Rollback(string name)
         {
             if (TranCount == 0) throw new TsqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
             if (name != null && savepoints.Contains(name)) { Raw($"ROLLBACK TO [{name}]"); return; }
-            Raw("ROLLBACK"); TranCount = 0; savepoints.Clear(); SchemaChanged();
+            Raw("ROLLBACK"); Hold(false); TranCount = 0; savepoints.Clear(); SchemaChanged();
             Out.EnvChange(10, Array.Empty<byte>(), Descriptor());
         }
 
