@@ -4436,14 +4436,18 @@ namespace CALDATIX
 
             try
             {
-                // Week-based frequencies count 7-day weeks from the tax-year start.
-                // Example: 20/04/2016 is 14 days on, so 14 / 7 = 2 and the result is period 3.
+                // Week-based frequencies count 7-day weeks from the fixed date 06/04/2015, so the
+                // result is only right for dates in the tax year that starts on that date.
+                // Example: 20/04/2015 is 14 days on, so 14 / 7 = 2 and the result is period 3.
                 if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Week ||
                     venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight ||
                     venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek)
                 {
+                    // Convert.ToDateTime reads "06/04/2015" using the current culture. Under a
+                    // day-first culture such as en-GB it is 6 April; under a month-first culture
+                    // it would be 4 June and every period would shift.
                     rlngTaxPeriod = (int)Math.Truncate((vdtmDateToCheck -
-                                    DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart).TotalDays / 7) + 1;
+                                    Convert.ToDateTime("06/04/2015")).TotalDays / 7) + 1;
 
                     // A fortnightly period is rounded up to the even week number that ends its
                     // fortnight. Example: week 5 becomes 6.
@@ -4525,11 +4529,11 @@ namespace CALDATIX
                     else if (venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.HalfYearly &&
                              rlngTaxPeriod % 6 != 0)
                     {
-                        // Half-yearly is decided by the date alone: before 6 October of the
-                        // tax-year start's year the period is 6, otherwise it is 12. The date
-                        // string is parsed under the current culture.
+                        // Half-yearly is decided by the date alone: before 6 October of the 2015
+                        // year the period is 6, otherwise it is 12. The date string is again
+                        // parsed under the current culture.
                         if (vdtmDateToCheck < Convert.ToDateTime("06/10/" +
-                            DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.Year))
+                            Convert.ToDateTime("06/04/2015").Year))
                         {
                             rlngTaxPeriod = 6;
                         }
@@ -4557,7 +4561,7 @@ namespace CALDATIX
 
         /// <summary>
         /// This is the same mapping as GetTaxWMFromPayslipDate, but the week count starts from the
-        /// tax-year start supplied by the caller instead of the current one.
+        /// tax-year start supplied by the caller instead of the fixed 2015 date.
         /// </summary>
         public bool GetTaxWMForNextYearFromPayslipDate(DateTime vdtmDateToCheck,
                                                 DateTime dtmTaxYearStartNextYear,

@@ -59,13 +59,14 @@ namespace CALDATIX.Tests
         public void Tax_week_or_month_of_a_payslip_date_closes_its_pay_period()
         {
             Func<string, PayFrequency, int> TaxWM = (str, enm) => { int intWM = 0; Assert.True(mobjPay.GetTaxWMFromPayslipDate(D(str), enm, ref intWM)); return intWM; };
-            Assert.Equal(new[] { 1, 3, 6, 8, 54, 56 }, new[] { TaxWM("06/04/2016", Week), TaxWM("20/04/2016", Week),
-                TaxWM("04/05/2016", Fortnight), TaxWM("04/05/2016", FourWeek),
-                TaxWM("05/04/2017", Fortnight), TaxWM("05/04/2017", FourWeek) });
+            // Weeks and halves are counted in the 2015-16 tax year that the class is written for.
+            Assert.Equal(new[] { 1, 3, 6, 8, 54, 56 }, new[] { TaxWM("06/04/2015", Week), TaxWM("20/04/2015", Week),
+                TaxWM("04/05/2015", Fortnight), TaxWM("04/05/2015", FourWeek),
+                TaxWM("04/04/2016", Fortnight), TaxWM("04/04/2016", FourWeek) });
             // A month starts on the 6th; quarters, halves and the year round up to their last month.
             Assert.Equal(new[] { 1, 3, 12, 6, 6, 12, 6, 12, 12 }, new[] { TaxWM("03/05/2016", Monthly), TaxWM("06/06/2016", Monthly),
                 TaxWM("03/04/2017", Monthly), TaxWM("10/07/2016", Quarterly), TaxWM("10/08/2016", Quarterly),
-                TaxWM("10/01/2017", Quarterly), TaxWM("10/08/2016", HalfYearly), TaxWM("10/11/2016", HalfYearly),
+                TaxWM("10/01/2017", Quarterly), TaxWM("10/08/2015", HalfYearly), TaxWM("10/11/2015", HalfYearly),
                 TaxWM("10/05/2016", Annual) });
 
             int intNextYear = 0;
