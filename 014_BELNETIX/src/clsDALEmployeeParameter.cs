@@ -767,14 +767,6 @@ namespace BELNETIX
                 {
                     rcmd.Parameters.Add("@strVATNumber", SqlDbType.NVarChar).Value = vdrEmployee.strVATNumber;
                 }
-                if (vdrEmployee.IsNull("blnDeceased"))
-                {
-                    rcmd.Parameters.Add("@blnDeceased", SqlDbType.Bit).Value = false;
-                }
-                else
-                {
-                    rcmd.Parameters.Add("@blnDeceased", SqlDbType.Bit).Value = vdrEmployee.blnDeceased;
-                }
             }
             catch (SqlException err)
             {

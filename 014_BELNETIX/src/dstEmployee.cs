@@ -112,7 +112,6 @@ namespace BELNETIX {
                 this.Columns.Add("strSurname", typeof(string));
                 this.Columns.Add("strTradingName", typeof(string));
                 this.Columns.Add("strVATNumber", typeof(string));
-                this.Columns.Add("blnDeceased", typeof(bool));
             }
             
             public int Count {
@@ -1457,20 +1456,6 @@ namespace BELNETIX {
                 }
                 set {
                     this["strVATNumber"] = value;
-                }
-            }
-            
-            public bool blnDeceased {
-                get {
-                    try {
-                        return ((bool)(this["blnDeceased"]));
-                    }
-                    catch (global::System.InvalidCastException e) {
-                        throw new global::System.Data.StrongTypingException("The value for column \'blnDeceased\' in table \'tblEmployee\' is DBNull.", e);
-                    }
-                }
-                set {
-                    this["blnDeceased"] = value;
                 }
             }
         }

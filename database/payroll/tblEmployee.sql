@@ -95,7 +95,6 @@ CREATE TABLE [dbo].[tblEmployee](
     [strSurname] [nvarchar](255) NOT NULL DEFAULT '',
     [strTradingName] [nvarchar](255) NOT NULL DEFAULT '',
     [strVATNumber] [nvarchar](255) NOT NULL DEFAULT '',
-    [blnDeceased] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployee] PRIMARY KEY ([lngPKEmployee])
 )
 GO
@@ -219,11 +218,10 @@ CREATE PROCEDURE [dbo].[spInsertEmployee]
     @strSubcontractorVerificationNumber [nvarchar](255),
     @strSurname [nvarchar](255),
     @strTradingName [nvarchar](255),
-    @strVATNumber [nvarchar](255),
-    @blnDeceased [bit]
+    @strVATNumber [nvarchar](255)
 AS
-INSERT INTO [dbo].[tblEmployee] (lngFKAEGroup, lngFKBankAccount, lngFKCompany, lngFKDepartment, lngFKDivision, lngFKLUNICode, lngFKLUPayFrequency, lngFKLUPaymentMethod, lngFKLUPayrollStatus, lngFKLUPensionSchemeType, lngFKLUTitle, lngFKLUVPDBName, lngFKLocation, lngFKPaymentSource, blnActiveAEPension, blnAlreadyInQualifyingScheme, blnApplyDirectorNIRules, blnCumulativeTaxBasis, blnDirector, blnEJTriggeredDuringQualifyingPension, blnEmpInQualifyingSchemePriorToStaging, blnExludedFromAE, blnHolidayHours, blnIrregularPayment, blnNoPostponement, blnOldPayrollIDUnknown, blnPostponementLetterReceived, blnQPayMode, blnSalaried, blnStudentLoan, blnSubcontractor, dblHolsAllowance, dblHolsTaken, dblP45GP, dblP45Tax, dblPartnershipUTR, dblPayRate, dblQualifyingEarnings, dblSalary, dblStdHours, dblSubContractorUTR, dtmAEEmployeeEligibleDate, dtmAESchemeJoinDate, dtmCategorisationDate, dtmContractualEnrolment, dtmDOB, dtmDateEmpCeasedContribs, dtmDateEmpLastOptedOut, dtmDirectorDate, dtmEJPostponementDate, dtmEmpPostponementEndDate, dtmJobholderOptOut, dtmJoinDate, dtmLeaveDate, dtmOptInEnrolment, dtmPayDate, dtmWorkerPostponeDate, lngAECategory, lngBusinessType, lngGender, lngMaritalStatus, lngNOWPensionRecordType, lngRetirementAge, lngTaxTreatment, lngWPKEmployee, lngenmPortalRowStatus, strAddress1, strAddress2, strAddress3, strAddress4, strCISCorrelationID, strCISError, strCISStatus, strCompanyRegistrationNumber, strCurTaxCode, strEmailAddress, strForeignCountry, strForenames, strHRVerificatioNo, strIRPRNumber, strNINumber, strNormalHoursWorked, strOptoutRef, strPartnershipName, strPassportNo, strPhoneNumber, strPhoneNumber2, strPostcode, strStaffNo, strSubcontractorVerificationNumber, strSurname, strTradingName, strVATNumber, blnDeceased)
-VALUES (@lngFKAEGroup, @lngFKBankAccount, @lngFKCompany, @lngFKDepartment, @lngFKDivision, @lngFKLUNICode, @lngFKLUPayFrequency, @lngFKLUPaymentMethod, @lngFKLUPayrollStatus, @lngFKLUPensionSchemeType, @lngFKLUTitle, @lngFKLUVPDBName, @lngFKLocation, @lngFKPaymentSource, @blnActiveAEPension, @blnAlreadyInQualifyingScheme, @blnApplyDirectorNIRules, @blnCumulativeTaxBasis, @blnDirector, @blnEJTriggeredDuringQualifyingPension, @blnEmpInQualifyingSchemePriorToStaging, @blnExludedFromAE, @blnHolidayHours, @blnIrregularPayment, @blnNoPostponement, @blnOldPayrollIDUnknown, @blnPostponementLetterReceived, @blnQPayMode, @blnSalaried, @blnStudentLoan, @blnSubcontractor, @dblHolsAllowance, @dblHolsTaken, @dblP45GP, @dblP45Tax, @dblPartnershipUTR, @dblPayRate, @dblQualifyingEarnings, @dblSalary, @dblStdHours, @dblSubContractorUTR, @dtmAEEmployeeEligibleDate, @dtmAESchemeJoinDate, @dtmCategorisationDate, @dtmContractualEnrolment, @dtmDOB, @dtmDateEmpCeasedContribs, @dtmDateEmpLastOptedOut, @dtmDirectorDate, @dtmEJPostponementDate, @dtmEmpPostponementEndDate, @dtmJobholderOptOut, @dtmJoinDate, @dtmLeaveDate, @dtmOptInEnrolment, @dtmPayDate, @dtmWorkerPostponeDate, @lngAECategory, @lngBusinessType, @lngGender, @lngMaritalStatus, @lngNOWPensionRecordType, @lngRetirementAge, @lngTaxTreatment, @lngWPKEmployee, @lngenmPortalRowStatus, @strAddress1, @strAddress2, @strAddress3, @strAddress4, @strCISCorrelationID, @strCISError, @strCISStatus, @strCompanyRegistrationNumber, @strCurTaxCode, @strEmailAddress, @strForeignCountry, @strForenames, @strHRVerificatioNo, @strIRPRNumber, @strNINumber, @strNormalHoursWorked, @strOptoutRef, @strPartnershipName, @strPassportNo, @strPhoneNumber, @strPhoneNumber2, @strPostcode, @strStaffNo, @strSubcontractorVerificationNumber, @strSurname, @strTradingName, @strVATNumber, @blnDeceased)
+INSERT INTO [dbo].[tblEmployee] (lngFKAEGroup, lngFKBankAccount, lngFKCompany, lngFKDepartment, lngFKDivision, lngFKLUNICode, lngFKLUPayFrequency, lngFKLUPaymentMethod, lngFKLUPayrollStatus, lngFKLUPensionSchemeType, lngFKLUTitle, lngFKLUVPDBName, lngFKLocation, lngFKPaymentSource, blnActiveAEPension, blnAlreadyInQualifyingScheme, blnApplyDirectorNIRules, blnCumulativeTaxBasis, blnDirector, blnEJTriggeredDuringQualifyingPension, blnEmpInQualifyingSchemePriorToStaging, blnExludedFromAE, blnHolidayHours, blnIrregularPayment, blnNoPostponement, blnOldPayrollIDUnknown, blnPostponementLetterReceived, blnQPayMode, blnSalaried, blnStudentLoan, blnSubcontractor, dblHolsAllowance, dblHolsTaken, dblP45GP, dblP45Tax, dblPartnershipUTR, dblPayRate, dblQualifyingEarnings, dblSalary, dblStdHours, dblSubContractorUTR, dtmAEEmployeeEligibleDate, dtmAESchemeJoinDate, dtmCategorisationDate, dtmContractualEnrolment, dtmDOB, dtmDateEmpCeasedContribs, dtmDateEmpLastOptedOut, dtmDirectorDate, dtmEJPostponementDate, dtmEmpPostponementEndDate, dtmJobholderOptOut, dtmJoinDate, dtmLeaveDate, dtmOptInEnrolment, dtmPayDate, dtmWorkerPostponeDate, lngAECategory, lngBusinessType, lngGender, lngMaritalStatus, lngNOWPensionRecordType, lngRetirementAge, lngTaxTreatment, lngWPKEmployee, lngenmPortalRowStatus, strAddress1, strAddress2, strAddress3, strAddress4, strCISCorrelationID, strCISError, strCISStatus, strCompanyRegistrationNumber, strCurTaxCode, strEmailAddress, strForeignCountry, strForenames, strHRVerificatioNo, strIRPRNumber, strNINumber, strNormalHoursWorked, strOptoutRef, strPartnershipName, strPassportNo, strPhoneNumber, strPhoneNumber2, strPostcode, strStaffNo, strSubcontractorVerificationNumber, strSurname, strTradingName, strVATNumber)
+VALUES (@lngFKAEGroup, @lngFKBankAccount, @lngFKCompany, @lngFKDepartment, @lngFKDivision, @lngFKLUNICode, @lngFKLUPayFrequency, @lngFKLUPaymentMethod, @lngFKLUPayrollStatus, @lngFKLUPensionSchemeType, @lngFKLUTitle, @lngFKLUVPDBName, @lngFKLocation, @lngFKPaymentSource, @blnActiveAEPension, @blnAlreadyInQualifyingScheme, @blnApplyDirectorNIRules, @blnCumulativeTaxBasis, @blnDirector, @blnEJTriggeredDuringQualifyingPension, @blnEmpInQualifyingSchemePriorToStaging, @blnExludedFromAE, @blnHolidayHours, @blnIrregularPayment, @blnNoPostponement, @blnOldPayrollIDUnknown, @blnPostponementLetterReceived, @blnQPayMode, @blnSalaried, @blnStudentLoan, @blnSubcontractor, @dblHolsAllowance, @dblHolsTaken, @dblP45GP, @dblP45Tax, @dblPartnershipUTR, @dblPayRate, @dblQualifyingEarnings, @dblSalary, @dblStdHours, @dblSubContractorUTR, @dtmAEEmployeeEligibleDate, @dtmAESchemeJoinDate, @dtmCategorisationDate, @dtmContractualEnrolment, @dtmDOB, @dtmDateEmpCeasedContribs, @dtmDateEmpLastOptedOut, @dtmDirectorDate, @dtmEJPostponementDate, @dtmEmpPostponementEndDate, @dtmJobholderOptOut, @dtmJoinDate, @dtmLeaveDate, @dtmOptInEnrolment, @dtmPayDate, @dtmWorkerPostponeDate, @lngAECategory, @lngBusinessType, @lngGender, @lngMaritalStatus, @lngNOWPensionRecordType, @lngRetirementAge, @lngTaxTreatment, @lngWPKEmployee, @lngenmPortalRowStatus, @strAddress1, @strAddress2, @strAddress3, @strAddress4, @strCISCorrelationID, @strCISError, @strCISStatus, @strCompanyRegistrationNumber, @strCurTaxCode, @strEmailAddress, @strForeignCountry, @strForenames, @strHRVerificatioNo, @strIRPRNumber, @strNINumber, @strNormalHoursWorked, @strOptoutRef, @strPartnershipName, @strPassportNo, @strPhoneNumber, @strPhoneNumber2, @strPostcode, @strStaffNo, @strSubcontractorVerificationNumber, @strSurname, @strTradingName, @strVATNumber)
 
 -- The data layer reads the new key as an int.
 SELECT CAST(SCOPE_IDENTITY() AS [int])
@@ -323,8 +321,7 @@ CREATE PROCEDURE [dbo].[spUpdateEmployee]
     @strSubcontractorVerificationNumber [nvarchar](255),
     @strSurname [nvarchar](255),
     @strTradingName [nvarchar](255),
-    @strVATNumber [nvarchar](255),
-    @blnDeceased [bit]
+    @strVATNumber [nvarchar](255)
 AS
 UPDATE [dbo].[tblEmployee]
 SET lngFKAEGroup = @lngFKAEGroup,
@@ -419,8 +416,7 @@ SET lngFKAEGroup = @lngFKAEGroup,
     strSubcontractorVerificationNumber = @strSubcontractorVerificationNumber,
     strSurname = @strSurname,
     strTradingName = @strTradingName,
-    strVATNumber = @strVATNumber,
-    blnDeceased = @blnDeceased
+    strVATNumber = @strVATNumber
 WHERE lngPKEmployee = @lngPK
 GO
 
@@ -637,10 +633,10 @@ GO
 CREATE PROCEDURE [dbo].[spSelectByFKForEmployeeByCompanyFilterNotDeceasedAndNotLeft]
     @lngFK [int]
 AS
-SELECT *
-FROM [dbo].[tblEmployee]
-WHERE lngFKCompany = @lngFK AND ISNULL(blnDeceased, 0) = 0
-    AND (dtmLeaveDate IS NULL OR dtmLeaveDate <= '19000101')
+SELECT e.*
+FROM [dbo].[tblEmployee] e
+LEFT JOIN [dbo].[tblLUPayrollStatus] s ON s.lngPKLUPayrollStatus = e.lngFKLUPayrollStatus
+WHERE e.lngFKCompany = @lngFK AND ISNULL(s.strPayrollStatus, '') NOT IN ('Deceased', 'Left')
 GO
 
 CREATE PROCEDURE [dbo].[spxSelectByNINumber]

@@ -92,10 +92,12 @@ CREATE PROCEDURE [dbo].[spxSelectPersonForCompanyByContactType]
     @lngenmContactType [int],
     @lngFKCompany [int]
 AS
-SELECT lngPKPerson,
-       lngFKLUCompany,
-       lngFKLUTitle,
-       lngenmContactType
-FROM [dbo].[tblPerson]
-WHERE lngFKLUCompany = @lngFKCompany AND lngenmContactType = @lngenmContactType
+SELECT p.lngPKPerson,
+       p.lngFKLUCompany,
+       p.lngFKLUTitle,
+       p.lngenmContactType
+FROM [dbo].[tblPerson] p
+WHERE p.lngFKLUCompany = @lngFKCompany
+    AND EXISTS (SELECT 1 FROM [dbo].[tblContactType] c
+                WHERE c.lngFKContact = p.lngPKPerson AND c.lngenmContactType = @lngenmContactType)
 GO
