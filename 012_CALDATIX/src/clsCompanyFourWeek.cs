@@ -34,9 +34,8 @@ namespace CALDATIX
                 drCompanyFourWeek.lngWeekNumber = 4;
                 drCompanyFourWeek.dtmPayDate = vdtmPayslipDateForWeek4;
                 drCompanyFourWeek.dtmWeekEndDate = vdtmPayPeriodEndDateForWeek4;
-                // The week 4 row starts 13 days before its end date, while every later row starts
-                // 27 days before, so the first period spans 14 days rather than 28.
-                drCompanyFourWeek.dtmWeekStartDate = drCompanyFourWeek.dtmWeekEndDate.AddDays(-13);
+                // Like every later row, the week 4 row starts 27 days before its end date.
+                drCompanyFourWeek.dtmWeekStartDate = drCompanyFourWeek.dtmWeekEndDate.AddDays(-27);
                 rdtCompanyFourWeek.Rows.Add(drCompanyFourWeek);
 
                 DateTime temp;

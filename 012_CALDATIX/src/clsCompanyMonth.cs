@@ -89,8 +89,8 @@ namespace CALDATIX
             {
                 // The table is loaded once per instance and then reused. Later calls on the same
                 // object see the same rows even if the database has since changed. The load reads
-                // every company month row, not just rows for vintPKCompany, and the lookup below
-                // does not filter by company or tax year.
+                // every company month row, and the lookup below keeps to vintPKCompany's rows; it
+                // does not filter by tax year.
                 if (dtCompanyMonth == null)
                 {
                     dtCompanyMonth = new dstCompanyMonth.tblCompanyMonthDataTable();
@@ -120,7 +120,8 @@ namespace CALDATIX
                         // FirstOrDefault returns null and reading dtmPayDate throws, which the
                         // catch below rethrows.
                         dtmPayslipDate = (from d in dtCompanyMonth.AsEnumerable()
-                                          where d.dtmMonthStartDate < dtmDateInPeriod
+                                          where d.lngFKCompany == vintPKCompany
+                                                && d.dtmMonthStartDate < dtmDateInPeriod
                                                 && d.dtmMonthEndDate >= dtmDateInPeriod
                                           select d).FirstOrDefault().dtmPayDate;
                         // The hour and minute of the input date are carried onto the pay date, so
