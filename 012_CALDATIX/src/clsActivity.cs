@@ -336,6 +336,10 @@ namespace CALDATIX
                             }
                             
                         }
+                        else
+                        {
+                            sqlTransaction.Commit();
+                        }
                     }
                     else
                     {

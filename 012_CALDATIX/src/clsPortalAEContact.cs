@@ -23,9 +23,8 @@ namespace CALDATIX
 
         #region Save
         /// <summary>
-        /// Copies each portal field onto the target contact. A target column that is null gets a
-        /// default (0 or ""), and only non-null target columns take the portal value. This keeps
-        /// the typed getters from throwing on DBNull.
+        /// Copies each portal field onto the target contact. A null portal field gives a default
+        /// (0 or ""). This keeps the typed getters from throwing on DBNull.
         /// </summary>
         public bool TransferPortalAEContactToAEContact(ref dstxPortalAEContact.vwPortalAEContactRow rdrAEContactPortal, ref dstAEContact.tblAEContactRow rdrAEContact)
         {
@@ -33,7 +32,7 @@ namespace CALDATIX
 
             try
             {
-                if (rdrAEContact.IsNull("lngFKLUTitle"))
+                if (rdrAEContactPortal.IsNull("lngFKLUTitle"))
                 {
                     rdrAEContact.lngFKLUTitle = 0;
                 }
@@ -42,7 +41,7 @@ namespace CALDATIX
                     rdrAEContact.lngFKLUTitle = rdrAEContactPortal.lngFKLUTitle;
                 }
 
-                if (rdrAEContact.IsNull("lngContactType"))
+                if (rdrAEContactPortal.IsNull("lngContactType"))
                 {
                     rdrAEContact.lngContactType = 0;
                 }
@@ -51,7 +50,7 @@ namespace CALDATIX
                     rdrAEContact.lngContactType = rdrAEContactPortal.lngContactType;
                 }
 
-                if (rdrAEContact.IsNull("strSurname"))
+                if (rdrAEContactPortal.IsNull("strSurname"))
                 {
                     rdrAEContact.strSurname = "";
                 }
@@ -60,7 +59,7 @@ namespace CALDATIX
                     rdrAEContact.strSurname = rdrAEContactPortal.strSurname;
                 }
 
-                if (rdrAEContact.IsNull("strForename"))
+                if (rdrAEContactPortal.IsNull("strForename"))
                 {
                     rdrAEContact.strForename = "";
                 }
@@ -69,7 +68,7 @@ namespace CALDATIX
                     rdrAEContact.strForename = rdrAEContactPortal.strForename;
                 }
 
-                if (rdrAEContact.IsNull("strEmail"))
+                if (rdrAEContactPortal.IsNull("strEmail"))
                 {
                     rdrAEContact.strEmail = "";
                 }
@@ -78,7 +77,7 @@ namespace CALDATIX
                     rdrAEContact.strEmail = rdrAEContactPortal.strEmail;
                 }
 
-                if (rdrAEContact.IsNull("strTelephoneNumber"))
+                if (rdrAEContactPortal.IsNull("strTelephoneNumber"))
                 {
                     rdrAEContact.strTelephoneNumber = "";
                 }
@@ -87,7 +86,7 @@ namespace CALDATIX
                     rdrAEContact.strTelephoneNumber = rdrAEContactPortal.strTelephoneNumber;
                 }
 
-                if (rdrAEContact.IsNull("strCompanyName"))
+                if (rdrAEContactPortal.IsNull("strCompanyName"))
                 {
                     rdrAEContact.strCompanyName = "";
                 }
@@ -96,7 +95,7 @@ namespace CALDATIX
                     rdrAEContact.strCompanyName = rdrAEContactPortal.strCompanyName;
                 }
 
-                if (rdrAEContact.IsNull("strAddress1"))
+                if (rdrAEContactPortal.IsNull("strAddress1"))
                 {
                     rdrAEContact.strAddress1 = "";
                 }
@@ -105,7 +104,7 @@ namespace CALDATIX
                     rdrAEContact.strAddress1 = rdrAEContactPortal.strAddress1;
                 }
 
-                if (rdrAEContact.IsNull("strAddress2"))
+                if (rdrAEContactPortal.IsNull("strAddress2"))
                 {
                     rdrAEContact.strAddress2 = "";
                 }
@@ -114,7 +113,7 @@ namespace CALDATIX
                     rdrAEContact.strAddress2 = rdrAEContactPortal.strAddress2;
                 }
 
-                if (rdrAEContact.IsNull("strAddress3"))
+                if (rdrAEContactPortal.IsNull("strAddress3"))
                 {
                     rdrAEContact.strAddress3 = "";
                 }
@@ -123,7 +122,7 @@ namespace CALDATIX
                     rdrAEContact.strAddress3 = rdrAEContactPortal.strAddress3;
                 }
 
-                if (rdrAEContact.IsNull("strAddress4"))
+                if (rdrAEContactPortal.IsNull("strAddress4"))
                 {
                     rdrAEContact.strAddress4 = "";
                 }
@@ -132,7 +131,7 @@ namespace CALDATIX
                     rdrAEContact.strAddress4 = rdrAEContactPortal.strAddress4;
                 }
 
-                if (rdrAEContact.IsNull("strPostcode"))
+                if (rdrAEContactPortal.IsNull("strPostcode"))
                 {
                     rdrAEContact.strPostcode = "";
                 }
@@ -141,7 +140,7 @@ namespace CALDATIX
                     rdrAEContact.strPostcode = rdrAEContactPortal.strPostcode;
                 }
 
-                if (rdrAEContact.IsNull("strCountry"))
+                if (rdrAEContactPortal.IsNull("strCountry"))
                 {
                     rdrAEContact.strCountry = "";
                 }
@@ -150,7 +149,7 @@ namespace CALDATIX
                     rdrAEContact.strCountry = rdrAEContactPortal.strCountry;
                 }
 
-                if (rdrAEContact.IsNull("lngFKCompany"))
+                if (rdrAEContactPortal.IsNull("lngFKCompany"))
                 {
                     rdrAEContact.lngFKCompany = 0;
                 }
@@ -159,7 +158,7 @@ namespace CALDATIX
                     rdrAEContact.lngFKCompany = rdrAEContactPortal.lngFKCompany;
                 }
 
-                if (rdrAEContact.IsNull("lngWPKAEContact"))
+                if (rdrAEContactPortal.IsNull("lngWPKAEContact"))
                 {
                     rdrAEContact.lngWPKAEContact = 0;
                 }
@@ -170,7 +169,7 @@ namespace CALDATIX
 
                 // The portal row status is carried through to the main record, following the same
                 // null rule as the other columns.
-                if (rdrAEContact.IsNull("lngenmPortalRowStatus"))
+                if (rdrAEContactPortal.IsNull("lngenmPortalRowStatus"))
                 {
                     rdrAEContact.lngenmPortalRowStatus = 0;
                 }

@@ -12,9 +12,8 @@ namespace CALDATIX
     {
         #region transform methods
         /// <summary>
-        /// Copies each portal field onto the beneficiary row. When a target column is null, it gets
-        /// a default (0, false or "") instead of the portal value. The portal value is copied only
-        /// when the target already holds a value.
+        /// Copies each portal field onto the beneficiary row. A null portal field gives a default
+        /// (0, false or "") instead.
         /// </summary>
         public bool TransferPortalBeneficiaryToBeneficiary(ref dstxPortalBeneficiary.vwPortalBeneficiaryRow rdrBeneficiaryPortal, ref dstBeneficiary.tblBeneficiaryRow rdrBeneficiary)
         {
@@ -23,45 +22,45 @@ namespace CALDATIX
             {
                 // This pattern repeats for every column. A column added to both rows needs its own
                 // pair here, or it is left unchanged.
-                if (rdrBeneficiary.IsNull("lngFKBankAccount")) rdrBeneficiary.lngFKBankAccount = 0;
+                if (rdrBeneficiaryPortal.IsNull("lngFKBankAccount")) rdrBeneficiary.lngFKBankAccount = 0;
                 else rdrBeneficiary.lngFKBankAccount = rdrBeneficiaryPortal.lngFKBankAccount;
-                if (rdrBeneficiary.IsNull("blnPensions")) rdrBeneficiary.blnPensions = false;
+                if (rdrBeneficiaryPortal.IsNull("blnPensions")) rdrBeneficiary.blnPensions = false;
                 else rdrBeneficiary.blnPensions = rdrBeneficiaryPortal.blnPensions;
-                if (rdrBeneficiary.IsNull("strBeneficiary")) rdrBeneficiary.strBeneficiary = "";
+                if (rdrBeneficiaryPortal.IsNull("strBeneficiary")) rdrBeneficiary.strBeneficiary = "";
                 else rdrBeneficiary.strBeneficiary = rdrBeneficiaryPortal.strBeneficiary;
-                if (rdrBeneficiary.IsNull("strAddress1")) rdrBeneficiary.strAddress1 = "";
+                if (rdrBeneficiaryPortal.IsNull("strAddress1")) rdrBeneficiary.strAddress1 = "";
                 else rdrBeneficiary.strAddress1 = rdrBeneficiaryPortal.strAddress1;
-                if (rdrBeneficiary.IsNull("strAddress2")) rdrBeneficiary.strAddress2 = "";
+                if (rdrBeneficiaryPortal.IsNull("strAddress2")) rdrBeneficiary.strAddress2 = "";
                 else rdrBeneficiary.strAddress2 = rdrBeneficiaryPortal.strAddress2;
-                if (rdrBeneficiary.IsNull("strAddress3")) rdrBeneficiary.strAddress3 = "";
+                if (rdrBeneficiaryPortal.IsNull("strAddress3")) rdrBeneficiary.strAddress3 = "";
                 else rdrBeneficiary.strAddress3 = rdrBeneficiaryPortal.strAddress3;
-                if (rdrBeneficiary.IsNull("strAddress4")) rdrBeneficiary.strAddress4 = "";
+                if (rdrBeneficiaryPortal.IsNull("strAddress4")) rdrBeneficiary.strAddress4 = "";
                 else rdrBeneficiary.strAddress4 = rdrBeneficiaryPortal.strAddress4;
-                if (rdrBeneficiary.IsNull("strPostcode")) rdrBeneficiary.strPostcode = "";
+                if (rdrBeneficiaryPortal.IsNull("strPostcode")) rdrBeneficiary.strPostcode = "";
                 else rdrBeneficiary.strPostcode = rdrBeneficiaryPortal.strPostcode;
-                if (rdrBeneficiary.IsNull("strPhoneNumber")) rdrBeneficiary.strPhoneNumber = "";
+                if (rdrBeneficiaryPortal.IsNull("strPhoneNumber")) rdrBeneficiary.strPhoneNumber = "";
                 else rdrBeneficiary.strPhoneNumber = rdrBeneficiaryPortal.strPhoneNumber;
-                if (rdrBeneficiary.IsNull("strEmail")) rdrBeneficiary.strEmail = "";
+                if (rdrBeneficiaryPortal.IsNull("strEmail")) rdrBeneficiary.strEmail = "";
                 else rdrBeneficiary.strEmail = rdrBeneficiaryPortal.strEmail;
-                if (rdrBeneficiary.IsNull("blnDefaultRecord")) rdrBeneficiary.blnDefaultRecord = false;
+                if (rdrBeneficiaryPortal.IsNull("blnDefaultRecord")) rdrBeneficiary.blnDefaultRecord = false;
                 else rdrBeneficiary.blnDefaultRecord = rdrBeneficiaryPortal.blnDefaultRecord;
-                if (rdrBeneficiary.IsNull("strNOWScheme")) rdrBeneficiary.strNOWScheme = "";
+                if (rdrBeneficiaryPortal.IsNull("strNOWScheme")) rdrBeneficiary.strNOWScheme = "";
                 else rdrBeneficiary.strNOWScheme = rdrBeneficiaryPortal.strNOWScheme;
-                if (rdrBeneficiary.IsNull("strNOWSchemeCategory")) rdrBeneficiary.strNOWSchemeCategory = "";
+                if (rdrBeneficiaryPortal.IsNull("strNOWSchemeCategory")) rdrBeneficiary.strNOWSchemeCategory = "";
                 else rdrBeneficiary.strNOWSchemeCategory = rdrBeneficiaryPortal.strNOWSchemeCategory;
-                if (rdrBeneficiary.IsNull("strNOWPayPointCode")) rdrBeneficiary.strNOWPayPointCode = "";
+                if (rdrBeneficiaryPortal.IsNull("strNOWPayPointCode")) rdrBeneficiary.strNOWPayPointCode = "";
                 else rdrBeneficiary.strNOWPayPointCode = rdrBeneficiaryPortal.strNOWPayPointCode;
-                if (rdrBeneficiary.IsNull("strNOWEmployerIdentifier")) rdrBeneficiary.strNOWEmployerIdentifier = "";
+                if (rdrBeneficiaryPortal.IsNull("strNOWEmployerIdentifier")) rdrBeneficiary.strNOWEmployerIdentifier = "";
                 else rdrBeneficiary.strNOWEmployerIdentifier = rdrBeneficiaryPortal.strNOWEmployerIdentifier;
-                if (rdrBeneficiary.IsNull("strNOWSchemeIndicator")) rdrBeneficiary.strNOWSchemeIndicator = "";
+                if (rdrBeneficiaryPortal.IsNull("strNOWSchemeIndicator")) rdrBeneficiary.strNOWSchemeIndicator = "";
                 else rdrBeneficiary.strNOWSchemeIndicator = rdrBeneficiaryPortal.strNOWSchemeIndicator;
-                if (rdrBeneficiary.IsNull("strNESTEmployerRef")) rdrBeneficiary.strNESTEmployerRef = "";
+                if (rdrBeneficiaryPortal.IsNull("strNESTEmployerRef")) rdrBeneficiary.strNESTEmployerRef = "";
                 else rdrBeneficiary.strNESTEmployerRef = rdrBeneficiaryPortal.strNESTEmployerRef;
-                if (rdrBeneficiary.IsNull("lngFKBeneficiaryType")) rdrBeneficiary.lngFKBeneficiaryType = 0;
+                if (rdrBeneficiaryPortal.IsNull("lngFKBeneficiaryType")) rdrBeneficiary.lngFKBeneficiaryType = 0;
                 else rdrBeneficiary.lngFKBeneficiaryType = rdrBeneficiaryPortal.lngFKBeneficiaryType;
-                if (rdrBeneficiary.IsNull("lngWPKBeneficiary")) rdrBeneficiary.lngWPKBeneficiary = 0;
+                if (rdrBeneficiaryPortal.IsNull("lngWPKBeneficiary")) rdrBeneficiary.lngWPKBeneficiary = 0;
                 else rdrBeneficiary.lngWPKBeneficiary = rdrBeneficiaryPortal.lngWPKBeneficiary;
-                if (rdrBeneficiary.IsNull("lngenmPortalRowStatus")) rdrBeneficiary.lngenmPortalRowStatus = 0;
+                if (rdrBeneficiaryPortal.IsNull("lngenmPortalRowStatus")) rdrBeneficiary.lngenmPortalRowStatus = 0;
                 else rdrBeneficiary.lngenmPortalRowStatus = rdrBeneficiaryPortal.lngenmPortalRowStatus;
             }
             catch (SqlException)

@@ -74,10 +74,8 @@ namespace CALDATIX
 
         #region Save
         /// <summary>
-        /// Copies each portal field onto the target row one column at a time. Each test checks
-        /// whether the target column is null, not the source. Where the target column is null it is
-        /// set to a default (0, "" or false) and the portal value is ignored. Only columns that
-        /// already hold a value take the portal value.
+        /// Copies each portal field onto the target row one column at a time. A null portal field
+        /// gives a default (0, "" or false).
         /// </summary>
         public bool TransferPortalPensionFundToPensionFund(ref dstxPortalPensionFund.vwPortalPensionFundRow rdrPensionFundPortal, ref dstPensionFund.tblPensionFundRow rdrPensionFund)
         {
@@ -87,7 +85,7 @@ namespace CALDATIX
             {
                 // Reading a typed column that holds DBNull throws StrongTypingException. Assigning
                 // a default keeps later reads of this row from throwing.
-                if (rdrPensionFund.IsNull("lngFKCompany"))
+                if (rdrPensionFundPortal.IsNull("lngFKCompany"))
                 {
                     rdrPensionFund.lngFKCompany = 0;
                 }
@@ -96,7 +94,7 @@ namespace CALDATIX
                     rdrPensionFund.lngFKCompany = rdrPensionFundPortal.lngFKCompany;
                 }
 
-                if (rdrPensionFund.IsNull("strPensionFundName"))
+                if (rdrPensionFundPortal.IsNull("strPensionFundName"))
                 {
                     rdrPensionFund.strPensionFundName = "";
                 }
@@ -105,7 +103,7 @@ namespace CALDATIX
                     rdrPensionFund.strPensionFundName = rdrPensionFundPortal.strPensionFundName;
                 }
 
-                if (rdrPensionFund.IsNull("strSchemeRef"))
+                if (rdrPensionFundPortal.IsNull("strSchemeRef"))
                 {
                     rdrPensionFund.strSchemeRef = "";
                 }
@@ -114,7 +112,7 @@ namespace CALDATIX
                     rdrPensionFund.strSchemeRef = rdrPensionFundPortal.strSchemeRef;
                 }
 
-                if (rdrPensionFund.IsNull("dblEePercentage"))
+                if (rdrPensionFundPortal.IsNull("dblEePercentage"))
                 {
                     rdrPensionFund.dblEePercentage = 0;
                 }
@@ -123,7 +121,7 @@ namespace CALDATIX
                     rdrPensionFund.dblEePercentage = rdrPensionFundPortal.dblEePercentage;
                 }
 
-                if (rdrPensionFund.IsNull("dblErPercentage"))
+                if (rdrPensionFundPortal.IsNull("dblErPercentage"))
                 {
                     rdrPensionFund.dblErPercentage = 0;
                 }
@@ -132,7 +130,7 @@ namespace CALDATIX
                     rdrPensionFund.dblErPercentage = rdrPensionFundPortal.dblErPercentage;
                 }
 
-                if (rdrPensionFund.IsNull("blnQualifyingScheme"))
+                if (rdrPensionFundPortal.IsNull("blnQualifyingScheme"))
                 {
                     rdrPensionFund.blnQualifyingScheme = false;
                 }
@@ -141,7 +139,7 @@ namespace CALDATIX
                     rdrPensionFund.blnQualifyingScheme = rdrPensionFundPortal.blnQualifyingScheme;
                 }
 
-                if (rdrPensionFund.IsNull("dblMaximumContribution"))
+                if (rdrPensionFundPortal.IsNull("dblMaximumContribution"))
                 {
                     rdrPensionFund.dblMaximumContribution = 0;
                 }
@@ -150,7 +148,7 @@ namespace CALDATIX
                     rdrPensionFund.dblMaximumContribution = rdrPensionFundPortal.dblMaximumContribution;
                 }
 
-                if (rdrPensionFund.IsNull("blnNetPayArrangement"))
+                if (rdrPensionFundPortal.IsNull("blnNetPayArrangement"))
                 {
                     rdrPensionFund.blnNetPayArrangement = false;
                 }
@@ -159,7 +157,7 @@ namespace CALDATIX
                     rdrPensionFund.blnNetPayArrangement = rdrPensionFundPortal.blnNetPayArrangement;
                 }
 
-                if (rdrPensionFund.IsNull("blnMaxContribution"))
+                if (rdrPensionFundPortal.IsNull("blnMaxContribution"))
                 {
                     rdrPensionFund.blnMaxContribution = false;
                 }
@@ -168,7 +166,7 @@ namespace CALDATIX
                     rdrPensionFund.blnMaxContribution = rdrPensionFundPortal.blnMaxContribution;
                 }
 
-                if (rdrPensionFund.IsNull("blnEmployeeCalcBetweenAELowerAndUpper"))
+                if (rdrPensionFundPortal.IsNull("blnEmployeeCalcBetweenAELowerAndUpper"))
                 {
                     rdrPensionFund.blnEmployeeCalcBetweenAELowerAndUpper = false;
                 }
@@ -177,7 +175,7 @@ namespace CALDATIX
                     rdrPensionFund.blnEmployeeCalcBetweenAELowerAndUpper = rdrPensionFundPortal.blnEmployeeCalcBetweenAELowerAndUpper;
                 }
 
-                if (rdrPensionFund.IsNull("blnErCalcBetweenAELowerAndUpper"))
+                if (rdrPensionFundPortal.IsNull("blnErCalcBetweenAELowerAndUpper"))
                 {
                     rdrPensionFund.blnErCalcBetweenAELowerAndUpper = false;
                 }
@@ -186,7 +184,7 @@ namespace CALDATIX
                     rdrPensionFund.blnErCalcBetweenAELowerAndUpper = rdrPensionFundPortal.blnErCalcBetweenAELowerAndUpper;
                 }
 
-                if (rdrPensionFund.IsNull("dblMinEEContribution"))
+                if (rdrPensionFundPortal.IsNull("dblMinEEContribution"))
                 {
                     rdrPensionFund.dblMinEEContribution = 0;
                 }
@@ -195,7 +193,7 @@ namespace CALDATIX
                     rdrPensionFund.dblMinEEContribution = rdrPensionFundPortal.dblMinEEContribution;
                 }
 
-                if (rdrPensionFund.IsNull("dblMinTotalContribution"))
+                if (rdrPensionFundPortal.IsNull("dblMinTotalContribution"))
                 {
                     rdrPensionFund.dblMinTotalContribution = 0;
                 }
@@ -204,7 +202,7 @@ namespace CALDATIX
                     rdrPensionFund.dblMinTotalContribution = rdrPensionFundPortal.dblMinTotalContribution;
                 }
 
-                if (rdrPensionFund.IsNull("lngFKBeneficiary"))
+                if (rdrPensionFundPortal.IsNull("lngFKBeneficiary"))
                 {
                     rdrPensionFund.lngFKBeneficiary = 0;
                 }
@@ -213,7 +211,7 @@ namespace CALDATIX
                     rdrPensionFund.lngFKBeneficiary = rdrPensionFundPortal.lngFKBeneficiary;
                 }
 
-                if (rdrPensionFund.IsNull("blnDefaultAEPension"))
+                if (rdrPensionFundPortal.IsNull("blnDefaultAEPension"))
                 {
                     rdrPensionFund.blnDefaultAEPension = false;
                 }
@@ -222,7 +220,7 @@ namespace CALDATIX
                     rdrPensionFund.blnDefaultAEPension = rdrPensionFundPortal.blnDefaultAEPension;
                 }
 
-                if (rdrPensionFund.IsNull("lngAEPensionType"))
+                if (rdrPensionFundPortal.IsNull("lngAEPensionType"))
                 {
                     rdrPensionFund.lngAEPensionType = 0;
                 }
@@ -231,7 +229,7 @@ namespace CALDATIX
                     rdrPensionFund.lngAEPensionType = rdrPensionFundPortal.lngAEPensionType;
                 }
 
-                if (rdrPensionFund.IsNull("blnSelfCertified"))
+                if (rdrPensionFundPortal.IsNull("blnSelfCertified"))
                 {
                     rdrPensionFund.blnSelfCertified = false;
                 }
@@ -240,7 +238,7 @@ namespace CALDATIX
                     rdrPensionFund.blnSelfCertified = rdrPensionFundPortal.blnSelfCertified;
                 }
 
-                if (rdrPensionFund.IsNull("blnSalaryExchange"))
+                if (rdrPensionFundPortal.IsNull("blnSalaryExchange"))
                 {
                     rdrPensionFund.blnSalaryExchange = false;
                 }
@@ -249,7 +247,7 @@ namespace CALDATIX
                     rdrPensionFund.blnSalaryExchange = rdrPensionFundPortal.blnSalaryExchange;
                 }
 
-                if (rdrPensionFund.IsNull("dblErNICReinvestment"))
+                if (rdrPensionFundPortal.IsNull("dblErNICReinvestment"))
                 {
                     rdrPensionFund.dblErNICReinvestment = 0;
                 }
@@ -258,7 +256,7 @@ namespace CALDATIX
                     rdrPensionFund.dblErNICReinvestment = rdrPensionFundPortal.dblErNICReinvestment;
                 }
 
-                if (rdrPensionFund.IsNull("strNOWPayCode"))
+                if (rdrPensionFundPortal.IsNull("strNOWPayCode"))
                 {
                     rdrPensionFund.strNOWPayCode = "";
                 }
@@ -267,7 +265,7 @@ namespace CALDATIX
                     rdrPensionFund.strNOWPayCode = rdrPensionFundPortal.strNOWPayCode;
                 }
 
-                if (rdrPensionFund.IsNull("strNOWERCode"))
+                if (rdrPensionFundPortal.IsNull("strNOWERCode"))
                 {
                     rdrPensionFund.strNOWERCode = "";
                 }
@@ -276,7 +274,7 @@ namespace CALDATIX
                     rdrPensionFund.strNOWERCode = rdrPensionFundPortal.strNOWERCode;
                 }
 
-                if (rdrPensionFund.IsNull("strNOWSchemeCode"))
+                if (rdrPensionFundPortal.IsNull("strNOWSchemeCode"))
                 {
                     rdrPensionFund.strNOWSchemeCode = "";
                 }
@@ -285,7 +283,7 @@ namespace CALDATIX
                     rdrPensionFund.strNOWSchemeCode = rdrPensionFundPortal.strNOWSchemeCode;
                 }
 
-                if (rdrPensionFund.IsNull("blnPapdisFormat"))
+                if (rdrPensionFundPortal.IsNull("blnPapdisFormat"))
                 {
                     rdrPensionFund.blnPapdisFormat = false;
                 }
@@ -294,7 +292,7 @@ namespace CALDATIX
                     rdrPensionFund.blnPapdisFormat = rdrPensionFundPortal.blnPapdisFormat;
                 }
 
-                if (rdrPensionFund.IsNull("blnERNISavingIncluded"))
+                if (rdrPensionFundPortal.IsNull("blnERNISavingIncluded"))
                 {
                     rdrPensionFund.blnERNISavingIncluded = false;
                 }
@@ -303,7 +301,7 @@ namespace CALDATIX
                     rdrPensionFund.blnERNISavingIncluded = rdrPensionFundPortal.blnERNISavingIncluded;
                 }
 
-                if (rdrPensionFund.IsNull("lngFKAEGroup"))
+                if (rdrPensionFundPortal.IsNull("lngFKAEGroup"))
                 {
                     rdrPensionFund.lngFKAEGroup = 0;
                 }
@@ -312,7 +310,7 @@ namespace CALDATIX
                     rdrPensionFund.lngFKAEGroup = rdrPensionFundPortal.lngFKAEGroup;
                 }
 
-                if (rdrPensionFund.IsNull("lngFKPaymentSource"))
+                if (rdrPensionFundPortal.IsNull("lngFKPaymentSource"))
                 {
                     rdrPensionFund.lngFKPaymentSource = 0;
                 }
@@ -321,7 +319,7 @@ namespace CALDATIX
                     rdrPensionFund.lngFKPaymentSource = rdrPensionFundPortal.lngFKPaymentSource;
                 }
 
-                if (rdrPensionFund.IsNull("lngWPKPensionFund"))
+                if (rdrPensionFundPortal.IsNull("lngWPKPensionFund"))
                 {
                     rdrPensionFund.lngWPKPensionFund = 0;
                 }
@@ -332,7 +330,7 @@ namespace CALDATIX
 
                 // The portal row status is copied like the other columns, so the saved record
                 // carries the status the portal set.
-                if (rdrPensionFund.IsNull("lngenmPortalRowStatus"))
+                if (rdrPensionFundPortal.IsNull("lngenmPortalRowStatus"))
                 {
                     rdrPensionFund.lngenmPortalRowStatus = 0;
                 }

@@ -238,3 +238,109 @@ AS
 DELETE FROM [dbo].[tblAdditionDeduction]
 WHERE lngFKGeneralLedger = @lngFK
 GO
+
+-- The portal readers: the view vwPortalAdditionDeduction, written as a subquery, gives the columns of
+-- dstxPortalAdditionDeduction; a row waits for upload while its lngenmPortalRowStatus is not 0.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalAdditionDeduction]
+    @lngPK [int]
+AS
+SELECT blnAddition,
+       blnAttachableEarnings,
+       blnBACSDeduction,
+       blnCISDedn,
+       blnCarryForwardDeficit,
+       blnGrossUp,
+       blnHoliday,
+       blnHolidayCredits,
+       blnHolidayPay,
+       blnNIC,
+       blnPension,
+       blnQualifyingEarnings,
+       blnReducingBalance,
+       blnSalaryExchange,
+       blnTax,
+       blnUmbrellaExp,
+       blnVar,
+       dblMultiplier,
+       dblOptionalRate,
+       lngFKCompany,
+       lngFKDepartment,
+       lngPayslipPriority,
+       lngWPKAdditionDeduction,
+       lngenmPortalRowStatus,
+       strDescription,
+       strShortDesc,
+       lngPKAdditionDeduction
+FROM (SELECT *
+    FROM [dbo].[tblAdditionDeduction]) AS vwPortalAdditionDeduction
+WHERE lngPKAdditionDeduction = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalAdditionDeductionAll]
+AS
+SELECT blnAddition,
+       blnAttachableEarnings,
+       blnBACSDeduction,
+       blnCISDedn,
+       blnCarryForwardDeficit,
+       blnGrossUp,
+       blnHoliday,
+       blnHolidayCredits,
+       blnHolidayPay,
+       blnNIC,
+       blnPension,
+       blnQualifyingEarnings,
+       blnReducingBalance,
+       blnSalaryExchange,
+       blnTax,
+       blnUmbrellaExp,
+       blnVar,
+       dblMultiplier,
+       dblOptionalRate,
+       lngFKCompany,
+       lngFKDepartment,
+       lngPayslipPriority,
+       lngWPKAdditionDeduction,
+       lngenmPortalRowStatus,
+       strDescription,
+       strShortDesc,
+       lngPKAdditionDeduction
+FROM (SELECT *
+    FROM [dbo].[tblAdditionDeduction]) AS vwPortalAdditionDeduction
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalAdditionDeductionPendingUploadByCompany]
+    @lngFKCompany [int]
+AS
+SELECT blnAddition,
+       blnAttachableEarnings,
+       blnBACSDeduction,
+       blnCISDedn,
+       blnCarryForwardDeficit,
+       blnGrossUp,
+       blnHoliday,
+       blnHolidayCredits,
+       blnHolidayPay,
+       blnNIC,
+       blnPension,
+       blnQualifyingEarnings,
+       blnReducingBalance,
+       blnSalaryExchange,
+       blnTax,
+       blnUmbrellaExp,
+       blnVar,
+       dblMultiplier,
+       dblOptionalRate,
+       lngFKCompany,
+       lngFKDepartment,
+       lngPayslipPriority,
+       lngWPKAdditionDeduction,
+       lngenmPortalRowStatus,
+       strDescription,
+       strShortDesc,
+       lngPKAdditionDeduction
+FROM (SELECT *
+    FROM [dbo].[tblAdditionDeduction]) AS vwPortalAdditionDeduction
+WHERE lngFKCompany = @lngFKCompany AND lngenmPortalRowStatus <> 0
+GO

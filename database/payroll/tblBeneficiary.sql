@@ -175,3 +175,90 @@ INNER JOIN [dbo].[tblPensionFund] f ON f.lngFKBeneficiary = b.lngPKBeneficiary
 INNER JOIN [dbo].[tblPayPensionFund] pf ON pf.lngFKPensionFund = f.lngPKPensionFund
 WHERE pf.lngFKPay = @lngPKPay
 GO
+
+-- The portal readers: the view vwPortalBeneficiary, written as a subquery, gives the columns of
+-- dstxPortalBeneficiary; a row waits for upload while its lngenmPortalRowStatus is not 0.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalBeneficiary]
+    @lngPK [int]
+AS
+SELECT blnDefaultRecord,
+       blnPensions,
+       lngFKBankAccount,
+       lngFKBeneficiaryType,
+       lngPKBeneficiary,
+       lngWPKBeneficiary,
+       lngenmPortalRowStatus,
+       strAddress1,
+       strAddress2,
+       strAddress3,
+       strAddress4,
+       strBeneficiary,
+       strEmail,
+       strNESTEmployerRef,
+       strNOWEmployerIdentifier,
+       strNOWPayPointCode,
+       strNOWScheme,
+       strNOWSchemeCategory,
+       strNOWSchemeIndicator,
+       strPhoneNumber,
+       strPostcode
+FROM (SELECT *
+    FROM [dbo].[tblBeneficiary]) AS vwPortalBeneficiary
+WHERE lngPKBeneficiary = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalBeneficiaryAll]
+AS
+SELECT blnDefaultRecord,
+       blnPensions,
+       lngFKBankAccount,
+       lngFKBeneficiaryType,
+       lngPKBeneficiary,
+       lngWPKBeneficiary,
+       lngenmPortalRowStatus,
+       strAddress1,
+       strAddress2,
+       strAddress3,
+       strAddress4,
+       strBeneficiary,
+       strEmail,
+       strNESTEmployerRef,
+       strNOWEmployerIdentifier,
+       strNOWPayPointCode,
+       strNOWScheme,
+       strNOWSchemeCategory,
+       strNOWSchemeIndicator,
+       strPhoneNumber,
+       strPostcode
+FROM (SELECT *
+    FROM [dbo].[tblBeneficiary]) AS vwPortalBeneficiary
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalBeneficiaryPendingUpload]
+AS
+SELECT blnDefaultRecord,
+       blnPensions,
+       lngFKBankAccount,
+       lngFKBeneficiaryType,
+       lngPKBeneficiary,
+       lngWPKBeneficiary,
+       lngenmPortalRowStatus,
+       strAddress1,
+       strAddress2,
+       strAddress3,
+       strAddress4,
+       strBeneficiary,
+       strEmail,
+       strNESTEmployerRef,
+       strNOWEmployerIdentifier,
+       strNOWPayPointCode,
+       strNOWScheme,
+       strNOWSchemeCategory,
+       strNOWSchemeIndicator,
+       strPhoneNumber,
+       strPostcode
+FROM (SELECT *
+    FROM [dbo].[tblBeneficiary]) AS vwPortalBeneficiary
+WHERE lngenmPortalRowStatus <> 0
+GO

@@ -185,3 +185,26 @@ SET dblEmploymentAllowance = 0
 WHERE blnSubmittedInEPS = 0 AND lngFKCompany IN (SELECT lngID FROM [dbo].[tblSelectionKey]
 WHERE lngFKUser = @lngFKUser)
 GO
+
+-- The portal readers: the view vwPortalEOYTotal, written as a subquery, gives the columns of
+-- dstxPortalEOYTotal.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEOYTotal]
+    @lngPK [int]
+AS
+SELECT lngFKCompany,
+       lngPKEOYTotal,
+       lngWPKEOYTotal
+FROM (SELECT *
+    FROM [dbo].[tblEOYTotal]) AS vwPortalEOYTotal
+WHERE lngPKEOYTotal = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEOYTotalAll]
+AS
+SELECT lngFKCompany,
+       lngPKEOYTotal,
+       lngWPKEOYTotal
+FROM (SELECT *
+    FROM [dbo].[tblEOYTotal]) AS vwPortalEOYTotal
+GO

@@ -245,3 +245,153 @@ FROM (SELECT ep.lngPKEmployeePensionFund, ep.lngFKEmployee, ep.lngFKPensionFund,
     WHERE ep.blnAEPension = 1) AS vwEmployeeAutoEnrolmentPensionByEmployee
 WHERE lngFKEmployee = @lngFK
 GO
+
+-- The portal readers: the view vwPortalEmployeePensionFund, written as a subquery, gives the columns of
+-- dstxPortalEmployeePensionFund; a row waits for upload while its lngenmPortalRowStatus is not 0.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEmployeePensionFund]
+    @lngPK [int]
+AS
+SELECT blnAEPension,
+       blnDBTransitionalPeriod,
+       blnEeAVCPercentage,
+       blnEmployeePercentage,
+       blnEmployerPaysEeNIRebate,
+       blnEmployerPercentage,
+       blnLimits,
+       blnMainPension,
+       blnOptedOut,
+       blnSalaryExchange,
+       dblEEPerAVCValue,
+       dblEePercent,
+       dblEmpAVCValue,
+       dblErNICReinvestment,
+       dblErPercent,
+       dblMPEE,
+       dblMPER,
+       dtmPensionEndDate,
+       lngFKAEGroup,
+       lngFKEmployee,
+       lngFKLUPensionSchemeType,
+       lngFKPaymentSource,
+       lngFKPensionFund,
+       lngOptIn,
+       lngPenNo,
+       lngWPKEmployeePensionFund,
+       lngenmPortalRowStatus,
+       strEmployeeSchemeRef,
+       lngPKEmployeePensionFund
+FROM (SELECT *
+    FROM [dbo].[tblEmployeePensionFund]) AS vwPortalEmployeePensionFund
+WHERE lngPKEmployeePensionFund = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEmployeePensionFundAll]
+AS
+SELECT blnAEPension,
+       blnDBTransitionalPeriod,
+       blnEeAVCPercentage,
+       blnEmployeePercentage,
+       blnEmployerPaysEeNIRebate,
+       blnEmployerPercentage,
+       blnLimits,
+       blnMainPension,
+       blnOptedOut,
+       blnSalaryExchange,
+       dblEEPerAVCValue,
+       dblEePercent,
+       dblEmpAVCValue,
+       dblErNICReinvestment,
+       dblErPercent,
+       dblMPEE,
+       dblMPER,
+       dtmPensionEndDate,
+       lngFKAEGroup,
+       lngFKEmployee,
+       lngFKLUPensionSchemeType,
+       lngFKPaymentSource,
+       lngFKPensionFund,
+       lngOptIn,
+       lngPenNo,
+       lngWPKEmployeePensionFund,
+       lngenmPortalRowStatus,
+       strEmployeeSchemeRef,
+       lngPKEmployeePensionFund
+FROM (SELECT *
+    FROM [dbo].[tblEmployeePensionFund]) AS vwPortalEmployeePensionFund
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEmployeePensionFundPendingUploadByCompany]
+    @lngFKCompany [int]
+AS
+SELECT blnAEPension,
+       blnDBTransitionalPeriod,
+       blnEeAVCPercentage,
+       blnEmployeePercentage,
+       blnEmployerPaysEeNIRebate,
+       blnEmployerPercentage,
+       blnLimits,
+       blnMainPension,
+       blnOptedOut,
+       blnSalaryExchange,
+       dblEEPerAVCValue,
+       dblEePercent,
+       dblEmpAVCValue,
+       dblErNICReinvestment,
+       dblErPercent,
+       dblMPEE,
+       dblMPER,
+       dtmPensionEndDate,
+       lngFKAEGroup,
+       lngFKEmployee,
+       lngFKLUPensionSchemeType,
+       lngFKPaymentSource,
+       lngFKPensionFund,
+       lngOptIn,
+       lngPenNo,
+       lngWPKEmployeePensionFund,
+       lngenmPortalRowStatus,
+       strEmployeeSchemeRef,
+       lngPKEmployeePensionFund
+FROM (SELECT *
+    FROM [dbo].[tblEmployeePensionFund]) AS vwPortalEmployeePensionFund
+WHERE lngFKEmployee IN (SELECT lngPKEmployee FROM [dbo].[tblEmployee] WHERE lngFKCompany = @lngFKCompany)
+    AND lngenmPortalRowStatus <> 0
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEmployeePensionFundPendingUploadByEmployee]
+    @lngFKEmployee [int]
+AS
+SELECT blnAEPension,
+       blnDBTransitionalPeriod,
+       blnEeAVCPercentage,
+       blnEmployeePercentage,
+       blnEmployerPaysEeNIRebate,
+       blnEmployerPercentage,
+       blnLimits,
+       blnMainPension,
+       blnOptedOut,
+       blnSalaryExchange,
+       dblEEPerAVCValue,
+       dblEePercent,
+       dblEmpAVCValue,
+       dblErNICReinvestment,
+       dblErPercent,
+       dblMPEE,
+       dblMPER,
+       dtmPensionEndDate,
+       lngFKAEGroup,
+       lngFKEmployee,
+       lngFKLUPensionSchemeType,
+       lngFKPaymentSource,
+       lngFKPensionFund,
+       lngOptIn,
+       lngPenNo,
+       lngWPKEmployeePensionFund,
+       lngenmPortalRowStatus,
+       strEmployeeSchemeRef,
+       lngPKEmployeePensionFund
+FROM (SELECT *
+    FROM [dbo].[tblEmployeePensionFund]) AS vwPortalEmployeePensionFund
+WHERE lngFKEmployee = @lngFKEmployee AND lngenmPortalRowStatus <> 0
+GO

@@ -1241,3 +1241,78 @@ FROM (SELECT c.lngPKCompany, c.lngPKCompany AS lngFKCompany, c.strCompanyName, c
     FROM [dbo].[tblCompany] c) AS vwCompanyAutoEnrolmentStatus2
 WHERE blnClosed = 0 ORDER BY strCompanyName
 GO
+
+-- The portal readers: the view vwPortalPensionFund, written as a subquery, gives the columns of
+-- dstxPortalPensionFund.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPensionFund]
+    @lngPK [int]
+AS
+SELECT blnDefaultAEPension,
+       blnERNISavingIncluded,
+       blnEmployeeCalcBetweenAELowerAndUpper,
+       blnErCalcBetweenAELowerAndUpper,
+       blnMaxContribution,
+       blnNetPayArrangement,
+       blnPapdisFormat,
+       blnQualifyingScheme,
+       blnSalaryExchange,
+       blnSelfCertified,
+       dblEePercentage,
+       dblErNICReinvestment,
+       dblErPercentage,
+       dblMaximumContribution,
+       dblMinEEContribution,
+       dblMinTotalContribution,
+       lngAEPensionType,
+       lngFKAEGroup,
+       lngFKBeneficiary,
+       lngFKCompany,
+       lngFKPaymentSource,
+       lngPKPensionFund,
+       lngWPKPensionFund,
+       lngenmPortalRowStatus,
+       strNOWERCode,
+       strNOWPayCode,
+       strNOWSchemeCode,
+       strPensionFundName,
+       strSchemeRef
+FROM (SELECT *
+    FROM [dbo].[tblPensionFund]) AS vwPortalPensionFund
+WHERE lngPKPensionFund = @lngPK
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPensionFundAll]
+AS
+SELECT blnDefaultAEPension,
+       blnERNISavingIncluded,
+       blnEmployeeCalcBetweenAELowerAndUpper,
+       blnErCalcBetweenAELowerAndUpper,
+       blnMaxContribution,
+       blnNetPayArrangement,
+       blnPapdisFormat,
+       blnQualifyingScheme,
+       blnSalaryExchange,
+       blnSelfCertified,
+       dblEePercentage,
+       dblErNICReinvestment,
+       dblErPercentage,
+       dblMaximumContribution,
+       dblMinEEContribution,
+       dblMinTotalContribution,
+       lngAEPensionType,
+       lngFKAEGroup,
+       lngFKBeneficiary,
+       lngFKCompany,
+       lngFKPaymentSource,
+       lngPKPensionFund,
+       lngWPKPensionFund,
+       lngenmPortalRowStatus,
+       strNOWERCode,
+       strNOWPayCode,
+       strNOWSchemeCode,
+       strPensionFundName,
+       strSchemeRef
+FROM (SELECT *
+    FROM [dbo].[tblPensionFund]) AS vwPortalPensionFund
+GO
