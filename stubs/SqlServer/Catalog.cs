@@ -1,3 +1,5 @@
+// Part of the SQL Server stand-in (see Program.cs): the T-SQL functions, collation and system
+// views (INFORMATION_SCHEMA, sys.objects) that each SQLite connection gets.
 using System;
 using System.Collections.Generic;
 using System.IO;

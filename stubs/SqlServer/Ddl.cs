@@ -1,3 +1,5 @@
+// Part of the SQL Server stand-in (see Program.cs): CREATE/ALTER/DROP of databases, tables,
+// indexes and constraints, and sp_rename, carried out on SQLite.
 using System;
 using System.Collections.Generic;
 using System.Linq;

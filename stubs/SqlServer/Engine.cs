@@ -1,3 +1,5 @@
+// Part of the SQL Server stand-in (see Program.cs): one client session, which runs T-SQL batches,
+// stored procedures and RPC calls, variables, control flow and transactions.
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;

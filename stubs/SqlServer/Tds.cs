@@ -1,3 +1,5 @@
+// Part of the SQL Server stand-in (see Program.cs): the TDS wire protocol, reading the client's
+// packets and writing tokens (column metadata, rows, done, errors, environment changes).
 using System;
 using System.Collections.Generic;
 using System.IO;

@@ -1,3 +1,5 @@
+// Part of the SQL Server stand-in (see Program.cs): turns T-SQL expressions and queries, as
+// parsed by ScriptDom, into SQLite SQL.
 using System;
 using System.Collections.Generic;
 using System.Linq;

@@ -1,3 +1,5 @@
+// Part of the SQL Server stand-in (see Program.cs): SQL Server's data types and their conversions,
+// and the errors it returns.
 using System;
 using System.Collections.Concurrent;
 using System.Collections.Generic;
