@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.IO;
 
 namespace BELNETIX
@@ -21,11 +22,11 @@ namespace BELNETIX
         {
             bool blnRetVal = true;
             string strINIFile = GetINIFilePath(mstrINI_FILE_NAME);
-            string strDataSource = "";
-            string strDatabaseName = "";
-            string strUserID = "sa";
-            string strAuthentication = "";
-            string strConnectString = "";
+            string strDataSource;
+            string strDatabaseName;
+            string strUserID;
+            string strAuthentication;
+            string strConnectString;
 
             try
             {
@@ -36,11 +37,13 @@ namespace BELNETIX
                     return false;
                 }
 
-                GetValueFromINIFile(strINIFile, "Datasource", ref strDataSource);
-                GetDatabaseNameFromINIFile(ref strDatabaseName, strINIFile);
-                GetValueFromINIFile(strINIFile, "UserID", ref strUserID);
-                GetValueFromINIFile(strINIFile, "Authentication", ref strAuthentication);
-                GetValueFromINIFile(strINIFile, "ConnectString", ref strConnectString);
+                // The file is read once for all its keys.
+                Dictionary<string, string> dicINI = ReadINIFile(strINIFile);
+                strDataSource = GetValue(dicINI, "Datasource", "");
+                strDatabaseName = WithoutMdf(GetValue(dicINI, "DatabaseName", ""));
+                strUserID = GetValue(dicINI, "UserID", "sa");
+                strAuthentication = GetValue(dicINI, "Authentication", "");
+                strConnectString = GetValue(dicINI, "ConnectString", "");
 
                 rstrConnectionString = "Data Source=" + strDataSource + ";Initial Catalog=" + strDatabaseName + ";User ID=" + strUserID;
 
@@ -71,12 +74,19 @@ namespace BELNETIX
         {
             bool blnRetVal = GetValueFromINIFile(GetINIFilePath(vstrINIFileName), "DatabaseName", ref rstrDatabaseName);
 
-            if (rstrDatabaseName != null && rstrDatabaseName.EndsWith(".mdf", StringComparison.OrdinalIgnoreCase))
-            {
-                rstrDatabaseName = rstrDatabaseName.Substring(0, rstrDatabaseName.Length - 4);
-            }
+            rstrDatabaseName = WithoutMdf(rstrDatabaseName);
 
             return blnRetVal;
+        }
+
+        private static string WithoutMdf(string vstrDatabaseName)
+        {
+            if (vstrDatabaseName != null && vstrDatabaseName.EndsWith(".mdf", StringComparison.OrdinalIgnoreCase))
+            {
+                return vstrDatabaseName.Substring(0, vstrDatabaseName.Length - 4);
+            }
+
+            return vstrDatabaseName;
         }
 
         public bool GetDALNamespaceFromINIFile(ref string rstrDALNamespace, string vstrINIFileName)
@@ -103,32 +113,49 @@ namespace BELNETIX
         }
 
         /// <summary>
-        /// Reads the text after the first "key=" line of the file, matching the key in any case.
+        /// The text after the first "key=" line of the file, matching the key in any case.
         /// The ref value is left unchanged, and false returned, when the file or the key is missing.
         /// </summary>
         private bool GetValueFromINIFile(string vstrINIFile, string vstrKey, ref string rstrValue)
         {
-            string strLine;
+            string strValue;
 
-            if (!File.Exists(vstrINIFile))
+            if (!File.Exists(vstrINIFile) || !ReadINIFile(vstrINIFile).TryGetValue(vstrKey, out strValue))
             {
                 return false;
             }
 
-            using (StreamReader objStreamReader = new StreamReader(vstrINIFile))
+            rstrValue = strValue;
+            return true;
+        }
+
+        private static string GetValue(Dictionary<string, string> vdicINI, string vstrKey, string vstrDefault)
+        {
+            string strValue;
+
+            return vdicINI.TryGetValue(vstrKey, out strValue) ? strValue : vstrDefault;
+        }
+
+        /// <summary>
+        /// Each "key=value" line of the file, the value trimmed; where a key stands twice, its
+        /// first line counts.
+        /// </summary>
+        private static Dictionary<string, string> ReadINIFile(string vstrINIFile)
+        {
+            Dictionary<string, string> dicINI = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+
+            foreach (string strRawLine in File.ReadAllLines(vstrINIFile))
             {
-                while ((strLine = objStreamReader.ReadLine()) != null)
+                string strLine = strRawLine.Trim();
+                int intEquals = strLine.IndexOf('=');
+
+                if (intEquals > 0 && !dicINI.ContainsKey(strLine.Substring(0, intEquals)))
                 {
-                    strLine = strLine.Trim();
-                    if (strLine.StartsWith(vstrKey + "=", StringComparison.OrdinalIgnoreCase))
-                    {
-                        rstrValue = strLine.Substring(vstrKey.Length + 1).Trim();
-                        return true;
-                    }
+                    dicINI.Add(strLine.Substring(0, intEquals), strLine.Substring(intEquals + 1).Trim());
                 }
             }
 
-            return false;
+            return dicINI;
         }
     }
 }
