@@ -652,11 +652,9 @@ namespace SqlServerStandIn
         {
             if (Exists(db)) throw new TsqlError(1801, $"Database '{db}' already exists. Choose a different database name.");
             Directory.CreateDirectory(dir);
+            // Opening makes the empty file; a session's Open prepares it (WAL, the procedure table) on first use.
             using var c = new SqliteConnection($"Data Source={FileOf(dir, db)};Pooling=False");
             c.Open();
-            using var cmd = c.CreateCommand();
-            cmd.CommandText = "PRAGMA journal_mode=WAL; CREATE TABLE IF NOT EXISTS __procs (name TEXT PRIMARY KEY COLLATE NOCASE, body TEXT NOT NULL)";
-            cmd.ExecuteNonQuery();
         }
 
         public void DropDatabase(string db, bool ifExists)
