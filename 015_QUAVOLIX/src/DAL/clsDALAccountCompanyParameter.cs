@@ -1,0 +1,58 @@
+using System;
+using System.Data;
+using System.Data.SqlClient;
+using QUAVOLIX.Datasets.Standard;
+
+namespace QUAVOLIX
+{
+    /// <summary>
+    /// Fills the tblAccountCompany procedure parameters from one typed row. A null column is sent as
+    /// 0, an empty string, false or the default date, never as DBNull.
+    /// </summary>
+    internal class clsDALAccountCompanyParameter
+    {
+        /// <summary>
+        /// Returns true once all parameters are added; failures are thrown.
+        /// </summary>
+        public bool SetParameter(ref SqlCommand rcmd, dstAccountCompany.tblAccountCompanyRow vdrAccountCompany, clsEnum.enmSQLOperation venmSQLOperation)
+        {
+            bool blnFunctionOK = true;
+            try
+            {
+                // Only Update sends the key; the insert procedure does not declare @lngPK.
+                if (venmSQLOperation == clsEnum.enmSQLOperation.Update)
+                {
+                    rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrAccountCompany.lngPKAccountCompany;
+                }
+                if (vdrAccountCompany.IsNull("lngFKAccount"))
+                {
+                    rcmd.Parameters.Add("@lngFKAccount", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKAccount", SqlDbType.Int).Value = vdrAccountCompany.lngFKAccount;
+                }
+                if (vdrAccountCompany.IsNull("lngFKCompany"))
+                {
+                    rcmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vdrAccountCompany.lngFKCompany;
+                }
+            }
+            catch (SqlException err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+            catch (Exception err)
+            {
+                blnFunctionOK = false;
+                throw err;
+            }
+
+            return blnFunctionOK;
+        }
+    }
+}
