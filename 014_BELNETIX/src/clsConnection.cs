@@ -14,6 +14,12 @@ namespace BELNETIX
         private const string mstrINI_FILE_NAME = "payroll.ini";
 
         /// <summary>
+        /// The folder of the settings file when it is not the datafiles folder beside the program:
+        /// the migration utility points its source side at the payroll.ini of the source folder.
+        /// </summary>
+        public static string INIFolder { get; set; }
+
+        /// <summary>
         /// Returns false, with an empty string, when the settings file is missing. UserID defaults
         /// to sa; an Authentication value containing WINDOWS adds integrated security; a
         /// ConnectString line is added to the end as further settings, such as a password.
@@ -100,7 +106,8 @@ namespace BELNETIX
         }
 
         /// <summary>
-        /// A bare file name is looked for in the datafiles folder beside the program.
+        /// A bare file name is looked for in INIFolder when set, else in the datafiles folder
+        /// beside the program.
         /// </summary>
         private string GetINIFilePath(string vstrINIFileName)
         {
@@ -109,7 +116,7 @@ namespace BELNETIX
                 return vstrINIFileName;
             }
 
-            return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datafiles", vstrINIFileName);
+            return Path.Combine(INIFolder ?? Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datafiles"), vstrINIFileName);
         }
 
         /// <summary>

@@ -1,0 +1,517 @@
+''' <summary>
+''' The field copies of the migration: each CopySourceToTarget<Entity> copies every field that the
+''' source (2015/16) entity and the target (2016/17) entity both hold, keys included, from the
+''' source object onto the target object. The callers then set the keys and the fields that the new
+''' year changes.
+''' </summary>
+Module modCopyClass
+
+    Public Sub CopySourceToTargetAEContact(ByVal vobjSource As RALNOVEL.clsAEContact, ByRef robjTarget As DRADANIX.clsAEContact)
+
+        With robjTarget
+            .PKAEContact = vobjSource.PKAEContact
+            .FKCompany = vobjSource.FKCompany
+            .FKLUTitle = vobjSource.FKLUTitle
+            .Forename = vobjSource.Forename
+            .Surname = vobjSource.Surname
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetAEGroup(ByVal vobjSource As RALNOVEL.clsAEGroup, ByRef robjTarget As DRADANIX.clsAEGroup)
+
+        With robjTarget
+            .PKAEGroup = vobjSource.PKAEGroup
+            .FKCompany = vobjSource.FKCompany
+            .AEGroup = vobjSource.AEGroup
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetAdditionDeduction(ByVal vobjSource As RALNOVEL.clsAdditionDeduction, ByRef robjTarget As DRADANIX.clsAdditionDeduction)
+
+        With robjTarget
+            .PKAdditionDeduction = vobjSource.PKAdditionDeduction
+            .Addition = vobjSource.Addition
+            .BACSDeduction = vobjSource.BACSDeduction
+            .Description = vobjSource.Description
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetBankAccount(ByVal vobjSource As RALNOVEL.clsBankAccount, ByRef robjTarget As DRADANIX.clsBankAccount)
+
+        With robjTarget
+            .PKBankAccount = vobjSource.PKBankAccount
+            .FKLUBank = vobjSource.FKLUBank
+            .BankAccountName = vobjSource.BankAccountName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetCompany(ByVal vobjSource As RALNOVEL.clsCompany, ByRef robjTarget As DRADANIX.clsCompany)
+
+        With robjTarget
+            .PKCompany = vobjSource.PKCompany
+            .FKLUPayFrequency = vobjSource.FKLUPayFrequency
+            .FKPayslipReport = vobjSource.FKPayslipReport
+            .CompanyName = vobjSource.CompanyName
+            .TaxRef = vobjSource.TaxRef
+            .NICMethod = vobjSource.NICMethod
+            .CalculationType = vobjSource.CalculationType
+            .Closed = vobjSource.Closed
+            .MigrationToNextTaxYear = vobjSource.MigrationToNextTaxYear
+            .ECON = vobjSource.ECON
+            .ECONSuffix = vobjSource.ECONSuffix
+            .ECONSchemeType = vobjSource.ECONSchemeType
+            .FKTaxDistrict = vobjSource.FKTaxDistrict
+            .SenderId = vobjSource.SenderId
+            .AccountOfficeRef = vobjSource.AccountOfficeRef
+            .EOYCorreleationID = vobjSource.EOYCorreleationID
+            .EOYStatus = vobjSource.EOYStatus
+            .EOYP35PartCorreleationID = vobjSource.EOYP35PartCorreleationID
+            .EOYP35PartStatus = vobjSource.EOYP35PartStatus
+            .EOYP14PartCorreleationID = vobjSource.EOYP14PartCorreleationID
+            .EOYP14PartStatus = vobjSource.EOYP14PartStatus
+            .EOYError = vobjSource.EOYError
+            .EOYP35PartError = vobjSource.EOYP35PartError
+            .EOYP14PartError = vobjSource.EOYP14PartError
+            .PayFreqMigrated = vobjSource.PayFreqMigrated
+            .RTIEnabled = vobjSource.RTIEnabled
+            .FKRTILog = vobjSource.FKRTILog
+            .RTIOnboarded = vobjSource.RTIOnboarded
+            .NormalHoursWorked = vobjSource.NormalHoursWorked
+            .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .FKLUPensionSchemeType = vobjSource.FKLUPensionSchemeType
+            .FKLUNICode = vobjSource.FKLUNICode
+            .TotalDue = vobjSource.TotalDue
+            .EOYTotalSSPRecovery = vobjSource.EOYTotalSSPRecovery
+            .DutyStart = vobjSource.DutyStart
+            .AllowTalmevikToAssessWorkers = vobjSource.AllowTalmevikToAssessWorkers
+            .FKAEPensionSchemeType = vobjSource.FKAEPensionSchemeType
+            .ThreeYearAnniversary = vobjSource.ThreeYearAnniversary
+            .COTAXUTR = vobjSource.COTAXUTR
+            .MicroEmployerTempRelaxation = vobjSource.MicroEmployerTempRelaxation
+            .PRPalignedToTaxperiod = vobjSource.PRPalignedToTaxperiod
+            .BFEmpAllowance = vobjSource.BFEmpAllowance
+            .EASetAndEPSSubmittedPeriod = vobjSource.EASetAndEPSSubmittedPeriod
+            .LastDateOfReportedInactivity = vobjSource.LastDateOfReportedInactivity
+            .EABroughtForwardPeriod = vobjSource.EABroughtForwardPeriod
+            .enmPayPeriodPRPType = vobjSource.enmPayPeriodPRPType
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetCompanyAELetters(ByVal vobjSource As RALNOVEL.clsCompanyAELetters, ByRef robjTarget As DRADANIX.clsCompanyAELetters)
+
+        With robjTarget
+            .PKCompanyAELetters = vobjSource.PKCompanyAELetters
+            .FKCompany = vobjSource.FKCompany
+            .FKEmpOptIn = vobjSource.FKEmpOptIn
+            .FKEmpOptOut = vobjSource.FKEmpOptOut
+            .FKGeneralAEQueries = vobjSource.FKGeneralAEQueries
+            .FKPensionFund = vobjSource.FKPensionFund
+            .FKSignatoryAELetters = vobjSource.FKSignatoryAELetters
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetCompanyAutomatedReport(ByVal vobjSource As RALNOVEL.clsCompanyAutomatedReport, ByRef robjTarget As DRADANIX.clsCompanyAutomatedReport)
+
+        With robjTarget
+            .PKCompanyAutomatedReport = vobjSource.PKCompanyAutomatedReport
+            .FKCompany = vobjSource.FKCompany
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetCompanyExtension(ByVal vobjSource As RALNOVEL.clsCompanyExtension, ByRef robjTarget As DRADANIX.clsCompanyExtension)
+
+        With robjTarget
+            .PKCompanyExtension = vobjSource.PKCompanyExtension
+            .FKCompany = vobjSource.FKCompany
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetContact(ByVal vobjSource As RALNOVEL.clsContact, ByRef robjTarget As DRADANIX.clsContact)
+
+        With robjTarget
+            .PKContact = vobjSource.PKContact
+            .FKLUTitle = vobjSource.FKLUTitle
+            .Email = vobjSource.Email
+            .FaxNumber = vobjSource.FaxNumber
+            .Forename = vobjSource.Forename
+            .Surname = vobjSource.Surname
+            .TelephoneNumber = vobjSource.TelephoneNumber
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetDefaultCompany(ByVal vobjSource As RALNOVEL.clsDefaultCompany, ByRef robjTarget As DRADANIX.clsDefaultCompany)
+
+        With robjTarget
+            .PKDefaultCompany = vobjSource.PKDefaultCompany
+            .FKContact = vobjSource.FKContact
+            .FKLUBACSFileFormat = vobjSource.FKLUBACSFileFormat
+            .FKLUNICode = vobjSource.FKLUNICode
+            .FKLUPayFrequency = vobjSource.FKLUPayFrequency
+            .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .FKPayslipReport = vobjSource.FKPayslipReport
+            .FKTaxDistrict = vobjSource.FKTaxDistrict
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetDefaultUserManagement(ByVal vobjSource As RALNOVEL.clsDefaultUserManagement, ByRef robjTarget As DRADANIX.clsDefaultUserManagement)
+
+        With robjTarget
+            .PKDefaultUserManagement = vobjSource.PKDefaultUserManagement
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetDepartment(ByVal vobjSource As RALNOVEL.clsDepartment, ByRef robjTarget As DRADANIX.clsDepartment)
+
+        With robjTarget
+            .PKDepartment = vobjSource.PKDepartment
+            .FKCompany = vobjSource.FKCompany
+            .DepartmentName = vobjSource.DepartmentName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetDepartmentCosting(ByVal vobjSource As RALNOVEL.clsDepartmentCosting, ByRef robjTarget As DRADANIX.clsDepartmentCosting)
+
+        With robjTarget
+            .PKDepartmentCosting = vobjSource.PKDepartmentCosting
+            .FKDepartment = vobjSource.FKDepartment
+            .FKEmployee = vobjSource.FKEmployee
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetDivision(ByVal vobjSource As RALNOVEL.clsDivision, ByRef robjTarget As DRADANIX.clsDivision)
+
+        With robjTarget
+            .PKDivision = vobjSource.PKDivision
+            .FKCompany = vobjSource.FKCompany
+            .DivisionName = vobjSource.DivisionName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployee(ByVal vobjSource As RALNOVEL.clsEmployee, ByRef robjTarget As DRADANIX.clsEmployee)
+
+        With robjTarget
+            .PKEmployee = vobjSource.PKEmployee
+            .FKLUNICode = vobjSource.FKLUNICode
+            .FKLUPayFrequency = vobjSource.FKLUPayFrequency
+            .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .ActiveAEPension = vobjSource.ActiveAEPension
+            .CumulativeTaxBasis = vobjSource.CumulativeTaxBasis
+            .IrregularPayment = vobjSource.IrregularPayment
+            .Salaried = vobjSource.Salaried
+            .StudentLoan = vobjSource.StudentLoan
+            .P45GP = vobjSource.P45GP
+            .P45Tax = vobjSource.P45Tax
+            .PayRate = vobjSource.PayRate
+            .Salary = vobjSource.Salary
+            .StdHours = vobjSource.StdHours
+            .ContractualEnrolment = vobjSource.ContractualEnrolment
+            .DirectorDate = vobjSource.DirectorDate
+            .JobholderOptOut = vobjSource.JobholderOptOut
+            .JoinDate = vobjSource.JoinDate
+            .OptInEnrolment = vobjSource.OptInEnrolment
+            .WorkerPostponeDate = vobjSource.WorkerPostponeDate
+            .CurTaxCode = vobjSource.CurTaxCode
+            .Forenames = vobjSource.Forenames
+            .IRPRNumber = vobjSource.IRPRNumber
+            .NormalHoursWorked = vobjSource.NormalHoursWorked
+            .Surname = vobjSource.Surname
+            .NewTaxCode = vobjSource.NewTaxCode
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeAEO(ByVal vobjSource As RALNOVEL.clsEmployeeAEO, ByRef robjTarget As DRADANIX.clsEmployeeAEO)
+
+        With robjTarget
+            .PKEmployeeAEO = vobjSource.PKEmployeeAEO
+            .FKEmployee = vobjSource.FKEmployee
+            .FKLUAEO = vobjSource.FKLUAEO
+            .AEOReferenceNumber = vobjSource.AEOReferenceNumber
+            .AOEIssuingBodyReference = vobjSource.AOEIssuingBodyReference
+            .LoanAmount = vobjSource.LoanAmount
+            .LoanDeduction = vobjSource.LoanDeduction
+            .RBStartDate = vobjSource.RBStartDate
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeAdditionDeduction(ByVal vobjSource As RALNOVEL.clsEmployeeAdditionDeduction, ByRef robjTarget As DRADANIX.clsEmployeeAdditionDeduction)
+
+        With robjTarget
+            .PKEmployeeAdditionDeduction = vobjSource.PKEmployeeAdditionDeduction
+            .FKAdditionDeduction = vobjSource.FKAdditionDeduction
+            .FKBankAccount = vobjSource.FKBankAccount
+            .FKBillingRate = vobjSource.FKBillingRate
+            .FKCustomer = vobjSource.FKCustomer
+            .FKDepartment = vobjSource.FKDepartment
+            .FKEmployee = vobjSource.FKEmployee
+            .FKGeneralLedger = vobjSource.FKGeneralLedger
+            .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeAutoEnrolHistory(ByVal vobjSource As RALNOVEL.clsAutoEnrolHistory, ByRef robjTarget As DRADANIX.clsAutoEnrolHistory)
+
+        With robjTarget
+            .PKAutoEnrolHistory = vobjSource.PKAutoEnrolHistory
+            .FKEmployee = vobjSource.FKEmployee
+            .FKpay = vobjSource.FKpay
+            .TypeDate = vobjSource.TypeDate
+            .AutoEnrolType = vobjSource.AutoEnrolType
+            .enmLetterStatus = vobjSource.enmLetterStatus
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeePensionFund(ByVal vobjSource As RALNOVEL.clsEmployeePensionFund, ByRef robjTarget As DRADANIX.clsEmployeePensionFund)
+
+        With robjTarget
+            .PKEmployeePensionFund = vobjSource.PKEmployeePensionFund
+            .FKAEGroup = vobjSource.FKAEGroup
+            .FKEmployee = vobjSource.FKEmployee
+            .FKLUPensionSchemeType = vobjSource.FKLUPensionSchemeType
+            .FKPaymentSource = vobjSource.FKPaymentSource
+            .FKPensionFund = vobjSource.FKPensionFund
+            .AEPension = vobjSource.AEPension
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeSAP(ByVal vobjSource As RALNOVEL.clsEmployeeSAP, ByRef robjTarget As DRADANIX.clsEmployeeSAP)
+
+        With robjTarget
+            .PKEmployeeSAP = vobjSource.PKEmployeeSAP
+            .FKEmployee = vobjSource.FKEmployee
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeSMP(ByVal vobjSource As RALNOVEL.clsEmployeeSMP, ByRef robjTarget As DRADANIX.clsEmployeeSMP)
+
+        With robjTarget
+            .PKEmployeeSMP = vobjSource.PKEmployeeSMP
+            .FKEmployee = vobjSource.FKEmployee
+            .ExpectedDate = vobjSource.ExpectedDate
+            .ActualDate = vobjSource.ActualDate
+            .PRIstart = vobjSource.PRIstart
+            .NotifiedLeaveStart = vobjSource.NotifiedLeaveStart
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeSPP(ByVal vobjSource As RALNOVEL.clsEmployeeSPP, ByRef robjTarget As DRADANIX.clsEmployeeSPP)
+
+        With robjTarget
+            .PKEmployeeSPP = vobjSource.PKEmployeeSPP
+            .FKEmployee = vobjSource.FKEmployee
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetEmployeeSharedPL(ByVal vobjSource As RALNOVEL.clsEmployeeSharedPL, ByRef robjTarget As DRADANIX.clsEmployeeSharedPL)
+
+        With robjTarget
+            .PKEmployeeSharedPL = vobjSource.PKEmployeeSharedPL
+            .FKEmployee = vobjSource.FKEmployee
+            .FKPartnerDetails = vobjSource.FKPartnerDetails
+            .FKRTILog = vobjSource.FKRTILog
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetFBIRegistration(ByVal vobjSource As RALNOVEL.clsFBIRegistration, ByRef robjTarget As DRADANIX.clsFBIRegistration)
+
+        With robjTarget
+            .PKFBIRegistration = vobjSource.PKFBIRegistration
+            .FKContact = vobjSource.FKContact
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetGeneralLedger(ByVal vobjSource As RALNOVEL.clsGeneralLedger, ByRef robjTarget As DRADANIX.clsGeneralLedger)
+
+        With robjTarget
+            .PKGeneralLedger = vobjSource.PKGeneralLedger
+            .FKCompany = vobjSource.FKCompany
+            .GLDescription = vobjSource.GLDescription
+            .GLCode = vobjSource.GLCode
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetLUBank(ByVal vobjSource As RALNOVEL.clsLUBank, ByRef robjTarget As DRADANIX.clsLUBank)
+
+        With robjTarget
+            .PKLUBank = vobjSource.PKLUBank
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetLUTitle(ByVal vobjSource As RALNOVEL.clsLUTitle, ByRef robjTarget As DRADANIX.clsLUTitle)
+
+        With robjTarget
+            .PKLUTitle = vobjSource.PKLUTitle
+            .SortOrder = vobjSource.SortOrder
+            .Title = vobjSource.Title
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetLUVPDBName(ByVal vobjSource As RALNOVEL.clsLUVPDBName, ByRef robjTarget As DRADANIX.clsLUVPDBName)
+
+        With robjTarget
+            .PKLUVPDBName = vobjSource.PKLUVPDBName
+            .VPDBName = vobjSource.VPDBName
+            .SortOrder = vobjSource.SortOrder
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetLocation(ByVal vobjSource As RALNOVEL.clsLocation, ByRef robjTarget As DRADANIX.clsLocation)
+
+        With robjTarget
+            .PKLocation = vobjSource.PKLocation
+            .FKCompany = vobjSource.FKCompany
+            .LocationName = vobjSource.LocationName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPartnerDetails(ByVal vobjSource As RALNOVEL.clsPartnerDetails, ByRef robjTarget As DRADANIX.clsPartnerDetails)
+
+        With robjTarget
+            .PKPartnerDetails = vobjSource.PKPartnerDetails
+            .FKEmployee = vobjSource.FKEmployee
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPayHistory(ByVal vobjSource As RALNOVEL.clsPayHistory, ByRef robjTarget As DRADANIX.clsPayHistory)
+
+        With robjTarget
+            .PKPayHistory = vobjSource.PKPayHistory
+            .FKEmployee = vobjSource.FKEmployee
+            .FKPayFrequency = vobjSource.FKPayFrequency
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPaymentSource(ByVal vobjSource As RALNOVEL.clsPaymentSource, ByRef robjTarget As DRADANIX.clsPaymentSource)
+
+        With robjTarget
+            .PKPaymentSource = vobjSource.PKPaymentSource
+            .FKCompany = vobjSource.FKCompany
+            .PaymentSource = vobjSource.PaymentSource
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPensionExport(ByVal vobjSource As RALNOVEL.clsPensionExport, ByRef robjTarget As DRADANIX.clsPensionExport)
+
+        With robjTarget
+            .PKPensionExport = vobjSource.PKPensionExport
+            .FKBeneficiary = vobjSource.FKBeneficiary
+            .FileDefinitionName = vobjSource.FileDefinitionName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPensionExportDetail(ByVal vobjSource As RALNOVEL.clsPensionExportDetail, ByRef robjTarget As DRADANIX.clsPensionExportDetail)
+
+        With robjTarget
+            .PKPensionExportDetail = vobjSource.PKPensionExportDetail
+            .FKPensionExport = vobjSource.FKPensionExport
+            .FKPensionExportField = vobjSource.FKPensionExportField
+            .FKPensionExportGroup = vobjSource.FKPensionExportGroup
+            .ColumnName = vobjSource.ColumnName
+            .RowOrder = vobjSource.RowOrder
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPensionFund(ByVal vobjSource As RALNOVEL.clsPensionFund, ByRef robjTarget As DRADANIX.clsPensionFund)
+
+        With robjTarget
+            .PKPensionFund = vobjSource.PKPensionFund
+            .FKAEGroup = vobjSource.FKAEGroup
+            .FKBeneficiary = vobjSource.FKBeneficiary
+            .FKCompany = vobjSource.FKCompany
+            .FKGeneralLedger = vobjSource.FKGeneralLedger
+            .FKPaymentSource = vobjSource.FKPaymentSource
+            .PensionFundName = vobjSource.PensionFundName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetPrinter(ByVal vobjSource As RALNOVEL.clsPrinter, ByRef robjTarget As DRADANIX.clsPrinter)
+
+        With robjTarget
+            .PKPrinter = vobjSource.PKPrinter
+            .DeviceName = vobjSource.DeviceName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetRegistration(ByVal vobjSource As RALNOVEL.clsRegistration, ByRef robjTarget As DRADANIX.clsRegistration)
+
+        With robjTarget
+            .PKRegistration = vobjSource.PKRegistration
+            .RegistrationName = vobjSource.RegistrationName
+            .LicenseExpiryDate = vobjSource.LicenseExpiryDate
+            .RegistrationPINGroup1 = vobjSource.RegistrationPINGroup1
+            .RegistrationPINGroup2 = vobjSource.RegistrationPINGroup2
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetReportDeptDivLoc(ByVal vobjSource As RALNOVEL.clsReportDeptDivLoc, ByRef robjTarget As DRADANIX.clsReportDeptDivLoc)
+
+        With robjTarget
+            .PKReportDeptDivLoc = vobjSource.PKReportDeptDivLoc
+            .FKCompany = vobjSource.FKCompany
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetUser(ByVal vobjSource As RALNOVEL.clsUser, ByRef robjTarget As DRADANIX.clsUser)
+
+        With robjTarget
+            .PKUser = vobjSource.PKUser
+            .Supervisor = vobjSource.Supervisor
+            .UserName = vobjSource.UserName
+        End With
+
+    End Sub
+
+    Public Sub CopySourceToTargetUserCompany(ByVal vobjSource As RALNOVEL.clsUserCompany, ByRef robjTarget As DRADANIX.clsUserCompany)
+
+        With robjTarget
+            .PKUserCompany = vobjSource.PKUserCompany
+            .FKCompany = vobjSource.FKCompany
+            .FKUser = vobjSource.FKUser
+            .CompanyEdit = vobjSource.CompanyEdit
+            .CompanyView = vobjSource.CompanyView
+            .EmployeeBackProcess = vobjSource.EmployeeBackProcess
+            .EmployeeDelete = vobjSource.EmployeeDelete
+            .EmployeeEdit = vobjSource.EmployeeEdit
+            .EmployeeView = vobjSource.EmployeeView
+        End With
+
+    End Sub
+
+End Module
