@@ -9,11 +9,10 @@ using Microsoft.Reporting.WinForms;
 using System.IO;
 using DraleRix.Reports.Enums;
 using DraleRix.Payroll;
-using OBROTOR;
+using CALDATIX;
 using System.Drawing.Imaging;
-using QUAVOLIX.Datasets.Extended;
+using BELNETIX;
 using DraleRix.Generic;
-using QUAVOLIX.Datasets.Standard;
 
 namespace AutoEnrolmentControlCentre
 {
@@ -73,7 +72,7 @@ namespace AutoEnrolmentControlCentre
                 }
                 else
                 {
-                    lsBLLMessage.Add(new clsBLLMessage("No records generated for this report.", OBROTOR.clsEnum.enmMessageType.Info));
+                    lsBLLMessage.Add(new clsBLLMessage("No records generated for this report.", CALDATIX.clsEnum.enmMessageType.Info));
                 }
               
             }
@@ -447,7 +446,7 @@ namespace AutoEnrolmentControlCentre
                         }
                         else {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.AutoEnrolmentInsert :
@@ -460,7 +459,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.NonEnrolment :
@@ -473,7 +472,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.Postponement :
@@ -486,7 +485,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                 }
@@ -601,7 +600,7 @@ namespace AutoEnrolmentControlCentre
                     BLLMessage.MessageTitle = "Data Error";
                     BLLMessage.MessageDescription = "Error retrieving auto enrolment letters due.";
                     BLLMessage.MessageLocation = "";
-                    BLLMessage.MessageType = OBROTOR.clsEnum.enmMessageType.Info;
+                    BLLMessage.MessageType = CALDATIX.clsEnum.enmMessageType.Info;
                     rlsBLLMessage.Add(BLLMessage);
                 }
             }
@@ -643,7 +642,7 @@ namespace AutoEnrolmentControlCentre
 
             return blnReturn;
         }
-        private Boolean SetEmployeePDFPath(Int32 vintPKEmployee, String strReportName, ref String rstrPath, ref String rstrFilename)
+        public Boolean SetEmployeePDFPath(Int32 vintPKEmployee, String strReportName, ref String rstrPath, ref String rstrFilename)
         {
             Boolean blnReturn = true;
             clsCompany objCompany = new clsCompany();
@@ -702,7 +701,7 @@ namespace AutoEnrolmentControlCentre
                 parmTriggerWeekly = new ReportParameter("lngTriggerWeekly", objPayEx.WorkplacePensionAutoEnroleTriggerWeekly.ToString());
                 parmTriggerAnnual = new ReportParameter("lngTriggerAnnual", objPayEx.WorkplacePensionAutoEnroleTriggerAnnually.ToString());
                 parmLowerThresholdWeekly = new ReportParameter("lngLowerThresholdWeekly", objPayEx.WorkplacePensionQualEarnLETWeekly.ToString());
-                parmLowerThresholdMonthly = new ReportParameter("lngLowerThresholdMonthly", objPayEx.WorkplacePensionQualEarnUETMonthly.ToString());
+                parmLowerThresholdMonthly = new ReportParameter("lngLowerThresholdMonthly", objPayEx.WorkplacePensionQualEarnLETMonthly.ToString());
 
                 // The caller's sequence is replaced, not added to, so any parameters passed in are
                 // lost.
@@ -856,7 +855,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.AutoEnrolmentInsert:
@@ -870,7 +869,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.NonEnrolment:
@@ -884,7 +883,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.Postponement:
@@ -898,7 +897,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                     case AutoEnrolmentLetterType.AutoEnrolOnly:
@@ -912,7 +911,7 @@ namespace AutoEnrolmentControlCentre
                         else
                         {
                             blnReturn = false;
-                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", OBROTOR.clsEnum.enmMessageType.Info));
+                            rlsBLLMessage.Add(new clsBLLMessage("There are no letters waiting to be printed for the selection.", CALDATIX.clsEnum.enmMessageType.Info));
                         }
                         break;
                 }

@@ -2496,6 +2496,75 @@ namespace CALDATIX
             return blnOK;
         }
 
+        public bool GetAutoEnrolmentLettersWhereRequired(ref BELNETIX.dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable rdtAutoEnrolmentLetters)
+        {
+            bool blnOK = true;
+            clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
+
+            try
+            {
+                blnOK = objDALPensionFund.SelectAllAutoEnrolmentLettersWhereRequired(ref rdtAutoEnrolmentLetters);
+            }
+            catch (SqlException SQLexec)
+            {
+                throw SQLexec;
+            }
+            catch (Exception Exec)
+            {
+                throw Exec;
+            }
+
+            return blnOK;
+        }
+
+        /// <summary>
+        /// The letters and inserts of one history row, read as a list of one key.
+        /// </summary>
+        public bool GetAutoEnrolmentLetterByAutoEnrolHistory(int vlngPKAutoEnrolHistory, ref BELNETIX.dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable rdtAutoEnrolmentLetters)
+        {
+            bool blnOK = true;
+            clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
+
+            try
+            {
+                blnOK = objDALPensionFund.SelectAutoEnrolmentLettersByAutoEnrolHistoryPKs(vlngPKAutoEnrolHistory.ToString(), ref rdtAutoEnrolmentLetters);
+            }
+            catch (SqlException SQLexec)
+            {
+                throw SQLexec;
+            }
+            catch (Exception Exec)
+            {
+                throw Exec;
+            }
+
+            return blnOK;
+        }
+
+        /// <summary>
+        /// The history key string, such as "5,9", is passed to the DAL exactly as given.
+        /// </summary>
+        public bool GetAutoEnrolmentLetterByAutoEnrolHistoryPKs(string vstrAutoEnrolHistoryPKs, ref BELNETIX.dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable rdtAutoEnrolmentLetters)
+        {
+            bool blnOK = true;
+            clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
+
+            try
+            {
+                blnOK = objDALPensionFund.SelectAutoEnrolmentLettersByAutoEnrolHistoryPKs(vstrAutoEnrolHistoryPKs, ref rdtAutoEnrolmentLetters);
+            }
+            catch (SqlException SQLexec)
+            {
+                throw SQLexec;
+            }
+            catch (Exception Exec)
+            {
+                throw Exec;
+            }
+
+            return blnOK;
+        }
+
         public bool GetAutoEnrolmentInsertByAutoEnrolHistory(int vlngPKAutoEnrolHistory, ref BELNETIX.dstxAutoEnrolmentInsert.vwAutoEnrolmentInsertDataTable rdtAutoEnrolmentInsert)
         {
             bool blnOK = true;

@@ -1000,6 +1000,81 @@ namespace BELNETIX
 			return blnRowFound;
 		}
 
+		public bool SelectAllAutoEnrolmentLettersWhereRequired(ref dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable rdtAutoEnrolmentLetters)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectAllAutoEnrolmentLettersWhereRequired";
+				cmd.CommandText = strObjectName;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtAutoEnrolmentLetters.Load(cmd.ExecuteReader());
+				if (rdtAutoEnrolmentLetters.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
+		public bool SelectAutoEnrolmentLettersByAutoEnrolHistoryPKs(string vstrAutoEnrolHistoryPKs, ref dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable rdtAutoEnrolmentLetters)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectAutoEnrolmentLettersByAutoEnrolHistoryPKs";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@strAutoEnrolHistoryPKs", SqlDbType.NVarChar).Value = vstrAutoEnrolHistoryPKs;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtAutoEnrolmentLetters.Load(cmd.ExecuteReader());
+				if (rdtAutoEnrolmentLetters.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
+
 		public bool SelectAutoEnrolmentInsertByAutoEnrolHistory(int vlngPKAutoEnrolHistory, ref dstxAutoEnrolmentInsert.vwAutoEnrolmentInsertDataTable rdtAutoEnrolmentInsert)
 		{
 			bool blnRowFound = true;

@@ -430,6 +430,59 @@ WHERE lngenmLetterStatus = 0 AND lngFKSection = @lngFKSection
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
 
+CREATE PROCEDURE [dbo].[spxSelectAllAutoEnrolmentLettersWhereRequired]
+AS
+SELECT *
+FROM (SELECT l.*, 'Letter' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentLetter AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
+    UNION ALL
+    SELECT i.*, 'Insert' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentInsert AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
+WHERE lngenmLetterStatus = 0
+ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectAutoEnrolmentLettersByAutoEnrolHistoryPKs]
+    @strAutoEnrolHistoryPKs [nvarchar](255)
+AS
+SELECT *
+FROM (SELECT l.*, 'Letter' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentLetter AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
+    UNION ALL
+    SELECT i.*, 'Insert' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentInsert AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
+WHERE ',' + REPLACE(@strAutoEnrolHistoryPKs, ' ', '') + ',' LIKE '%,' + CAST(lngPKAutoEnrolHistory AS nvarchar(20)) + ',%'
+ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
+GO
+
 CREATE PROCEDURE [dbo].[spxSelectAutoEnrolmentInsertByAutoEnrolHistory]
     @lngPKAutoEnrolHistory [int]
 AS
