@@ -1,3 +1,5 @@
+using System.Collections.Generic;
+
 namespace CALDATIX
 {
     /// <summary>
@@ -27,6 +29,27 @@ namespace CALDATIX
             mstrMessageLocation = vstrMessageLocation;
             mstrMessageDescription = vstrMessageDescription;
             menmMessageType = venmMessageType;
+        }
+
+        /// <summary>
+        /// Adds the shared library's messages to the list as business-layer messages of the
+        /// nearest type: Success as Information, Failure as Error, Exception as SystemError.
+        /// </summary>
+        public void ConvertSharedMessageToBLLMessage(List<DraleRix.Generic.clsMessage> vlsMessage, ref List<clsBLLMessage> rlsBLLMessage)
+        {
+            foreach (DraleRix.Generic.clsMessage objMessage in vlsMessage)
+            {
+                clsEnum.enmMessageType enmMessageType;
+                switch (objMessage.MessageType)
+                {
+                    case DraleRix.Generic.Enums.MessageType.Warning: enmMessageType = clsEnum.enmMessageType.Warning; break;
+                    case DraleRix.Generic.Enums.MessageType.Error: case DraleRix.Generic.Enums.MessageType.Failure: enmMessageType = clsEnum.enmMessageType.Error; break;
+                    case DraleRix.Generic.Enums.MessageType.Exception: enmMessageType = clsEnum.enmMessageType.SystemError; break;
+                    case DraleRix.Generic.Enums.MessageType.Critical: enmMessageType = clsEnum.enmMessageType.Critical; break;
+                    default: enmMessageType = clsEnum.enmMessageType.Information; break;
+                }
+                rlsBLLMessage.Add(new clsBLLMessage(objMessage.MessageTitle, objMessage.MessageLocation, objMessage.MessageDescription, enmMessageType));
+            }
         }
 
         public string MessageTitle

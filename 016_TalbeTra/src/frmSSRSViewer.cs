@@ -7,11 +7,11 @@ using System.Drawing.Printing;
 using Microsoft.Reporting.WinForms;
 
 //Custom Namespaces
-using QUAVOLIX;
+using BELNETIX;
 using DraleRix.Payroll;
 using DraleRix.Reports;
 using LORVAFEN.Message;
-using OBROTOR;
+using CALDATIX;
 
 namespace TalbeTra
 {
@@ -118,7 +118,7 @@ namespace TalbeTra
             LocalReport objLocalReport = new LocalReport();
             clsReportPrinting objclsReportPrinting = new clsReportPrinting();
             clsDALCompany objclsDALCompany = new clsDALCompany();
-            QUAVOLIX.Datasets.Standard.dstCompany.tblCompanyDataTable dtbl = new QUAVOLIX.Datasets.Standard.dstCompany.tblCompanyDataTable();
+            BELNETIX.dstCompany.tblCompanyDataTable dtbl = new BELNETIX.dstCompany.tblCompanyDataTable();
             List<clsBLLMessage> lsBLLError = new List<clsBLLMessage>();
             clsBLLMessage objclsBLLMessage = new clsBLLMessage();
             List<DraleRix.Generic.clsMessage> ls = new List<DraleRix.Generic.clsMessage>();
@@ -161,7 +161,7 @@ namespace TalbeTra
                     string strExportFileName = "";
 
                     // Get Company Name
-                    dtbl = new QUAVOLIX.Datasets.Standard.dstCompany.tblCompanyDataTable();
+                    dtbl = new BELNETIX.dstCompany.tblCompanyDataTable();
                     // If the company row is not found the name stays empty and the file name
                     // begins with a space.
                     if (objclsDALCompany.SelectRow(mobjSelection.intFKCompany, ref dtbl))

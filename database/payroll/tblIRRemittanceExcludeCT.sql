@@ -7,6 +7,21 @@ CREATE TABLE [dbo].[tblIRRemittanceExcludeCT](
     [lngFKLUTaxYear] [int] NOT NULL DEFAULT 0,
     [lngFKUser] [int] NOT NULL DEFAULT 0,
     [lngPKReportIRRemittance] [int] NOT NULL DEFAULT 0,
+    [lngPayPeriod] [int] NOT NULL DEFAULT 0,
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [strPayPeriodDesc] [nvarchar](255) NOT NULL DEFAULT '',
+    [dblIncomeTax] [float] NOT NULL DEFAULT 0,
+    [dblSLoan] [float] NOT NULL DEFAULT 0,
+    [dblTaxCredits] [float] NOT NULL DEFAULT 0,
+    [dblNetNic] [float] NOT NULL DEFAULT 0,
+    [dblSicknessPaymentRec] [float] NOT NULL DEFAULT 0,
+    [dblMaternityPaymentRec] [float] NOT NULL DEFAULT 0,
+    [dblMaternityPaymentNIComp] [float] NOT NULL DEFAULT 0,
+    [dblPaternityPaymentRec] [float] NOT NULL DEFAULT 0,
+    [dblPaternityPaymentNIComp] [float] NOT NULL DEFAULT 0,
+    [dblAdoptionPaymentRec] [float] NOT NULL DEFAULT 0,
+    [dblAdoptionPaymentNIComp] [float] NOT NULL DEFAULT 0,
+    [dblSubContractorTax] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKIRRemittanceExcludeCT] PRIMARY KEY ([lngPKIRRemittanceExcludeCT])
 )
 GO

@@ -5,6 +5,8 @@ CREATE TABLE [dbo].[tblReport](
     [lngFKReportMessage] [int] NOT NULL DEFAULT 0,
     [lngReportNumber] [int] NOT NULL DEFAULT 0,
     [strReportName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strReportFileName] [nvarchar](100) NOT NULL DEFAULT '',
+    [strQueryName] [nvarchar](100) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKReport] PRIMARY KEY ([lngPKReport])
 )
 GO
@@ -101,7 +103,9 @@ AS
 SELECT lngPKReport,
        lngFKReportMessage,
        lngReportNumber,
-       strReportName
+       strReportName,
+       strReportFileName,
+       strQueryName
 FROM [dbo].[tblReport]
 WHERE lngReportNumber = @lngReportNumber
 GO

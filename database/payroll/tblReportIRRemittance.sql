@@ -147,3 +147,16 @@ AS
 DELETE FROM [dbo].[tblReportIRRemittance]
 WHERE lngFKUser = @lngFK
 GO
+
+-- The HMRC remittance report (report 2001): the pay period rows of each report run, which the
+-- payroll program writes before the report is shown and which the report's post-processing removes.
+CREATE PROCEDURE [dbo].[spxSelectReportHMRCRemittance]
+AS
+SELECT c.strCompanyName, d.strPayPeriodDesc, d.dblIncomeTax, d.dblSLoan, d.dblTaxCredits, d.dblNetNic,
+       d.dblSicknessPaymentRec, d.dblMaternityPaymentRec, d.dblMaternityPaymentNIComp, d.dblPaternityPaymentRec,
+       d.dblPaternityPaymentNIComp, d.dblAdoptionPaymentRec, d.dblAdoptionPaymentNIComp, d.dblSubContractorTax
+FROM [dbo].[tblReportIRRemittance] r
+INNER JOIN [dbo].[tblIRRemittanceExcludeCT] d ON d.lngPKReportIRRemittance = r.lngPKReportIRRemittance
+INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = r.lngFKCompany
+ORDER BY c.strCompanyName, d.lngSortOrder, d.lngPayPeriod
+GO

@@ -16,6 +16,7 @@ namespace Microsoft.Reporting.WinForms
 {
     public class LocalReport
     {
+        private const int mintWIDEST_TABLE = 130;
         private readonly Dictionary<string, ReportParameter> mdicParameters = new Dictionary<string, ReportParameter>(StringComparer.OrdinalIgnoreCase);
 
         public string ReportPath { get; set; }
@@ -131,6 +132,16 @@ namespace Microsoft.Reporting.WinForms
                 string[][] strCells = new[] { lsColumns.Select(c => c.ColumnName).ToArray() }
                     .Concat(dt.Rows.Cast<DataRow>().Select(r => lsColumns.Select(c => r[c] is DateTime && ((DateTime)r[c]).TimeOfDay.Ticks == 0 ? ((DateTime)r[c]).ToShortDateString() : Convert.ToString(r[c])).ToArray())).ToArray();
                 int[] intWidths = Enumerable.Range(0, lsColumns.Count).Select(c => Math.Min(30, strCells.Max(r => r[c].Length))).ToArray();
+                if (intWidths.Sum() + 2 * intWidths.Length > mintWIDEST_TABLE)
+                {
+                    // Too wide for a page: each row as a block of "column: value" lines.
+                    for (int intRow = 1; intRow < strCells.Length; intRow++)
+                    {
+                        lsLines.Add("Row " + intRow);
+                        lsLines.AddRange(strCells[intRow].Select((s, c) => "  " + strCells[0][c] + ": " + s));
+                    }
+                    continue;
+                }
                 foreach (string[] strRow in strCells)
                 {
                     lsLines.Add(string.Join("  ", strRow.Select((s, c) => (s.Length > intWidths[c] ? s.Substring(0, intWidths[c]) : s).PadRight(intWidths[c]))).TrimEnd());

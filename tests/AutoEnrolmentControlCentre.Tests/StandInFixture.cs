@@ -22,7 +22,7 @@ namespace AutoEnrolmentControlCentre.Tests
         }
 
         /// <summary>Runs one statement with the values as @p0, @p1, ...; returns the first value it selects.</summary>
-        public static int Insert(string vstrSQL, params object[] vobjValues)
+        public static int Execute(string vstrSQL, params object[] vobjValues)
         {
             using (SqlConnection cnn = new SqlConnection(mobjStandIn.ConnectionString("payroll")))
             {
