@@ -22,8 +22,6 @@ namespace BELNETIX {
                 this.Columns.Add("lngFKReportMessage", typeof(int));
                 this.Columns.Add("lngReportNumber", typeof(int));
                 this.Columns.Add("strReportName", typeof(string));
-                this.Columns.Add("strReportFileName", typeof(string));
-                this.Columns.Add("strQueryName", typeof(string));
             }
             
             public int Count {
@@ -108,34 +106,6 @@ namespace BELNETIX {
                 }
                 set {
                     this["strReportName"] = value;
-                }
-            }
-            
-            public string strReportFileName {
-                get {
-                    try {
-                        return ((string)(this["strReportFileName"]));
-                    }
-                    catch (global::System.InvalidCastException e) {
-                        throw new global::System.Data.StrongTypingException("The value for column \'strReportFileName\' in table \'tblReport\' is DBNull.", e);
-                    }
-                }
-                set {
-                    this["strReportFileName"] = value;
-                }
-            }
-            
-            public string strQueryName {
-                get {
-                    try {
-                        return ((string)(this["strQueryName"]));
-                    }
-                    catch (global::System.InvalidCastException e) {
-                        throw new global::System.Data.StrongTypingException("The value for column \'strQueryName\' in table \'tblReport\' is DBNull.", e);
-                    }
-                }
-                set {
-                    this["strQueryName"] = value;
                 }
             }
         }

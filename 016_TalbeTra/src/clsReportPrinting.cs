@@ -35,8 +35,9 @@ namespace TalbeTra
                 {
                     throw new Exception("Report " + vobjReportData.intReportID + " is not registered.");
                 }
-                rrptLocal.ReportPath = DraleRix.Generic.clsIO.GetApplicationReportPath() + "\\" + dtReport[0].strReportFileName;
-                objDynamicSQL.GetDynamicSQL(ref dtData, "EXEC [dbo].[" + dtReport[0].strQueryName + "]");
+                // The file and query columns come with the row as read (tblReport's upgrade columns).
+                rrptLocal.ReportPath = DraleRix.Generic.clsIO.GetApplicationReportPath() + "\\" + dtReport[0]["strReportFileName"];
+                objDynamicSQL.GetDynamicSQL(ref dtData, "EXEC [dbo].[" + dtReport[0]["strQueryName"] + "]");
                 rrptLocal.DataSources.Clear();
                 rrptLocal.DataSources.Add(new ReportDataSource("dsReport", dtData));
             }
