@@ -80,6 +80,24 @@ namespace StandIn
             });
         }
 
+        /// <summary>
+        /// Runs one statement on vstrDatabase with the values as @p0, @p1, ...; returns the first
+        /// value it selects, else the key of the row it inserted.
+        /// </summary>
+        public int Execute(string vstrDatabase, string vstrSQL, params object[] vobjValues)
+        {
+            using (SqlConnection cnn = new SqlConnection(ConnectionString(vstrDatabase)))
+            {
+                SqlCommand cmd = new SqlCommand(vstrSQL + "; SELECT CAST(SCOPE_IDENTITY() AS int)", cnn);
+                for (int intValue = 0; intValue < vobjValues.Length; intValue++)
+                {
+                    cmd.Parameters.AddWithValue("@p" + intValue, vobjValues[intValue]);
+                }
+                cnn.Open();
+                return Convert.ToInt32(cmd.ExecuteScalar());
+            }
+        }
+
         public void Dispose()
         {
             if (!mobjStandIn.HasExited)
