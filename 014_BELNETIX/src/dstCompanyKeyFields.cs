@@ -17,6 +17,12 @@ namespace BELNETIX {
                 this.Columns.Add("strCompanyName", typeof(string));
             }
             
+            public global::System.Data.DataColumn strCompanyNameColumn {
+                get {
+                    return this.Columns["strCompanyName"];
+                }
+            }
+            
             public int Count {
                 get {
                     return this.Rows.Count;

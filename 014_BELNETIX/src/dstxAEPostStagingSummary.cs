@@ -14,6 +14,48 @@ namespace BELNETIX {
             public vwAEPostStagingSummaryDataTable() {
                 this.TableName = "vwAEPostStagingSummary";
                 this.Columns.Add("lngFKCompany", typeof(int));
+                this.Columns.Add("strCompanyName", typeof(string));
+                this.Columns.Add("strPensionFundName", typeof(string));
+                this.Columns.Add("lngSubmissionsCount", typeof(int));
+                this.Columns.Add("lngCommsCount", typeof(int));
+                this.Columns.Add("dtmLastSyncedWithPensionProvider", typeof(global::System.DateTime));
+                this.Columns.Add("strWarning", typeof(string));
+            }
+            
+            public global::System.Data.DataColumn strCompanyNameColumn {
+                get {
+                    return this.Columns["strCompanyName"];
+                }
+            }
+            
+            public global::System.Data.DataColumn strPensionFundNameColumn {
+                get {
+                    return this.Columns["strPensionFundName"];
+                }
+            }
+            
+            public global::System.Data.DataColumn lngSubmissionsCountColumn {
+                get {
+                    return this.Columns["lngSubmissionsCount"];
+                }
+            }
+            
+            public global::System.Data.DataColumn lngCommsCountColumn {
+                get {
+                    return this.Columns["lngCommsCount"];
+                }
+            }
+            
+            public global::System.Data.DataColumn dtmLastSyncedWithPensionProviderColumn {
+                get {
+                    return this.Columns["dtmLastSyncedWithPensionProvider"];
+                }
+            }
+            
+            public global::System.Data.DataColumn strWarningColumn {
+                get {
+                    return this.Columns["strWarning"];
+                }
             }
             
             public int Count {

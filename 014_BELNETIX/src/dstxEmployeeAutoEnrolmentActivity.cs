@@ -14,6 +14,20 @@ namespace BELNETIX {
             public vwEmployeeAutoEnrolmentActivityDataTable() {
                 this.TableName = "vwEmployeeAutoEnrolmentActivity";
                 this.Columns.Add("lngPKEmployee", typeof(int));
+                this.Columns.Add("dtmCreated", typeof(global::System.DateTime));
+                this.Columns.Add("dtmTypeDate", typeof(global::System.DateTime));
+            }
+            
+            public global::System.Data.DataColumn dtmCreatedColumn {
+                get {
+                    return this.Columns["dtmCreated"];
+                }
+            }
+            
+            public global::System.Data.DataColumn dtmTypeDateColumn {
+                get {
+                    return this.Columns["dtmTypeDate"];
+                }
             }
             
             public int Count {

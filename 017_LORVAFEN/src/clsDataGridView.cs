@@ -2,19 +2,16 @@ using System;
 using System.Windows.Forms;
 using System.Drawing;
 using DraleRix.Generic;
-using OBROTOR;
-using QUAVOLIX;
-using QUAVOLIX.Datasets.Standard;
-using QUAVOLIX.Datasets.Extended;
+using CALDATIX;
+using BELNETIX;
 using DraleRix.Generic.Constants;
+using clsDefaultColumnValues = DraleRix.Generic.Constants.clsDefaultColumnValues;
 using System.Linq.Expressions;
 using System.Data;
 using DraleRix.AutoEnrolment;
-using DraleRix.Generic.EventArguments;
 using System.Text;
 using DraleRix.Invoicing;
 using DraleRix.Invoicing.Enums;
-using QUAVOLIX.Datasets.Typed;
 
 
 namespace LORVAFEN
@@ -156,7 +153,7 @@ namespace LORVAFEN
             // Column names are read from the property expressions, so renaming a clsBLLMessage
             // property keeps these lookups in step.
             strMessageDescription = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageDescription);
-            strMessageType = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, clsEnum.enmMessageType>(c => c.MessageType);
+            strMessageType = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, CALDATIX.clsEnum.enmMessageType>(c => c.MessageType);
             strMessageTitle = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageTitle);
             strMessageLocation = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageLocation);
             // The link column has no matching property, so its name is given as text.

@@ -1,4 +1,4 @@
-using OBROTOR;
+using CALDATIX;
 using DraleRix;
 
 namespace LORVAFEN

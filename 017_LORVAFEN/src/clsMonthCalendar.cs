@@ -2,9 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
-using OBROTOR;
-using QUAVOLIX;
-using QUAVOLIX.Datasets.Standard;
+using CALDATIX;
+using BELNETIX;
 using DraleRix.Generic;
 
 namespace LORVAFEN
