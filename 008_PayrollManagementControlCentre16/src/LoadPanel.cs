@@ -1,5 +1,6 @@
 using PayrollManagementControlCentre1617.Properties;
-using OBROTOR;
+using CALDATIX;
+using clsEnum = CALDATIX.clsEnum;
 using LORVAFEN;
 using LORVAFEN.Design;
 using System;
@@ -497,6 +498,7 @@ namespace PayrollManagementControlCentre1617
             this.btnViewErrors.TabIndex = 125;
             this.btnViewErrors.Text = "View Errors";
             this.btnViewErrors.UseVisualStyleBackColor = false;
+            this.btnViewErrors.Click += new System.EventHandler(this.btnViewErrors_Click_1);
             // 
             // lblErrorMessage
             // 
@@ -544,6 +546,7 @@ namespace PayrollManagementControlCentre1617
             this.btnInformation.Tag = "warningsubaction";
             this.btnInformation.Text = "View Information";
             this.btnInformation.UseVisualStyleBackColor = false;
+            this.btnInformation.Click += new System.EventHandler(this.btnInformation_Click_1);
             // 
             // lblInformation
             // 
@@ -603,6 +606,7 @@ namespace PayrollManagementControlCentre1617
             this.btnWarning.Tag = "";
             this.btnWarning.Text = "View Warning";
             this.btnWarning.UseVisualStyleBackColor = false;
+            this.btnWarning.Click += new System.EventHandler(this.btnWarning_Click_1);
             // 
             // pnlStatus
             // 

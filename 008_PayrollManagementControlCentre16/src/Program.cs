@@ -1,4 +1,4 @@
-using OBROTOR;
+using CALDATIX;
 using System;
 using System.Windows.Forms;
 
@@ -6,7 +6,7 @@ namespace PayrollManagementControlCentre1617
 {
     static class Program
     {
-        public static QUAVOLIX.Datasets.Standard.dstUser.tblUserDataTable gdtUser = new QUAVOLIX.Datasets.Standard.dstUser.tblUserDataTable();
+        public static BELNETIX.dstUser.tblUserDataTable gdtUser = new BELNETIX.dstUser.tblUserDataTable();
 
         /// <summary>
         /// The main entry point for the application.

@@ -1,10 +1,9 @@
-using QUAVOLIX.Datasets.Standard;
-using static QUAVOLIX.Datasets.Standard.dstActivity;
-using static QUAVOLIX.Datasets.Standard.dstCompany;
-using static QUAVOLIX.Datasets.Standard.dstCompanyActivity;
-using static QUAVOLIX.Datasets.Standard.dstLUActivityType;
-using static QUAVOLIX.Datasets.Standard.dstLUPayFrequency;
-using static QUAVOLIX.Datasets.Standard.dstSectionActivity;
+using static BELNETIX.dstActivity;
+using static BELNETIX.dstCompany;
+using static BELNETIX.dstCompanyActivity;
+using static BELNETIX.dstLUActivityType;
+using static BELNETIX.dstLUPayFrequency;
+using static BELNETIX.dstSectionActivity;
 using DraleRix.Generic.Constants;
 using DraleRix.Payroll.Enums;
 using DraleRix.WorkManagement.EnumConversion;
@@ -13,8 +12,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
 using System.Windows.Forms;
-using OBROTOR;
-using QUAVOLIX;
+using CALDATIX;
 using LORVAFEN;
 using LORVAFEN.Message;
 
@@ -138,7 +136,7 @@ namespace PayrollManagementControlCentre1617
                 objComboBox.cboControl = cboAssignedTo;
                 blnErrors =
                     objComboBox.PopulateUsers(
-                        objComboBox, QUAVOLIX.clsEnum.enmUserKeyFieldsOrder.enmLastnameFirstnameUsername);
+                        objComboBox, BELNETIX.clsEnum.enmUserKeyFieldsOrder.enmLastnameFirstnameUsername);
             }
             catch (System.Data.SqlClient.SqlException objSQLEx)
             {
@@ -164,7 +162,7 @@ namespace PayrollManagementControlCentre1617
                 objComboBox.cboControl = cboOwner;
                 blnErrors =
                     objComboBox.PopulateUsers(
-                        objComboBox, QUAVOLIX.clsEnum.enmUserKeyFieldsOrder.enmLastnameFirstnameUsername);
+                        objComboBox, BELNETIX.clsEnum.enmUserKeyFieldsOrder.enmLastnameFirstnameUsername);
             }
             catch (System.Data.SqlClient.SqlException objSQLEx)
             {
@@ -328,8 +326,10 @@ namespace PayrollManagementControlCentre1617
                                         // Derives the current tax week or month from today's date
                                         // for this pay frequency. The value is stored on both the
                                         // period selection and the activity.
+                                        PayFrequency enmPayFrequency = PayFrequency.None;
+                                        objLUPayFrequency.GetEnumFromPK(ref enmPayFrequency, tblRowLUPayFrequency.lngPKLUPayFrequency);
                                         if (objPay.GetTaxWMFromPayslipDate(DateTime.Now,
-                                            (PayFrequency)tblRowLUPayFrequency.lngPKLUPayFrequency, ref intPayWM))
+                                            enmPayFrequency, ref intPayWM))
                                         {
                                             foreach (tblLUActivityTypeRow tblRowLUActivityType in tblCreateNextDistinctFromRebalance.Rows)
                                             {
@@ -369,11 +369,11 @@ namespace PayrollManagementControlCentre1617
                                                 tblActivityRow.dtmActualEnd =
                                                     clsDefaultColumnValues.dtm_DEFAULT_VALUE;
                                                 tblActivityRow.lngenmAction = tblRowLUActivityType.lngenmDefaultAction;
-                                                tblActivityRow.lngenmRecurringType = (long)QUAVOLIX.clsEnum.enmRecurringType.enmWeeklyOnSetDays;
-                                                tblActivityRow.lngenmProgress = (long)QUAVOLIX.clsEnum.enmProgress.enmNotYetStarted;
-                                                tblActivityRow.lngenmState = (long)QUAVOLIX.clsEnum.enmState.enmNew;
-                                                tblActivityRow.lngenmDayOfWeek = (long)QUAVOLIX.clsEnum.enmDayOfWeek.enmTuesday; 
-                                                tblActivityRow.lngenmWeekInMonth = (long)QUAVOLIX.clsEnum.enmWeekInMonth.enmSecond;
+                                                tblActivityRow.lngenmRecurringType = (int)BELNETIX.clsEnum.enmRecurringType.enmWeeklyOnSetDays;
+                                                tblActivityRow.lngenmProgress = (int)BELNETIX.clsEnum.enmProgress.enmNotYetStarted;
+                                                tblActivityRow.lngenmState = (int)BELNETIX.clsEnum.enmState.enmNew;
+                                                tblActivityRow.lngenmDayOfWeek = (int)BELNETIX.clsEnum.enmDayOfWeek.enmTuesday; 
+                                                tblActivityRow.lngenmWeekInMonth = (int)BELNETIX.clsEnum.enmWeekInMonth.enmSecond;
                                                 tblActivityRow.lngDayInMonth = 1;
                                                 // Assumes the logged-in user table holds at least
                                                 // one row. Row 0 is recorded as the creator.
@@ -442,7 +442,7 @@ namespace PayrollManagementControlCentre1617
                                         objMsg.MessageTitle = "Activities Created";
                                         objMsg.MessageDescription = "Activities created for company.";
                                         objMsg.MessageLocation = "Company: " + tblRowCompany.strCompanyName;
-                                        objMsg.MessageType = OBROTOR.clsEnum.enmMessageType.Information;
+                                        objMsg.MessageType = CALDATIX.clsEnum.enmMessageType.Information;
                                         lsBLLMessages.Add(objMsg);
                                     }
 
@@ -456,7 +456,7 @@ namespace PayrollManagementControlCentre1617
                                     objMsg.MessageTitle = "Activities Exist";
                                     objMsg.MessageDescription = "No activities created for this company as some already exist.";
                                     objMsg.MessageLocation = "Company: " + tblRowCompany.strCompanyName;
-                                    objMsg.MessageType = OBROTOR.clsEnum.enmMessageType.Information;
+                                    objMsg.MessageType = CALDATIX.clsEnum.enmMessageType.Information;
                                     lsBLLMessages.Add(objMsg);
                                     // Skipped companies do not increment intCurrentCompany or
                                     // report progress.
@@ -521,7 +521,7 @@ namespace PayrollManagementControlCentre1617
                 // Joins the exception message with the full text of the inner exception, when
                 // there is one, so the panel lists it as an error.
                 this.lsBLLMessages.Add(
-                    new clsBLLMessage(e.Error.Message.ToString() + " - " + (e.Error.InnerException != null ? e.Error.InnerException.ToString() : ""), OBROTOR.clsEnum.enmMessageType.Error));
+                    new clsBLLMessage(e.Error.Message.ToString() + " - " + (e.Error.InnerException != null ? e.Error.InnerException.ToString() : ""), CALDATIX.clsEnum.enmMessageType.Error));
                 pnlLoading.ErrorList = lsBLLMessages;
                 pnlLoading.processFailed("Creation of Activities Failed");
                 this.btnCreate.Enabled = false;

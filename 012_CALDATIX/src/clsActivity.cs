@@ -932,6 +932,43 @@ namespace CALDATIX
         }
 
         /// <summary>
+        /// Saves an activity from its period selection: a recurring one with the activities that
+        /// follow it through the year (SaveActivityAndSubsequentActivities, at the enum of the
+        /// selection's pay frequency), any other one once, due on vdtmSeedDate. The activity is
+        /// linked to vdrCompanyActivity's company; vdrSectionActivity is not written here.
+        /// </summary>
+        public Boolean SaveActivityRecord(clsActivityRecurringPeriodSelection vobjRecurringPeriodSelection, DateTime vdtmSeedDate, dstActivity.tblActivityRow vdrActivity, Boolean vblnRecurring, dstCompanyActivity.tblCompanyActivityRow vdrCompanyActivity, dstSectionActivity.tblSectionActivityRow vdrSectionActivity)
+        {
+            Boolean blnRetVal = true;
+            List<clsBLLMessage> lsBLLMessages = new List<clsBLLMessage>();
+            DraleRix.Payroll.Enums.PayFrequency enmPayFrequency = DraleRix.Payroll.Enums.PayFrequency.None;
+
+            try
+            {
+                if (vblnRecurring)
+                {
+                    blnRetVal = new clsLUPayFrequency().GetEnumFromPK(ref enmPayFrequency, vobjRecurringPeriodSelection.lngFKLUPayFrequency)
+                        && SaveActivityAndSubsequentActivities(vdtmSeedDate, (Int32)enmPayFrequency, vobjRecurringPeriodSelection, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
+                }
+                else
+                {
+                    blnRetVal = SaveOneOffActivity(vdtmSeedDate, vdtmSeedDate, vdrActivity, vdrCompanyActivity);
+                }
+            }
+            catch (SqlException sqlexc)
+            {
+                blnRetVal = false;
+                throw sqlexc;
+            }
+            catch (Exception exc)
+            {
+                blnRetVal = false;
+                throw exc;
+            }
+            return blnRetVal;
+        }
+
+        /// <summary>
         /// This does not follow the business logic layer standard of returning a boolean, but rather an exception
         /// </summary>
         /// <param name="dtmSeedDate"></param>

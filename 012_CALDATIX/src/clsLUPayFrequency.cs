@@ -577,6 +577,31 @@ namespace CALDATIX
         }
 
         /// <summary>
+        /// The pay frequencies in operation for a company: those its current employees are paid at.
+        /// </summary>
+        public bool GetLUPayFrequencyInOperationForCompany(int vintPKCompany, ref dstLUPayFrequency.tblLUPayFrequencyDataTable rdtLUPayFrequency)
+        {
+            bool blnReturn = true;
+            clsDALLUPayFrequency objDALLUPayFrequency = new clsDALLUPayFrequency();
+
+            try
+            {
+                blnReturn = objDALLUPayFrequency.SelectInOperationForCompany(vintPKCompany, ref rdtLUPayFrequency);
+            }
+            catch (SqlException)
+            {
+                blnReturn = false;
+                throw;
+            }
+            catch (Exception)
+            {
+                blnReturn = false;
+                throw;
+            }
+            return blnReturn;
+        }
+
+        /// <summary>
         /// Delete a row from the database by passing in an pk
         /// </summary>
         public bool DeleteLUPayFrequencyRow(int vintPK)

@@ -98,6 +98,34 @@ namespace CALDATIX
 
             return blnReturn;
         }
+
+        /// <summary>
+        /// Loads the user whose name and password are those given; false when there is none.
+        /// </summary>
+        public bool GetUserRowsByUsernameAndPassword(string vstrUserName, string vstrPassword,
+                                   ref BELNETIX.dstUser.tblUserDataTable rdtUser)
+        {
+
+            bool blnReturn = true;
+            BELNETIX.clsDALUser objDALUser = new BELNETIX.clsDALUser();
+
+            try
+            {
+                blnReturn = objDALUser.SelectByUsernameAndPassword(vstrUserName, vstrPassword, ref rdtUser);
+            }
+            catch (SqlException e)
+            {
+                blnReturn = false;
+                throw e;
+            }
+            catch (Exception e)
+            {
+                blnReturn = false;
+                throw e;
+            }
+
+            return blnReturn;
+        }
         #endregion "Select"
 
         #region "Delete"

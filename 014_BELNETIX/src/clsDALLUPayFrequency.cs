@@ -419,5 +419,46 @@ namespace BELNETIX
 
 			return blnRowFound;
 		}
+
+		/// <summary>
+		/// The pay frequencies that the company's employees who have not left are paid at.
+		/// </summary>
+		public bool SelectInOperationForCompany(int vintPKCompany, ref dstLUPayFrequency.tblLUPayFrequencyDataTable rdtLUPayFrequency)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectLUPayFrequencyInOperationForCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngPKCompany", SqlDbType.Int).Value = vintPKCompany;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtLUPayFrequency.Load(cmd.ExecuteReader());
+				if (rdtLUPayFrequency.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
 	}
 }

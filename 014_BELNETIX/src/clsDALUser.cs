@@ -571,5 +571,47 @@ namespace BELNETIX
 
 			return blnRowFound;
 		}
+
+		/// <summary>
+		/// The user whose name and password are both those given; none when either differs.
+		/// </summary>
+		public bool SelectByUsernameAndPassword(string vstrUserName, string vstrPassword, ref dstUser.tblUserDataTable rdtUser)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectUserByUsernameAndPassword";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@strUserName", SqlDbType.NVarChar).Value = vstrUserName;
+				cmd.Parameters.Add("@strPassword", SqlDbType.NVarChar).Value = vstrPassword;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtUser.Load(cmd.ExecuteReader());
+				if (rdtUser.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
 	}
 }

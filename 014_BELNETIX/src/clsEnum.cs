@@ -32,27 +32,27 @@ namespace BELNETIX
 
         public enum enmRecurringType
         {
-            enmWeeklyOnSetDays
+            enmWeeklyOnSetDays = 1
         }
 
         public enum enmProgress
         {
-            enmNotYetStarted
+            enmNotYetStarted = 1
         }
 
         public enum enmState
         {
-            enmNew
+            enmNew = 1
         }
 
         public enum enmDayOfWeek
         {
-            enmTuesday
+            enmTuesday = 2
         }
 
         public enum enmWeekInMonth
         {
-            enmSecond
+            enmSecond = 2
         }
     }
 }

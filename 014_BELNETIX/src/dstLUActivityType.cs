@@ -21,6 +21,7 @@ namespace BELNETIX {
                 this.PrimaryKey = new global::System.Data.DataColumn[] { columnlngPKLUActivityType };
                 this.Columns.Add("lngPositionRelativeToPayslipDate", typeof(int));
                 this.Columns.Add("lngenmRescheduleAction", typeof(int));
+                this.Columns.Add("lngenmDefaultAction", typeof(int));
                 this.Columns.Add("strActivityTypeName", typeof(string));
             }
             
@@ -64,6 +65,20 @@ namespace BELNETIX {
                 }
                 set {
                     this["lngPKLUActivityType"] = value;
+                }
+            }
+            
+            public int lngenmDefaultAction {
+                get {
+                    try {
+                        return ((int)(this["lngenmDefaultAction"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngenmDefaultAction\' in table \'tblLUActivityType\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngenmDefaultAction"] = value;
                 }
             }
             

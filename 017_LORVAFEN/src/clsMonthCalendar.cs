@@ -398,7 +398,6 @@ namespace LORVAFEN
                                 blnReturnValue = false; 
                             }
                             break;
-                        // Each step here goes back 28 days and also back one year.
                         case DraleRix.Payroll.Enums.PayFrequency.FourWeeklyEvenDate:
                             do
                             {
@@ -408,7 +407,6 @@ namespace LORVAFEN
                                     blnDateFoundInPrevious = true;
                                 }
                                 dtmPayReferenceEndDate = dtmPayReferenceEndDate.AddDays(-28);
-                                dtmPayReferenceEndDate = dtmPayReferenceEndDate.AddYears(-1);
                             } while (dtmPayReferenceEndDate > CalControl1.MinDate);
                             if ((!blnDateFoundInPrevious) && (lstPreviousDates.Count > 0))
                             {

@@ -4,6 +4,7 @@ CREATE TABLE [dbo].[tblLUActivityType](
     [lngPKLUActivityType] [int] IDENTITY(1,1) NOT NULL,
     [lngPositionRelativeToPayslipDate] [int] NOT NULL DEFAULT 0,
     [lngenmRescheduleAction] [int] NOT NULL DEFAULT 0,
+    [lngenmDefaultAction] [int] NOT NULL DEFAULT 0,
     [strActivityTypeName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUActivityType] PRIMARY KEY ([lngPKLUActivityType])
 )
@@ -15,6 +16,7 @@ AS
 SELECT lngPKLUActivityType,
        lngPositionRelativeToPayslipDate,
        lngenmRescheduleAction,
+       lngenmDefaultAction,
        strActivityTypeName
 FROM [dbo].[tblLUActivityType]
 WHERE lngPKLUActivityType = @lngPK
@@ -25,6 +27,7 @@ AS
 SELECT lngPKLUActivityType,
        lngPositionRelativeToPayslipDate,
        lngenmRescheduleAction,
+       lngenmDefaultAction,
        strActivityTypeName
 FROM [dbo].[tblLUActivityType]
 GO

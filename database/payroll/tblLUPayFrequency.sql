@@ -87,3 +87,13 @@ FROM (SELECT lngPKLUPayFrequency, strPayFrequency
     FROM [dbo].[tblLUPayFrequency]) AS vwLUPayFrequencyKeyFields
 ORDER BY lngPKLUPayFrequency
 GO
+
+CREATE PROCEDURE [dbo].[spxSelectLUPayFrequencyInOperationForCompany]
+    @lngPKCompany [int]
+AS
+SELECT lngPKLUPayFrequency, strPayFrequency
+FROM [dbo].[tblLUPayFrequency]
+WHERE lngPKLUPayFrequency IN (SELECT lngFKLUPayFrequency FROM [dbo].[tblEmployee]
+    WHERE lngFKCompany = @lngPKCompany AND (dtmLeaveDate IS NULL OR dtmLeaveDate <= '19000101'))
+ORDER BY lngPKLUPayFrequency
+GO

@@ -9,6 +9,7 @@ CREATE TABLE [dbo].[tblUser](
     [strUserName] [nvarchar](255) NOT NULL DEFAULT '',
     [strFirstName] [nvarchar](255) NOT NULL DEFAULT '',
     [strLastName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strPassword] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKUser] PRIMARY KEY ([lngPKUser])
 )
 GO
@@ -163,4 +164,20 @@ SELECT *
 FROM (SELECT lngPKUser, strUserName, strFirstName, strLastName
     FROM [dbo].[tblUser]) AS vwUserKeyFields
 ORDER BY CASE WHEN @lngenmOrder = 1 THEN strUserName END, strLastName, strFirstName, strUserName
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectUserByUsernameAndPassword]
+    @strUserName [nvarchar](255),
+    @strPassword [nvarchar](255)
+AS
+SELECT lngPKUser,
+       lngFKCompany,
+       lngFKCurrentSection,
+       lngFKEmployee,
+       blnSupervisor,
+       strUserName,
+       strFirstName,
+       strLastName
+FROM [dbo].[tblUser]
+WHERE strUserName = @strUserName AND strPassword = @strPassword
 GO
