@@ -41,10 +41,6 @@ namespace LORVAFEN
             btnExport.Visible = blnAllowExporting;
             btnPrint.Visible = blnAllowPrinting;
             dgvMessages.DataSource = BLLMessages ?? new List<clsBLLMessage>();
-            dgvMessages.Columns["MessageType"].DisplayIndex = 0;
-            dgvMessages.Columns["MessageTitle"].DisplayIndex = 1;
-            dgvMessages.Columns["MessageDescription"].DisplayIndex = 2;
-            dgvMessages.Columns["MessageLocation"].DisplayIndex = 3;
             new Design.clsDesign().SetFormDesign(this);
         }
 
@@ -127,6 +123,14 @@ namespace LORVAFEN
             this.lblTitle.AutoSize = true;
             this.lblTitle.Location = new Point(12, 18);
             this.lblTitle.Tag = "HeaderTitle";
+            foreach (string strColumn in new[] { "Type", "Title", "Description", "Location" })
+            {
+                DataGridViewTextBoxColumn colMessage = new DataGridViewTextBoxColumn();
+                colMessage.DataPropertyName = "Message" + strColumn;
+                colMessage.HeaderText = strColumn;
+                this.dgvMessages.Columns.Add(colMessage);
+            }
+            this.dgvMessages.AutoGenerateColumns = false;
             this.dgvMessages.AllowUserToAddRows = false;
             this.dgvMessages.AllowUserToDeleteRows = false;
             this.dgvMessages.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill;
@@ -160,7 +164,7 @@ namespace LORVAFEN
             this.Controls.Add(this.pnlFooter);
             this.Controls.Add(this.pnlHeader);
             this.Name = "frmDisplayErrors";
-            this.StartPosition = FormStartPosition.CenterParent;
+            this.StartPosition = FormStartPosition.CenterScreen;
             this.Load += new EventHandler(this.frmDisplayErrors_Load);
         }
     }
