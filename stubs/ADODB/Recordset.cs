@@ -1,0 +1,123 @@
+// Stand-in for the ADO COM library (ADODB), which is not to be had here and needs COM. Only what the
+// parts call: a Recordset that holds the rows of a query run through SqlClient (on the SQL Server
+// stand-in), read forward or from either end, with its fields read by name; and the Connection type
+// that the entity layers declare.
+using System;
+using System.Data;
+using System.Data.SqlClient;
+using System.Runtime.CompilerServices;
+
+namespace ADODB
+{
+    /// <summary>
+    /// The rows of one query, held in memory as a client-side static cursor: RecordCount is known and
+    /// the current row can move to either end.
+    /// </summary>
+    public class Recordset
+    {
+        private DataTable mtblRows = new DataTable();
+        private int mintPosition;
+
+        /// <summary>
+        /// Runs the query on the open connection and holds its rows, the first one current.
+        /// </summary>
+        public void Open(string vstrSource, SqlConnection vcnnConnection, SqlTransaction vtrnTransaction = null)
+        {
+            using (SqlCommand lcmdCommand = new SqlCommand(vstrSource, vcnnConnection, vtrnTransaction))
+            using (SqlDataAdapter ladpAdapter = new SqlDataAdapter(lcmdCommand))
+            {
+                DataTable ltblRows = new DataTable();
+                ladpAdapter.Fill(ltblRows);
+                mtblRows = ltblRows;
+                mintPosition = 0;
+            }
+        }
+
+        public bool BOF => mtblRows.Rows.Count == 0 || mintPosition < 0;
+
+        public bool EOF => mtblRows.Rows.Count == 0 || mintPosition >= mtblRows.Rows.Count;
+
+        public int RecordCount => mtblRows.Rows.Count;
+
+        public void MoveFirst() => mintPosition = 0;
+
+        public void MoveLast() => mintPosition = mtblRows.Rows.Count - 1;
+
+        public void MoveNext()
+        {
+            if (EOF)
+                throw new InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted.");
+            mintPosition++;
+        }
+
+        public Fields Fields => new Fields(this);
+
+        internal DataTable Rows => mtblRows;
+
+        internal DataRow CurrentRow
+        {
+            get
+            {
+                if (BOF || EOF)
+                    throw new InvalidOperationException("Either BOF or EOF is True, or the current record has been deleted.");
+                return mtblRows.Rows[mintPosition];
+            }
+        }
+    }
+
+    /// <summary>
+    /// The columns of a recordset, by name (any case) or 0-based position.
+    /// </summary>
+    public class Fields
+    {
+        private readonly Recordset mrstOwner;
+
+        internal Fields(Recordset vrstOwner)
+        {
+            mrstOwner = vrstOwner;
+        }
+
+        public int Count => mrstOwner.Rows.Columns.Count;
+
+        [IndexerName("Item")]
+        public Field this[object vvntIndex]
+        {
+            get
+            {
+                DataColumn lcolColumn = vvntIndex is string lstrName
+                    ? mrstOwner.Rows.Columns[lstrName]
+                    : mrstOwner.Rows.Columns[Convert.ToInt32(vvntIndex)];
+                if (lcolColumn == null)
+                    throw new IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal: " + vvntIndex);
+                return new Field(mrstOwner, lcolColumn);
+            }
+        }
+    }
+
+    /// <summary>
+    /// One column of the current row; a database NULL reads as DBNull.
+    /// </summary>
+    public class Field
+    {
+        private readonly Recordset mrstOwner;
+        private readonly DataColumn mcolColumn;
+
+        internal Field(Recordset vrstOwner, DataColumn vcolColumn)
+        {
+            mrstOwner = vrstOwner;
+            mcolColumn = vcolColumn;
+        }
+
+        public string Name => mcolColumn.ColumnName;
+
+        public object Value => mrstOwner.CurrentRow[mcolColumn];
+    }
+
+    /// <summary>
+    /// ADO's connection object. The entity layers declare it beside their SqlClient connection and
+    /// open nothing through it; their recordsets run on the SqlClient connection.
+    /// </summary>
+    public class Connection
+    {
+    }
+}
