@@ -2,6 +2,11 @@
 
 CREATE TABLE [dbo].[tblAudit](
     [lngPKAudit] [int] IDENTITY(1,1) NOT NULL,
+    [strChangeDescription] [nvarchar](255) NOT NULL DEFAULT '',
+    [dtmDateChanged] [datetime] NOT NULL DEFAULT '19000101',
+    [strNewValue] [nvarchar](255) NOT NULL DEFAULT '',
+    [strOldValue] [nvarchar](255) NOT NULL DEFAULT '',
+    [dtmTimeChanged] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKAudit] PRIMARY KEY ([lngPKAudit])

@@ -2,6 +2,10 @@
 
 CREATE TABLE [dbo].[tblAutoEnrolHistory](
     [lngPKAutoEnrolHistory] [int] IDENTITY(1,1) NOT NULL,
+    [dtmCreated] [datetime] NOT NULL DEFAULT '19000101',
+    [lngenmSubmissionStatus] [int] NOT NULL DEFAULT 0,
+    [dtmModified] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmPertinentDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKpay] [int] NOT NULL DEFAULT 0,
     [dtmTypeDate] [datetime] NOT NULL DEFAULT '19000101',

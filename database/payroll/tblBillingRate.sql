@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblBillingRate](
     [lngPKBillingRate] [int] IDENTITY(1,1) NOT NULL,
+    [strRateCode] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKCustomer] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKBillingRate] PRIMARY KEY ([lngPKBillingRate])
 )

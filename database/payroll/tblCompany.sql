@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblCompany](
     [lngPKCompany] [int] IDENTITY(1,1) NOT NULL,
+    [dtmNextThreeYearAnniversary] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmReEnrolmentDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKBankAccount] [int] NOT NULL DEFAULT 0,
     [lngFKLUPayFrequency] [int] NOT NULL DEFAULT 0,
     [lngFKLUBACSFileFormat] [int] NOT NULL DEFAULT 0,

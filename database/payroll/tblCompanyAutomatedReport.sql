@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblCompanyAutomatedReport](
     [lngPKCompanyAutomatedReport] [int] IDENTITY(1,1) NOT NULL,
+    [lngReportNumber] [int] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [lngFKLUPayFrequency] [int] NOT NULL DEFAULT 0,
     [blnFinalReport] [bit] NOT NULL DEFAULT 0,

@@ -2,6 +2,9 @@
 
 CREATE TABLE [dbo].[tblCompanyExtension](
     [lngPKCompanyExtension] [int] IDENTITY(1,1) NOT NULL,
+    [lngAutoRepPayPeriod] [int] NOT NULL DEFAULT 0,
+    [dblContractorUTR] [float] NOT NULL DEFAULT 0,
+    [dblNextCISDue] [float] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [blnBACSListDates] [bit] NOT NULL DEFAULT 0,
     [blnShowRetainedHolidayPay] [bit] NOT NULL DEFAULT 0,

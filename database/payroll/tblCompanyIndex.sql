@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblCompanyIndex](
     [lngPKCompanyIndex] [int] IDENTITY(1,1) NOT NULL,
+    [lngCompanyIndex] [int] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKCompanyIndex] PRIMARY KEY ([lngPKCompanyIndex])
 )

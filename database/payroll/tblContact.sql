@@ -2,6 +2,11 @@
 
 CREATE TABLE [dbo].[tblContact](
     [lngPKContact] [int] IDENTITY(1,1) NOT NULL,
+    [strEmail] [nvarchar](255) NOT NULL DEFAULT '',
+    [strFaxNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [strForename] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSurname] [nvarchar](255) NOT NULL DEFAULT '',
+    [strTelephoneNumber] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKLUTitle] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKContact] PRIMARY KEY ([lngPKContact])
 )

@@ -2,6 +2,13 @@
 
 CREATE TABLE [dbo].[tblDefaultCompany](
     [lngPKDefaultCompany] [int] IDENTITY(1,1) NOT NULL,
+    [blnEmpOutOfUK] [bit] NOT NULL DEFAULT 0,
+    [blnEmpPaidtoThirdParty] [bit] NOT NULL DEFAULT 0,
+    [blnExpensesorBenefits] [bit] NOT NULL DEFAULT 0,
+    [blnFreeOfTaxPayments] [bit] NOT NULL DEFAULT 0,
+    [strNormalHoursWorked] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnP11DDue] [bit] NOT NULL DEFAULT 0,
+    [blnServicePayments] [bit] NOT NULL DEFAULT 0,
     [lngFKBankAccount] [int] NOT NULL DEFAULT 0,
     [lngFKContact] [int] NOT NULL DEFAULT 0,
     [lngFKLUBACSFileFormat] [int] NOT NULL DEFAULT 0,

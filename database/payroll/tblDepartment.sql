@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblDepartment](
     [lngPKDepartment] [int] IDENTITY(1,1) NOT NULL,
+    [strShortCode] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [strDepartmentName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKDepartment] PRIMARY KEY ([lngPKDepartment])

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblEOYTotal](
     [lngPKEOYTotal] [int] IDENTITY(1,1) NOT NULL,
+    [blnAlreadySentByBacs] [bit] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [lngFKRTILog] [int] NOT NULL DEFAULT 0,
     [lngMonthNumber] [int] NOT NULL DEFAULT 0,

@@ -2,6 +2,11 @@
 
 CREATE TABLE [dbo].[tblEmployeeAEO](
     [lngPKEmployeeAEO] [int] IDENTITY(1,1) NOT NULL,
+    [strAEOReferenceNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [strAOEIssuingBodyReference] [nvarchar](255) NOT NULL DEFAULT '',
+    [dblLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dtmRBStartDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKLUAEO] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeAEO] PRIMARY KEY ([lngPKEmployeeAEO])

@@ -2,6 +2,10 @@
 
 CREATE TABLE [dbo].[tblEmployeeSMP](
     [lngPKEmployeeSMP] [int] IDENTITY(1,1) NOT NULL,
+    [dtmActualDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmExpectedDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmNotifiedLeaveStart] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmPRIstart] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeSMP] PRIMARY KEY ([lngPKEmployeeSMP])
 )

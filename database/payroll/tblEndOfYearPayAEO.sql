@@ -2,6 +2,10 @@
 
 CREATE TABLE [dbo].[tblEndOfYearPayAEO](
     [lngPKEndOfYearPayAEO] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblBFLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dblCFDeficitAmount] [float] NOT NULL DEFAULT 0,
+    [dblCFPERAmount] [float] NOT NULL DEFAULT 0,
     [lngFKEmployeeAEO] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEndOfYearPayAEO] PRIMARY KEY ([lngPKEndOfYearPayAEO])
 )

@@ -2,6 +2,9 @@
 
 CREATE TABLE [dbo].[tblFBIRegistration](
     [lngPKFBIRegistration] [int] IDENTITY(1,1) NOT NULL,
+    [strAgentID] [nvarchar](255) NOT NULL DEFAULT '',
+    [strAuthenicationValue] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSenderId] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKContact] [int] NOT NULL DEFAULT 0,
     [lngFKLUSender] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKFBIRegistration] PRIMARY KEY ([lngPKFBIRegistration])

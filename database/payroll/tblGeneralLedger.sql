@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblGeneralLedger](
     [lngPKGeneralLedger] [int] IDENTITY(1,1) NOT NULL,
+    [strGLCode] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [strGLDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKGeneralLedger] PRIMARY KEY ([lngPKGeneralLedger])

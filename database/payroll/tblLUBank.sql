@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblLUBank](
     [lngPKLUBank] [int] IDENTITY(1,1) NOT NULL,
+    [strBankSortCode] [nvarchar](255) NOT NULL DEFAULT '',
     [strBankName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUBank] PRIMARY KEY ([lngPKLUBank])
 )

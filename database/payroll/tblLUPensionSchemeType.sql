@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblLUPensionSchemeType](
     [lngPKLUPensionSchemeType] [int] IDENTITY(1,1) NOT NULL,
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     [strPensionSchemeType] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUPensionSchemeType] PRIMARY KEY ([lngPKLUPensionSchemeType])
 )

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblLUTitle](
     [lngPKLUTitle] [int] IDENTITY(1,1) NOT NULL,
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
     [strTitle] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUTitle] PRIMARY KEY ([lngPKLUTitle])
 )

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblLUVPDBName](
     [lngPKLUVPDBName] [int] IDENTITY(1,1) NOT NULL,
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
     [strVPDBName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUVPDBName] PRIMARY KEY ([lngPKLUVPDBName])
 )

@@ -2,6 +2,12 @@
 
 CREATE TABLE [dbo].[tblP35Detail](
     [lngPKP35Detail] [int] IDENTITY(1,1) NOT NULL,
+    [blnEmpOutOfUKIsInc] [bit] NOT NULL DEFAULT 0,
+    [blnEmpPaidtoThirdPartyIsInc] [bit] NOT NULL DEFAULT 0,
+    [blnFormForEveryone] [bit] NOT NULL DEFAULT 0,
+    [lngNoParts] [int] NOT NULL DEFAULT 0,
+    [blnP14Enclosed] [bit] NOT NULL DEFAULT 0,
+    [blnServicePaymentsIsInc] [bit] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [blnEmpOutOfUK] [bit] NOT NULL DEFAULT 0,
     [blnEmpPaidtoThirdParty] [bit] NOT NULL DEFAULT 0,

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPayASPP](
     [lngPKPayASPP] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFKITDaysTaken] [float] NOT NULL DEFAULT 0,
+    [dblKITDaysTakenThisPeriod] [float] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayASPP] PRIMARY KEY ([lngPKPayASPP])
 )

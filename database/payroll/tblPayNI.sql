@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblPayNI](
     [lngPKPayNI] [int] IDENTITY(1,1) NOT NULL,
+    [dblNIGrs] [float] NOT NULL DEFAULT 0,
     [lngFKLUNICode] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayNI] PRIMARY KEY ([lngPKPayNI])

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPaySAP](
     [lngPKPaySAP] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFKITDays] [float] NOT NULL DEFAULT 0,
+    [dblKITDays] [float] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySAP] PRIMARY KEY ([lngPKPaySAP])
 )

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPaySharedPL](
     [lngPKPaySharedPL] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFSplitDaysTaken] [float] NOT NULL DEFAULT 0,
+    [dblSplitDaysTakenThisPeriod] [float] NOT NULL DEFAULT 0,
     [lngFKPartnerDetails] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySharedPL] PRIMARY KEY ([lngPKPaySharedPL])

@@ -2,6 +2,19 @@
 
 CREATE TABLE [dbo].[tblPaySick](
     [lngPKPaySick] [int] IDENTITY(1,1) NOT NULL,
+    [dblAverageWeeklyEarnings] [float] NOT NULL DEFAULT 0,
+    [dtmEndPIW] [datetime] NOT NULL DEFAULT '19000101',
+    [lngQualifyingDays] [int] NOT NULL DEFAULT 0,
+    [dtmSickEndDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dblSickHours] [float] NOT NULL DEFAULT 0,
+    [dtmSickStartDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dblSSPDue] [float] NOT NULL DEFAULT 0,
+    [blnSSPNotDue] [bit] NOT NULL DEFAULT 0,
+    [strSSPNotDueReason] [nvarchar](255) NOT NULL DEFAULT '',
+    [dtmStartPIW] [datetime] NOT NULL DEFAULT '19000101',
+    [lngTotalNumberOfWeeks] [int] NOT NULL DEFAULT 0,
+    [lngTotalWaitingDays] [int] NOT NULL DEFAULT 0,
+    [lngWaitingDays] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySick] PRIMARY KEY ([lngPKPaySick])
 )

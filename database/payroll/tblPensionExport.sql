@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblPensionExport](
     [lngPKPensionExport] [int] IDENTITY(1,1) NOT NULL,
+    [strFileDefinitionName] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKBeneficiary] [int] NOT NULL DEFAULT 0,
     [strDefinitionName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExport] PRIMARY KEY ([lngPKPensionExport])

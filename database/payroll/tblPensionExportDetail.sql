@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPensionExportDetail](
     [lngPKPensionExportDetail] [int] IDENTITY(1,1) NOT NULL,
+    [strColumnName] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngRowOrder] [int] NOT NULL DEFAULT 0,
     [lngFKPensionExport] [int] NOT NULL DEFAULT 0,
     [lngFKPensionExportField] [int] NOT NULL DEFAULT 0,
     [lngFKPensionExportGroup] [int] NOT NULL DEFAULT 0,

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblPensionExportField](
     [lngPKPensionExportField] [int] IDENTITY(1,1) NOT NULL,
+    [strFieldDescription] [nvarchar](255) NOT NULL DEFAULT '',
     [strFieldname] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExportField] PRIMARY KEY ([lngPKPensionExportField])
 )

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblPensionExportGroup](
     [lngPKPensionExportGroup] [int] IDENTITY(1,1) NOT NULL,
+    [strRowGroup] [nvarchar](255) NOT NULL DEFAULT '',
     [strGroupName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExportGroup] PRIMARY KEY ([lngPKPensionExportGroup])
 )

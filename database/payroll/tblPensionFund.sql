@@ -5,6 +5,15 @@
 
 CREATE TABLE [dbo].[tblPensionFund](
     [lngPKPensionFund] [int] IDENTITY(1,1) NOT NULL,
+    [lngECONSCONSelection] [int] NOT NULL DEFAULT 0,
+    [blnEeCalcBetweenLELandUEL] [bit] NOT NULL DEFAULT 0,
+    [blnErCalcBetweenLELandUEL] [bit] NOT NULL DEFAULT 0,
+    [blnErPaysEeNIRebate] [bit] NOT NULL DEFAULT 0,
+    [blnIRAPP] [bit] NOT NULL DEFAULT 0,
+    [strSCONCOMP] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSCONCOMPSuffix] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSCONCOSR] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSCONCOSRSuffix] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKAEGroup] [int] NOT NULL DEFAULT 0,
     [lngFKBeneficiary] [int] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,

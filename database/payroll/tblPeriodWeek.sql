@@ -2,6 +2,9 @@
 
 CREATE TABLE [dbo].[tblPeriodWeek](
     [lngPKPeriodWeek] [int] IDENTITY(1,1) NOT NULL,
+    [dtmPayDate] [datetime] NOT NULL DEFAULT '19000101',
+    [lngWeekNumber] [int] NOT NULL DEFAULT 0,
+    [dtmWeekStartDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKLUTaxYear] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPeriodWeek] PRIMARY KEY ([lngPKPeriodWeek])
 )

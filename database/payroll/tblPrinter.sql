@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblPrinter](
     [lngPKPrinter] [int] IDENTITY(1,1) NOT NULL,
+    [strDeviceName] [nvarchar](255) NOT NULL DEFAULT '',
     [strPrinterName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPrinter] PRIMARY KEY ([lngPKPrinter])
 )

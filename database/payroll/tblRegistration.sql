@@ -2,6 +2,12 @@
 
 CREATE TABLE [dbo].[tblRegistration](
     [lngPKRegistration] [int] IDENTITY(1,1) NOT NULL,
+    [dtmLicenseExpiryDate] [datetime] NOT NULL DEFAULT '19000101',
+    [strRegistrationCompany] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRegistrationPINGroup1] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRegistrationPINGroup2] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRegistrationPINGroup3] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRegistrationPINGroup4] [nvarchar](255) NOT NULL DEFAULT '',
     [strRegistrationName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKRegistration] PRIMARY KEY ([lngPKRegistration])
 )

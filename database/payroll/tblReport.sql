@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblReport](
     [lngPKReport] [int] IDENTITY(1,1) NOT NULL,
+    [blnPayslipReport] [bit] NOT NULL DEFAULT 0,
     [lngFKReportMessage] [int] NOT NULL DEFAULT 0,
     [lngReportNumber] [int] NOT NULL DEFAULT 0,
     [strReportName] [nvarchar](255) NOT NULL DEFAULT '',

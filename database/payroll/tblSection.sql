@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblSection](
     [lngPKSection] [int] IDENTITY(1,1) NOT NULL,
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSection] [nvarchar](255) NOT NULL DEFAULT '',
     [strSectionName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKSection] PRIMARY KEY ([lngPKSection])
 )

@@ -2,6 +2,9 @@
 
 CREATE TABLE [dbo].[tblTaxCredit](
     [lngPKTaxCredit] [int] IDENTITY(1,1) NOT NULL,
+    [dblDayRate] [float] NOT NULL DEFAULT 0,
+    [dtmEndDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmStartDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKTaxCredit] PRIMARY KEY ([lngPKTaxCredit])
 )

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblTaxDistrict](
     [lngPKTaxDistrict] [int] IDENTITY(1,1) NOT NULL,
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     [strTaxDistrict] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKTaxDistrict] PRIMARY KEY ([lngPKTaxDistrict])
 )

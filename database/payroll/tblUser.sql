@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblUser](
     [lngPKUser] [int] IDENTITY(1,1) NOT NULL,
+    [blnHideXMLMsg] [bit] NOT NULL DEFAULT 0,
+    [blnRTIUIEnabled] [bit] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [lngFKCurrentSection] [int] NOT NULL DEFAULT 0,
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblUserCompany](
     [lngPKUserCompany] [int] IDENTITY(1,1) NOT NULL,
+    [lngRTIActionAfterP32] [int] NOT NULL DEFAULT 0,
+    [lngRTIActionAfterPayslip] [int] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [lngFKUser] [int] NOT NULL DEFAULT 0,
     [blnCompanyEdit] [bit] NOT NULL DEFAULT 0,

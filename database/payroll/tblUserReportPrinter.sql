@@ -2,6 +2,9 @@
 
 CREATE TABLE [dbo].[tblUserReportPrinter](
     [lngPKUserReportPrinter] [int] IDENTITY(1,1) NOT NULL,
+    [lngDuplex] [int] NOT NULL DEFAULT 0,
+    [lngPaperBin] [int] NOT NULL DEFAULT 0,
+    [lngPaperSize] [int] NOT NULL DEFAULT 0,
     [lngFKPrinter] [int] NOT NULL DEFAULT 0,
     [lngFKReport] [int] NOT NULL DEFAULT 0,
     [lngFKUser] [int] NOT NULL DEFAULT 0,

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblVariant](
     [lngPKVariant] [int] IDENTITY(1,1) NOT NULL,
+    [strApplicationTitle] [nvarchar](255) NOT NULL DEFAULT '',
     [lngVariantType] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKVariant] PRIMARY KEY ([lngPKVariant])
 )
