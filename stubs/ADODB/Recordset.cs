@@ -21,10 +21,20 @@ namespace ADODB
         /// <summary>
         /// Runs the query on the open connection and holds its rows, the first one current.
         /// </summary>
-        public void Open(string vstrSource, SqlConnection vcnnConnection, SqlTransaction vtrnTransaction = null)
+        public void Open(string vstrSource, SqlConnection vcnnConnection)
         {
-            using (SqlCommand lcmdCommand = new SqlCommand(vstrSource, vcnnConnection, vtrnTransaction))
-            using (SqlDataAdapter ladpAdapter = new SqlDataAdapter(lcmdCommand))
+            using (SqlCommand lcmdCommand = new SqlCommand(vstrSource, vcnnConnection))
+            {
+                Open(lcmdCommand);
+            }
+        }
+
+        /// <summary>
+        /// Runs the command, with its parameters, and holds its rows, the first one current.
+        /// </summary>
+        public void Open(SqlCommand vcmdSource)
+        {
+            using (SqlDataAdapter ladpAdapter = new SqlDataAdapter(vcmdSource))
             {
                 DataTable ltblRows = new DataTable();
                 ladpAdapter.Fill(ltblRows);

@@ -1,0 +1,21 @@
+using System;
+
+namespace DRADANIX
+{
+    /// <summary>
+    /// One row of tblCompanyWeek; each property is the column of that name without its type prefix.
+    /// </summary>
+    public class clsCompanyWeek
+    {
+        public int PKCompanyWeek { get; set; }
+        public int FKCompany { get; set; }
+        public DateTime PayDate { get; set; }
+        public DateTime WeekEndDate { get; set; }
+        public int WeekNumber { get; set; }
+        public DateTime WeekStartDate { get; set; }
+    }
+
+    public class clsCompanyWeeks : clsEntityCollection<clsCompanyWeek>
+    {
+    }
+}

@@ -1,0 +1,67 @@
+using System;
+
+namespace DRADANIX
+{
+    /// <summary>
+    /// One row of tblEmployee; each property is the column of that name without its type prefix.
+    /// </summary>
+    public class clsEmployee
+    {
+        public int PKEmployee { get; set; }
+        public bool ActiveAEPension { get; set; }
+        public DateTime ContractualEnrolment { get; set; }
+        public bool CumulativeTaxBasis { get; set; }
+        public int CurTaxAtWM { get; set; }
+        public string CurTaxCode { get; set; }
+        public int CurTaxPeriodWM { get; set; }
+        public DateTime DirectorDate { get; set; }
+        public int FKLUNICode { get; set; }
+        public int FKLUPayFrequency { get; set; }
+        public int FKLUPaymentMethod { get; set; }
+        public string Forenames { get; set; }
+        public bool FPSSubmitted { get; set; }
+        public string IRPRNumber { get; set; }
+        public bool IrregularPayment { get; set; }
+        public DateTime JobholderOptOut { get; set; }
+        public DateTime JoinDate { get; set; }
+        public int LastPayStatus { get; set; }
+        public int LastPayWM { get; set; }
+        public DateTime LastPIWDate { get; set; }
+        public int LastTaxWM { get; set; }
+        public bool Locked { get; set; }
+        public string LockedBy { get; set; }
+        public string NewTaxCode { get; set; }
+        public bool NewTaxCodeTaxBasis { get; set; }
+        public string NormalHoursWorked { get; set; }
+        public int NoWeeksSSP { get; set; }
+        public DateTime OptInEnrolment { get; set; }
+        public bool P38Sdeclaration { get; set; }
+        public string P451CorrelationID { get; set; }
+        public string P451Status { get; set; }
+        public DateTime P45EnteredDate { get; set; }
+        public double P45GP { get; set; }
+        public double P45Tax { get; set; }
+        public double PayRate { get; set; }
+        public int ProRataCalculationType { get; set; }
+        public int ProRataDaysWorked { get; set; }
+        public bool ProRataFirstPayment { get; set; }
+        public bool Salaried { get; set; }
+        public double Salary { get; set; }
+        public DateTime SLoanStopDate { get; set; }
+        public DateTime SSPStartDate { get; set; }
+        public int StartPayWM { get; set; }
+        public double StdHours { get; set; }
+        public bool StudentLoan { get; set; }
+        public DateTime StudentLoanStartDate { get; set; }
+        public string Surname { get; set; }
+        public DateTime TUPE { get; set; }
+        public string WNUCorrelationID { get; set; }
+        public bool WNUDue { get; set; }
+        public string WNUStatus { get; set; }
+        public DateTime WorkerPostponeDate { get; set; }
+    }
+
+    public class clsEmployees : clsEntityCollection<clsEmployee>
+    {
+    }
+}
