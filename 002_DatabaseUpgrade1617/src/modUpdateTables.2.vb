@@ -2059,13 +2059,16 @@ Partial Module modUpdateTables
       rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
-      strQuery = "DELETE FROM tblLURegularCharge WHERE strName LIKE 'Payroll Processing Service (%'" + rcmd.CommandText = strQuery
+      strQuery = "DELETE FROM tblLURegularCharge WHERE strName LIKE 'Payroll Processing Service (%'"
+      rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
-      strQuery = "DELETE FROM tblLURegularCharge WHERE strName LIKE 'Payroll Processing (%'" + rcmd.CommandText = strQuery
+      strQuery = "DELETE FROM tblLURegularCharge WHERE strName LIKE 'Payroll Processing (%'"
+      rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
-      strQuery = "UPDATE tblLURegularCharge SET lngenmRegularChargeSystemID = 1 WHERE strName = 'Payroll Processing Service'" + rcmd.CommandText = strQuery
+      strQuery = "UPDATE tblLURegularCharge SET lngenmRegularChargeSystemID = 1 WHERE strName = 'Payroll Processing Service'"
+      rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
       ' BIGINT, unlike the INT keys elsewhere in this routine.

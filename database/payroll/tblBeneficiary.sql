@@ -22,6 +22,7 @@ CREATE TABLE [dbo].[tblBeneficiary](
     [strNOWSchemeIndicator] [nvarchar](255) NOT NULL DEFAULT '',
     [strPhoneNumber] [nvarchar](255) NOT NULL DEFAULT '',
     [strPostcode] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnLocked] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKBeneficiary] PRIMARY KEY ([lngPKBeneficiary])
 )
 GO

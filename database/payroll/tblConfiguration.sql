@@ -6,6 +6,7 @@ CREATE TABLE [dbo].[tblConfiguration](
     [lngFKVariant] [int] NOT NULL DEFAULT 0,
     [lngEnumFeatureSet] [int] NOT NULL DEFAULT 0,
     [strVersion] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnIncludeEOYDeclarations] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKConfiguration] PRIMARY KEY ([lngPKConfiguration])
 )
 GO

@@ -3,6 +3,12 @@
 CREATE TABLE [dbo].[tblLUAEODeduction](
     [lngPKLUAEODeduction] [int] IDENTITY(1,1) NOT NULL,
     [strPayFrequency] [nvarchar](255) NOT NULL DEFAULT '',
+    [dblLowerEarnings] [float] NOT NULL DEFAULT 0,
+    [dblUpperEarnings] [float] NOT NULL DEFAULT 0,
+    [dblDeductionAmount] [float] NOT NULL DEFAULT 0,
+    [lngDeductionPercentage] [int] NOT NULL DEFAULT 0,
+    [lngRemainderPercentage] [int] NOT NULL DEFAULT 0,
+    [lngAEOType] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUAEODeduction] PRIMARY KEY ([lngPKLUAEODeduction])
 )
 GO

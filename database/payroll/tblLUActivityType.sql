@@ -5,6 +5,7 @@ CREATE TABLE [dbo].[tblLUActivityType](
     [lngPositionRelativeToPayslipDate] [int] NOT NULL DEFAULT 0,
     [lngenmRescheduleAction] [int] NOT NULL DEFAULT 0,
     [strActivityTypeName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUActivityType] PRIMARY KEY ([lngPKLUActivityType])
 )
 GO

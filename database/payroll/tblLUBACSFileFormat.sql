@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblLUBACSFileFormat](
     [lngPKLUBACSFileFormat] [int] IDENTITY(1,1) NOT NULL,
     [strBACSFileFormat] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUBACSFileFormat] PRIMARY KEY ([lngPKLUBACSFileFormat])
 )
 GO

@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblLUPensionSchemeType](
     [lngPKLUPensionSchemeType] [int] IDENTITY(1,1) NOT NULL,
     [strPensionSchemeType] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUPensionSchemeType] PRIMARY KEY ([lngPKLUPensionSchemeType])
 )
 GO

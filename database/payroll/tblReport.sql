@@ -5,6 +5,16 @@ CREATE TABLE [dbo].[tblReport](
     [lngFKReportMessage] [int] NOT NULL DEFAULT 0,
     [lngReportNumber] [int] NOT NULL DEFAULT 0,
     [strReportName] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnUserDefinableOffsets] [bit] NOT NULL DEFAULT 0,
+    [blnPayslipReport] [bit] NOT NULL DEFAULT 0,
+    [strPrinterName] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngPaperSize] [int] NOT NULL DEFAULT 0,
+    [lngPaperBin] [int] NOT NULL DEFAULT 0,
+    [lngDuplex] [int] NOT NULL DEFAULT 0,
+    [lngEnumReportEngine] [int] NOT NULL DEFAULT 0,
+    [lngEnumReportType] [int] NOT NULL DEFAULT 0,
+    [blnAutomatedReport] [bit] NOT NULL DEFAULT 0,
+    [lngenmReportCategory] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKReport] PRIMARY KEY ([lngPKReport])
 )
 GO

@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblSection](
     [lngPKSection] [int] IDENTITY(1,1) NOT NULL,
     [strSectionName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSection] [nvarchar](20) NULL,
     CONSTRAINT [lngPKSection] PRIMARY KEY ([lngPKSection])
 )
 GO

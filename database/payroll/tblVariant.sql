@@ -3,6 +3,22 @@
 CREATE TABLE [dbo].[tblVariant](
     [lngPKVariant] [int] IDENTITY(1,1) NOT NULL,
     [lngVariantType] [int] NOT NULL DEFAULT 0,
+    [strApplicationTitle] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnEnableVPLink] [bit] NOT NULL DEFAULT 0,
+    [strVPFileLocation] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnVPImportLocked] [bit] NOT NULL DEFAULT 0,
+    [blnBatchImportLocked] [bit] NOT NULL DEFAULT 0,
+    [strBatchLockedUser] [nvarchar](255) NOT NULL DEFAULT '',
+    [strBatchPath] [nvarchar](255) NOT NULL DEFAULT '',
+    [strImportFilePath] [nvarchar](255) NOT NULL DEFAULT '',
+    [strPaySSFilePath] [nvarchar](255) NOT NULL DEFAULT '',
+    [strCSVEmployeeImportPath] [nvarchar](255) NOT NULL DEFAULT '',
+    [strCSVCompanyExportPath] [nvarchar](255) NOT NULL DEFAULT '',
+    [strCompanyName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strTelephoneNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRenewWebsite] [nvarchar](255) NOT NULL DEFAULT '',
+    [strOrderformWebsite] [nvarchar](255) NOT NULL DEFAULT '',
+    [strBulletinWebsite] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKVariant] PRIMARY KEY ([lngPKVariant])
 )
 GO
