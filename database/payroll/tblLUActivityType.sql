@@ -6,6 +6,7 @@ CREATE TABLE [dbo].[tblLUActivityType](
     [lngenmRescheduleAction] [int] NOT NULL DEFAULT 0,
     [lngenmDefaultAction] [int] NOT NULL DEFAULT 0,
     [strActivityTypeName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUActivityType] PRIMARY KEY ([lngPKLUActivityType])
 )
 GO
