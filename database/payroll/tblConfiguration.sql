@@ -46,7 +46,6 @@ CREATE TABLE [dbo].[tblConfiguration](
     [lngFKVariant] [int] NOT NULL DEFAULT 0,
     [lngEnumFeatureSet] [int] NOT NULL DEFAULT 0,
     [strVersion] [nvarchar](255) NOT NULL DEFAULT '',
-    [blnIncludeEOYDeclarations] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKConfiguration] PRIMARY KEY ([lngPKConfiguration])
 )
 GO

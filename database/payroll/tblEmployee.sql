@@ -122,8 +122,6 @@ CREATE TABLE [dbo].[tblEmployee](
     [strSurname] [nvarchar](255) NOT NULL DEFAULT '',
     [strTradingName] [nvarchar](255) NOT NULL DEFAULT '',
     [strVATNumber] [nvarchar](255) NOT NULL DEFAULT '',
-    [lngLastPayStatus] [int] NOT NULL DEFAULT 0,
-    [lngLastTaxWM] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployee] PRIMARY KEY ([lngPKEmployee])
 )
 GO

@@ -4,7 +4,6 @@ CREATE TABLE [dbo].[tblLUPensionSchemeType](
     [lngPKLUPensionSchemeType] [int] IDENTITY(1,1) NOT NULL,
     [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     [strPensionSchemeType] [nvarchar](255) NOT NULL DEFAULT '',
-    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUPensionSchemeType] PRIMARY KEY ([lngPKLUPensionSchemeType])
 )
 GO

@@ -4,7 +4,6 @@ CREATE TABLE [dbo].[tblPensionExportField](
     [lngPKPensionExportField] [int] IDENTITY(1,1) NOT NULL,
     [strFieldDescription] [nvarchar](255) NOT NULL DEFAULT '',
     [strFieldname] [nvarchar](255) NOT NULL DEFAULT '',
-    [strFieldDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExportField] PRIMARY KEY ([lngPKPensionExportField])
 )
 GO

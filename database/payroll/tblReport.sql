@@ -7,7 +7,6 @@ CREATE TABLE [dbo].[tblReport](
     [lngReportNumber] [int] NOT NULL DEFAULT 0,
     [strReportName] [nvarchar](255) NOT NULL DEFAULT '',
     [blnUserDefinableOffsets] [bit] NOT NULL DEFAULT 0,
-    [blnPayslipReport] [bit] NOT NULL DEFAULT 0,
     [strPrinterName] [nvarchar](255) NOT NULL DEFAULT '',
     [lngPaperSize] [int] NOT NULL DEFAULT 0,
     [lngPaperBin] [int] NOT NULL DEFAULT 0,

@@ -5,7 +5,6 @@ CREATE TABLE [dbo].[tblSection](
     [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     [strSection] [nvarchar](255) NOT NULL DEFAULT '',
     [strSectionName] [nvarchar](255) NOT NULL DEFAULT '',
-    [strSection] [nvarchar](20) NULL,
     CONSTRAINT [lngPKSection] PRIMARY KEY ([lngPKSection])
 )
 GO

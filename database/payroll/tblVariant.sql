@@ -4,7 +4,6 @@ CREATE TABLE [dbo].[tblVariant](
     [lngPKVariant] [int] IDENTITY(1,1) NOT NULL,
     [strApplicationTitle] [nvarchar](255) NOT NULL DEFAULT '',
     [lngVariantType] [int] NOT NULL DEFAULT 0,
-    [strApplicationTitle] [nvarchar](255) NOT NULL DEFAULT '',
     [blnEnableVPLink] [bit] NOT NULL DEFAULT 0,
     [strVPFileLocation] [nvarchar](255) NOT NULL DEFAULT '',
     [blnVPImportLocked] [bit] NOT NULL DEFAULT 0,
