@@ -4,6 +4,7 @@ CREATE TABLE [dbo].[tblBankAccount](
     [lngPKBankAccount] [int] IDENTITY(1,1) NOT NULL,
     [lngFKLUBank] [int] NOT NULL DEFAULT 0,
     [strBankAccountName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strBankAccountNo] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKBankAccount] PRIMARY KEY ([lngPKBankAccount])
 )
 GO

@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblBillingRate](
     [lngPKBillingRate] [int] IDENTITY(1,1) NOT NULL,
     [lngFKCustomer] [int] NOT NULL DEFAULT 0,
+    [strRateCode] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKBillingRate] PRIMARY KEY ([lngPKBillingRate])
 )
 GO

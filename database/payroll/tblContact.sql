@@ -3,6 +3,11 @@
 CREATE TABLE [dbo].[tblContact](
     [lngPKContact] [int] IDENTITY(1,1) NOT NULL,
     [lngFKLUTitle] [int] NOT NULL DEFAULT 0,
+    [strEmail] [nvarchar](255) NOT NULL DEFAULT '',
+    [strFaxNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [strForename] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSurname] [nvarchar](255) NOT NULL DEFAULT '',
+    [strTelephoneNumber] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKContact] PRIMARY KEY ([lngPKContact])
 )
 GO

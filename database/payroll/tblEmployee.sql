@@ -95,6 +95,20 @@ CREATE TABLE [dbo].[tblEmployee](
     [strSurname] [nvarchar](255) NOT NULL DEFAULT '',
     [strTradingName] [nvarchar](255) NOT NULL DEFAULT '',
     [strVATNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [dblBFHolidayCreditsAccrued] [float] NOT NULL DEFAULT 0,
+    [dblBFHolidayCreditsAdjustment] [float] NOT NULL DEFAULT 0,
+    [dblBFHolidayCreditsTaken] [float] NOT NULL DEFAULT 0,
+    [dblCFHolidayCreditsAccrued] [float] NOT NULL DEFAULT 0,
+    [dblCFHolidayCreditsAdjustment] [float] NOT NULL DEFAULT 0,
+    [dblCFHolidayCreditsTaken] [float] NOT NULL DEFAULT 0,
+    [lngCalculationType] [int] NOT NULL DEFAULT 0,
+    [dblHolidayGPPer] [float] NOT NULL DEFAULT 0,
+    [strNewTaxCode] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnUserDefinedFlag1] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag2] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag3] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag4] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag5] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployee] PRIMARY KEY ([lngPKEmployee])
 )
 GO

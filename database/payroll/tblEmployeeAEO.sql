@@ -4,6 +4,16 @@ CREATE TABLE [dbo].[tblEmployeeAEO](
     [lngPKEmployeeAEO] [int] IDENTITY(1,1) NOT NULL,
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKLUAEO] [int] NOT NULL DEFAULT 0,
+    [strAEOReferenceNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [strAOEIssuingBodyReference] [nvarchar](255) NOT NULL DEFAULT '',
+    [dblBFLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblBFLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dblLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [blnPaymentsFinished] [bit] NOT NULL DEFAULT 0,
+    [dblProtectedEarnings] [float] NOT NULL DEFAULT 0,
+    [dtmRBStartDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dblValue] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeAEO] PRIMARY KEY ([lngPKEmployeeAEO])
 )
 GO

@@ -10,6 +10,11 @@ CREATE TABLE [dbo].[tblEmployeeAdditionDeduction](
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKGeneralLedger] [int] NOT NULL DEFAULT 0,
     [lngFKLUPaymentMethod] [int] NOT NULL DEFAULT 0,
+    [dblBFLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblBFLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dblLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dblValue] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeAdditionDeduction] PRIMARY KEY ([lngPKEmployeeAdditionDeduction])
 )
 GO

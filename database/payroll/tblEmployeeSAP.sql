@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblEmployeeSAP](
     [lngPKEmployeeSAP] [int] IDENTITY(1,1) NOT NULL,
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
+    [dtmNotifiedLeaveStart] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmSAPStop] [datetime] NOT NULL DEFAULT '19000101',
     CONSTRAINT [lngPKEmployeeSAP] PRIMARY KEY ([lngPKEmployeeSAP])
 )
 GO

@@ -3,6 +3,18 @@
 CREATE TABLE [dbo].[tblEmployeeSMP](
     [lngPKEmployeeSMP] [int] IDENTITY(1,1) NOT NULL,
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
+    [dtmExpectedDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmActualDate] [datetime] NOT NULL DEFAULT '19000101',
+    [blnStillBirth] [bit] NOT NULL DEFAULT 0,
+    [dtmPRIstart] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmNotifiedLeaveStart] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmSMPStop] [datetime] NOT NULL DEFAULT '19000101',
+    [dblMAPaid] [float] NOT NULL DEFAULT 0,
+    [lngBasicAdjustment] [int] NOT NULL DEFAULT 0,
+    [dblAverageWeeklyEarnings] [float] NOT NULL DEFAULT 0,
+    [blnMATB1Provided] [bit] NOT NULL DEFAULT 0,
+    [dblLEL] [float] NOT NULL DEFAULT 0,
+    [lngLatestWeekNo] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeSMP] PRIMARY KEY ([lngPKEmployeeSMP])
 )
 GO

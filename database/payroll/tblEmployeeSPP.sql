@@ -3,6 +3,17 @@
 CREATE TABLE [dbo].[tblEmployeeSPP](
     [lngPKEmployeeSPP] [int] IDENTITY(1,1) NOT NULL,
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
+    [blnAdoption] [bit] NOT NULL DEFAULT 0,
+    [dtmMatchNotified] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmExpectedDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmActualDate] [datetime] NOT NULL DEFAULT '19000101',
+    [blnStillBirth] [bit] NOT NULL DEFAULT 0,
+    [dtmNotifiedLeaveStart] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmSPPStop] [datetime] NOT NULL DEFAULT '19000101',
+    [lngBasicAdjustment] [int] NOT NULL DEFAULT 0,
+    [dblAverageWeeklyEarnings] [float] NOT NULL DEFAULT 0,
+    [blnSC3Provided] [bit] NOT NULL DEFAULT 0,
+    [dblLEL] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeSPP] PRIMARY KEY ([lngPKEmployeeSPP])
 )
 GO

@@ -4,6 +4,7 @@ CREATE TABLE [dbo].[tblGeneralLedger](
     [lngPKGeneralLedger] [int] IDENTITY(1,1) NOT NULL,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [strGLDescription] [nvarchar](255) NOT NULL DEFAULT '',
+    [strGLCode] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKGeneralLedger] PRIMARY KEY ([lngPKGeneralLedger])
 )
 GO

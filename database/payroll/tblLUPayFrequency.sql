@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblLUPayFrequency](
     [lngPKLUPayFrequency] [int] IDENTITY(1,1) NOT NULL,
     [strPayFrequency] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUPayFrequency] PRIMARY KEY ([lngPKLUPayFrequency])
 )
 GO

@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblLUPaymentMethod](
     [lngPKLUPaymentMethod] [int] IDENTITY(1,1) NOT NULL,
     [strPaymentMethod] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUPaymentMethod] PRIMARY KEY ([lngPKLUPaymentMethod])
 )
 GO

@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblLUPayrollStatus](
     [lngPKLUPayrollStatus] [int] IDENTITY(1,1) NOT NULL,
     [strPayrollStatus] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUPayrollStatus] PRIMARY KEY ([lngPKLUPayrollStatus])
 )
 GO

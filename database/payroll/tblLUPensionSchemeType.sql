@@ -3,6 +3,11 @@
 CREATE TABLE [dbo].[tblLUPensionSchemeType](
     [lngPKLUPensionSchemeType] [int] IDENTITY(1,1) NOT NULL,
     [strPensionSchemeType] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnMainPension] [bit] NOT NULL DEFAULT 0,
+    [blnAdditionalPension] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUPensionSchemeType] PRIMARY KEY ([lngPKLUPensionSchemeType])
 )
 GO

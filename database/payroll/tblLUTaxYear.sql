@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblLUTaxYear](
     [lngPKLUTaxYear] [int] IDENTITY(1,1) NOT NULL,
     [strTaxYear] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUTaxYear] PRIMARY KEY ([lngPKLUTaxYear])
 )
 GO

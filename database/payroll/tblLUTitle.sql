@@ -3,6 +3,9 @@
 CREATE TABLE [dbo].[tblLUTitle](
     [lngPKLUTitle] [int] IDENTITY(1,1) NOT NULL,
     [strTitle] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
+    [lngGender] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUTitle] PRIMARY KEY ([lngPKLUTitle])
 )
 GO

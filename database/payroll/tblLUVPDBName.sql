@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblLUVPDBName](
     [lngPKLUVPDBName] [int] IDENTITY(1,1) NOT NULL,
     [strVPDBName] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUVPDBName] PRIMARY KEY ([lngPKLUVPDBName])
 )
 GO

@@ -9,6 +9,12 @@ CREATE TABLE [dbo].[tblP35Detail](
     [blnFreeOfTaxPayments] [bit] NOT NULL DEFAULT 0,
     [blnP11DDue] [bit] NOT NULL DEFAULT 0,
     [blnServicePayments] [bit] NOT NULL DEFAULT 0,
+    [blnEmpOutOfUKIsInc] [bit] NOT NULL DEFAULT 0,
+    [blnEmpPaidtoThirdPartyIsInc] [bit] NOT NULL DEFAULT 0,
+    [blnFormForEveryone] [bit] NOT NULL DEFAULT 0,
+    [lngNoParts] [int] NOT NULL DEFAULT 0,
+    [blnP14Enclosed] [bit] NOT NULL DEFAULT 0,
+    [blnServicePaymentsIsInc] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKP35Detail] PRIMARY KEY ([lngPKP35Detail])
 )
 GO

@@ -22,6 +22,10 @@ CREATE TABLE [dbo].[tblPay](
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [dtmPayDate] [datetime] NOT NULL DEFAULT '19000101',
     [dblNetPay] [float] NOT NULL DEFAULT 0,
+    [dblBasicHrs] [float] NOT NULL DEFAULT 0,
+    [dblErNICReinvestment] [float] NOT NULL DEFAULT 0,
+    [dblErNICSaving] [float] NOT NULL DEFAULT 0,
+    [dblQualifyingEarnings] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPay] PRIMARY KEY ([lngPKPay])
 )
 GO

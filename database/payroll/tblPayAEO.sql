@@ -5,6 +5,10 @@ CREATE TABLE [dbo].[tblPayAEO](
     [lngFKEmployeeAEO] [int] NOT NULL DEFAULT 0,
     [lngFKLUAEO] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
+    [dblBFLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblBFLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dblCFDeficitAmount] [float] NOT NULL DEFAULT 0,
+    [dblCFPERAmount] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayAEO] PRIMARY KEY ([lngPKPayAEO])
 )
 GO

@@ -10,6 +10,9 @@ CREATE TABLE [dbo].[tblPayAdditionDeduction](
     [lngFKGeneralLedger] [int] NOT NULL DEFAULT 0,
     [lngFKLUPaymentMethod] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
+    [dblAmount] [float] NOT NULL DEFAULT 0,
+    [dblNumberOfHours] [float] NOT NULL DEFAULT 0,
+    [blnSalaryExchange] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayAdditionDeduction] PRIMARY KEY ([lngPKPayAdditionDeduction])
 )
 GO

@@ -4,6 +4,7 @@ CREATE TABLE [dbo].[tblPayNI](
     [lngPKPayNI] [int] IDENTITY(1,1) NOT NULL,
     [lngFKLUNICode] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
+    [dblNIGrs] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayNI] PRIMARY KEY ([lngPKPayNI])
 )
 GO

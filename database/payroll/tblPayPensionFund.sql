@@ -10,6 +10,11 @@ CREATE TABLE [dbo].[tblPayPensionFund](
     [blnSubmittedThroughAPI] [bit] NOT NULL DEFAULT 0,
     [dblEEContribution] [float] NOT NULL DEFAULT 0,
     [dblERContribution] [float] NOT NULL DEFAULT 0,
+    [blnAEPension] [bit] NOT NULL DEFAULT 0,
+    [dblEmpAVCValue] [float] NOT NULL DEFAULT 0,
+    [dblGovPenContribution] [float] NOT NULL DEFAULT 0,
+    [dblMPEE] [float] NOT NULL DEFAULT 0,
+    [dblMPER] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayPensionFund] PRIMARY KEY ([lngPKPayPensionFund])
 )
 GO

@@ -3,6 +3,13 @@
 CREATE TABLE [dbo].[tblPaySick](
     [lngPKPaySick] [int] IDENTITY(1,1) NOT NULL,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
+    [dblAverageWeeklyEarnings] [float] NOT NULL DEFAULT 0,
+    [dtmEndPIW] [datetime] NOT NULL DEFAULT '19000101',
+    [blnSSPNotDue] [bit] NOT NULL DEFAULT 0,
+    [strSSPNotDueReason] [nvarchar](255) NOT NULL DEFAULT '',
+    [dtmStartPIW] [datetime] NOT NULL DEFAULT '19000101',
+    [dblTotalNumberOfWeeks] [float] NOT NULL DEFAULT 0,
+    [lngWaitingDays] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySick] PRIMARY KEY ([lngPKPaySick])
 )
 GO

@@ -4,6 +4,7 @@ CREATE TABLE [dbo].[tblPensionExport](
     [lngPKPensionExport] [int] IDENTITY(1,1) NOT NULL,
     [lngFKBeneficiary] [int] NOT NULL DEFAULT 0,
     [strDefinitionName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strFileDefinitionName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExport] PRIMARY KEY ([lngPKPensionExport])
 )
 GO

@@ -5,6 +5,8 @@ CREATE TABLE [dbo].[tblPensionExportDetail](
     [lngFKPensionExport] [int] NOT NULL DEFAULT 0,
     [lngFKPensionExportField] [int] NOT NULL DEFAULT 0,
     [lngFKPensionExportGroup] [int] NOT NULL DEFAULT 0,
+    [strColumnName] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngRowOrder] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPensionExportDetail] PRIMARY KEY ([lngPKPensionExportDetail])
 )
 GO

@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblPensionExportField](
     [lngPKPensionExportField] [int] IDENTITY(1,1) NOT NULL,
     [strFieldname] [nvarchar](255) NOT NULL DEFAULT '',
+    [strFieldDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExportField] PRIMARY KEY ([lngPKPensionExportField])
 )
 GO

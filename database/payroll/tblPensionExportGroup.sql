@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblPensionExportGroup](
     [lngPKPensionExportGroup] [int] IDENTITY(1,1) NOT NULL,
     [strGroupName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRowGroup] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExportGroup] PRIMARY KEY ([lngPKPensionExportGroup])
 )
 GO

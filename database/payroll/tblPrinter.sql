@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblPrinter](
     [lngPKPrinter] [int] IDENTITY(1,1) NOT NULL,
     [strPrinterName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDeviceName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPrinter] PRIMARY KEY ([lngPKPrinter])
 )
 GO

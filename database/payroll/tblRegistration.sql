@@ -3,6 +3,9 @@
 CREATE TABLE [dbo].[tblRegistration](
     [lngPKRegistration] [int] IDENTITY(1,1) NOT NULL,
     [strRegistrationName] [nvarchar](255) NOT NULL DEFAULT '',
+    [dtmLicenseExpiryDate] [datetime] NOT NULL DEFAULT '19000101',
+    [strRegistrationPINGroup1] [nvarchar](255) NOT NULL DEFAULT '',
+    [strRegistrationPINGroup2] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKRegistration] PRIMARY KEY ([lngPKRegistration])
 )
 GO

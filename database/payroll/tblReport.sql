@@ -5,6 +5,10 @@ CREATE TABLE [dbo].[tblReport](
     [lngFKReportMessage] [int] NOT NULL DEFAULT 0,
     [lngReportNumber] [int] NOT NULL DEFAULT 0,
     [strReportName] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngDuplex] [int] NOT NULL DEFAULT 0,
+    [lngPaperBin] [int] NOT NULL DEFAULT 0,
+    [lngPaperSize] [int] NOT NULL DEFAULT 0,
+    [strPrinterName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKReport] PRIMARY KEY ([lngPKReport])
 )
 GO

@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblSection](
     [lngPKSection] [int] IDENTITY(1,1) NOT NULL,
     [strSectionName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSection] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKSection] PRIMARY KEY ([lngPKSection])
 )
 GO

@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblTaxDistrict](
     [lngPKTaxDistrict] [int] IDENTITY(1,1) NOT NULL,
     [strTaxDistrict] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKTaxDistrict] PRIMARY KEY ([lngPKTaxDistrict])
 )
 GO

@@ -3,6 +3,7 @@
 CREATE TABLE [dbo].[tblVariant](
     [lngPKVariant] [int] IDENTITY(1,1) NOT NULL,
     [lngVariantType] [int] NOT NULL DEFAULT 0,
+    [strApplicationTitle] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKVariant] PRIMARY KEY ([lngPKVariant])
 )
 GO

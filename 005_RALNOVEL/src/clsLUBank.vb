@@ -1,0 +1,34 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one LUBank row (table tblLUBank): one property per column, named as the
+''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsLUBank_NET.clsLUBank")> Public Class clsLUBank
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsLUBank"
+	
+	'Properties
+	Private mlngPKLUBank As Integer
+	Private mstrBankName As String
+	
+	Public Property PKLUBank() As Integer
+		Get
+			PKLUBank = mlngPKLUBank
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKLUBank = Value
+		End Set
+	End Property
+	
+	Public Property BankName() As String
+		Get
+			BankName = mstrBankName
+		End Get
+		Set(ByVal Value As String)
+			mstrBankName = Value
+		End Set
+	End Property
+End Class

@@ -1,0 +1,94 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one PayAEO row (table tblPayAEO): one property per column, named as the
+''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsPayAEO_NET.clsPayAEO")> Public Class clsPayAEO
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsPayAEO"
+	
+	'Properties
+	Private mlngPKPayAEO As Integer
+	Private mlngFKEmployeeAEO As Integer
+	Private mlngFKLUAEO As Integer
+	Private mlngFKPay As Integer
+	Private mdblBFLoanAmount As Double
+	Private mdblBFLoanDeduction As Double
+	Private mdblCFDeficitAmount As Double
+	Private mdblCFPERAmount As Double
+	
+	Public Property PKPayAEO() As Integer
+		Get
+			PKPayAEO = mlngPKPayAEO
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKPayAEO = Value
+		End Set
+	End Property
+	
+	Public Property FKEmployeeAEO() As Integer
+		Get
+			FKEmployeeAEO = mlngFKEmployeeAEO
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKEmployeeAEO = Value
+		End Set
+	End Property
+	
+	Public Property FKLUAEO() As Integer
+		Get
+			FKLUAEO = mlngFKLUAEO
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUAEO = Value
+		End Set
+	End Property
+	
+	Public Property FKPay() As Integer
+		Get
+			FKPay = mlngFKPay
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKPay = Value
+		End Set
+	End Property
+	
+	Public Property BFLoanAmount() As Double
+		Get
+			BFLoanAmount = mdblBFLoanAmount
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFLoanAmount = Value
+		End Set
+	End Property
+	
+	Public Property BFLoanDeduction() As Double
+		Get
+			BFLoanDeduction = mdblBFLoanDeduction
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFLoanDeduction = Value
+		End Set
+	End Property
+	
+	Public Property CFDeficitAmount() As Double
+		Get
+			CFDeficitAmount = mdblCFDeficitAmount
+		End Get
+		Set(ByVal Value As Double)
+			mdblCFDeficitAmount = Value
+		End Set
+	End Property
+	
+	Public Property CFPERAmount() As Double
+		Get
+			CFPERAmount = mdblCFPERAmount
+		End Get
+		Set(ByVal Value As Double)
+			mdblCFPERAmount = Value
+		End Set
+	End Property
+End Class

@@ -1,0 +1,104 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one PaySick row (table tblPaySick): one property per column, named as the
+''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsPaySick_NET.clsPaySick")> Public Class clsPaySick
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsPaySick"
+	
+	'Properties
+	Private mlngPKPaySick As Integer
+	Private mlngFKPay As Integer
+	Private mdblAverageWeeklyEarnings As Double
+	Private mdtmEndPIW As Date
+	Private mblnSSPNotDue As Boolean
+	Private mstrSSPNotDueReason As String
+	Private mdtmStartPIW As Date
+	Private mdblTotalNumberOfWeeks As Double
+	Private mlngWaitingDays As Integer
+	
+	Public Property PKPaySick() As Integer
+		Get
+			PKPaySick = mlngPKPaySick
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKPaySick = Value
+		End Set
+	End Property
+	
+	Public Property FKPay() As Integer
+		Get
+			FKPay = mlngFKPay
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKPay = Value
+		End Set
+	End Property
+	
+	Public Property AverageWeeklyEarnings() As Double
+		Get
+			AverageWeeklyEarnings = mdblAverageWeeklyEarnings
+		End Get
+		Set(ByVal Value As Double)
+			mdblAverageWeeklyEarnings = Value
+		End Set
+	End Property
+	
+	Public Property EndPIW() As Date
+		Get
+			EndPIW = mdtmEndPIW
+		End Get
+		Set(ByVal Value As Date)
+			mdtmEndPIW = Value
+		End Set
+	End Property
+	
+	Public Property SSPNotDue() As Boolean
+		Get
+			SSPNotDue = mblnSSPNotDue
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnSSPNotDue = Value
+		End Set
+	End Property
+	
+	Public Property SSPNotDueReason() As String
+		Get
+			SSPNotDueReason = mstrSSPNotDueReason
+		End Get
+		Set(ByVal Value As String)
+			mstrSSPNotDueReason = Value
+		End Set
+	End Property
+	
+	Public Property StartPIW() As Date
+		Get
+			StartPIW = mdtmStartPIW
+		End Get
+		Set(ByVal Value As Date)
+			mdtmStartPIW = Value
+		End Set
+	End Property
+	
+	Public Property TotalNumberOfWeeks() As Double
+		Get
+			TotalNumberOfWeeks = mdblTotalNumberOfWeeks
+		End Get
+		Set(ByVal Value As Double)
+			mdblTotalNumberOfWeeks = Value
+		End Set
+	End Property
+	
+	Public Property WaitingDays() As Integer
+		Get
+			WaitingDays = mlngWaitingDays
+		End Get
+		Set(ByVal Value As Integer)
+			mlngWaitingDays = Value
+		End Set
+	End Property
+End Class

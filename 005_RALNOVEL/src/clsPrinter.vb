@@ -1,0 +1,44 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one Printer row (table tblPrinter): one property per column, named as the
+''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsPrinter_NET.clsPrinter")> Public Class clsPrinter
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsPrinter"
+	
+	'Properties
+	Private mlngPKPrinter As Integer
+	Private mstrPrinterName As String
+	Private mstrDeviceName As String
+	
+	Public Property PKPrinter() As Integer
+		Get
+			PKPrinter = mlngPKPrinter
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKPrinter = Value
+		End Set
+	End Property
+	
+	Public Property PrinterName() As String
+		Get
+			PrinterName = mstrPrinterName
+		End Get
+		Set(ByVal Value As String)
+			mstrPrinterName = Value
+		End Set
+	End Property
+	
+	Public Property DeviceName() As String
+		Get
+			DeviceName = mstrDeviceName
+		End Get
+		Set(ByVal Value As String)
+			mstrDeviceName = Value
+		End Set
+	End Property
+End Class
