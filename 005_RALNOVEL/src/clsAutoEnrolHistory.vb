@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one AutoEnrolHistory row (table tblAutoEnrolHistory): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one AutoEnrolHistory row (table tblAutoEnrolHistory):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsAutoEnrolHistory_NET.clsAutoEnrolHistory")> Public Class clsAutoEnrolHistory
 	
@@ -17,7 +18,6 @@ Option Explicit On
 	Private mdtmTypeDate As Date
 	Private mlngAutoEnrolType As Integer
 	Private mlngenmLetterStatus As Integer
-	Private mdtmLetterSent As Date
 	
 	Public Property PKAutoEnrolHistory() As Integer
 		Get
@@ -70,15 +70,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngenmLetterStatus = Value
-		End Set
-	End Property
-	
-	Public Property LetterSent() As Date
-		Get
-			LetterSent = mdtmLetterSent
-		End Get
-		Set(ByVal Value As Date)
-			mdtmLetterSent = Value
 		End Set
 	End Property
 End Class

@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one CompanyAELetters row (table tblCompanyAELetters): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one CompanyAELetters row (table tblCompanyAELetters):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsCompanyAELetters_NET.clsCompanyAELetters")> Public Class clsCompanyAELetters
 	

@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one Configuration row (table tblConfiguration): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one Configuration row (table tblConfiguration):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsConfiguration_NET.clsConfiguration")> Public Class clsConfiguration
 	
@@ -12,10 +13,7 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKConfiguration As Integer
-	Private mlngFKUserOfSubmitter As Integer
 	Private mlngFKVariant As Integer
-	Private mlngEnumFeatureSet As Integer
-	Private mstrVersion As String
 	Private mblnAutoAdjustForStatutoryFunding As Boolean
 	Private mblnAutoAllocateFunding As Boolean
 	Private mblnClientCodeSet As Boolean
@@ -62,39 +60,12 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property FKUserOfSubmitter() As Integer
-		Get
-			FKUserOfSubmitter = mlngFKUserOfSubmitter
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKUserOfSubmitter = Value
-		End Set
-	End Property
-	
 	Public Property FKVariant() As Integer
 		Get
 			FKVariant = mlngFKVariant
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKVariant = Value
-		End Set
-	End Property
-	
-	Public Property EnumFeatureSet() As Integer
-		Get
-			EnumFeatureSet = mlngEnumFeatureSet
-		End Get
-		Set(ByVal Value As Integer)
-			mlngEnumFeatureSet = Value
-		End Set
-	End Property
-	
-	Public Property Version() As String
-		Get
-			Version = mstrVersion
-		End Get
-		Set(ByVal Value As String)
-			mstrVersion = Value
 		End Set
 	End Property
 	

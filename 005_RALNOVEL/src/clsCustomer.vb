@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one Customer row (table tblCustomer): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one Customer row (table tblCustomer):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsCustomer_NET.clsCustomer")> Public Class clsCustomer
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKCustomer As Integer
-	Private mlngFKCompany As Integer
 	Private mstrCustomerCode As String
 	Private mstrCustomerName As String
 	
@@ -22,15 +22,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKCustomer = Value
-		End Set
-	End Property
-	
-	Public Property FKCompany() As Integer
-		Get
-			FKCompany = mlngFKCompany
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKCompany = Value
 		End Set
 	End Property
 	

@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one ErrorLog row (table tblErrorLog): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one ErrorLog row (table tblErrorLog):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsErrorLog_NET.clsErrorLog")> Public Class clsErrorLog
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKErrorLog As Integer
-	Private mstrErrorMessage As String
 	
 	Public Property PKErrorLog() As Integer
 		Get
@@ -20,15 +20,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKErrorLog = Value
-		End Set
-	End Property
-	
-	Public Property ErrorMessage() As String
-		Get
-			ErrorMessage = mstrErrorMessage
-		End Get
-		Set(ByVal Value As String)
-			mstrErrorMessage = Value
 		End Set
 	End Property
 End Class

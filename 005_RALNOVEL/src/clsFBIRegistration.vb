@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one FBIRegistration row (table tblFBIRegistration): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one FBIRegistration row (table tblFBIRegistration):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsFBIRegistration_NET.clsFBIRegistration")> Public Class clsFBIRegistration
 	
@@ -13,7 +14,6 @@ Option Explicit On
 	'Properties
 	Private mlngPKFBIRegistration As Integer
 	Private mlngFKContact As Integer
-	Private mlngFKLUSender As Integer
 	
 	Public Property PKFBIRegistration() As Integer
 		Get
@@ -30,15 +30,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKContact = Value
-		End Set
-	End Property
-	
-	Public Property FKLUSender() As Integer
-		Get
-			FKLUSender = mlngFKLUSender
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKLUSender = Value
 		End Set
 	End Property
 End Class

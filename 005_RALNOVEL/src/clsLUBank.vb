@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one LUBank row (table tblLUBank): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one LUBank row (table tblLUBank):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsLUBank_NET.clsLUBank")> Public Class clsLUBank
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKLUBank As Integer
-	Private mstrBankName As String
 	
 	Public Property PKLUBank() As Integer
 		Get
@@ -20,15 +20,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKLUBank = Value
-		End Set
-	End Property
-	
-	Public Property BankName() As String
-		Get
-			BankName = mstrBankName
-		End Get
-		Set(ByVal Value As String)
-			mstrBankName = Value
 		End Set
 	End Property
 End Class

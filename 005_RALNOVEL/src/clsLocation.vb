@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one Location row (table tblLocation): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one Location row (table tblLocation):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsLocation_NET.clsLocation")> Public Class clsLocation
 	

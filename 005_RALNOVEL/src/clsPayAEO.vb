@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one PayAEO row (table tblPayAEO): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one PayAEO row (table tblPayAEO):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPayAEO_NET.clsPayAEO")> Public Class clsPayAEO
 	
@@ -12,9 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPayAEO As Integer
-	Private mlngFKEmployeeAEO As Integer
-	Private mlngFKLUAEO As Integer
-	Private mlngFKPay As Integer
 	Private mdblBFLoanAmount As Double
 	Private mdblBFLoanDeduction As Double
 	Private mdblCFDeficitAmount As Double
@@ -26,33 +24,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPayAEO = Value
-		End Set
-	End Property
-	
-	Public Property FKEmployeeAEO() As Integer
-		Get
-			FKEmployeeAEO = mlngFKEmployeeAEO
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKEmployeeAEO = Value
-		End Set
-	End Property
-	
-	Public Property FKLUAEO() As Integer
-		Get
-			FKLUAEO = mlngFKLUAEO
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKLUAEO = Value
-		End Set
-	End Property
-	
-	Public Property FKPay() As Integer
-		Get
-			FKPay = mlngFKPay
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKPay = Value
 		End Set
 	End Property
 	

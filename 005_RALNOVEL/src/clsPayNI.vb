@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one PayNI row (table tblPayNI): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one PayNI row (table tblPayNI):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPayNI_NET.clsPayNI")> Public Class clsPayNI
 	
@@ -12,8 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPayNI As Integer
-	Private mlngFKLUNICode As Integer
-	Private mlngFKPay As Integer
 	Private mdblNIGrs As Double
 	
 	Public Property PKPayNI() As Integer
@@ -22,24 +21,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPayNI = Value
-		End Set
-	End Property
-	
-	Public Property FKLUNICode() As Integer
-		Get
-			FKLUNICode = mlngFKLUNICode
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKLUNICode = Value
-		End Set
-	End Property
-	
-	Public Property FKPay() As Integer
-		Get
-			FKPay = mlngFKPay
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKPay = Value
 		End Set
 	End Property
 	

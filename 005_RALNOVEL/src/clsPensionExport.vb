@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one PensionExport row (table tblPensionExport): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one PensionExport row (table tblPensionExport):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPensionExport_NET.clsPensionExport")> Public Class clsPensionExport
 	
@@ -13,7 +14,6 @@ Option Explicit On
 	'Properties
 	Private mlngPKPensionExport As Integer
 	Private mlngFKBeneficiary As Integer
-	Private mstrDefinitionName As String
 	Private mstrFileDefinitionName As String
 	
 	Public Property PKPensionExport() As Integer
@@ -31,15 +31,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKBeneficiary = Value
-		End Set
-	End Property
-	
-	Public Property DefinitionName() As String
-		Get
-			DefinitionName = mstrDefinitionName
-		End Get
-		Set(ByVal Value As String)
-			mstrDefinitionName = Value
 		End Set
 	End Property
 	

@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one PensionExportField row (table tblPensionExportField): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one PensionExportField row (table tblPensionExportField):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPensionExportField_NET.clsPensionExportField")> Public Class clsPensionExportField
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPensionExportField As Integer
-	Private mstrFieldname As String
 	Private mstrFieldDescription As String
 	
 	Public Property PKPensionExportField() As Integer
@@ -21,15 +21,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPensionExportField = Value
-		End Set
-	End Property
-	
-	Public Property Fieldname() As String
-		Get
-			Fieldname = mstrFieldname
-		End Get
-		Set(ByVal Value As String)
-			mstrFieldname = Value
 		End Set
 	End Property
 	

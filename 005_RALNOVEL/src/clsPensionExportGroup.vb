@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one PensionExportGroup row (table tblPensionExportGroup): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one PensionExportGroup row (table tblPensionExportGroup):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPensionExportGroup_NET.clsPensionExportGroup")> Public Class clsPensionExportGroup
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPensionExportGroup As Integer
-	Private mstrGroupName As String
 	Private mstrRowGroup As String
 	
 	Public Property PKPensionExportGroup() As Integer
@@ -21,15 +21,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPensionExportGroup = Value
-		End Set
-	End Property
-	
-	Public Property GroupName() As String
-		Get
-			GroupName = mstrGroupName
-		End Get
-		Set(ByVal Value As String)
-			mstrGroupName = Value
 		End Set
 	End Property
 	

@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one Printer row (table tblPrinter): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one Printer row (table tblPrinter):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPrinter_NET.clsPrinter")> Public Class clsPrinter
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPrinter As Integer
-	Private mstrPrinterName As String
 	Private mstrDeviceName As String
 	
 	Public Property PKPrinter() As Integer
@@ -21,15 +21,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPrinter = Value
-		End Set
-	End Property
-	
-	Public Property PrinterName() As String
-		Get
-			PrinterName = mstrPrinterName
-		End Get
-		Set(ByVal Value As String)
-			mstrPrinterName = Value
 		End Set
 	End Property
 	

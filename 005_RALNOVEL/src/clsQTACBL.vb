@@ -8,7 +8,7 @@ Imports System.Reflection
 ''' The 2015/16 entity layer's business object: opens a payroll database and fills entity
 ''' collections from it. Entity X is table tblX, class clsX and collection clsXs; each column fills
 ''' the property named as the column without its type prefix (lng, str, dtm, bln, cur, dbl, int,
-''' byt, img; lngenmX fills enmX). A column with no such property, or a NULL, is passed over.
+''' byt; lngenmX fills enmX). A column with no such property, or a NULL, is passed over.
 ''' Every select adds its rows, in key order unless named otherwise, to the collection handed in
 ''' (a new one when Nothing is handed in) and returns True when it found at least one row.
 ''' </summary>
@@ -52,12 +52,13 @@ Imports System.Reflection
 
 	''' <summary>
 	''' Opens the database named by the file (Payroll1516.mdf or Payroll1516) on the data source,
-	''' with SQL Server authentication as the user (sa when none) and password; a connect string
-	''' is added as further settings. The folder, provider and version are not needed by SQL
-	''' Server. Returns False, with no connection held, when the database cannot be opened.
+	''' with SQL Server authentication as the user (sa when none) and password, waiting the time-out
+	''' in seconds; a connect string is added as further settings. The folder and the provider name
+	''' the file-based database of old and are not needed by SQL Server. Returns False, with no
+	''' connection held, when the database cannot be opened.
 	''' </summary>
-	Public Function QGoldOpenConnection(ByVal vstrDatabaseFile As String, ByVal vstrFolder As String, ByVal vstrPassword As String, ByVal vstrProvider As String, ByVal vstrDataSource As String, ByVal vstrConnectString As String, ByVal vstrUserID As String, ByVal vstrVersion As String) As Boolean
-		Dim strDatabase As String = vstrDatabaseFile
+	Public Function QGoldOpenConnection(ByVal vstrDatabaseFile As String, ByVal vstrFolder As String, ByVal vstrPassword As String, ByVal vstrProvider As String, ByVal vstrDataSource As String, ByVal vstrConnectString As String, ByVal vstrUserID As String, ByVal vstrTimeOut As String) As Boolean
+		Dim strDatabase As String = System.IO.Path.GetFileName(vstrDatabaseFile)
 		Dim strConnection As String
 
 		If strDatabase.EndsWith(".mdf", StringComparison.OrdinalIgnoreCase) Then
@@ -65,6 +66,7 @@ Imports System.Reflection
 		End If
 		strConnection = "Data Source=" & vstrDataSource & ";Initial Catalog=" & strDatabase & ";User ID=" & If(Trim(vstrUserID) = "", "sa", vstrUserID)
 		If vstrPassword <> "" Then strConnection &= ";Password=" & vstrPassword
+		If IsNumeric(vstrTimeOut) Then strConnection &= ";Connect Timeout=" & vstrTimeOut
 		If Trim(vstrConnectString) <> "" Then strConnection &= ";" & Trim(vstrConnectString)
 
 		QGoldCloseConnection()
@@ -228,7 +230,7 @@ Imports System.Reflection
 	Private Function PropertyName(ByVal vstrColumn As String) As String
 		Dim strPrefix As String
 
-		For Each strPrefix In New String() {"lng", "str", "dtm", "bln", "cur", "dbl", "int", "byt", "img"}
+		For Each strPrefix In New String() {"lng", "str", "dtm", "bln", "cur", "dbl", "int", "byt"}
 			If vstrColumn.StartsWith(strPrefix, StringComparison.Ordinal) AndAlso vstrColumn.Length > 3 Then
 				Return vstrColumn.Substring(3)
 			End If

@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one Report row (table tblReport): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one Report row (table tblReport):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsReport_NET.clsReport")> Public Class clsReport
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKReport As Integer
-	Private mlngFKReportMessage As Integer
 	Private mlngReportNumber As Integer
 	Private mstrReportName As String
 	Private mlngDuplex As Integer
@@ -26,15 +26,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKReport = Value
-		End Set
-	End Property
-	
-	Public Property FKReportMessage() As Integer
-		Get
-			FKReportMessage = mlngFKReportMessage
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKReportMessage = Value
 		End Set
 	End Property
 	

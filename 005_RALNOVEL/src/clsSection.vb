@@ -1,8 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' Plain property holder for one Section row (table tblSection): one property per column, named as the
-''' column without its type prefix, as clsQTACBL fills it. No setter validates its value.
+''' Plain property holder for one Section row (table tblSection):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsSection_NET.clsSection")> Public Class clsSection
 	
@@ -12,7 +13,6 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKSection As Integer
-	Private mstrSectionName As String
 	Private mstrDescription As String
 	Private mstrSection As String
 	
@@ -22,15 +22,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKSection = Value
-		End Set
-	End Property
-	
-	Public Property SectionName() As String
-		Get
-			SectionName = mstrSectionName
-		End Get
-		Set(ByVal Value As String)
-			mstrSectionName = Value
 		End Set
 	End Property
 	

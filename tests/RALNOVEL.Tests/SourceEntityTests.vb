@@ -72,7 +72,7 @@ Public Class SourceEntityTests
         ' gives the other fields (modProcessing.12.vb:467 reads FKVariant).
         Assert.True(mobjQTACBL.QGoldSelectEntities("Configuration", clsQTACBL.QGoldFieldSelectionEnum.qgEntitySelectionFieldsPK, colConfigurations, , clsQTACBL.QGoldSortOrderEnum.qgNoOrder))
         With colConfigurations(1)
-            Assert.Equal(New Object() {mobjDB.Keys("Variant"), True, "C:\P45", "15.0.54"}, New Object() {.FKVariant, .ClientCodeSet, .EP45FolderPath, .Version})
+            Assert.Equal(New Object() {mobjDB.Keys("Variant"), True, "C:\P45"}, New Object() {.FKVariant, .ClientCodeSet, .EP45FolderPath})
         End With
 
         Dim colRegistrations As New clsRegistrations
