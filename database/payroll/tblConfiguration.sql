@@ -46,6 +46,8 @@ CREATE TABLE [dbo].[tblConfiguration](
     [lngFKVariant] [int] NOT NULL DEFAULT 0,
     [lngEnumFeatureSet] [int] NOT NULL DEFAULT 0,
     [strVersion] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnPasswordP32Reports] [bit] NOT NULL DEFAULT 0,
+    [blnUmbrellaCompany] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKConfiguration] PRIMARY KEY ([lngPKConfiguration])
 )
 GO

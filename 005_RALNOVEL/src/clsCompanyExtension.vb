@@ -1,0 +1,35 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one CompanyExtension row (table tblCompanyExtension):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsCompanyExtension_NET.clsCompanyExtension")> Public Class clsCompanyExtension
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsCompanyExtension"
+	
+	'Properties
+	Private mlngPKCompanyExtension As Integer
+	Private mlngFKCompany As Integer
+	
+	Public Property PKCompanyExtension() As Integer
+		Get
+			PKCompanyExtension = mlngPKCompanyExtension
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKCompanyExtension = Value
+		End Set
+	End Property
+	
+	Public Property FKCompany() As Integer
+		Get
+			FKCompany = mlngFKCompany
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKCompany = Value
+		End Set
+	End Property
+End Class
