@@ -4,7 +4,6 @@ using System.Data.SqlClient;
 using System.Web;
 
 
-using IxneRex.Datasets.Standard.dstPortalPayAdditionDeductionTableAdapters;
 using IxneRex.Datasets.Standard;
 
 namespace IxneRex

@@ -3,7 +3,6 @@ using System.Data;
 using System.Data.SqlClient;
 using System.Data.Common;
 
-using IxneRex.Datasets.Standard.dstPortalPayPensionFundTableAdapters;
 using IxneRex.Datasets.Standard;
 
 

@@ -1,6 +1,5 @@
 using System;
 using System.Data;
-using IxneRex.Datasets.Standard.dstPortalPaySickTableAdapters;
 using IxneRex.Datasets.Standard;
 
 using System.Data.SqlClient;

@@ -8,7 +8,6 @@
 
 using System;
 using System.Data.SqlClient;
-using IxneRex.Datasets.Standard.dstPortalPaymentSourceTableAdapters;
 using IxneRex;
 using IxneRex.Datasets.Standard;
 

@@ -1,7 +1,6 @@
 using System;
 using System.Data.SqlClient;
 using IxneRex.Datasets.Standard;
-using IxneRex.Datasets.Custom;
 using System.Data;
 
 namespace IxneRex

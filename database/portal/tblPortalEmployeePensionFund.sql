@@ -1,0 +1,35 @@
+-- tblPortalEmployeePensionFund: the portal's EmployeePensionFund rows.
+
+CREATE TABLE [dbo].[tblPortalEmployeePensionFund](
+    [lngWPKPortalEmployeePensionFund] [bigint] IDENTITY(1,1) NOT NULL,
+    [blnAEPension] [bit] NOT NULL DEFAULT 0,
+    [blnDBTransitionalPeriod] [bit] NOT NULL DEFAULT 0,
+    [blnEeAVCPercentage] [bit] NOT NULL DEFAULT 0,
+    [blnEmployeePercentage] [bit] NOT NULL DEFAULT 0,
+    [blnEmployerPaysEeNiRebate] [bit] NOT NULL DEFAULT 0,
+    [blnEmployerPercentage] [bit] NOT NULL DEFAULT 0,
+    [blnLimits] [bit] NOT NULL DEFAULT 0,
+    [blnMainPension] [bit] NOT NULL DEFAULT 0,
+    [blnOptedOut] [bit] NOT NULL DEFAULT 0,
+    [blnSalaryExchange] [bit] NOT NULL DEFAULT 0,
+    [dblEEPerAVCValue] [float] NOT NULL DEFAULT 0,
+    [dblEePercent] [float] NOT NULL DEFAULT 0,
+    [dblEmpAVCValue] [float] NOT NULL DEFAULT 0,
+    [dblErNICReinvestment] [float] NOT NULL DEFAULT 0,
+    [dblErPercent] [float] NOT NULL DEFAULT 0,
+    [dblMPEE] [float] NOT NULL DEFAULT 0,
+    [dblMPER] [float] NOT NULL DEFAULT 0,
+    [dtmPensionEndDate] [datetime] NOT NULL DEFAULT '19000101',
+    [lngFKEmployee] [int] NOT NULL DEFAULT 0,
+    [lngOptIn] [int] NOT NULL DEFAULT 0,
+    [lngPenNo] [int] NOT NULL DEFAULT 0,
+    [lngPKEmployeePensionFund] [int] NOT NULL DEFAULT 0,
+    [lngWFKPortalAEGroup] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalEmployee] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalPaymentSource] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalPensionFund] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalRegistration] [bigint] NOT NULL DEFAULT 0,
+    [strEmployeeSchemeRef] [nvarchar](255) NOT NULL DEFAULT '',
+    CONSTRAINT [lngWPKPortalEmployeePensionFund] PRIMARY KEY ([lngWPKPortalEmployeePensionFund])
+)
+GO

@@ -1,0 +1,36 @@
+-- tblPortalPensionFund: the portal's PensionFund rows.
+
+CREATE TABLE [dbo].[tblPortalPensionFund](
+    [lngWPKPortalPensionFund] [bigint] IDENTITY(1,1) NOT NULL,
+    [blnDefaultAEPension] [bit] NOT NULL DEFAULT 0,
+    [blnEmployeeCalcBetweenAELowerAndUpper] [bit] NOT NULL DEFAULT 0,
+    [blnErCalcBetweenAELowerAndUpper] [bit] NOT NULL DEFAULT 0,
+    [blnERNISavingIncluded] [bit] NOT NULL DEFAULT 0,
+    [blnMaxContribution] [bit] NOT NULL DEFAULT 0,
+    [blnNetPayArrangement] [bit] NOT NULL DEFAULT 0,
+    [blnPapdisFormat] [bit] NOT NULL DEFAULT 0,
+    [blnQualifyingScheme] [bit] NOT NULL DEFAULT 0,
+    [blnSalaryExchange] [bit] NOT NULL DEFAULT 0,
+    [blnSelfCertified] [bit] NOT NULL DEFAULT 0,
+    [dblEePercentage] [float] NOT NULL DEFAULT 0,
+    [dblErNICReinvestment] [float] NOT NULL DEFAULT 0,
+    [dblErPercentage] [float] NOT NULL DEFAULT 0,
+    [dblMaximumContribution] [float] NOT NULL DEFAULT 0,
+    [dblMinEEContribution] [float] NOT NULL DEFAULT 0,
+    [dblMinTotalContribution] [float] NOT NULL DEFAULT 0,
+    [lngAEPensionType] [int] NOT NULL DEFAULT 0,
+    [lngFKCompany] [int] NOT NULL DEFAULT 0,
+    [lngPKPortalPensionFund] [int] NOT NULL DEFAULT 0,
+    [lngWFKPortalAEGroup] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalBeneficiary] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalCompany] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalPaymentSource] [bigint] NOT NULL DEFAULT 0,
+    [lngWFKPortalRegistration] [bigint] NOT NULL DEFAULT 0,
+    [strNOWERCode] [nvarchar](255) NOT NULL DEFAULT '',
+    [strNOWPayCode] [nvarchar](255) NOT NULL DEFAULT '',
+    [strNOWSchemeCode] [nvarchar](255) NOT NULL DEFAULT '',
+    [strPensionFundName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSchemeRef] [nvarchar](255) NOT NULL DEFAULT '',
+    CONSTRAINT [lngWPKPortalPensionFund] PRIMARY KEY ([lngWPKPortalPensionFund])
+)
+GO
