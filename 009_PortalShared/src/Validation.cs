@@ -15,7 +15,7 @@ using PortalShared.Messages;
 
 namespace PortalShared
 {
-    class Validation
+    public class Validation
     {
         public bool ValidateResponse(string strResult, string strMessage, ref List<clsMessage> rlsBLLError)
         {

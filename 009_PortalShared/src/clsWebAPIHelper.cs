@@ -127,7 +127,7 @@ namespace PortalShared
                 rstrDataSent = strData;
 
                 objWebClient.Encoding = Encoding.UTF8;
-                robjResponse = objWebClient.DownloadString(GetAPIURI() + strURI);
+                robjResponse = objWebClient.DownloadString(GetAPIURI() + strURI + "?data=" + Uri.EscapeDataString(strData));
 
                 rstrDataReceived = (string)robjResponse;
 
@@ -169,7 +169,7 @@ namespace PortalShared
                 rstrDataSent = strData;
 
                 objWebClient.Encoding = Encoding.UTF8;
-                robjResponse = objWebClient.DownloadString(GetAPIURI() + strURI);
+                robjResponse = objWebClient.DownloadString(GetAPIURI() + strURI + "?data=" + Uri.EscapeDataString(strData));
 
                 rstrDataReceived = (string)robjResponse;
 
@@ -327,7 +327,7 @@ namespace PortalShared
 
                 objWebClient.Encoding = Encoding.UTF8;
 
-                robjResponse = objWebClient.DownloadString(GetAPIURI() + strURI);
+                robjResponse = objWebClient.DownloadString(GetAPIURI() + strURI + "?data=" + Uri.EscapeDataString(strData));
 
                 rstrDataReceived = (string)robjResponse;
 
@@ -372,7 +372,7 @@ namespace PortalShared
             string strForSE = "http://t1.portal.example/"; // TEST
             string strForSI = "api/v0.2/";
             string strForDE = "http://localhost:55038/"; // LOCAL
-            string strForDI = "api/v0.2";
+            string strForDI = "api/v0.2/";
             try
             {
                 strEnvironment = (string)Microsoft.Win32.Registry.LocalMachine.GetValue(@"SOFTWARE\TALMEVIK\Environment");

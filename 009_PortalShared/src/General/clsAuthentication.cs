@@ -10,8 +10,6 @@ using System.Data.SqlClient;
 
 using IxneRex.Datasets.Standard;
 
-using IxneRex.Datasets.Standard.dstPortalRegistrationTableAdapters;
-using IxneRex.Datasets.Standard.dstPortalUserTableAdapters;
 
 using DraleRix.Generic;
 using Microsoft.Win32;
@@ -22,7 +20,7 @@ using Newtonsoft.Json;
 
 namespace PortalShared.General
 {
-    class clsAuthentication
+    public class clsAuthentication
     {
         public bool AuthenticateOnPortal(string vstrUsername, string vstrPassword, ref string rstrSessionToken, ref List<DraleRix.Generic.clsMessage> rlsBLLMessage, bool vblnLogOutExistingSession = false)
         {
@@ -73,6 +71,7 @@ namespace PortalShared.General
                         {
                             objUserSession = objAuthenticateResponse.objUserSession;
                             rstrSessionToken = objUserSession.strSessionToken;
+                            HttpContext.Current.Session["USER_SESSION"] = objUserSession;
                         }
                     }
                     else
@@ -114,7 +113,7 @@ namespace PortalShared.General
         /// <param name="rlsBLLMessage">The return for error reporting in the usual format</param>
         /// <returns>Result Indicator</returns>
         /// </summary>
-        internal bool DeAuthenticateOnPortal(clsUserSession vobjUserSession, ref List<DraleRix.Generic.clsMessage> rlsBLLMessage)
+        public bool DeAuthenticateOnPortal(clsUserSession vobjUserSession, ref List<DraleRix.Generic.clsMessage> rlsBLLMessage)
         {
             //Declarations
             bool blnReturn = true;
