@@ -15,6 +15,8 @@ CREATE TABLE [dbo].[tblReport](
     [lngEnumReportType] [int] NOT NULL DEFAULT 0,
     [blnAutomatedReport] [bit] NOT NULL DEFAULT 0,
     [lngenmReportCategory] [int] NOT NULL DEFAULT 0,
+    [strReportFileName] [nvarchar](100) NOT NULL DEFAULT '',
+    [strQueryName] [nvarchar](100) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKReport] PRIMARY KEY ([lngPKReport])
 )
 GO
@@ -111,7 +113,9 @@ AS
 SELECT lngPKReport,
        lngFKReportMessage,
        lngReportNumber,
-       strReportName
+       strReportName,
+       strReportFileName,
+       strQueryName
 FROM [dbo].[tblReport]
 WHERE lngReportNumber = @lngReportNumber
 GO
