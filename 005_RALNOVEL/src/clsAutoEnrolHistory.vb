@@ -13,6 +13,10 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKAutoEnrolHistory As Integer
+	Private mdtmCreated As Date
+	Private mlngenmSubmissionStatus As Integer
+	Private mdtmModified As Date
+	Private mdtmPertinentDate As Date
 	Private mlngFKEmployee As Integer
 	Private mlngFKpay As Integer
 	Private mdtmTypeDate As Date
@@ -25,6 +29,42 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKAutoEnrolHistory = Value
+		End Set
+	End Property
+	
+	Public Property Created() As Date
+		Get
+			Created = mdtmCreated
+		End Get
+		Set(ByVal Value As Date)
+			mdtmCreated = Value
+		End Set
+	End Property
+	
+	Public Property enmSubmissionStatus() As Integer
+		Get
+			enmSubmissionStatus = mlngenmSubmissionStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngenmSubmissionStatus = Value
+		End Set
+	End Property
+	
+	Public Property Modified() As Date
+		Get
+			Modified = mdtmModified
+		End Get
+		Set(ByVal Value As Date)
+			mdtmModified = Value
+		End Set
+	End Property
+	
+	Public Property PertinentDate() As Date
+		Get
+			PertinentDate = mdtmPertinentDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmPertinentDate = Value
 		End Set
 	End Property
 	

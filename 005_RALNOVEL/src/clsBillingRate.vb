@@ -13,8 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKBillingRate As Integer
-	Private mlngFKCustomer As Integer
 	Private mstrRateCode As String
+	Private mlngFKCustomer As Integer
 	
 	Public Property PKBillingRate() As Integer
 		Get
@@ -25,21 +25,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property FKCustomer() As Integer
-		Get
-			FKCustomer = mlngFKCustomer
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKCustomer = Value
-		End Set
-	End Property
-	
 	Public Property RateCode() As String
 		Get
 			RateCode = mstrRateCode
 		End Get
 		Set(ByVal Value As String)
 			mstrRateCode = Value
+		End Set
+	End Property
+	
+	Public Property FKCustomer() As Integer
+		Get
+			FKCustomer = mlngFKCustomer
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKCustomer = Value
 		End Set
 	End Property
 End Class

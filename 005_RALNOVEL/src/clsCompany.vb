@@ -13,6 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKCompany As Integer
+	Private mdtmNextThreeYearAnniversary As Date
+	Private mdtmReEnrolmentDate As Date
 	Private mlngFKBankAccount As Integer
 	Private mlngFKLUPayFrequency As Integer
 	Private mlngFKLUBACSFileFormat As Integer
@@ -86,6 +88,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKCompany = Value
+		End Set
+	End Property
+	
+	Public Property NextThreeYearAnniversary() As Date
+		Get
+			NextThreeYearAnniversary = mdtmNextThreeYearAnniversary
+		End Get
+		Set(ByVal Value As Date)
+			mdtmNextThreeYearAnniversary = Value
+		End Set
+	End Property
+	
+	Public Property ReEnrolmentDate() As Date
+		Get
+			ReEnrolmentDate = mdtmReEnrolmentDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmReEnrolmentDate = Value
 		End Set
 	End Property
 	

@@ -13,6 +13,7 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKCompanyAutomatedReport As Integer
+	Private mlngReportNumber As Integer
 	Private mlngFKCompany As Integer
 	
 	Public Property PKCompanyAutomatedReport() As Integer
@@ -21,6 +22,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKCompanyAutomatedReport = Value
+		End Set
+	End Property
+	
+	Public Property ReportNumber() As Integer
+		Get
+			ReportNumber = mlngReportNumber
+		End Get
+		Set(ByVal Value As Integer)
+			mlngReportNumber = Value
 		End Set
 	End Property
 	

@@ -13,6 +13,9 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKCompanyExtension As Integer
+	Private mlngAutoRepPayPeriod As Integer
+	Private mdblContractorUTR As Double
+	Private mdblNextCISDue As Double
 	Private mlngFKCompany As Integer
 	
 	Public Property PKCompanyExtension() As Integer
@@ -21,6 +24,33 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKCompanyExtension = Value
+		End Set
+	End Property
+	
+	Public Property AutoRepPayPeriod() As Integer
+		Get
+			AutoRepPayPeriod = mlngAutoRepPayPeriod
+		End Get
+		Set(ByVal Value As Integer)
+			mlngAutoRepPayPeriod = Value
+		End Set
+	End Property
+	
+	Public Property ContractorUTR() As Double
+		Get
+			ContractorUTR = mdblContractorUTR
+		End Get
+		Set(ByVal Value As Double)
+			mdblContractorUTR = Value
+		End Set
+	End Property
+	
+	Public Property NextCISDue() As Double
+		Get
+			NextCISDue = mdblNextCISDue
+		End Get
+		Set(ByVal Value As Double)
+			mdblNextCISDue = Value
 		End Set
 	End Property
 	

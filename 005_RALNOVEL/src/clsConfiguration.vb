@@ -13,43 +13,49 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKConfiguration As Integer
-	Private mlngFKVariant As Integer
 	Private mblnAutoAdjustForStatutoryFunding As Boolean
 	Private mblnAutoAllocateFunding As Boolean
 	Private mblnClientCodeSet As Boolean
 	Private mblnCompRefInCompCbo As Boolean
 	Private mlngCustomerTypeEnum As Integer
+	Private mdtmDateLastArchived As Date
+	Private mdtmDemoEndDate As Date
 	Private mblnDoNotAdjustEffectiveDates As Boolean
+	Private mblnEmploymentAgencyBilling As Boolean
 	Private mstrEP45EmailSubject As String
 	Private mstrEP45FolderPath As String
 	Private mstrEP60FolderPath As String
 	Private mstrEPayslipFolderPath As String
-	Private mblnEmploymentAgencyBilling As Boolean
 	Private mblnFBINoDelay As Boolean
 	Private mblnHourlyNetCalculations As Boolean
+	Private mblnIncludeEOYDeclarations As Boolean
 	Private mblnLeaveClosed As Boolean
 	Private mstrMAMUTIniLocation As String
 	Private mstrMAMUTInstanceName As String
 	Private mstrMAMUTServerName As String
 	Private mlngMAMUTSystemDatabaseID As Integer
+	Private mstrMigrationPath As String
 	Private mblnNoParallelRun As Boolean
 	Private mstrP32EmailSubject As String
+	Private mstrP32FolderPath As String
 	Private mblnPasswordEmployeePayslips As Boolean
-	Private mblnPasswordP32Reports As Boolean
+	Private mblnPayrollLiteDemo As Boolean
 	Private mstrPayslipEmailSubject As String
 	Private mstrPdfPayslipFilePath As String
 	Private mlngPortNumber As Integer
+	Private mlngReportTimeDelay As Integer
 	Private mblnRTICompression As Boolean
 	Private mblnRTIEnabled As Boolean
-	Private mlngReportTimeDelay As Integer
 	Private mstrSageJournalPath As String
 	Private mblnSearchAllCompaniesForEmployee As Boolean
 	Private mlngSelectNumberofCompanies As Integer
 	Private mstrServer As String
 	Private mblnThreePartP45Stat As Boolean
-	Private mblnUmbrellaCompany As Boolean
 	Private mblnUseSystemDate As Boolean
 	Private mblnWinDefPrinter As Boolean
+	Private mlngFKVariant As Integer
+	Private mblnPasswordP32Reports As Boolean
+	Private mblnUmbrellaCompany As Boolean
 	
 	Public Property PKConfiguration() As Integer
 		Get
@@ -57,15 +63,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKConfiguration = Value
-		End Set
-	End Property
-	
-	Public Property FKVariant() As Integer
-		Get
-			FKVariant = mlngFKVariant
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKVariant = Value
 		End Set
 	End Property
 	
@@ -114,12 +111,39 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property DateLastArchived() As Date
+		Get
+			DateLastArchived = mdtmDateLastArchived
+		End Get
+		Set(ByVal Value As Date)
+			mdtmDateLastArchived = Value
+		End Set
+	End Property
+	
+	Public Property DemoEndDate() As Date
+		Get
+			DemoEndDate = mdtmDemoEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmDemoEndDate = Value
+		End Set
+	End Property
+	
 	Public Property DoNotAdjustEffectiveDates() As Boolean
 		Get
 			DoNotAdjustEffectiveDates = mblnDoNotAdjustEffectiveDates
 		End Get
 		Set(ByVal Value As Boolean)
 			mblnDoNotAdjustEffectiveDates = Value
+		End Set
+	End Property
+	
+	Public Property EmploymentAgencyBilling() As Boolean
+		Get
+			EmploymentAgencyBilling = mblnEmploymentAgencyBilling
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmploymentAgencyBilling = Value
 		End Set
 	End Property
 	
@@ -159,15 +183,6 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property EmploymentAgencyBilling() As Boolean
-		Get
-			EmploymentAgencyBilling = mblnEmploymentAgencyBilling
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnEmploymentAgencyBilling = Value
-		End Set
-	End Property
-	
 	Public Property FBINoDelay() As Boolean
 		Get
 			FBINoDelay = mblnFBINoDelay
@@ -183,6 +198,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Boolean)
 			mblnHourlyNetCalculations = Value
+		End Set
+	End Property
+	
+	Public Property IncludeEOYDeclarations() As Boolean
+		Get
+			IncludeEOYDeclarations = mblnIncludeEOYDeclarations
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnIncludeEOYDeclarations = Value
 		End Set
 	End Property
 	
@@ -231,6 +255,15 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property MigrationPath() As String
+		Get
+			MigrationPath = mstrMigrationPath
+		End Get
+		Set(ByVal Value As String)
+			mstrMigrationPath = Value
+		End Set
+	End Property
+	
 	Public Property NoParallelRun() As Boolean
 		Get
 			NoParallelRun = mblnNoParallelRun
@@ -249,6 +282,15 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property P32FolderPath() As String
+		Get
+			P32FolderPath = mstrP32FolderPath
+		End Get
+		Set(ByVal Value As String)
+			mstrP32FolderPath = Value
+		End Set
+	End Property
+	
 	Public Property PasswordEmployeePayslips() As Boolean
 		Get
 			PasswordEmployeePayslips = mblnPasswordEmployeePayslips
@@ -258,12 +300,12 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property PasswordP32Reports() As Boolean
+	Public Property PayrollLiteDemo() As Boolean
 		Get
-			PasswordP32Reports = mblnPasswordP32Reports
+			PayrollLiteDemo = mblnPayrollLiteDemo
 		End Get
 		Set(ByVal Value As Boolean)
-			mblnPasswordP32Reports = Value
+			mblnPayrollLiteDemo = Value
 		End Set
 	End Property
 	
@@ -294,6 +336,15 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property ReportTimeDelay() As Integer
+		Get
+			ReportTimeDelay = mlngReportTimeDelay
+		End Get
+		Set(ByVal Value As Integer)
+			mlngReportTimeDelay = Value
+		End Set
+	End Property
+	
 	Public Property RTICompression() As Boolean
 		Get
 			RTICompression = mblnRTICompression
@@ -309,15 +360,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Boolean)
 			mblnRTIEnabled = Value
-		End Set
-	End Property
-	
-	Public Property ReportTimeDelay() As Integer
-		Get
-			ReportTimeDelay = mlngReportTimeDelay
-		End Get
-		Set(ByVal Value As Integer)
-			mlngReportTimeDelay = Value
 		End Set
 	End Property
 	
@@ -366,15 +408,6 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property UmbrellaCompany() As Boolean
-		Get
-			UmbrellaCompany = mblnUmbrellaCompany
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnUmbrellaCompany = Value
-		End Set
-	End Property
-	
 	Public Property UseSystemDate() As Boolean
 		Get
 			UseSystemDate = mblnUseSystemDate
@@ -390,6 +423,33 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Boolean)
 			mblnWinDefPrinter = Value
+		End Set
+	End Property
+	
+	Public Property FKVariant() As Integer
+		Get
+			FKVariant = mlngFKVariant
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKVariant = Value
+		End Set
+	End Property
+	
+	Public Property PasswordP32Reports() As Boolean
+		Get
+			PasswordP32Reports = mblnPasswordP32Reports
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnPasswordP32Reports = Value
+		End Set
+	End Property
+	
+	Public Property UmbrellaCompany() As Boolean
+		Get
+			UmbrellaCompany = mblnUmbrellaCompany
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnUmbrellaCompany = Value
 		End Set
 	End Property
 End Class

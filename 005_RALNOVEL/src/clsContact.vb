@@ -13,12 +13,12 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKContact As Integer
-	Private mlngFKLUTitle As Integer
 	Private mstrEmail As String
 	Private mstrFaxNumber As String
 	Private mstrForename As String
 	Private mstrSurname As String
 	Private mstrTelephoneNumber As String
+	Private mlngFKLUTitle As Integer
 	
 	Public Property PKContact() As Integer
 		Get
@@ -26,15 +26,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKContact = Value
-		End Set
-	End Property
-	
-	Public Property FKLUTitle() As Integer
-		Get
-			FKLUTitle = mlngFKLUTitle
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKLUTitle = Value
 		End Set
 	End Property
 	
@@ -80,6 +71,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrTelephoneNumber = Value
+		End Set
+	End Property
+	
+	Public Property FKLUTitle() As Integer
+		Get
+			FKLUTitle = mlngFKLUTitle
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUTitle = Value
 		End Set
 	End Property
 End Class

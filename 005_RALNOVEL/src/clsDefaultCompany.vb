@@ -13,6 +13,13 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKDefaultCompany As Integer
+	Private mblnEmpOutOfUK As Boolean
+	Private mblnEmpPaidtoThirdParty As Boolean
+	Private mblnExpensesorBenefits As Boolean
+	Private mblnFreeOfTaxPayments As Boolean
+	Private mstrNormalHoursWorked As String
+	Private mblnP11DDue As Boolean
+	Private mblnServicePayments As Boolean
 	Private mlngFKContact As Integer
 	Private mlngFKLUBACSFileFormat As Integer
 	Private mlngFKLUNICode As Integer
@@ -27,6 +34,69 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKDefaultCompany = Value
+		End Set
+	End Property
+	
+	Public Property EmpOutOfUK() As Boolean
+		Get
+			EmpOutOfUK = mblnEmpOutOfUK
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmpOutOfUK = Value
+		End Set
+	End Property
+	
+	Public Property EmpPaidtoThirdParty() As Boolean
+		Get
+			EmpPaidtoThirdParty = mblnEmpPaidtoThirdParty
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmpPaidtoThirdParty = Value
+		End Set
+	End Property
+	
+	Public Property ExpensesorBenefits() As Boolean
+		Get
+			ExpensesorBenefits = mblnExpensesorBenefits
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnExpensesorBenefits = Value
+		End Set
+	End Property
+	
+	Public Property FreeOfTaxPayments() As Boolean
+		Get
+			FreeOfTaxPayments = mblnFreeOfTaxPayments
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnFreeOfTaxPayments = Value
+		End Set
+	End Property
+	
+	Public Property NormalHoursWorked() As String
+		Get
+			NormalHoursWorked = mstrNormalHoursWorked
+		End Get
+		Set(ByVal Value As String)
+			mstrNormalHoursWorked = Value
+		End Set
+	End Property
+	
+	Public Property P11DDue() As Boolean
+		Get
+			P11DDue = mblnP11DDue
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnP11DDue = Value
+		End Set
+	End Property
+	
+	Public Property ServicePayments() As Boolean
+		Get
+			ServicePayments = mblnServicePayments
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnServicePayments = Value
 		End Set
 	End Property
 	

@@ -13,6 +13,7 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKDepartment As Integer
+	Private mstrShortCode As String
 	Private mlngFKCompany As Integer
 	Private mstrDepartmentName As String
 	
@@ -22,6 +23,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKDepartment = Value
+		End Set
+	End Property
+	
+	Public Property ShortCode() As String
+		Get
+			ShortCode = mstrShortCode
+		End Get
+		Set(ByVal Value As String)
+			mstrShortCode = Value
 		End Set
 	End Property
 	

@@ -13,6 +13,33 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKEmployee As Integer
+	Private mlngCurTaxAtWM As Integer
+	Private mlngCurTaxPeriodWM As Integer
+	Private mblnFPSSubmitted As Boolean
+	Private mlngLastPayStatus As Integer
+	Private mlngLastPayWM As Integer
+	Private mdtmLastPIWDate As Date
+	Private mlngLastTaxWM As Integer
+	Private mblnLocked As Boolean
+	Private mstrLockedBy As String
+	Private mstrNewTaxCode As String
+	Private mblnNewTaxCodeTaxBasis As Boolean
+	Private mlngNoWeeksSSP As Integer
+	Private mblnP38Sdeclaration As Boolean
+	Private mstrP451CorrelationID As String
+	Private mstrP451Status As String
+	Private mdtmP45EnteredDate As Date
+	Private mlngProRataCalculationType As Integer
+	Private mlngProRataDaysWorked As Integer
+	Private mblnProRataFirstPayment As Boolean
+	Private mdtmSLoanStopDate As Date
+	Private mdtmSSPStartDate As Date
+	Private mlngStartPayWM As Integer
+	Private mdtmStudentLoanStartDate As Date
+	Private mdtmTUPE As Date
+	Private mstrWNUCorrelationID As String
+	Private mblnWNUDue As Boolean
+	Private mstrWNUStatus As String
 	Private mlngFKAEGroup As Integer
 	Private mlngFKBankAccount As Integer
 	Private mlngFKCompany As Integer
@@ -57,7 +84,6 @@ Option Explicit On
 	Private mdblCFHolidayCreditsTaken As Double
 	Private mlngCalculationType As Integer
 	Private mdblHolidayGPPer As Double
-	Private mstrNewTaxCode As String
 	Private mblnUserDefinedFlag1 As Boolean
 	Private mblnUserDefinedFlag2 As Boolean
 	Private mblnUserDefinedFlag3 As Boolean
@@ -70,6 +96,249 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKEmployee = Value
+		End Set
+	End Property
+	
+	Public Property CurTaxAtWM() As Integer
+		Get
+			CurTaxAtWM = mlngCurTaxAtWM
+		End Get
+		Set(ByVal Value As Integer)
+			mlngCurTaxAtWM = Value
+		End Set
+	End Property
+	
+	Public Property CurTaxPeriodWM() As Integer
+		Get
+			CurTaxPeriodWM = mlngCurTaxPeriodWM
+		End Get
+		Set(ByVal Value As Integer)
+			mlngCurTaxPeriodWM = Value
+		End Set
+	End Property
+	
+	Public Property FPSSubmitted() As Boolean
+		Get
+			FPSSubmitted = mblnFPSSubmitted
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnFPSSubmitted = Value
+		End Set
+	End Property
+	
+	Public Property LastPayStatus() As Integer
+		Get
+			LastPayStatus = mlngLastPayStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngLastPayStatus = Value
+		End Set
+	End Property
+	
+	Public Property LastPayWM() As Integer
+		Get
+			LastPayWM = mlngLastPayWM
+		End Get
+		Set(ByVal Value As Integer)
+			mlngLastPayWM = Value
+		End Set
+	End Property
+	
+	Public Property LastPIWDate() As Date
+		Get
+			LastPIWDate = mdtmLastPIWDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmLastPIWDate = Value
+		End Set
+	End Property
+	
+	Public Property LastTaxWM() As Integer
+		Get
+			LastTaxWM = mlngLastTaxWM
+		End Get
+		Set(ByVal Value As Integer)
+			mlngLastTaxWM = Value
+		End Set
+	End Property
+	
+	Public Property Locked() As Boolean
+		Get
+			Locked = mblnLocked
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnLocked = Value
+		End Set
+	End Property
+	
+	Public Property LockedBy() As String
+		Get
+			LockedBy = mstrLockedBy
+		End Get
+		Set(ByVal Value As String)
+			mstrLockedBy = Value
+		End Set
+	End Property
+	
+	Public Property NewTaxCode() As String
+		Get
+			NewTaxCode = mstrNewTaxCode
+		End Get
+		Set(ByVal Value As String)
+			mstrNewTaxCode = Value
+		End Set
+	End Property
+	
+	Public Property NewTaxCodeTaxBasis() As Boolean
+		Get
+			NewTaxCodeTaxBasis = mblnNewTaxCodeTaxBasis
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnNewTaxCodeTaxBasis = Value
+		End Set
+	End Property
+	
+	Public Property NoWeeksSSP() As Integer
+		Get
+			NoWeeksSSP = mlngNoWeeksSSP
+		End Get
+		Set(ByVal Value As Integer)
+			mlngNoWeeksSSP = Value
+		End Set
+	End Property
+	
+	Public Property P38Sdeclaration() As Boolean
+		Get
+			P38Sdeclaration = mblnP38Sdeclaration
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnP38Sdeclaration = Value
+		End Set
+	End Property
+	
+	Public Property P451CorrelationID() As String
+		Get
+			P451CorrelationID = mstrP451CorrelationID
+		End Get
+		Set(ByVal Value As String)
+			mstrP451CorrelationID = Value
+		End Set
+	End Property
+	
+	Public Property P451Status() As String
+		Get
+			P451Status = mstrP451Status
+		End Get
+		Set(ByVal Value As String)
+			mstrP451Status = Value
+		End Set
+	End Property
+	
+	Public Property P45EnteredDate() As Date
+		Get
+			P45EnteredDate = mdtmP45EnteredDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmP45EnteredDate = Value
+		End Set
+	End Property
+	
+	Public Property ProRataCalculationType() As Integer
+		Get
+			ProRataCalculationType = mlngProRataCalculationType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngProRataCalculationType = Value
+		End Set
+	End Property
+	
+	Public Property ProRataDaysWorked() As Integer
+		Get
+			ProRataDaysWorked = mlngProRataDaysWorked
+		End Get
+		Set(ByVal Value As Integer)
+			mlngProRataDaysWorked = Value
+		End Set
+	End Property
+	
+	Public Property ProRataFirstPayment() As Boolean
+		Get
+			ProRataFirstPayment = mblnProRataFirstPayment
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnProRataFirstPayment = Value
+		End Set
+	End Property
+	
+	Public Property SLoanStopDate() As Date
+		Get
+			SLoanStopDate = mdtmSLoanStopDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmSLoanStopDate = Value
+		End Set
+	End Property
+	
+	Public Property SSPStartDate() As Date
+		Get
+			SSPStartDate = mdtmSSPStartDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmSSPStartDate = Value
+		End Set
+	End Property
+	
+	Public Property StartPayWM() As Integer
+		Get
+			StartPayWM = mlngStartPayWM
+		End Get
+		Set(ByVal Value As Integer)
+			mlngStartPayWM = Value
+		End Set
+	End Property
+	
+	Public Property StudentLoanStartDate() As Date
+		Get
+			StudentLoanStartDate = mdtmStudentLoanStartDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmStudentLoanStartDate = Value
+		End Set
+	End Property
+	
+	Public Property TUPE() As Date
+		Get
+			TUPE = mdtmTUPE
+		End Get
+		Set(ByVal Value As Date)
+			mdtmTUPE = Value
+		End Set
+	End Property
+	
+	Public Property WNUCorrelationID() As String
+		Get
+			WNUCorrelationID = mstrWNUCorrelationID
+		End Get
+		Set(ByVal Value As String)
+			mstrWNUCorrelationID = Value
+		End Set
+	End Property
+	
+	Public Property WNUDue() As Boolean
+		Get
+			WNUDue = mblnWNUDue
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnWNUDue = Value
+		End Set
+	End Property
+	
+	Public Property WNUStatus() As String
+		Get
+			WNUStatus = mstrWNUStatus
+		End Get
+		Set(ByVal Value As String)
+			mstrWNUStatus = Value
 		End Set
 	End Property
 	
@@ -466,15 +735,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Double)
 			mdblHolidayGPPer = Value
-		End Set
-	End Property
-	
-	Public Property NewTaxCode() As String
-		Get
-			NewTaxCode = mstrNewTaxCode
-		End Get
-		Set(ByVal Value As String)
-			mstrNewTaxCode = Value
 		End Set
 	End Property
 	

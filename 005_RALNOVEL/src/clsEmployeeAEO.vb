@@ -13,17 +13,17 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKEmployeeAEO As Integer
-	Private mlngFKEmployee As Integer
-	Private mlngFKLUAEO As Integer
 	Private mstrAEOReferenceNumber As String
 	Private mstrAOEIssuingBodyReference As String
-	Private mdblBFLoanAmount As Double
-	Private mdblBFLoanDeduction As Double
 	Private mdblLoanAmount As Double
 	Private mdblLoanDeduction As Double
+	Private mdtmRBStartDate As Date
+	Private mlngFKEmployee As Integer
+	Private mlngFKLUAEO As Integer
+	Private mdblBFLoanAmount As Double
+	Private mdblBFLoanDeduction As Double
 	Private mblnPaymentsFinished As Boolean
 	Private mdblProtectedEarnings As Double
-	Private mdtmRBStartDate As Date
 	Private mdblValue As Double
 	
 	Public Property PKEmployeeAEO() As Integer
@@ -32,24 +32,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKEmployeeAEO = Value
-		End Set
-	End Property
-	
-	Public Property FKEmployee() As Integer
-		Get
-			FKEmployee = mlngFKEmployee
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKEmployee = Value
-		End Set
-	End Property
-	
-	Public Property FKLUAEO() As Integer
-		Get
-			FKLUAEO = mlngFKLUAEO
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKLUAEO = Value
 		End Set
 	End Property
 	
@@ -71,24 +53,6 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property BFLoanAmount() As Double
-		Get
-			BFLoanAmount = mdblBFLoanAmount
-		End Get
-		Set(ByVal Value As Double)
-			mdblBFLoanAmount = Value
-		End Set
-	End Property
-	
-	Public Property BFLoanDeduction() As Double
-		Get
-			BFLoanDeduction = mdblBFLoanDeduction
-		End Get
-		Set(ByVal Value As Double)
-			mdblBFLoanDeduction = Value
-		End Set
-	End Property
-	
 	Public Property LoanAmount() As Double
 		Get
 			LoanAmount = mdblLoanAmount
@@ -107,6 +71,51 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property RBStartDate() As Date
+		Get
+			RBStartDate = mdtmRBStartDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmRBStartDate = Value
+		End Set
+	End Property
+	
+	Public Property FKEmployee() As Integer
+		Get
+			FKEmployee = mlngFKEmployee
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKEmployee = Value
+		End Set
+	End Property
+	
+	Public Property FKLUAEO() As Integer
+		Get
+			FKLUAEO = mlngFKLUAEO
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUAEO = Value
+		End Set
+	End Property
+	
+	Public Property BFLoanAmount() As Double
+		Get
+			BFLoanAmount = mdblBFLoanAmount
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFLoanAmount = Value
+		End Set
+	End Property
+	
+	Public Property BFLoanDeduction() As Double
+		Get
+			BFLoanDeduction = mdblBFLoanDeduction
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFLoanDeduction = Value
+		End Set
+	End Property
+	
 	Public Property PaymentsFinished() As Boolean
 		Get
 			PaymentsFinished = mblnPaymentsFinished
@@ -122,15 +131,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Double)
 			mdblProtectedEarnings = Value
-		End Set
-	End Property
-	
-	Public Property RBStartDate() As Date
-		Get
-			RBStartDate = mdtmRBStartDate
-		End Get
-		Set(ByVal Value As Date)
-			mdtmRBStartDate = Value
 		End Set
 	End Property
 	

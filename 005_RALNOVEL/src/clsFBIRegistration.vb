@@ -13,6 +13,9 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKFBIRegistration As Integer
+	Private mstrAgentID As String
+	Private mstrAuthenicationValue As String
+	Private mstrSenderId As String
 	Private mlngFKContact As Integer
 	
 	Public Property PKFBIRegistration() As Integer
@@ -21,6 +24,33 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKFBIRegistration = Value
+		End Set
+	End Property
+	
+	Public Property AgentID() As String
+		Get
+			AgentID = mstrAgentID
+		End Get
+		Set(ByVal Value As String)
+			mstrAgentID = Value
+		End Set
+	End Property
+	
+	Public Property AuthenicationValue() As String
+		Get
+			AuthenicationValue = mstrAuthenicationValue
+		End Get
+		Set(ByVal Value As String)
+			mstrAuthenicationValue = Value
+		End Set
+	End Property
+	
+	Public Property SenderId() As String
+		Get
+			SenderId = mstrSenderId
+		End Get
+		Set(ByVal Value As String)
+			mstrSenderId = Value
 		End Set
 	End Property
 	

@@ -13,9 +13,10 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKGeneralLedger As Integer
+	Private mstrGLCode As String
+	Private mblnModifiable As Boolean
 	Private mlngFKCompany As Integer
 	Private mstrGLDescription As String
-	Private mstrGLCode As String
 	
 	Public Property PKGeneralLedger() As Integer
 		Get
@@ -23,6 +24,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKGeneralLedger = Value
+		End Set
+	End Property
+	
+	Public Property GLCode() As String
+		Get
+			GLCode = mstrGLCode
+		End Get
+		Set(ByVal Value As String)
+			mstrGLCode = Value
+		End Set
+	End Property
+	
+	Public Property Modifiable() As Boolean
+		Get
+			Modifiable = mblnModifiable
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnModifiable = Value
 		End Set
 	End Property
 	
@@ -41,15 +60,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrGLDescription = Value
-		End Set
-	End Property
-	
-	Public Property GLCode() As String
-		Get
-			GLCode = mstrGLCode
-		End Get
-		Set(ByVal Value As String)
-			mstrGLCode = Value
 		End Set
 	End Property
 End Class

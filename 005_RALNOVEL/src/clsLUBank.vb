@@ -13,6 +13,7 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKLUBank As Integer
+	Private mstrBankSortCode As String
 	
 	Public Property PKLUBank() As Integer
 		Get
@@ -20,6 +21,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKLUBank = Value
+		End Set
+	End Property
+	
+	Public Property BankSortCode() As String
+		Get
+			BankSortCode = mstrBankSortCode
+		End Get
+		Set(ByVal Value As String)
+			mstrBankSortCode = Value
 		End Set
 	End Property
 End Class

@@ -13,8 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKLUVPDBName As Integer
-	Private mstrVPDBName As String
 	Private mlngSortOrder As Integer
+	Private mstrVPDBName As String
 	
 	Public Property PKLUVPDBName() As Integer
 		Get
@@ -25,21 +25,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property VPDBName() As String
-		Get
-			VPDBName = mstrVPDBName
-		End Get
-		Set(ByVal Value As String)
-			mstrVPDBName = Value
-		End Set
-	End Property
-	
 	Public Property SortOrder() As Integer
 		Get
 			SortOrder = mlngSortOrder
 		End Get
 		Set(ByVal Value As Integer)
 			mlngSortOrder = Value
+		End Set
+	End Property
+	
+	Public Property VPDBName() As String
+		Get
+			VPDBName = mstrVPDBName
+		End Get
+		Set(ByVal Value As String)
+			mstrVPDBName = Value
 		End Set
 	End Property
 End Class

@@ -13,6 +13,12 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKP35Detail As Integer
+	Private mblnEmpOutOfUKIsInc As Boolean
+	Private mblnEmpPaidtoThirdPartyIsInc As Boolean
+	Private mblnFormForEveryone As Boolean
+	Private mlngNoParts As Integer
+	Private mblnP14Enclosed As Boolean
+	Private mblnServicePaymentsIsInc As Boolean
 	Private mlngFKCompany As Integer
 	Private mblnEmpOutOfUK As Boolean
 	Private mblnEmpPaidtoThirdParty As Boolean
@@ -20,12 +26,6 @@ Option Explicit On
 	Private mblnFreeOfTaxPayments As Boolean
 	Private mblnP11DDue As Boolean
 	Private mblnServicePayments As Boolean
-	Private mblnEmpOutOfUKIsInc As Boolean
-	Private mblnEmpPaidtoThirdPartyIsInc As Boolean
-	Private mblnFormForEveryone As Boolean
-	Private mlngNoParts As Integer
-	Private mblnP14Enclosed As Boolean
-	Private mblnServicePaymentsIsInc As Boolean
 	
 	Public Property PKP35Detail() As Integer
 		Get
@@ -33,6 +33,60 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKP35Detail = Value
+		End Set
+	End Property
+	
+	Public Property EmpOutOfUKIsInc() As Boolean
+		Get
+			EmpOutOfUKIsInc = mblnEmpOutOfUKIsInc
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmpOutOfUKIsInc = Value
+		End Set
+	End Property
+	
+	Public Property EmpPaidtoThirdPartyIsInc() As Boolean
+		Get
+			EmpPaidtoThirdPartyIsInc = mblnEmpPaidtoThirdPartyIsInc
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmpPaidtoThirdPartyIsInc = Value
+		End Set
+	End Property
+	
+	Public Property FormForEveryone() As Boolean
+		Get
+			FormForEveryone = mblnFormForEveryone
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnFormForEveryone = Value
+		End Set
+	End Property
+	
+	Public Property NoParts() As Integer
+		Get
+			NoParts = mlngNoParts
+		End Get
+		Set(ByVal Value As Integer)
+			mlngNoParts = Value
+		End Set
+	End Property
+	
+	Public Property P14Enclosed() As Boolean
+		Get
+			P14Enclosed = mblnP14Enclosed
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnP14Enclosed = Value
+		End Set
+	End Property
+	
+	Public Property ServicePaymentsIsInc() As Boolean
+		Get
+			ServicePaymentsIsInc = mblnServicePaymentsIsInc
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnServicePaymentsIsInc = Value
 		End Set
 	End Property
 	
@@ -96,60 +150,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Boolean)
 			mblnServicePayments = Value
-		End Set
-	End Property
-	
-	Public Property EmpOutOfUKIsInc() As Boolean
-		Get
-			EmpOutOfUKIsInc = mblnEmpOutOfUKIsInc
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnEmpOutOfUKIsInc = Value
-		End Set
-	End Property
-	
-	Public Property EmpPaidtoThirdPartyIsInc() As Boolean
-		Get
-			EmpPaidtoThirdPartyIsInc = mblnEmpPaidtoThirdPartyIsInc
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnEmpPaidtoThirdPartyIsInc = Value
-		End Set
-	End Property
-	
-	Public Property FormForEveryone() As Boolean
-		Get
-			FormForEveryone = mblnFormForEveryone
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnFormForEveryone = Value
-		End Set
-	End Property
-	
-	Public Property NoParts() As Integer
-		Get
-			NoParts = mlngNoParts
-		End Get
-		Set(ByVal Value As Integer)
-			mlngNoParts = Value
-		End Set
-	End Property
-	
-	Public Property P14Enclosed() As Boolean
-		Get
-			P14Enclosed = mblnP14Enclosed
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnP14Enclosed = Value
-		End Set
-	End Property
-	
-	Public Property ServicePaymentsIsInc() As Boolean
-		Get
-			ServicePaymentsIsInc = mblnServicePaymentsIsInc
-		End Get
-		Set(ByVal Value As Boolean)
-			mblnServicePaymentsIsInc = Value
 		End Set
 	End Property
 End Class

@@ -13,14 +13,20 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPaySick As Integer
-	Private mlngFKPay As Integer
 	Private mdblAverageWeeklyEarnings As Double
 	Private mdtmEndPIW As Date
+	Private mlngQualifyingDays As Integer
+	Private mdtmSickEndDate As Date
+	Private mdblSickHours As Double
+	Private mdtmSickStartDate As Date
+	Private mdblSSPDue As Double
 	Private mblnSSPNotDue As Boolean
 	Private mstrSSPNotDueReason As String
 	Private mdtmStartPIW As Date
-	Private mdblTotalNumberOfWeeks As Double
+	Private mlngTotalNumberOfWeeks As Integer
+	Private mlngTotalWaitingDays As Integer
 	Private mlngWaitingDays As Integer
+	Private mlngFKPay As Integer
 	
 	Public Property PKPaySick() As Integer
 		Get
@@ -28,15 +34,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPaySick = Value
-		End Set
-	End Property
-	
-	Public Property FKPay() As Integer
-		Get
-			FKPay = mlngFKPay
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKPay = Value
 		End Set
 	End Property
 	
@@ -55,6 +52,51 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Date)
 			mdtmEndPIW = Value
+		End Set
+	End Property
+	
+	Public Property QualifyingDays() As Integer
+		Get
+			QualifyingDays = mlngQualifyingDays
+		End Get
+		Set(ByVal Value As Integer)
+			mlngQualifyingDays = Value
+		End Set
+	End Property
+	
+	Public Property SickEndDate() As Date
+		Get
+			SickEndDate = mdtmSickEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmSickEndDate = Value
+		End Set
+	End Property
+	
+	Public Property SickHours() As Double
+		Get
+			SickHours = mdblSickHours
+		End Get
+		Set(ByVal Value As Double)
+			mdblSickHours = Value
+		End Set
+	End Property
+	
+	Public Property SickStartDate() As Date
+		Get
+			SickStartDate = mdtmSickStartDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmSickStartDate = Value
+		End Set
+	End Property
+	
+	Public Property SSPDue() As Double
+		Get
+			SSPDue = mdblSSPDue
+		End Get
+		Set(ByVal Value As Double)
+			mdblSSPDue = Value
 		End Set
 	End Property
 	
@@ -85,12 +127,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property TotalNumberOfWeeks() As Double
+	Public Property TotalNumberOfWeeks() As Integer
 		Get
-			TotalNumberOfWeeks = mdblTotalNumberOfWeeks
+			TotalNumberOfWeeks = mlngTotalNumberOfWeeks
 		End Get
-		Set(ByVal Value As Double)
-			mdblTotalNumberOfWeeks = Value
+		Set(ByVal Value As Integer)
+			mlngTotalNumberOfWeeks = Value
+		End Set
+	End Property
+	
+	Public Property TotalWaitingDays() As Integer
+		Get
+			TotalWaitingDays = mlngTotalWaitingDays
+		End Get
+		Set(ByVal Value As Integer)
+			mlngTotalWaitingDays = Value
 		End Set
 	End Property
 	
@@ -100,6 +151,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngWaitingDays = Value
+		End Set
+	End Property
+	
+	Public Property FKPay() As Integer
+		Get
+			FKPay = mlngFKPay
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKPay = Value
 		End Set
 	End Property
 End Class

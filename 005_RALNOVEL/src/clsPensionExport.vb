@@ -13,8 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPensionExport As Integer
-	Private mlngFKBeneficiary As Integer
 	Private mstrFileDefinitionName As String
+	Private mlngFKBeneficiary As Integer
 	
 	Public Property PKPensionExport() As Integer
 		Get
@@ -25,21 +25,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property FKBeneficiary() As Integer
-		Get
-			FKBeneficiary = mlngFKBeneficiary
-		End Get
-		Set(ByVal Value As Integer)
-			mlngFKBeneficiary = Value
-		End Set
-	End Property
-	
 	Public Property FileDefinitionName() As String
 		Get
 			FileDefinitionName = mstrFileDefinitionName
 		End Get
 		Set(ByVal Value As String)
 			mstrFileDefinitionName = Value
+		End Set
+	End Property
+	
+	Public Property FKBeneficiary() As Integer
+		Get
+			FKBeneficiary = mlngFKBeneficiary
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKBeneficiary = Value
 		End Set
 	End Property
 End Class

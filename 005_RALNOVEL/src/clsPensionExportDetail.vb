@@ -13,11 +13,11 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPensionExportDetail As Integer
+	Private mstrColumnName As String
+	Private mlngRowOrder As Integer
 	Private mlngFKPensionExport As Integer
 	Private mlngFKPensionExportField As Integer
 	Private mlngFKPensionExportGroup As Integer
-	Private mstrColumnName As String
-	Private mlngRowOrder As Integer
 	
 	Public Property PKPensionExportDetail() As Integer
 		Get
@@ -25,6 +25,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPensionExportDetail = Value
+		End Set
+	End Property
+	
+	Public Property ColumnName() As String
+		Get
+			ColumnName = mstrColumnName
+		End Get
+		Set(ByVal Value As String)
+			mstrColumnName = Value
+		End Set
+	End Property
+	
+	Public Property RowOrder() As Integer
+		Get
+			RowOrder = mlngRowOrder
+		End Get
+		Set(ByVal Value As Integer)
+			mlngRowOrder = Value
 		End Set
 	End Property
 	
@@ -52,24 +70,6 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKPensionExportGroup = Value
-		End Set
-	End Property
-	
-	Public Property ColumnName() As String
-		Get
-			ColumnName = mstrColumnName
-		End Get
-		Set(ByVal Value As String)
-			mstrColumnName = Value
-		End Set
-	End Property
-	
-	Public Property RowOrder() As Integer
-		Get
-			RowOrder = mlngRowOrder
-		End Get
-		Set(ByVal Value As Integer)
-			mlngRowOrder = Value
 		End Set
 	End Property
 End Class

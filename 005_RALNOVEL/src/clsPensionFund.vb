@@ -13,6 +13,15 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKPensionFund As Integer
+	Private mlngECONSCONSelection As Integer
+	Private mblnEeCalcBetweenLELandUEL As Boolean
+	Private mblnErCalcBetweenLELandUEL As Boolean
+	Private mblnErPaysEeNIRebate As Boolean
+	Private mblnIRAPP As Boolean
+	Private mstrSCONCOMP As String
+	Private mstrSCONCOMPSuffix As String
+	Private mstrSCONCOSR As String
+	Private mstrSCONCOSRSuffix As String
 	Private mlngFKAEGroup As Integer
 	Private mlngFKBeneficiary As Integer
 	Private mlngFKCompany As Integer
@@ -26,6 +35,87 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKPensionFund = Value
+		End Set
+	End Property
+	
+	Public Property ECONSCONSelection() As Integer
+		Get
+			ECONSCONSelection = mlngECONSCONSelection
+		End Get
+		Set(ByVal Value As Integer)
+			mlngECONSCONSelection = Value
+		End Set
+	End Property
+	
+	Public Property EeCalcBetweenLELandUEL() As Boolean
+		Get
+			EeCalcBetweenLELandUEL = mblnEeCalcBetweenLELandUEL
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEeCalcBetweenLELandUEL = Value
+		End Set
+	End Property
+	
+	Public Property ErCalcBetweenLELandUEL() As Boolean
+		Get
+			ErCalcBetweenLELandUEL = mblnErCalcBetweenLELandUEL
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnErCalcBetweenLELandUEL = Value
+		End Set
+	End Property
+	
+	Public Property ErPaysEeNIRebate() As Boolean
+		Get
+			ErPaysEeNIRebate = mblnErPaysEeNIRebate
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnErPaysEeNIRebate = Value
+		End Set
+	End Property
+	
+	Public Property IRAPP() As Boolean
+		Get
+			IRAPP = mblnIRAPP
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnIRAPP = Value
+		End Set
+	End Property
+	
+	Public Property SCONCOMP() As String
+		Get
+			SCONCOMP = mstrSCONCOMP
+		End Get
+		Set(ByVal Value As String)
+			mstrSCONCOMP = Value
+		End Set
+	End Property
+	
+	Public Property SCONCOMPSuffix() As String
+		Get
+			SCONCOMPSuffix = mstrSCONCOMPSuffix
+		End Get
+		Set(ByVal Value As String)
+			mstrSCONCOMPSuffix = Value
+		End Set
+	End Property
+	
+	Public Property SCONCOSR() As String
+		Get
+			SCONCOSR = mstrSCONCOSR
+		End Get
+		Set(ByVal Value As String)
+			mstrSCONCOSR = Value
+		End Set
+	End Property
+	
+	Public Property SCONCOSRSuffix() As String
+		Get
+			SCONCOSRSuffix = mstrSCONCOSRSuffix
+		End Get
+		Set(ByVal Value As String)
+			mstrSCONCOSRSuffix = Value
 		End Set
 	End Property
 	

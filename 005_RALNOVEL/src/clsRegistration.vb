@@ -13,10 +13,13 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKRegistration As Integer
-	Private mstrRegistrationName As String
 	Private mdtmLicenseExpiryDate As Date
+	Private mstrRegistrationCompany As String
 	Private mstrRegistrationPINGroup1 As String
 	Private mstrRegistrationPINGroup2 As String
+	Private mstrRegistrationPINGroup3 As String
+	Private mstrRegistrationPINGroup4 As String
+	Private mstrRegistrationName As String
 	
 	Public Property PKRegistration() As Integer
 		Get
@@ -27,21 +30,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property RegistrationName() As String
-		Get
-			RegistrationName = mstrRegistrationName
-		End Get
-		Set(ByVal Value As String)
-			mstrRegistrationName = Value
-		End Set
-	End Property
-	
 	Public Property LicenseExpiryDate() As Date
 		Get
 			LicenseExpiryDate = mdtmLicenseExpiryDate
 		End Get
 		Set(ByVal Value As Date)
 			mdtmLicenseExpiryDate = Value
+		End Set
+	End Property
+	
+	Public Property RegistrationCompany() As String
+		Get
+			RegistrationCompany = mstrRegistrationCompany
+		End Get
+		Set(ByVal Value As String)
+			mstrRegistrationCompany = Value
 		End Set
 	End Property
 	
@@ -60,6 +63,33 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrRegistrationPINGroup2 = Value
+		End Set
+	End Property
+	
+	Public Property RegistrationPINGroup3() As String
+		Get
+			RegistrationPINGroup3 = mstrRegistrationPINGroup3
+		End Get
+		Set(ByVal Value As String)
+			mstrRegistrationPINGroup3 = Value
+		End Set
+	End Property
+	
+	Public Property RegistrationPINGroup4() As String
+		Get
+			RegistrationPINGroup4 = mstrRegistrationPINGroup4
+		End Get
+		Set(ByVal Value As String)
+			mstrRegistrationPINGroup4 = Value
+		End Set
+	End Property
+	
+	Public Property RegistrationName() As String
+		Get
+			RegistrationName = mstrRegistrationName
+		End Get
+		Set(ByVal Value As String)
+			mstrRegistrationName = Value
 		End Set
 	End Property
 End Class

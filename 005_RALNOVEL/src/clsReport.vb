@@ -13,12 +13,13 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKReport As Integer
+	Private mblnPayslipReport As Boolean
 	Private mlngReportNumber As Integer
 	Private mstrReportName As String
-	Private mlngDuplex As Integer
-	Private mlngPaperBin As Integer
-	Private mlngPaperSize As Integer
 	Private mstrPrinterName As String
+	Private mlngPaperSize As Integer
+	Private mlngPaperBin As Integer
+	Private mlngDuplex As Integer
 	
 	Public Property PKReport() As Integer
 		Get
@@ -26,6 +27,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKReport = Value
+		End Set
+	End Property
+	
+	Public Property PayslipReport() As Boolean
+		Get
+			PayslipReport = mblnPayslipReport
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnPayslipReport = Value
 		End Set
 	End Property
 	
@@ -47,21 +57,12 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property Duplex() As Integer
+	Public Property PrinterName() As String
 		Get
-			Duplex = mlngDuplex
+			PrinterName = mstrPrinterName
 		End Get
-		Set(ByVal Value As Integer)
-			mlngDuplex = Value
-		End Set
-	End Property
-	
-	Public Property PaperBin() As Integer
-		Get
-			PaperBin = mlngPaperBin
-		End Get
-		Set(ByVal Value As Integer)
-			mlngPaperBin = Value
+		Set(ByVal Value As String)
+			mstrPrinterName = Value
 		End Set
 	End Property
 	
@@ -74,12 +75,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property PrinterName() As String
+	Public Property PaperBin() As Integer
 		Get
-			PrinterName = mstrPrinterName
+			PaperBin = mlngPaperBin
 		End Get
-		Set(ByVal Value As String)
-			mstrPrinterName = Value
+		Set(ByVal Value As Integer)
+			mlngPaperBin = Value
+		End Set
+	End Property
+	
+	Public Property Duplex() As Integer
+		Get
+			Duplex = mlngDuplex
+		End Get
+		Set(ByVal Value As Integer)
+			mlngDuplex = Value
 		End Set
 	End Property
 End Class

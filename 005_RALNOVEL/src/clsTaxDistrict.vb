@@ -13,8 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKTaxDistrict As Integer
-	Private mstrTaxDistrict As String
 	Private mstrDescription As String
+	Private mstrTaxDistrict As String
 	
 	Public Property PKTaxDistrict() As Integer
 		Get
@@ -25,21 +25,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property TaxDistrict() As String
-		Get
-			TaxDistrict = mstrTaxDistrict
-		End Get
-		Set(ByVal Value As String)
-			mstrTaxDistrict = Value
-		End Set
-	End Property
-	
 	Public Property Description() As String
 		Get
 			Description = mstrDescription
 		End Get
 		Set(ByVal Value As String)
 			mstrDescription = Value
+		End Set
+	End Property
+	
+	Public Property TaxDistrict() As String
+		Get
+			TaxDistrict = mstrTaxDistrict
+		End Get
+		Set(ByVal Value As String)
+			mstrTaxDistrict = Value
 		End Set
 	End Property
 End Class

@@ -13,6 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKUser As Integer
+	Private mblnHideXMLMsg As Boolean
+	Private mblnRTIUIEnabled As Boolean
 	Private mblnSupervisor As Boolean
 	Private mstrUserName As String
 	
@@ -22,6 +24,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKUser = Value
+		End Set
+	End Property
+	
+	Public Property HideXMLMsg() As Boolean
+		Get
+			HideXMLMsg = mblnHideXMLMsg
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnHideXMLMsg = Value
+		End Set
+	End Property
+	
+	Public Property RTIUIEnabled() As Boolean
+		Get
+			RTIUIEnabled = mblnRTIUIEnabled
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnRTIUIEnabled = Value
 		End Set
 	End Property
 	

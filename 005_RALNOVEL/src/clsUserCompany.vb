@@ -13,6 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKUserCompany As Integer
+	Private mlngRTIActionAfterP32 As Integer
+	Private mlngRTIActionAfterPayslip As Integer
 	Private mlngFKCompany As Integer
 	Private mlngFKUser As Integer
 	Private mblnCompanyEdit As Boolean
@@ -28,6 +30,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKUserCompany = Value
+		End Set
+	End Property
+	
+	Public Property RTIActionAfterP32() As Integer
+		Get
+			RTIActionAfterP32 = mlngRTIActionAfterP32
+		End Get
+		Set(ByVal Value As Integer)
+			mlngRTIActionAfterP32 = Value
+		End Set
+	End Property
+	
+	Public Property RTIActionAfterPayslip() As Integer
+		Get
+			RTIActionAfterPayslip = mlngRTIActionAfterPayslip
+		End Get
+		Set(ByVal Value As Integer)
+			mlngRTIActionAfterPayslip = Value
 		End Set
 	End Property
 	

@@ -13,8 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKVariant As Integer
-	Private mlngVariantType As Integer
 	Private mstrApplicationTitle As String
+	Private mlngVariantType As Integer
 	
 	Public Property PKVariant() As Integer
 		Get
@@ -25,21 +25,21 @@ Option Explicit On
 		End Set
 	End Property
 	
-	Public Property VariantType() As Integer
-		Get
-			VariantType = mlngVariantType
-		End Get
-		Set(ByVal Value As Integer)
-			mlngVariantType = Value
-		End Set
-	End Property
-	
 	Public Property ApplicationTitle() As String
 		Get
 			ApplicationTitle = mstrApplicationTitle
 		End Get
 		Set(ByVal Value As String)
 			mstrApplicationTitle = Value
+		End Set
+	End Property
+	
+	Public Property VariantType() As Integer
+		Get
+			VariantType = mlngVariantType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngVariantType = Value
 		End Set
 	End Property
 End Class

@@ -16,7 +16,6 @@ CREATE TABLE [dbo].[tblPaySick](
     [lngTotalWaitingDays] [int] NOT NULL DEFAULT 0,
     [lngWaitingDays] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
-    [dblTotalNumberOfWeeks] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySick] PRIMARY KEY ([lngPKPaySick])
 )
 GO
