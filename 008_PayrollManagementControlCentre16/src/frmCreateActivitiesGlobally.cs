@@ -446,9 +446,10 @@ namespace PayrollManagementControlCentre1617
                                         lsBLLMessages.Add(objMsg);
                                     }
 
-                                    // Empties the table so the next company's GetRowsByFKCompany
-                                    // lookup does not see this company's rows.
+                                    // Empties the tables so the next company's look-ups do not
+                                    // see this company's rows.
                                     tblCompanyActivity.Clear();
+                                    tblLUPayFrequency.Clear();
                                 }
                                 else
                                 {
