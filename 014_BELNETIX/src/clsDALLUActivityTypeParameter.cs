@@ -39,6 +39,14 @@ namespace BELNETIX
                 {
                     rcmd.Parameters.Add("@lngenmRescheduleAction", SqlDbType.Int).Value = vdrLUActivityType.lngenmRescheduleAction;
                 }
+                if (vdrLUActivityType.IsNull("lngenmDefaultAction"))
+                {
+                    rcmd.Parameters.Add("@lngenmDefaultAction", SqlDbType.Int).Value = 0;
+                }
+                else
+                {
+                    rcmd.Parameters.Add("@lngenmDefaultAction", SqlDbType.Int).Value = vdrLUActivityType.lngenmDefaultAction;
+                }
                 if (vdrLUActivityType.IsNull("strActivityTypeName"))
                 {
                     rcmd.Parameters.Add("@strActivityTypeName", SqlDbType.NVarChar).Value = "";

@@ -48,10 +48,11 @@ GO
 CREATE PROCEDURE [dbo].[spInsertLUActivityType]
     @lngPositionRelativeToPayslipDate [int],
     @lngenmRescheduleAction [int],
+    @lngenmDefaultAction [int],
     @strActivityTypeName [nvarchar](255)
 AS
-INSERT INTO [dbo].[tblLUActivityType] (lngPositionRelativeToPayslipDate, lngenmRescheduleAction, strActivityTypeName)
-VALUES (@lngPositionRelativeToPayslipDate, @lngenmRescheduleAction, @strActivityTypeName)
+INSERT INTO [dbo].[tblLUActivityType] (lngPositionRelativeToPayslipDate, lngenmRescheduleAction, lngenmDefaultAction, strActivityTypeName)
+VALUES (@lngPositionRelativeToPayslipDate, @lngenmRescheduleAction, @lngenmDefaultAction, @strActivityTypeName)
 
 -- The data layer reads the new key as an int.
 SELECT CAST(SCOPE_IDENTITY() AS [int])
@@ -61,11 +62,13 @@ CREATE PROCEDURE [dbo].[spUpdateLUActivityType]
     @lngPK [int],
     @lngPositionRelativeToPayslipDate [int],
     @lngenmRescheduleAction [int],
+    @lngenmDefaultAction [int],
     @strActivityTypeName [nvarchar](255)
 AS
 UPDATE [dbo].[tblLUActivityType]
 SET lngPositionRelativeToPayslipDate = @lngPositionRelativeToPayslipDate,
     lngenmRescheduleAction = @lngenmRescheduleAction,
+    lngenmDefaultAction = @lngenmDefaultAction,
     strActivityTypeName = @strActivityTypeName
 WHERE lngPKLUActivityType = @lngPK
 GO
