@@ -5,6 +5,9 @@ using BELNETIX;
 using DraleRix.Payroll.Enums;
 using Xunit;
 
+// The WinForms controls of these tests are made one test at a time.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
 namespace LORVAFEN.Tests
 {
     /// <summary>
