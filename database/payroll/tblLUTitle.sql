@@ -4,6 +4,8 @@ CREATE TABLE [dbo].[tblLUTitle](
     [lngPKLUTitle] [int] IDENTITY(1,1) NOT NULL,
     [lngSortOrder] [int] NOT NULL DEFAULT 0,
     [strTitle] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
+    [lngGender] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUTitle] PRIMARY KEY ([lngPKLUTitle])
 )
 GO
