@@ -878,5 +878,37 @@ namespace CALDATIX
 
 
         #endregion
+
+        /// <summary>
+        /// Retrieves the history rows of one type for the employees of a company
+        /// </summary>
+        /// <param name="vintPKCompany">the company</param>
+        /// <param name="vintAutoEnrolType">the lngAutoEnrolType of the rows</param>
+        /// <param name="rdtAutoEnrolHistory">returns the rows found</param>
+        /// <returns>True when rows were found and false otherwise</returns>
+        public bool GetAutoEnrolHistoryByFKCompanyAndType(Int32 vintPKCompany, Int32 vintAutoEnrolType,
+            ref BELNETIX.dstAutoEnrolHistory.tblAutoEnrolHistoryDataTable rdtAutoEnrolHistory)
+        {
+            bool bTransaction = true;
+
+            BELNETIX.clsDALAutoEnrolHistory d = new BELNETIX.clsDALAutoEnrolHistory();
+
+            try
+            {
+                bTransaction = d.SelectByFKCompanyAndType(vintPKCompany, vintAutoEnrolType, ref rdtAutoEnrolHistory);
+            }
+            catch (System.Data.SqlClient.SqlException exc)
+            {
+                bTransaction = false;
+                throw exc;
+            }
+            catch (System.Exception exc)
+            {
+                bTransaction = false;
+                throw exc;
+            }
+
+            return bTransaction;
+        }
     }
 }

@@ -2528,5 +2528,26 @@ namespace CALDATIX
             }
             return blnRetVal;
         }
+
+        /// <summary>
+        /// The HMRC intermediary report rows of the employees paid between the two dates, for the
+        /// companies whose keys are listed with commas ("3,7,"), or for all companies when the
+        /// list is empty.
+        /// </summary>
+        public bool GetHMRCIntermediaryReport(string vstrPKCompanies, DateTime vdtmFromDate, DateTime vdtmToDate, ref dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable rdtHMRCIntermediaryReport)
+        {
+            clsDALEmployee objDALEmployee = new clsDALEmployee();
+            bool blnRetVal = false;
+
+            try
+            {
+                blnRetVal = objDALEmployee.SelectHMRCIntermediaryReport(vstrPKCompanies, vdtmFromDate, vdtmToDate, ref rdtHMRCIntermediaryReport);
+            }
+            catch (Exception ex)
+            {
+                throw ex;
+            }
+            return blnRetVal;
+        }
     }
 }

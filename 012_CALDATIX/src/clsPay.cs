@@ -6085,5 +6085,42 @@ namespace CALDATIX
 
         #endregion
 
+        /// <summary>
+        /// The latest end of a tax period that any pay of the company's employees falls in.
+        /// False when the company has no pays.
+        /// </summary>
+        public bool GetLatestPayPeriodEndDateByFKCompany(int vintPKCompany, ref DateTime rdtmLatestPayPeriodEndDate)
+        {
+            BELNETIX.clsDALPay objDALPay = new BELNETIX.clsDALPay();
+            BELNETIX.dstPay.tblPayDataTable dtPay = new BELNETIX.dstPay.tblPayDataTable();
+            DateTime dtmStartDate = DateTime.MinValue;
+            DateTime dtmEndDate = DateTime.MinValue;
+            DateTime dtmLatestEndDate = DateTime.MinValue;
+            bool retValue = false;
+
+            try
+            {
+                retValue = objDALPay.SelectByFKCompany(vintPKCompany, ref dtPay);
+
+                if (retValue)
+                {
+                    foreach (BELNETIX.dstPay.tblPayRow drPay in dtPay)
+                    {
+                        if (GetStartAndEndOfTaxPeriod(drPay, ref dtmStartDate, ref dtmEndDate) && dtmEndDate > dtmLatestEndDate)
+                        {
+                            dtmLatestEndDate = dtmEndDate;
+                        }
+                    }
+
+                    rdtmLatestPayPeriodEndDate = dtmLatestEndDate;
+                }
+            }
+            catch (Exception ex)
+            {
+                throw ex;
+            }
+
+            return (retValue);
+        }
     }
 }

@@ -456,5 +456,44 @@ namespace BELNETIX
 
 			return blnSuccess;
 		}
+
+		public bool SelectByFKCompanyAndType(int vintPKCompany, int vintAutoEnrolType, ref dstAutoEnrolHistory.tblAutoEnrolHistoryDataTable rdtAutoEnrolHistory)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectAutoEnrolHistoryByFKCompanyAndType";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vintPKCompany;
+				cmd.Parameters.Add("@lngAutoEnrolType", SqlDbType.Int).Value = vintAutoEnrolType;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtAutoEnrolHistory.Load(cmd.ExecuteReader());
+				if (rdtAutoEnrolHistory.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
 	}
 }

@@ -1677,5 +1677,45 @@ namespace BELNETIX
 
 			return blnSuccess;
 		}
+
+		public bool SelectHMRCIntermediaryReport(string vstrPKCompanies, DateTime vdtmFromDate, DateTime vdtmToDate, ref dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable rdtHMRCIntermediaryReport)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectHMRCIntermediaryReport";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@strPKCompanies", SqlDbType.NVarChar, 4000).Value = vstrPKCompanies;
+				cmd.Parameters.Add("@dtmFromDate", SqlDbType.DateTime).Value = vdtmFromDate;
+				cmd.Parameters.Add("@dtmToDate", SqlDbType.DateTime).Value = vdtmToDate;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtHMRCIntermediaryReport.Load(cmd.ExecuteReader());
+				if (rdtHMRCIntermediaryReport.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
 	}
 }

@@ -5946,5 +5946,43 @@ namespace BELNETIX
 
 			return blnRowFound;
 		}
+
+		public bool SelectByFKCompany(int vintPKCompany, ref dstPay.tblPayDataTable rdtPay)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectPayByFKCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vintPKCompany;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtPay.Load(cmd.ExecuteReader());
+				if (rdtPay.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
 	}
 }

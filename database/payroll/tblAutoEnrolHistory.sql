@@ -125,3 +125,13 @@ AS
 DELETE FROM [dbo].[tblAutoEnrolHistory]
 WHERE lngFKpay = @lngFK
 GO
+
+CREATE PROCEDURE [dbo].[spxSelectAutoEnrolHistoryByFKCompanyAndType]
+    @lngFKCompany [int],
+    @lngAutoEnrolType [int]
+AS
+SELECT h.*
+FROM [dbo].[tblAutoEnrolHistory] h
+INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+WHERE e.lngFKCompany = @lngFKCompany AND h.lngAutoEnrolType = @lngAutoEnrolType
+GO

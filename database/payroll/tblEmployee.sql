@@ -1296,3 +1296,21 @@ FROM (SELECT *
 WHERE lngFKCompany IN (SELECT lngPKCompany FROM [dbo].[tblCompany] WHERE lngFKSection = @lngFKSection)
     AND lngenmPortalRowStatus <> 0
 GO
+
+CREATE PROCEDURE [dbo].[spxSelectHMRCIntermediaryReport]
+    @strPKCompanies [nvarchar](4000),
+    @dtmFromDate [datetime],
+    @dtmToDate [datetime]
+AS
+SELECT c.strCompanyName, e.strStaffNo, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4,
+       e.strPostcode, e.strNINumber, e.dtmDOB, e.lngGender,
+       MIN(p.dtmPayDate) AS dtmFirstPayDate, MAX(p.dtmPayDate) AS dtmLastPayDate, SUM(p.dblGrossPay) AS dblGrossPay
+FROM [dbo].[tblPay] p
+INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee
+INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+WHERE p.dtmPayDate BETWEEN @dtmFromDate AND @dtmToDate
+    AND (@strPKCompanies = '' OR CHARINDEX(',' + CAST(e.lngFKCompany AS nvarchar(10)) + ',', ',' + @strPKCompanies) > 0)
+GROUP BY c.strCompanyName, e.lngPKEmployee, e.strStaffNo, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4,
+       e.strPostcode, e.strNINumber, e.dtmDOB, e.lngGender
+ORDER BY c.strCompanyName, e.strSurname, e.strForenames
+GO

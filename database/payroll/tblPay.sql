@@ -1325,3 +1325,12 @@ FROM (SELECT p.lngPKPay, p.lngFKEmployee, p.lngFKLUPayFrequency, p.lngTaxWM, p.l
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee) AS vwPortalPay
 WHERE lngFKEmployee = @lngFKEmployee ORDER BY dtmPayDate
 GO
+
+CREATE PROCEDURE [dbo].[spxSelectPayByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT p.*
+FROM [dbo].[tblPay] p
+INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee
+WHERE e.lngFKCompany = @lngFKCompany
+GO
