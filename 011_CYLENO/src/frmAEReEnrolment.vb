@@ -1,4 +1,4 @@
-Imports QUAVOLIX.Datasets.Standard.dstAutoEnrolHistory
+Imports BELNETIX.dstAutoEnrolHistory
 Imports DraleRix.AutoEnrolment.Enums
 Imports LORVAFEN
 Imports LORVAFEN.Generic
@@ -213,7 +213,7 @@ Friend Class frmAEReEnrolment
         Dim dtmLatestPRPDate As Date
         Dim dtmTempDate As Date
         Dim lstSelectedDates As New List(Of clsSelectedDates)
-        Dim objPayRuns As New OBROTOR.clsPay
+        Dim objPayRuns As New CALDATIX.clsPay
 
         Try
 
@@ -304,7 +304,7 @@ Friend Class frmAEReEnrolment
 
             Dim blnDateNotAllowed As Boolean
             Dim dtmTempDate As Date
-            Dim objPayRuns As New OBROTOR.clsPay
+            Dim objPayRuns As New CALDATIX.clsPay
 
             If Me.Populated Then
 
@@ -388,7 +388,7 @@ Friend Class frmAEReEnrolment
         Try
 
             Dim dtmDate As Date
-            Dim objPayRuns As New OBROTOR.clsPay
+            Dim objPayRuns As New CALDATIX.clsPay
 
             If Me.Populated Then
 
@@ -418,7 +418,7 @@ Friend Class frmAEReEnrolment
 
     Private Sub EnableControls()
 
-        With New OBROTOR.clsAutoEnrolHistory
+        With New CALDATIX.clsAutoEnrolHistory
 
             Dim dtbHistory As New tblAutoEnrolHistoryDataTable
 

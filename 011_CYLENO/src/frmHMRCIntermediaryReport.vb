@@ -1,11 +1,11 @@
 Imports DRADANIX.clsEnum.enmMessageType
-Imports OBROTOR.clsEnum.enmMessageType
+Imports CALDATIX.clsEnum.enmMessageType
 
 Public Class frmHMRCIntermediaryReport
 
 #Region " Module Level Attributes "
     'BLL business message collection.
-    Private mlsBLLMessage As New List(Of OBROTOR.clsBLLMessage)
+    Private mlsBLLMessage As New List(Of CALDATIX.clsBLLMessage)
 
     'form load error and check count attributes.
     Private mobjNotification As LORVAFEN.clsNotificationPanel
@@ -99,17 +99,17 @@ Public Class frmHMRCIntermediaryReport
 
         Dim lobjclsDataGridViewPopulate As New LORVAFEN.clsDataGridView
 
-        Dim lobjFilters As New QUAVOLIX.clsDALFilters
+        Dim lobjFilters As New BELNETIX.clsDALCompanyFilters
 
-        Dim lobjCompany As New OBROTOR.clsCompany
+        Dim lobjCompany As New CALDATIX.clsCompany
 
-        Dim ldstCompanies As New QUAVOLIX.Datasets.Standard.dstCompanyKeyFields.vwCompanyKeyFieldsDataTable
+        Dim ldstCompanies As New BELNETIX.dstCompanyKeyFields.vwCompanyKeyFieldsDataTable
 
 
         Try
 
             'Populate company grid.
-            lobjCompany.GetCompanyRowsForKeyFields(ldstCompanies, QUAVOLIX.clsEnum.enmCompanyKeyFieldsOrder.CompanyName_Asc)
+            lobjCompany.GetCompanyRowsForKeyFields(ldstCompanies, BELNETIX.clsEnum.enmCompanyKeyFieldsOrder.CompanyName_Asc)
 
 
             lobjclsDataGridViewPopulate.dgvControl = Me.dgv
@@ -144,20 +144,20 @@ Public Class frmHMRCIntermediaryReport
 
         Dim lintCompanyCount As Integer = 0
 
-        Dim lobjEmployee As New OBROTOR.clsEmployee
+        Dim lobjEmployee As New CALDATIX.clsEmployee
 
-        Dim ldstReportData As New QUAVOLIX.Datasets.Extended.dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable
+        Dim ldstReportData As New BELNETIX.dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable
 
         Dim lstrPKCompanies As String = ""
         Dim lstrFilename As String = ""
 
-        Dim lobjExport As New OBROTOR.clsExport
+        Dim lobjExport As New CALDATIX.clsExport
         Dim lstrExportFname As String = ""
 
         Try
 
             'reset error collection.
-            mlsBLLMessage = New List(Of OBROTOR.clsBLLMessage)
+            mlsBLLMessage = New List(Of CALDATIX.clsBLLMessage)
 
             'check that at least one company has been selected.
             lintCompanyCount = CompaniesToExportCount(lstrPKCompanies)
@@ -254,7 +254,7 @@ Public Class frmHMRCIntermediaryReport
     Private Function ValidateForm(ByVal vintCompaniesToExportCount As Integer) As Boolean
 
         Dim lblnCorrect As Boolean = True
-        Dim lclsTypeCount As New List(Of OBROTOR.clsBLLMessage)
+        Dim lclsTypeCount As New List(Of CALDATIX.clsBLLMessage)
         Dim lblnFromDateValid As Boolean = False
         Dim lblnToDateValid As Boolean = False
 
@@ -262,7 +262,7 @@ Public Class frmHMRCIntermediaryReport
 
             'Check atleast one company selected
             If vintCompaniesToExportCount = 0 Then
-                Me.mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "No companies have been selected for export", OBROTOR.clsEnum.enmMessageType.Err))
+                Me.mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "No companies have been selected for export", CALDATIX.clsEnum.enmMessageType.Err))
                 lblnCorrect = False
             End If
 
@@ -270,17 +270,17 @@ Public Class frmHMRCIntermediaryReport
             If mecPayDateFrom.Text.Trim = "/  /" Then
                 ' An empty mask trims to "/  /". A partly typed date passes this check and is
                 ' rejected by IsDateTime instead.
-                mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "From Date must be specified", OBROTOR.clsEnum.enmMessageType.Err))
+                mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "From Date must be specified", CALDATIX.clsEnum.enmMessageType.Err))
                 lblnCorrect = False
             Else
                 'ensure that it is a valid date
                 If DraleRix.Generic.clsDate.IsDateTime(mecPayDateFrom.Text) = False Then
-                    mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "From Date is an invalid date", OBROTOR.clsEnum.enmMessageType.Err))
+                    mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "From Date is an invalid date", CALDATIX.clsEnum.enmMessageType.Err))
                     lblnCorrect = False
                 Else
                     'check date falls within current tax year set in database
                     If DraleRix.Generic.clsDate.IsDateWithinCurrentTaxYear(CDate(mecPayDateFrom.Text)) = False Then
-                        mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "From Date must be within the current tax year", OBROTOR.clsEnum.enmMessageType.Err))
+                        mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "From Date must be within the current tax year", CALDATIX.clsEnum.enmMessageType.Err))
                         lblnCorrect = False
                     Else
                         lblnFromDateValid = True
@@ -290,17 +290,17 @@ Public Class frmHMRCIntermediaryReport
 
             'check to pay date is provided.
             If mecPayDateTo.Text.Trim = "/  /" Then
-                mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "To Date must be specified", OBROTOR.clsEnum.enmMessageType.Err))
+                mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "To Date must be specified", CALDATIX.clsEnum.enmMessageType.Err))
                 lblnCorrect = False
             Else
                 'ensure that it is a valid date
                 If DraleRix.Generic.clsDate.IsDateTime(mecPayDateTo.Text) = False Then
-                    mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "To Date is an invalid date", OBROTOR.clsEnum.enmMessageType.Err))
+                    mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "To Date is an invalid date", CALDATIX.clsEnum.enmMessageType.Err))
                     lblnCorrect = False
                 Else
                     'check date falls within current tax year set in database
                     If DraleRix.Generic.clsDate.IsDateWithinCurrentTaxYear(CDate(mecPayDateTo.Text)) = False Then
-                        mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "To Date must be within the current tax year", OBROTOR.clsEnum.enmMessageType.Err))
+                        mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "To Date must be within the current tax year", CALDATIX.clsEnum.enmMessageType.Err))
                         lblnCorrect = False
                     Else
                         lblnToDateValid = True
@@ -313,14 +313,14 @@ Public Class frmHMRCIntermediaryReport
                 ' The dates are compared only when both passed every check, so CDate is never
                 ' called here on text that failed validation.
                 If CDate(mecPayDateFrom.Text) > CDate(mecPayDateTo.Text) Then
-                    mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "The To Date must be the same or later than the From date", OBROTOR.clsEnum.enmMessageType.Err))
+                    mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "The To Date must be the same or later than the From date", CALDATIX.clsEnum.enmMessageType.Err))
                     lblnCorrect = False
                 End If
             End If
 
             'check export file is specified.
             If txtExportFile.Text.Trim = "" Then
-                mlsBLLMessage.Add(New OBROTOR.clsBLLMessage("Export error", "", "An export file must be specified", OBROTOR.clsEnum.enmMessageType.Err))
+                mlsBLLMessage.Add(New CALDATIX.clsBLLMessage("Export error", "", "An export file must be specified", CALDATIX.clsEnum.enmMessageType.Err))
                 lblnCorrect = False
 
             End If

@@ -8,6 +8,9 @@ CREATE TABLE [dbo].[tblRTILog](
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKLUPayFrequency] [int] NOT NULL DEFAULT 0,
     [lngFKLocation] [int] NOT NULL DEFAULT 0,
+    [strRTIMessageType] [nvarchar](255) NOT NULL DEFAULT '',
+    [strStatus] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngEndPeriod] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKRTILog] PRIMARY KEY ([lngPKRTILog])
 )
 GO

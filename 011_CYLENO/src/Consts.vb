@@ -1,0 +1,10 @@
+''' <summary>
+''' Program-wide constants: the variant types (tblVariant.lngVariantType) that the forms tell apart.
+''' Type 1 is the Commercial/Business Payroll variant and 3 the Larkfield one (frmRegistration).
+''' </summary>
+Module Consts
+
+    Public Const intVARIANT_TALMEVIK As Integer = 2
+    Public Const intVARIANT_MAMUTPAYSOLUTIONS As Integer = 4
+
+End Module
