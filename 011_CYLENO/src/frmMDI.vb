@@ -130,12 +130,12 @@ Public Class frmMDI
         Dim lobjCompany As DRADANIX.clsCompany
 
         gobjGlobalData = New clsGlobalData
-        If gobjDRADANIX.QGoldSelectEntities("Registration", QGoldFieldSelectionEnum.AllFieldsSelected, lobjRegistrations, Nothing, QGoldSortOrderEnum.Unsorted_0) Then
+        If gobjDRADANIX.QGoldSelectEntities("Registration", QGoldFieldSelectionEnum.AllFieldsSelected, lobjRegistrations, Nothing, QGoldSortOrderEnum.Unsorted_0) AndAlso lobjRegistrations.Count > 0 Then
             gobjGlobalData.RegistrationDetails = lobjRegistrations.Item(1)
             SetAutoEnrolmentPINIndicator(gobjGlobalData.RegistrationDetails)
         End If
         gobjGlobalData.DemoMode = gobjGlobalData.RegistrationDetails Is Nothing
-        If gobjDRADANIX.QGoldSelectEntities("Configuration", QGoldFieldSelectionEnum.AllFieldsSelected, lobjConfigurations, Nothing, QGoldSortOrderEnum.Unsorted_0) Then
+        If gobjDRADANIX.QGoldSelectEntities("Configuration", QGoldFieldSelectionEnum.AllFieldsSelected, lobjConfigurations, Nothing, QGoldSortOrderEnum.Unsorted_0) AndAlso lobjConfigurations.Count > 0 Then
             gobjGlobalData.CurrentConfiguration = lobjConfigurations.Item(1)
             If gobjDRADANIX.QGoldSelectEntity("Variant", gobjGlobalData.CurrentConfiguration.FKVariant, lobjVariants) Then
                 gobjGlobalData.CurrentVariant = lobjVariants.Item(1)
@@ -149,7 +149,7 @@ Public Class frmMDI
                 End If
             Next
         End If
-        If gobjDRADANIX.QGoldSelectEntities("User", QGoldFieldSelectionEnum.AllFieldsSelected, lobjUsers, Nothing, QGoldSortOrderEnum.Unsorted_0) Then
+        If gobjDRADANIX.QGoldSelectEntities("User", QGoldFieldSelectionEnum.AllFieldsSelected, lobjUsers, Nothing, QGoldSortOrderEnum.Unsorted_0) AndAlso lobjUsers.Count > 0 Then
             gobjGlobalData.CurrentUser = lobjUsers.Item(1)
             SelectUserCompany()
         End If

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The program-wide enumerations the forms use.
 ''' </summary>
-Module modEnums
+Public Module modEnums
 
     Public Enum qgModificationModeEnum
         qgModificationModeInsert = 0
