@@ -18,6 +18,8 @@ INSERT INTO [dbo].[tblCompany] (strCompanyName, lngFKLUPayFrequency, blnRTIEnabl
 VALUES ('Acme Widgets Ltd', 1, 1, 120, 'AW10001', '1234567890', '120PA00012345', '20170601', '18000101', '18000101', 'ACMEGATEWAY', 'secret')
 INSERT INTO [dbo].[tblCompany] (strCompanyName, lngFKLUPayFrequency, blnRTIEnabled, lngFKTaxDistrict, strTaxRef, strCOTAXUTR, strAccountOfficeRef, dtmThreeYearAnniversary, dtmReEnrolmentDate, dtmNextThreeYearAnniversary)
 VALUES ('Brook Farm Partners', 2, 1, 475, 'BF20002', '', '', '20170901', '18000101', '18000101')
+INSERT INTO [dbo].[tblCompanyExtension] (lngFKCompany, dblContractorUTR) VALUES (1, 1234567890)
+INSERT INTO [dbo].[tblCompanyExtension] (lngFKCompany, dblContractorUTR) VALUES (2, 0)
 INSERT INTO [dbo].[tblUserCompany] (lngFKUser, lngFKCompany) VALUES (1, 1)
 GO
 

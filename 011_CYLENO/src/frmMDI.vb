@@ -66,7 +66,7 @@ Public Class frmMDI
 #Region " Start "
 
     Private Sub frmMDI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim lstrIniFile As String = IO.Path.Combine(My.Application.Info.DirectoryPath, gstr_INI_FILE_NAME)
+        Dim lstrIniFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, gstr_INI_FILE_NAME)
 
         gobjMessage = New LORVAFEN.Message.clsMessage
         If Not IO.File.Exists(lstrIniFile) Then

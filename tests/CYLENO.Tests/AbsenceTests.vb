@@ -1,0 +1,91 @@
+Imports CYLENO
+
+''' <summary>
+''' modAbsenceRecording's figures for statutory sick pay, from an employee's pays and sick days.
+''' </summary>
+<Collection("stand-in")>
+Public Class AbsenceTests
+
+    Private ReadOnly mobjDb As StandInFixture
+
+    Public Sub New(ByVal vobjDb As StandInFixture)
+        mobjDb = vobjDb
+    End Sub
+
+    Private Function UseEmployee(ByVal vstrCompany As String) As Integer
+        Dim llngPKEmployee = mobjDb.NewEmployee(mobjDb.NewCompany(vstrCompany), "Sick")
+        Dim lobjEmployees As New DRADANIX.clsEmployees
+
+        mobjDb.UseCompany(0)
+        gobjDRADANIX.QGoldSelectEntity("Employee", llngPKEmployee, lobjEmployees)
+        gobjGlobalData.CurrentEmployee = lobjEmployees.Item(1)
+        Return llngPKEmployee
+    End Function
+
+    <Fact>
+    Public Sub AverageWeeklyEarningsOfAMonthlyPaidEmployeeAreThePaysOfTheEightWeeksScaledToAWeek()
+        Dim llngPKEmployee = UseEmployee("AWE Co")
+        Dim ldblAverage As Double
+        Dim lintDivisor As Integer
+
+        mobjDb.NewPay(llngPKEmployee, 1, #4/28/2016#, 2000)
+        mobjDb.NewPay(llngPKEmployee, 2, #5/27/2016#, 2600)
+        mobjDb.NewPay(llngPKEmployee, 3, #6/28/2016#, 2600)
+        ' The sickness dates are left blank on the pay form: the pay period's are taken.
+        CYLENO.My.MyProject.Forms.frmPayAdditionDeductions.mecStartDate.Text = ""
+        CYLENO.My.MyProject.Forms.frmPayAdditionDeductions.mecEndDate.Text = ""
+
+        Assert.True(CalculateAverageWeeklyEarnings(ldblAverage, #6/28/2016#, llngPKEmployee, 3, lintDivisor))
+
+        ' The pays after 28 April up to 28 June: 5200 over 2 months, times 12 / 52.
+        Assert.Equal(600.0, ldblAverage)
+        Assert.Equal(2, lintDivisor)
+    End Sub
+
+    <Fact>
+    Public Sub ASicknessWithin56DaysOfAnEarlierOneLinksToItsPeriodOfIncapacity()
+        Dim llngPKEmployee = UseEmployee("PIW Co")
+        Dim llngPKPay = mobjDb.NewPay(llngPKEmployee, 2, #5/27/2016#, 2600)
+        Dim lcolPaySicks As New DRADANIX.clsPaySicks
+        Dim ldtmStartPIW As Date = #5/23/2016#
+        Dim ldtmEndPIW As Date = #5/27/2016#
+        Dim lblnLastYearPay As Boolean
+        Dim ldblSickWeeks As Double
+        Dim lintWaitingDays As Integer
+
+        mobjDb.Exec("INSERT INTO tblPaySick (lngFKPay, dtmSickStartDate, dtmSickEndDate, dtmStartPIW, dtmEndPIW, lngQualifyingDays, dblAverageWeeklyEarnings, lngWaitingDays) " &
+                    "VALUES (@p0, '20160502', '20160506', '20160502', '20160506', 62, 600, 3)", llngPKPay)
+        gobjDRADANIX.QGoldSelectPaySickForEmployee(llngPKEmployee, lcolPaySicks)
+        Dim lobjSickness = lcolPaySicks.Add("")
+        lobjSickness.SickStartDate = ldtmStartPIW
+        lobjSickness.SickEndDate = ldtmEndPIW
+        lobjSickness.QualifyingDays = 62
+
+        Assert.True(CalculatePIW(ldtmStartPIW, ldtmEndPIW, lobjSickness, lcolPaySicks, lblnLastYearPay, ldblSickWeeks, lintWaitingDays))
+
+        Assert.Equal(#5/2/2016#, ldtmStartPIW)
+        Assert.Equal(#5/27/2016#, ldtmEndPIW)
+        Assert.Equal(#5/2/2016#, lobjSickness.StartPIW)
+        Assert.False(lblnLastYearPay)
+    End Sub
+
+    <Fact>
+    Public Sub ASicknessMoreThan56DaysAfterAnEarlierOneStartsAPeriodOfItsOwn()
+        Dim llngPKEmployee = UseEmployee("New PIW Co")
+        Dim llngPKPay = mobjDb.NewPay(llngPKEmployee, 1, #4/28/2016#, 2600)
+        Dim lcolPaySicks As New DRADANIX.clsPaySicks
+        Dim ldtmStartPIW As Date = #7/4/2016#
+        Dim ldtmEndPIW As Date = #7/8/2016#
+
+        mobjDb.Exec("INSERT INTO tblPaySick (lngFKPay, dtmSickStartDate, dtmSickEndDate, dtmStartPIW, dtmEndPIW, lngQualifyingDays) VALUES (@p0, '20160502', '20160506', '20160502', '20160506', 62)", llngPKPay)
+        gobjDRADANIX.QGoldSelectPaySickForEmployee(llngPKEmployee, lcolPaySicks)
+        Dim lobjSickness = lcolPaySicks.Add("")
+        lobjSickness.SickStartDate = ldtmStartPIW
+        lobjSickness.SickEndDate = ldtmEndPIW
+        lobjSickness.QualifyingDays = 62
+
+        Assert.False(CalculatePIW(ldtmStartPIW, ldtmEndPIW, lobjSickness, lcolPaySicks, False, 0, 0))
+        Assert.Equal(#7/4/2016#, ldtmStartPIW)
+    End Sub
+
+End Class
