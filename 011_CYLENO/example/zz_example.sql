@@ -1,6 +1,6 @@
 -- Example data for trying the payroll program (011 CYLENO): a variant and its configuration, the
--- pay frequencies, a user, two companies sharing no PAYE scheme, their employees and a few pays
--- of the 2016-17 tax year. Copied beside database/payroll's scripts, it runs after them (see the
+-- pay frequencies, a user and the bureau's gateway sender, two companies sharing no PAYE scheme,
+-- their employees and a few pays of the 2016-17 tax year. Copied beside database/payroll's scripts, it runs after them (see the
 -- README). No registration is stored: the program starts in demonstration mode.
 
 INSERT INTO [dbo].[tblLUPayFrequency] (strPayFrequency) VALUES ('Monthly')
@@ -12,6 +12,7 @@ GO
 INSERT INTO [dbo].[tblVariant] (strApplicationTitle, lngVariantType) VALUES ('Talmevik Payroll 2016-2017', 2)
 INSERT INTO [dbo].[tblConfiguration] (lngFKVariant, blnRTIEnabled, dtmDemoEndDate) VALUES (1, 1, '18000101')
 INSERT INTO [dbo].[tblUser] (strUserName, strFirstName, strLastName) VALUES ('admin', 'Pat', 'Lee')
+INSERT INTO [dbo].[tblFBIRegistration] (strSenderId, strAuthenicationValue) VALUES ('BUREAUGATEWAY', 'secret')
 GO
 
 INSERT INTO [dbo].[tblCompany] (strCompanyName, lngFKLUPayFrequency, blnRTIEnabled, lngFKTaxDistrict, strTaxRef, strCOTAXUTR, strAccountOfficeRef, dtmThreeYearAnniversary, dtmReEnrolmentDate, dtmNextThreeYearAnniversary, strSenderId, strAuthenicationValue)

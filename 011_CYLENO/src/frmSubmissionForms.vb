@@ -14,7 +14,7 @@ Module modSubmissionForms
 
         llblDetails.Dock = DockStyle.Fill
         llblDetails.Padding = New Padding(12)
-        llblDetails.Text = "Company: " & If(gobjGlobalData.CurrentCompany Is Nothing, "", gobjGlobalData.CurrentCompany.CompanyName) & vbCrLf & vstrDetails
+        llblDetails.Text = vstrTitle & vbCrLf & "Company: " & If(gobjGlobalData.CurrentCompany Is Nothing, "", gobjGlobalData.CurrentCompany.CompanyName) & vbCrLf & vstrDetails
         lcmdClose.Text = "&Close"
         lcmdClose.Dock = DockStyle.Bottom
         lcmdClose.DialogResult = DialogResult.Cancel
