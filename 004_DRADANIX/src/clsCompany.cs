@@ -10,6 +10,7 @@ namespace DRADANIX
         public int PKCompany { get; set; }
         public string AccountOfficeRef { get; set; }
         public bool AllowTalmevikToAssessWorkers { get; set; }
+        public string AuthenicationValue { get; set; }
         public double BFEmpAllowance { get; set; }
         public int CalculationType { get; set; }
         public bool Closed { get; set; }
