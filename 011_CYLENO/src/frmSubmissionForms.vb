@@ -20,6 +20,7 @@ Module modSubmissionForms
         lcmdClose.DialogResult = DialogResult.Cancel
         vfrmForm.Controls.Add(llblDetails)
         vfrmForm.Controls.Add(lcmdClose)
+        llblDetails.BringToFront()
         vfrmForm.CancelButton = lcmdClose
         vfrmForm.Text = vstrTitle
         vfrmForm.FormBorderStyle = FormBorderStyle.FixedDialog
