@@ -1,36 +1,51 @@
 ''' <summary>
-''' The forms that frmFBILogon, frmRegistration and modAbsenceRecording open or read and that these
-''' files do not hold: each has the members its callers use and shows what they set for it. The
-''' HMRC documents themselves are built and sent by code that is not part of these files.
+''' The forms that frmFBILogon, frmRegistration, frmPortalSettings and modAbsenceRecording open or
+''' read and that these files do not hold: each has the members its callers use and shows what they
+''' set for it. The HMRC documents themselves are built and sent by code that is not part of these
+''' files.
 ''' </summary>
-Module modSubmissionForms
+Friend Class frmSubmission
+    Inherits System.Windows.Forms.Form
+
+    Private ReadOnly mstrTitle As String
+
+    Public Sub New(ByVal vstrTitle As String)
+        mstrTitle = vstrTitle
+    End Sub
 
     ''' <summary>
-    ''' Lays a form out as a dialog that shows its details above a Close button.
+    ''' What the caller set for the form, shown under its title and company.
     ''' </summary>
-    Friend Sub LayOutSubmissionForm(ByVal vfrmForm As Form, ByVal vstrTitle As String, ByVal vstrDetails As String)
+    Protected Overridable Function Details() As String
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Lays the form out as a dialog that shows its details above a Close button.
+    ''' </summary>
+    Private Sub frmSubmission_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim llblDetails As New Label
         Dim lcmdClose As New Button
 
         llblDetails.Dock = DockStyle.Fill
         llblDetails.Padding = New Padding(12)
-        llblDetails.Text = vstrTitle & vbCrLf & "Company: " & If(gobjGlobalData.CurrentCompany Is Nothing, "", gobjGlobalData.CurrentCompany.CompanyName) & vbCrLf & vstrDetails
+        llblDetails.Text = mstrTitle & vbCrLf & "Company: " & If(gobjGlobalData.CurrentCompany Is Nothing, "", gobjGlobalData.CurrentCompany.CompanyName) & vbCrLf & Details()
         lcmdClose.Text = "&Close"
         lcmdClose.Dock = DockStyle.Bottom
         lcmdClose.DialogResult = DialogResult.Cancel
-        vfrmForm.Controls.Add(llblDetails)
-        vfrmForm.Controls.Add(lcmdClose)
+        Controls.Add(llblDetails)
+        Controls.Add(lcmdClose)
         llblDetails.BringToFront()
-        vfrmForm.CancelButton = lcmdClose
-        vfrmForm.Text = vstrTitle
-        vfrmForm.FormBorderStyle = FormBorderStyle.FixedDialog
-        vfrmForm.StartPosition = FormStartPosition.CenterParent
-        vfrmForm.MaximizeBox = False
-        vfrmForm.MinimizeBox = False
-        vfrmForm.ClientSize = New Size(420, 160)
+        CancelButton = lcmdClose
+        Text = mstrTitle
+        FormBorderStyle = FormBorderStyle.FixedDialog
+        StartPosition = FormStartPosition.CenterParent
+        MaximizeBox = False
+        MinimizeBox = False
+        ClientSize = New Size(420, 160)
     End Sub
 
-End Module
+End Class
 
 ''' <summary>
 ''' Owner of the window handle that frmRegistration opens the PIN article with.
@@ -58,24 +73,29 @@ Friend Class frmPayAdditionDeductions
 End Class
 
 Friend Class frmPortalSettingsActivateLink
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmPortalSettingsActivateLink_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "Activate Link", "Link this payroll to the portal.")
+    Public Sub New()
+        MyBase.New("Activate Link")
     End Sub
+
+    Protected Overrides Function Details() As String
+        Return "Link this payroll to the portal."
+    End Function
 End Class
 
 ''' <summary>
 ''' The HMRC submission window; frmFBILogon opens it to poll a submission's status.
 ''' </summary>
 Friend Class frmFBIMain
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
     Public Property QuerySubmissionStatus As Boolean
     Friend WithEvents tmrQueryStatus As Timer
     Friend WithEvents cmdSubmit As Button
 
     Public Sub New()
+        MyBase.New("FBI Submission")
         tmrQueryStatus = New Timer
         cmdSubmit = New Button
         cmdSubmit.Text = "&Submit"
@@ -83,83 +103,91 @@ Friend Class frmFBIMain
         Controls.Add(cmdSubmit)
     End Sub
 
-    Private Sub frmFBIMain_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "FBI Submission", "Query submission status: " & If(QuerySubmissionStatus, "Yes", "No"))
-    End Sub
+    Protected Overrides Function Details() As String
+        Return "Query submission status: " & If(QuerySubmissionStatus, "Yes", "No")
+    End Function
 End Class
 
 Friend Class frmFBIP35
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
     Public Property ValidationPassed As Boolean
 
-    Private Sub frmFBIP35_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "P35", "Validation passed: " & If(ValidationPassed, "Yes", "No"))
+    Public Sub New()
+        MyBase.New("P35")
     End Sub
-End Class
 
-Friend Class frmFBIP38A
-    Inherits System.Windows.Forms.Form
-
-    Private Sub frmFBIP38A_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "P38A", "")
-    End Sub
+    Protected Overrides Function Details() As String
+        Return "Validation passed: " & If(ValidationPassed, "Yes", "No")
+    End Function
 End Class
 
 Friend Class frmFBIP451
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
     Public Property P45Type As qgFBIType
 
-    Private Sub frmFBIP451_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, If(P45Type = qgFBIType.qgFBIP453, "P45(3)", "P45(1)"), "")
+    Public Sub New()
+        MyBase.New("P45")
+    End Sub
+
+    Protected Overrides Function Details() As String
+        Return If(P45Type = qgFBIType.qgFBIP453, "P45(3)", "P45(1)")
+    End Function
+End Class
+
+Friend Class frmFBIP38A
+    Inherits frmSubmission
+
+    Public Sub New()
+        MyBase.New("P38A")
     End Sub
 End Class
 
 Friend Class frmFBIP46Company
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmFBIP46Company_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "P46", "")
+    Public Sub New()
+        MyBase.New("P46")
     End Sub
 End Class
 
 Friend Class frmP46Pension
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmP46Pension_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "P46 (Pension)", "")
+    Public Sub New()
+        MyBase.New("P46 (Pension)")
     End Sub
 End Class
 
 Friend Class frmEPSSelection
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmEPSSelection_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "Employer Payment Summary", "")
+    Public Sub New()
+        MyBase.New("Employer Payment Summary")
     End Sub
 End Class
 
 Friend Class frmFPSSelection
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmFPSSelection_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "Full Payment Submission", "")
+    Public Sub New()
+        MyBase.New("Full Payment Submission")
     End Sub
 End Class
 
 Friend Class frmCISMonthlyReturn
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmCISMonthlyReturn_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "CIS Monthly Return", "")
+    Public Sub New()
+        MyBase.New("CIS Monthly Return")
     End Sub
 End Class
 
 Friend Class frmCISVerify
-    Inherits System.Windows.Forms.Form
+    Inherits frmSubmission
 
-    Private Sub frmCISVerify_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        LayOutSubmissionForm(Me, "CIS Verification", "")
+    Public Sub New()
+        MyBase.New("CIS Verification")
     End Sub
 End Class
