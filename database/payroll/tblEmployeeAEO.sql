@@ -9,6 +9,11 @@ CREATE TABLE [dbo].[tblEmployeeAEO](
     [dtmRBStartDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKLUAEO] [int] NOT NULL DEFAULT 0,
+    [dblBFLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblBFLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [blnPaymentsFinished] [bit] NOT NULL DEFAULT 0,
+    [dblProtectedEarnings] [float] NOT NULL DEFAULT 0,
+    [dblValue] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeAEO] PRIMARY KEY ([lngPKEmployeeAEO])
 )
 GO

@@ -7,6 +7,14 @@ CREATE TABLE [dbo].[tblEmployeeSMP](
     [dtmNotifiedLeaveStart] [datetime] NOT NULL DEFAULT '19000101',
     [dtmPRIstart] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
+    [blnStillBirth] [bit] NOT NULL DEFAULT 0,
+    [dtmSMPStop] [datetime] NOT NULL DEFAULT '19000101',
+    [dblMAPaid] [float] NOT NULL DEFAULT 0,
+    [lngBasicAdjustment] [int] NOT NULL DEFAULT 0,
+    [dblAverageWeeklyEarnings] [float] NOT NULL DEFAULT 0,
+    [blnMATB1Provided] [bit] NOT NULL DEFAULT 0,
+    [dblLEL] [float] NOT NULL DEFAULT 0,
+    [lngLatestWeekNo] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployeeSMP] PRIMARY KEY ([lngPKEmployeeSMP])
 )
 GO

@@ -1,0 +1,525 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one Employee row (table tblEmployee):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsEmployee_NET.clsEmployee")> Public Class clsEmployee
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsEmployee"
+	
+	'Properties
+	Private mlngPKEmployee As Integer
+	Private mlngFKAEGroup As Integer
+	Private mlngFKBankAccount As Integer
+	Private mlngFKCompany As Integer
+	Private mlngFKDepartment As Integer
+	Private mlngFKDivision As Integer
+	Private mlngFKLUNICode As Integer
+	Private mlngFKLUPayFrequency As Integer
+	Private mlngFKLUPaymentMethod As Integer
+	Private mlngFKLUPayrollStatus As Integer
+	Private mlngFKLUTitle As Integer
+	Private mlngFKLUVPDBName As Integer
+	Private mlngFKLocation As Integer
+	Private mlngFKPaymentSource As Integer
+	Private mblnActiveAEPension As Boolean
+	Private mblnCumulativeTaxBasis As Boolean
+	Private mblnIrregularPayment As Boolean
+	Private mblnQPayMode As Boolean
+	Private mblnSalaried As Boolean
+	Private mblnStudentLoan As Boolean
+	Private mdblP45GP As Double
+	Private mdblP45Tax As Double
+	Private mdblPayRate As Double
+	Private mdblSalary As Double
+	Private mdblStdHours As Double
+	Private mdtmContractualEnrolment As Date
+	Private mdtmDirectorDate As Date
+	Private mdtmJobholderOptOut As Date
+	Private mdtmJoinDate As Date
+	Private mdtmOptInEnrolment As Date
+	Private mdtmWorkerPostponeDate As Date
+	Private mstrCurTaxCode As String
+	Private mstrForenames As String
+	Private mstrIRPRNumber As String
+	Private mstrNormalHoursWorked As String
+	Private mstrStaffNo As String
+	Private mstrSurname As String
+	Private mdblBFHolidayCreditsAccrued As Double
+	Private mdblBFHolidayCreditsAdjustment As Double
+	Private mdblBFHolidayCreditsTaken As Double
+	Private mdblCFHolidayCreditsAccrued As Double
+	Private mdblCFHolidayCreditsAdjustment As Double
+	Private mdblCFHolidayCreditsTaken As Double
+	Private mlngCalculationType As Integer
+	Private mdblHolidayGPPer As Double
+	Private mstrNewTaxCode As String
+	Private mblnUserDefinedFlag1 As Boolean
+	Private mblnUserDefinedFlag2 As Boolean
+	Private mblnUserDefinedFlag3 As Boolean
+	Private mblnUserDefinedFlag4 As Boolean
+	Private mblnUserDefinedFlag5 As Boolean
+	
+	Public Property PKEmployee() As Integer
+		Get
+			PKEmployee = mlngPKEmployee
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKEmployee = Value
+		End Set
+	End Property
+	
+	Public Property FKAEGroup() As Integer
+		Get
+			FKAEGroup = mlngFKAEGroup
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKAEGroup = Value
+		End Set
+	End Property
+	
+	Public Property FKBankAccount() As Integer
+		Get
+			FKBankAccount = mlngFKBankAccount
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKBankAccount = Value
+		End Set
+	End Property
+	
+	Public Property FKCompany() As Integer
+		Get
+			FKCompany = mlngFKCompany
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKCompany = Value
+		End Set
+	End Property
+	
+	Public Property FKDepartment() As Integer
+		Get
+			FKDepartment = mlngFKDepartment
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKDepartment = Value
+		End Set
+	End Property
+	
+	Public Property FKDivision() As Integer
+		Get
+			FKDivision = mlngFKDivision
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKDivision = Value
+		End Set
+	End Property
+	
+	Public Property FKLUNICode() As Integer
+		Get
+			FKLUNICode = mlngFKLUNICode
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUNICode = Value
+		End Set
+	End Property
+	
+	Public Property FKLUPayFrequency() As Integer
+		Get
+			FKLUPayFrequency = mlngFKLUPayFrequency
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUPayFrequency = Value
+		End Set
+	End Property
+	
+	Public Property FKLUPaymentMethod() As Integer
+		Get
+			FKLUPaymentMethod = mlngFKLUPaymentMethod
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUPaymentMethod = Value
+		End Set
+	End Property
+	
+	Public Property FKLUPayrollStatus() As Integer
+		Get
+			FKLUPayrollStatus = mlngFKLUPayrollStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUPayrollStatus = Value
+		End Set
+	End Property
+	
+	Public Property FKLUTitle() As Integer
+		Get
+			FKLUTitle = mlngFKLUTitle
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUTitle = Value
+		End Set
+	End Property
+	
+	Public Property FKLUVPDBName() As Integer
+		Get
+			FKLUVPDBName = mlngFKLUVPDBName
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUVPDBName = Value
+		End Set
+	End Property
+	
+	Public Property FKLocation() As Integer
+		Get
+			FKLocation = mlngFKLocation
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLocation = Value
+		End Set
+	End Property
+	
+	Public Property FKPaymentSource() As Integer
+		Get
+			FKPaymentSource = mlngFKPaymentSource
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKPaymentSource = Value
+		End Set
+	End Property
+	
+	Public Property ActiveAEPension() As Boolean
+		Get
+			ActiveAEPension = mblnActiveAEPension
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnActiveAEPension = Value
+		End Set
+	End Property
+	
+	Public Property CumulativeTaxBasis() As Boolean
+		Get
+			CumulativeTaxBasis = mblnCumulativeTaxBasis
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnCumulativeTaxBasis = Value
+		End Set
+	End Property
+	
+	Public Property IrregularPayment() As Boolean
+		Get
+			IrregularPayment = mblnIrregularPayment
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnIrregularPayment = Value
+		End Set
+	End Property
+	
+	Public Property QPayMode() As Boolean
+		Get
+			QPayMode = mblnQPayMode
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnQPayMode = Value
+		End Set
+	End Property
+	
+	Public Property Salaried() As Boolean
+		Get
+			Salaried = mblnSalaried
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnSalaried = Value
+		End Set
+	End Property
+	
+	Public Property StudentLoan() As Boolean
+		Get
+			StudentLoan = mblnStudentLoan
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnStudentLoan = Value
+		End Set
+	End Property
+	
+	Public Property P45GP() As Double
+		Get
+			P45GP = mdblP45GP
+		End Get
+		Set(ByVal Value As Double)
+			mdblP45GP = Value
+		End Set
+	End Property
+	
+	Public Property P45Tax() As Double
+		Get
+			P45Tax = mdblP45Tax
+		End Get
+		Set(ByVal Value As Double)
+			mdblP45Tax = Value
+		End Set
+	End Property
+	
+	Public Property PayRate() As Double
+		Get
+			PayRate = mdblPayRate
+		End Get
+		Set(ByVal Value As Double)
+			mdblPayRate = Value
+		End Set
+	End Property
+	
+	Public Property Salary() As Double
+		Get
+			Salary = mdblSalary
+		End Get
+		Set(ByVal Value As Double)
+			mdblSalary = Value
+		End Set
+	End Property
+	
+	Public Property StdHours() As Double
+		Get
+			StdHours = mdblStdHours
+		End Get
+		Set(ByVal Value As Double)
+			mdblStdHours = Value
+		End Set
+	End Property
+	
+	Public Property ContractualEnrolment() As Date
+		Get
+			ContractualEnrolment = mdtmContractualEnrolment
+		End Get
+		Set(ByVal Value As Date)
+			mdtmContractualEnrolment = Value
+		End Set
+	End Property
+	
+	Public Property DirectorDate() As Date
+		Get
+			DirectorDate = mdtmDirectorDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmDirectorDate = Value
+		End Set
+	End Property
+	
+	Public Property JobholderOptOut() As Date
+		Get
+			JobholderOptOut = mdtmJobholderOptOut
+		End Get
+		Set(ByVal Value As Date)
+			mdtmJobholderOptOut = Value
+		End Set
+	End Property
+	
+	Public Property JoinDate() As Date
+		Get
+			JoinDate = mdtmJoinDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmJoinDate = Value
+		End Set
+	End Property
+	
+	Public Property OptInEnrolment() As Date
+		Get
+			OptInEnrolment = mdtmOptInEnrolment
+		End Get
+		Set(ByVal Value As Date)
+			mdtmOptInEnrolment = Value
+		End Set
+	End Property
+	
+	Public Property WorkerPostponeDate() As Date
+		Get
+			WorkerPostponeDate = mdtmWorkerPostponeDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmWorkerPostponeDate = Value
+		End Set
+	End Property
+	
+	Public Property CurTaxCode() As String
+		Get
+			CurTaxCode = mstrCurTaxCode
+		End Get
+		Set(ByVal Value As String)
+			mstrCurTaxCode = Value
+		End Set
+	End Property
+	
+	Public Property Forenames() As String
+		Get
+			Forenames = mstrForenames
+		End Get
+		Set(ByVal Value As String)
+			mstrForenames = Value
+		End Set
+	End Property
+	
+	Public Property IRPRNumber() As String
+		Get
+			IRPRNumber = mstrIRPRNumber
+		End Get
+		Set(ByVal Value As String)
+			mstrIRPRNumber = Value
+		End Set
+	End Property
+	
+	Public Property NormalHoursWorked() As String
+		Get
+			NormalHoursWorked = mstrNormalHoursWorked
+		End Get
+		Set(ByVal Value As String)
+			mstrNormalHoursWorked = Value
+		End Set
+	End Property
+	
+	Public Property StaffNo() As String
+		Get
+			StaffNo = mstrStaffNo
+		End Get
+		Set(ByVal Value As String)
+			mstrStaffNo = Value
+		End Set
+	End Property
+	
+	Public Property Surname() As String
+		Get
+			Surname = mstrSurname
+		End Get
+		Set(ByVal Value As String)
+			mstrSurname = Value
+		End Set
+	End Property
+	
+	Public Property BFHolidayCreditsAccrued() As Double
+		Get
+			BFHolidayCreditsAccrued = mdblBFHolidayCreditsAccrued
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFHolidayCreditsAccrued = Value
+		End Set
+	End Property
+	
+	Public Property BFHolidayCreditsAdjustment() As Double
+		Get
+			BFHolidayCreditsAdjustment = mdblBFHolidayCreditsAdjustment
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFHolidayCreditsAdjustment = Value
+		End Set
+	End Property
+	
+	Public Property BFHolidayCreditsTaken() As Double
+		Get
+			BFHolidayCreditsTaken = mdblBFHolidayCreditsTaken
+		End Get
+		Set(ByVal Value As Double)
+			mdblBFHolidayCreditsTaken = Value
+		End Set
+	End Property
+	
+	Public Property CFHolidayCreditsAccrued() As Double
+		Get
+			CFHolidayCreditsAccrued = mdblCFHolidayCreditsAccrued
+		End Get
+		Set(ByVal Value As Double)
+			mdblCFHolidayCreditsAccrued = Value
+		End Set
+	End Property
+	
+	Public Property CFHolidayCreditsAdjustment() As Double
+		Get
+			CFHolidayCreditsAdjustment = mdblCFHolidayCreditsAdjustment
+		End Get
+		Set(ByVal Value As Double)
+			mdblCFHolidayCreditsAdjustment = Value
+		End Set
+	End Property
+	
+	Public Property CFHolidayCreditsTaken() As Double
+		Get
+			CFHolidayCreditsTaken = mdblCFHolidayCreditsTaken
+		End Get
+		Set(ByVal Value As Double)
+			mdblCFHolidayCreditsTaken = Value
+		End Set
+	End Property
+	
+	Public Property CalculationType() As Integer
+		Get
+			CalculationType = mlngCalculationType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngCalculationType = Value
+		End Set
+	End Property
+	
+	Public Property HolidayGPPer() As Double
+		Get
+			HolidayGPPer = mdblHolidayGPPer
+		End Get
+		Set(ByVal Value As Double)
+			mdblHolidayGPPer = Value
+		End Set
+	End Property
+	
+	Public Property NewTaxCode() As String
+		Get
+			NewTaxCode = mstrNewTaxCode
+		End Get
+		Set(ByVal Value As String)
+			mstrNewTaxCode = Value
+		End Set
+	End Property
+	
+	Public Property UserDefinedFlag1() As Boolean
+		Get
+			UserDefinedFlag1 = mblnUserDefinedFlag1
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnUserDefinedFlag1 = Value
+		End Set
+	End Property
+	
+	Public Property UserDefinedFlag2() As Boolean
+		Get
+			UserDefinedFlag2 = mblnUserDefinedFlag2
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnUserDefinedFlag2 = Value
+		End Set
+	End Property
+	
+	Public Property UserDefinedFlag3() As Boolean
+		Get
+			UserDefinedFlag3 = mblnUserDefinedFlag3
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnUserDefinedFlag3 = Value
+		End Set
+	End Property
+	
+	Public Property UserDefinedFlag4() As Boolean
+		Get
+			UserDefinedFlag4 = mblnUserDefinedFlag4
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnUserDefinedFlag4 = Value
+		End Set
+	End Property
+	
+	Public Property UserDefinedFlag5() As Boolean
+		Get
+			UserDefinedFlag5 = mblnUserDefinedFlag5
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnUserDefinedFlag5 = Value
+		End Set
+	End Property
+End Class
