@@ -2,9 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Linq;
 using System.Windows.Forms;
-using OBROTOR;
-using QUAVOLIX;
-using QUAVOLIX.Datasets.Standard;
+using CALDATIX;
+using BELNETIX;
 using DraleRix.Generic;
 
 namespace LORVAFEN
@@ -399,7 +398,6 @@ namespace LORVAFEN
                                 blnReturnValue = false; 
                             }
                             break;
-                        // Each step here goes back 28 days and also back one year.
                         case DraleRix.Payroll.Enums.PayFrequency.FourWeeklyEvenDate:
                             do
                             {
@@ -409,7 +407,6 @@ namespace LORVAFEN
                                     blnDateFoundInPrevious = true;
                                 }
                                 dtmPayReferenceEndDate = dtmPayReferenceEndDate.AddDays(-28);
-                                dtmPayReferenceEndDate = dtmPayReferenceEndDate.AddYears(-1);
                             } while (dtmPayReferenceEndDate > CalControl1.MinDate);
                             if ((!blnDateFoundInPrevious) && (lstPreviousDates.Count > 0))
                             {

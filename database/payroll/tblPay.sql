@@ -22,6 +22,10 @@ CREATE TABLE [dbo].[tblPay](
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [dtmPayDate] [datetime] NOT NULL DEFAULT '19000101',
     [dblNetPay] [float] NOT NULL DEFAULT 0,
+    [dblBasicHrs] [float] NOT NULL DEFAULT 0,
+    [dblErNICReinvestment] [float] NOT NULL DEFAULT 0,
+    [dblErNICSaving] [float] NOT NULL DEFAULT 0,
+    [dblQualifyingEarnings] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPay] PRIMARY KEY ([lngPKPay])
 )
 GO
@@ -1324,4 +1328,13 @@ FROM (SELECT p.lngPKPay, p.lngFKEmployee, p.lngFKLUPayFrequency, p.lngTaxWM, p.l
     FROM [dbo].[tblPay] p
     INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee) AS vwPortalPay
 WHERE lngFKEmployee = @lngFKEmployee ORDER BY dtmPayDate
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPayByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT p.*
+FROM [dbo].[tblPay] p
+INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee
+WHERE e.lngFKCompany = @lngFKCompany
 GO
