@@ -1415,5 +1415,38 @@ namespace CALDATIX
             //return value to calling code
             return blnRetVal;
         }
+
+        /// <summary>
+        /// The user name and password of the stored portal login, for signing in on the portal.
+        /// False, with both left unchanged, when no portal login is stored.
+        /// </summary>
+        public static bool GetLoginForPortal(ref string rstrUsername, ref string rstrPassword)
+        {
+            bool blnRetVal = true;
+            spxSelectAccountLoginForPortalDataTable dtLogin = new spxSelectAccountLoginForPortalDataTable();
+
+            try
+            {
+                blnRetVal = new clsAccount().GetLoginForPortal(ref dtLogin);
+
+                if (blnRetVal)
+                {
+                    rstrUsername = dtLogin[0].strUsername;
+                    rstrPassword = dtLogin[0].strPassword;
+                }
+            }
+            catch (SqlException)
+            {
+                blnRetVal = false;
+                throw;
+            }
+            catch (Exception)
+            {
+                blnRetVal = false;
+                throw;
+            }
+
+            return blnRetVal;
+        }
     }
 }

@@ -52,5 +52,40 @@ namespace CALDATIX
             get { return menmMessageType; }
             set { menmMessageType = value; }
         }
+
+        /// <summary>
+        /// Adds each business-layer message to the shared message list, with its title, location,
+        /// description and the shared type of the same meaning (Urgent becomes Critical, SystemError
+        /// becomes Exception).
+        /// </summary>
+        public void ConvertBLLMessageToSharedMessage(ref System.Collections.Generic.List<DraleRix.Generic.clsMessage> rlsSharedMessage, System.Collections.Generic.List<clsBLLMessage> vlsBLLMessage)
+        {
+            foreach (clsBLLMessage objBLLMessage in vlsBLLMessage)
+            {
+                DraleRix.Generic.Enums.MessageType enmType;
+
+                switch (objBLLMessage.MessageType)
+                {
+                    case clsEnum.enmMessageType.Urgent:
+                    case clsEnum.enmMessageType.Critical:
+                        enmType = DraleRix.Generic.Enums.MessageType.Critical;
+                        break;
+                    case clsEnum.enmMessageType.Warning:
+                        enmType = DraleRix.Generic.Enums.MessageType.Warning;
+                        break;
+                    case clsEnum.enmMessageType.Information:
+                        enmType = DraleRix.Generic.Enums.MessageType.Information;
+                        break;
+                    case clsEnum.enmMessageType.Error:
+                        enmType = DraleRix.Generic.Enums.MessageType.Error;
+                        break;
+                    default:
+                        enmType = DraleRix.Generic.Enums.MessageType.Exception;
+                        break;
+                }
+
+                rlsSharedMessage.Add(new DraleRix.Generic.clsMessage(objBLLMessage.MessageTitle, objBLLMessage.MessageLocation, objBLLMessage.MessageDescription, enmType));
+            }
+        }
     }
 }

@@ -275,5 +275,29 @@ namespace CALDATIX
 
             return blnRtn;
         }
+
+        /// <summary>
+        /// The company's additions and deductions waiting for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalAdditionDeductionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalAdditionDeduction objDAL = new clsDALPortalAdditionDeduction();
+            try
+            {
+                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
     }
 }

@@ -207,5 +207,29 @@ namespace CALDATIX
             }
             return flag;
         }
+
+        /// <summary>
+        /// The company's year-end totals waiting for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalEOYTotalRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
+            try
+            {
+                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
     }
 }

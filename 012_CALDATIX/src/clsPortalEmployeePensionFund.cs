@@ -271,5 +271,29 @@ namespace CALDATIX
             }
             return blnRtn;
         }
+
+        /// <summary>
+        /// The employee's pension funds waiting for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalEmployeePensionFundRowsPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalEmployeePensionFund objDAL = new clsDALPortalEmployeePensionFund();
+            try
+            {
+                flag = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
     }
 }

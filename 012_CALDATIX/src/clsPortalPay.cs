@@ -88,6 +88,30 @@ namespace CALDATIX
             return blnRtn;
         }
 
-
+        /// <summary>
+        /// The employee's pays for upload to the portal (the pay rows carry no upload state, so all of
+        /// them); true when there are any.
+        /// </summary>
+        public bool GetPortalPayPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalPay.vwPortalPayDataTable rdtPortalPay)
+        {
+            bool flag = true;
+            dstxPortalPay objPortalPay = new dstxPortalPay();
+            try
+            {
+                flag = this.GetPortalPayByEmployee(vlngFKEmployee, ref objPortalPay);
+                rdtPortalPay.Merge(objPortalPay.vwPortalPay);
+            }
+            catch (System.Data.SqlClient.SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
     }
 }

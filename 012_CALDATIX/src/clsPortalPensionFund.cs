@@ -485,5 +485,29 @@ namespace CALDATIX
         }
         #endregion Save
         #endregion Methods
+
+        /// <summary>
+        /// The company's pension funds waiting for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalPensionFundRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalPensionFund objDAL = new clsDALPortalPensionFund();
+            try
+            {
+                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
     }
 }

@@ -85,5 +85,46 @@ namespace BELNETIX
 
 			return blnRowFound;
 		}
+
+		/// <summary>
+		/// Fills the table with the pension funds of the company waiting for upload. Returns false when the table holds no rows afterwards; errors are rethrown.
+		/// </summary>
+		public bool SelectRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdtPortalPensionFund)
+		{
+			bool blnRowFound = true;
+			string strObjectName = "";
+			string strConnString = "";
+			try
+			{
+				clsConnection objCon = new clsConnection();
+				blnRowFound = objCon.GetConnectionString(ref strConnString);
+				SqlConnection conn = new SqlConnection(strConnString);
+				SqlCommand cmd = new SqlCommand();
+				cmd.CommandType = CommandType.StoredProcedure;
+				strObjectName = "spxSelectPortalPensionFundPendingUploadByCompany";
+				cmd.CommandText = strObjectName;
+				cmd.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vlngFKCompany;
+				cmd.Connection = conn;
+				conn.Open();
+				rdtPortalPensionFund.Load(cmd.ExecuteReader());
+				if (rdtPortalPensionFund.Rows.Count == 0)
+				{
+					blnRowFound = false;
+				}
+				conn.Close();
+			}
+			catch (SqlException)
+			{
+				blnRowFound = false;
+				throw;
+			}
+			catch (Exception)
+			{
+				blnRowFound = false;
+				throw;
+			}
+
+			return blnRowFound;
+		}
 	}
 }

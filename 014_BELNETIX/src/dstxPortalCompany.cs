@@ -64,6 +64,7 @@ namespace BELNETIX {
                 this.Columns.Add("strVATNo", typeof(string));
                 this.Columns.Add("lngPKCompany", typeof(int));
                 this.Columns.Add("strCompanyName", typeof(string));
+                this.Columns.Add("strTaxDistrict", typeof(string));
             }
             
             public int Count {

@@ -4,8 +4,6 @@ namespace BELNETIX {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    /// No column is read through this view's row type; a fill brings its columns from the
-    /// result set.
     public partial class dstxPortalDepartment : global::System.Data.DataSet {
         
         /// <summary>
@@ -15,6 +13,9 @@ namespace BELNETIX {
             
             public vwPortalDepartmentDataTable() {
                 this.TableName = "vwPortalDepartment";
+                this.Columns.Add("lngPKDepartment", typeof(int));
+                this.Columns.Add("lngFKCompany", typeof(int));
+                this.Columns.Add("strDepartmentName", typeof(string));
             }
             
             public int Count {
@@ -49,6 +50,48 @@ namespace BELNETIX {
             
             internal vwPortalDepartmentRow(global::System.Data.DataRowBuilder rb) : 
                     base(rb) {
+            }
+            
+            public int lngPKDepartment {
+                get {
+                    try {
+                        return ((int)(this["lngPKDepartment"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngPKDepartment\' in table \'vwPortalDepartment\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngPKDepartment"] = value;
+                }
+            }
+            
+            public int lngFKCompany {
+                get {
+                    try {
+                        return ((int)(this["lngFKCompany"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngFKCompany\' in table \'vwPortalDepartment\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngFKCompany"] = value;
+                }
+            }
+            
+            public string strDepartmentName {
+                get {
+                    try {
+                        return ((string)(this["strDepartmentName"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'strDepartmentName\' in table \'vwPortalDepartment\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["strDepartmentName"] = value;
+                }
             }
         }
     }

@@ -16,6 +16,11 @@ namespace BELNETIX {
                 this.Columns.Add("lngFKCompany", typeof(int));
                 this.Columns.Add("lngPKEOYTotal", typeof(int));
                 this.Columns.Add("lngWPKEOYTotal", typeof(int));
+                this.Columns.Add("lngMonthNumber", typeof(int));
+                this.Columns.Add("dblEmploymentAllowance", typeof(double));
+                this.Columns.Add("dblIRPayment", typeof(double));
+                this.Columns.Add("dblCalculatedIRReturns", typeof(double));
+                this.Columns.Add("blnSubmittedInEPS", typeof(bool));
             }
             
             public int Count {
@@ -91,6 +96,76 @@ namespace BELNETIX {
                 }
                 set {
                     this["lngWPKEOYTotal"] = value;
+                }
+            }
+            
+            public int lngMonthNumber {
+                get {
+                    try {
+                        return ((int)(this["lngMonthNumber"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngMonthNumber\' in table \'vwPortalEOYTotal\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngMonthNumber"] = value;
+                }
+            }
+            
+            public double dblEmploymentAllowance {
+                get {
+                    try {
+                        return ((double)(this["dblEmploymentAllowance"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'dblEmploymentAllowance\' in table \'vwPortalEOYTotal\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["dblEmploymentAllowance"] = value;
+                }
+            }
+            
+            public double dblIRPayment {
+                get {
+                    try {
+                        return ((double)(this["dblIRPayment"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'dblIRPayment\' in table \'vwPortalEOYTotal\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["dblIRPayment"] = value;
+                }
+            }
+            
+            public double dblCalculatedIRReturns {
+                get {
+                    try {
+                        return ((double)(this["dblCalculatedIRReturns"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'dblCalculatedIRReturns\' in table \'vwPortalEOYTotal\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["dblCalculatedIRReturns"] = value;
+                }
+            }
+            
+            public bool blnSubmittedInEPS {
+                get {
+                    try {
+                        return ((bool)(this["blnSubmittedInEPS"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'blnSubmittedInEPS\' in table \'vwPortalEOYTotal\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["blnSubmittedInEPS"] = value;
                 }
             }
         }

@@ -4,8 +4,6 @@ namespace BELNETIX {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    /// No column is read through this view's row type; a fill brings its columns from the
-    /// result set.
     public partial class dstxPortalLocation : global::System.Data.DataSet {
         
         /// <summary>
@@ -15,6 +13,9 @@ namespace BELNETIX {
             
             public vwPortalLocationDataTable() {
                 this.TableName = "vwPortalLocation";
+                this.Columns.Add("lngPKLocation", typeof(int));
+                this.Columns.Add("lngFKCompany", typeof(int));
+                this.Columns.Add("strLocationName", typeof(string));
             }
             
             public int Count {
@@ -49,6 +50,48 @@ namespace BELNETIX {
             
             internal vwPortalLocationRow(global::System.Data.DataRowBuilder rb) : 
                     base(rb) {
+            }
+            
+            public int lngPKLocation {
+                get {
+                    try {
+                        return ((int)(this["lngPKLocation"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngPKLocation\' in table \'vwPortalLocation\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngPKLocation"] = value;
+                }
+            }
+            
+            public int lngFKCompany {
+                get {
+                    try {
+                        return ((int)(this["lngFKCompany"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngFKCompany\' in table \'vwPortalLocation\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngFKCompany"] = value;
+                }
+            }
+            
+            public string strLocationName {
+                get {
+                    try {
+                        return ((string)(this["strLocationName"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'strLocationName\' in table \'vwPortalLocation\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["strLocationName"] = value;
+                }
             }
         }
     }

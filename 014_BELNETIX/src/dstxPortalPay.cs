@@ -26,6 +26,14 @@ namespace BELNETIX {
                 this.TableName = "vwPortalPay";
                 this.Columns.Add("lngPKPay", typeof(int));
                 this.Columns.Add("lngFKEmployee", typeof(int));
+                this.Columns.Add("lngFKCompany", typeof(int));
+                this.Columns.Add("lngFKLUPayFrequency", typeof(int));
+                this.Columns.Add("lngTaxWM", typeof(int));
+                this.Columns.Add("lngPayWM", typeof(int));
+                this.Columns.Add("dtmPayDate", typeof(global::System.DateTime));
+                this.Columns.Add("lngPayStatus", typeof(int));
+                this.Columns.Add("dblGrossPay", typeof(double));
+                this.Columns.Add("dblNetPay", typeof(double));
             }
             
             public int Count {

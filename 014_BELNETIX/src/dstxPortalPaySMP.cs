@@ -4,8 +4,6 @@ namespace BELNETIX {
     /// <summary>
     ///Represents a strongly typed in-memory cache of data.
     ///</summary>
-    /// No column is read through this view's row type; a fill brings its columns from the
-    /// result set.
     public partial class dstxPortalPaySMP : global::System.Data.DataSet {
         
         /// <summary>
@@ -15,6 +13,8 @@ namespace BELNETIX {
             
             public vwPortalPaySMPDataTable() {
                 this.TableName = "vwPortalPaySMP";
+                this.Columns.Add("lngPKPaySMP", typeof(int));
+                this.Columns.Add("lngFKPay", typeof(int));
             }
             
             public int Count {
@@ -49,6 +49,34 @@ namespace BELNETIX {
             
             internal vwPortalPaySMPRow(global::System.Data.DataRowBuilder rb) : 
                     base(rb) {
+            }
+            
+            public int lngPKPaySMP {
+                get {
+                    try {
+                        return ((int)(this["lngPKPaySMP"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngPKPaySMP\' in table \'vwPortalPaySMP\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngPKPaySMP"] = value;
+                }
+            }
+            
+            public int lngFKPay {
+                get {
+                    try {
+                        return ((int)(this["lngFKPay"]));
+                    }
+                    catch (global::System.InvalidCastException e) {
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngFKPay\' in table \'vwPortalPaySMP\' is DBNull.", e);
+                    }
+                }
+                set {
+                    this["lngFKPay"] = value;
+                }
             }
         }
     }

@@ -1,5 +1,5 @@
 using Newtonsoft.Json;
-using OBROTOR;
+using CALDATIX;
 using OBROTOR.Classes;
 using OBROTOR.Classes.WebAPI.Responses;
 using DraleRix.Generic;
@@ -29,7 +29,7 @@ namespace CyteFen
             string strResponseBody = "";
 
             bool blnResult = true;
-            clsPortalTransaction robjPortalTransaction = new OBROTOR.clsPortalTransaction();
+            clsTransaction robjPortalTransaction = new clsTransaction();
 
             object strResponseTmp = new object();
 
@@ -43,6 +43,9 @@ namespace CyteFen
 
                 if (clsAccount.GetLoginForPortal(ref strPortalUsername, ref strPortalPassword))
                 {
+                    // The log keeps who signed in, not the password.
+                    strRequestParam = strPortalUsername;
+
                     // Ignores nulls and members unknown to clsAuthenticateResponse, so extra or
                     // absent fields in the reply do not make deserialisation throw.
                     settings = new JsonSerializerSettings
@@ -53,6 +56,7 @@ namespace CyteFen
 
                     if (clsWebApi.SubmitAuthenticateToPortal(URL, strPortalUsername, strPortalPassword, ref strResponseTmp, ref strResponseBody, ref rlsMessage))
                     {
+                        strResponse = (string)strResponseTmp;
                         objAuthResult = JsonConvert.DeserializeObject<clsAuthenticateResponse>((string)strResponseTmp, settings);
 
                         // Success is judged from strResponseBody, which is separate from the
@@ -69,8 +73,8 @@ namespace CyteFen
                             if (!robjPortalTransaction.CreateNewTransactionInTalmevik(
                                 robjUserSession.strSessionToken,
                                 URL,
-                                strRequestParam,
                                 strResponse,
+                                strRequestParam,
                                 lngFKUser,
                                 ref rlsMessage))
                             {
@@ -93,8 +97,8 @@ namespace CyteFen
                             if (!robjPortalTransaction.CreateNewTransactionInTalmevik(
                                 "No Session",
                                 URL,
-                                strRequestParam,
                                 strResponse,
+                                strRequestParam,
                                 lngFKUser,
                                 ref rlsMessage))
                             {

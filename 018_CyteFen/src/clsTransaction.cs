@@ -4,9 +4,9 @@ using System.Data.SqlClient;
 
 using DraleRix.Generic;
 
-using OBROTOR;
+using CALDATIX;
 
-using QUAVOLIX.Datasets.Standard;
+using BELNETIX;
 
 namespace CyteFen
 {
@@ -40,8 +40,8 @@ namespace CyteFen
                 dstPortalTransaction.tblPortalTransactionDataTable dt = new dstPortalTransaction.tblPortalTransactionDataTable();
                 dstPortalTransaction.tblPortalTransactionRow drSave;
                 int lngPKKey = 0;
-                List<OBROTOR.clsBLLMessage> lobjMessages = new List<OBROTOR.clsBLLMessage>();
-                OBROTOR.clsBLLMessage objMessage = new OBROTOR.clsBLLMessage();
+                List<CALDATIX.clsBLLMessage> lobjMessages = new List<CALDATIX.clsBLLMessage>();
+                CALDATIX.clsBLLMessage objMessage = new CALDATIX.clsBLLMessage();
 
                 // check we have the user
                 if (lngFKUser == 0)

@@ -1,4 +1,4 @@
-using QUAVOLIX;
+using BELNETIX;
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -6,7 +6,7 @@ using System.Linq;
 using System.Net;
 using System.Text;
 
-using OBROTOR;
+using CALDATIX;
 
 using Microsoft.Win32;
 using Newtonsoft.Json;
@@ -92,9 +92,9 @@ namespace CyteFen
             }
         }
         /// <summary>
-        /// strURI is used exactly as given and is not prefixed with GetAPIURI, unlike
-        /// SubmitAuthenticateToPortal. rstrStatus and rlsBLLMessage are never written here, and the
-        /// method only ever returns true; failures arrive as exceptions from UploadString.
+        /// strURI is relative to GetAPIURI, as in SubmitAuthenticateToPortal. rstrStatus and
+        /// rlsBLLMessage are never written here, and the method only ever returns true; failures
+        /// arrive as exceptions from UploadString.
         /// </summary>
         internal static bool SubmitJSONToPortal(string strJSON
             , string strURI
@@ -131,7 +131,7 @@ namespace CyteFen
                     );
 
                 // upload
-                string DataReceived = client.UploadString(strURI, vstrHttpMethod, strJSON);
+                string DataReceived = client.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strJSON);
 
                 rstrDataReceived = DataReceived;
 

@@ -1788,9 +1788,11 @@ SELECT blnAllowQtacToAssessWorkers,
        strTaxRef,
        strVATNo,
        lngPKCompany,
-       strCompanyName
-FROM (SELECT *, blnAllowTalmevikToAssessWorkers AS blnAllowQtacToAssessWorkers
-    FROM [dbo].[tblCompany]) AS vwPortalCompany
+       strCompanyName,
+       strTaxDistrict
+FROM (SELECT c.*, c.blnAllowTalmevikToAssessWorkers AS blnAllowQtacToAssessWorkers, ISNULL(t.strTaxDistrict, '') AS strTaxDistrict
+    FROM [dbo].[tblCompany] c
+    LEFT JOIN [dbo].[tblTaxDistrict] t ON t.lngPKTaxDistrict = c.lngFKTaxDistrict) AS vwPortalCompany
 WHERE lngPKCompany = @lngPKCompany AND lngenmPortalRowStatus <> 0
 GO
 

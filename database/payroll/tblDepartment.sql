@@ -76,3 +76,17 @@ AS
 DELETE FROM [dbo].[tblDepartment]
 WHERE lngFKCompany = @lngFK
 GO
+
+-- The portal reader: the view vwPortalDepartment, written as a subquery, gives the columns of
+-- dstxPortalDepartment; the department rows carry no upload state, so all of a company's rows wait for upload.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalDepartmentPendingUploadByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT lngPKDepartment,
+       lngFKCompany,
+       strDepartmentName
+FROM (SELECT *
+    FROM [dbo].[tblDepartment]) AS vwPortalDepartment
+WHERE lngFKCompany = @lngFKCompany
+GO

@@ -85,3 +85,17 @@ FROM (SELECT lngPKDivision, lngFKCompany, strDivisionName
     FROM [dbo].[tblDivision]) AS vwDivisionKeyFields
 ORDER BY CASE WHEN @lngenmOrder = 1 THEN strDivisionName END DESC, CASE WHEN @lngenmOrder <> 1 THEN strDivisionName END
 GO
+
+-- The portal reader: the view vwPortalDivision, written as a subquery, gives the columns of
+-- dstxPortalDivision; the division rows carry no upload state, so all of a company's rows wait for upload.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalDivisionPendingUploadByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT lngPKDivision,
+       lngFKCompany,
+       strDivisionName
+FROM (SELECT *
+    FROM [dbo].[tblDivision]) AS vwPortalDivision
+WHERE lngFKCompany = @lngFKCompany
+GO

@@ -208,3 +208,21 @@ SELECT lngFKCompany,
 FROM (SELECT *
     FROM [dbo].[tblEOYTotal]) AS vwPortalEOYTotal
 GO
+
+-- The year-end totals carry no upload state, so all of a company's totals wait for upload.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEOYTotalPendingUploadByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT lngFKCompany,
+       lngPKEOYTotal,
+       lngWPKEOYTotal,
+       lngMonthNumber,
+       dblEmploymentAllowance,
+       dblIRPayment,
+       dblCalculatedIRReturns,
+       blnSubmittedInEPS
+FROM (SELECT *
+    FROM [dbo].[tblEOYTotal]) AS vwPortalEOYTotal
+WHERE lngFKCompany = @lngFKCompany
+GO

@@ -76,3 +76,17 @@ AS
 DELETE FROM [dbo].[tblLocation]
 WHERE lngFKCompany = @lngFK
 GO
+
+-- The portal reader: the view vwPortalLocation, written as a subquery, gives the columns of
+-- dstxPortalLocation; the location rows carry no upload state, so all of a company's rows wait for upload.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalLocationPendingUploadByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT lngPKLocation,
+       lngFKCompany,
+       strLocationName
+FROM (SELECT *
+    FROM [dbo].[tblLocation]) AS vwPortalLocation
+WHERE lngFKCompany = @lngFKCompany
+GO

@@ -119,3 +119,18 @@ AS
 DELETE FROM [dbo].[tblPayAEO]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPayAEO, written as a subquery, gives the columns of
+-- dstxPortalPayAEO.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayAEOByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayAEO,
+       lngFKEmployeeAEO,
+       lngFKLUAEO,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPayAEO]) AS vwPortalPayAEO
+WHERE lngFKPay = @lngFKPay
+GO

@@ -279,3 +279,23 @@ AS
 DELETE FROM [dbo].[tblPayAdditionDeduction]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPayAdditionDeduction, written as a subquery, gives the columns of
+-- dstxPortalPayAdditionDeduction.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayAdditionDeductionByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayAdditionDeduction,
+       lngFKAdditionDeduction,
+       lngFKBankAccount,
+       lngFKBillingRate,
+       lngFKCustomer,
+       lngFKDepartment,
+       lngFKGeneralLedger,
+       lngFKLUPaymentMethod,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPayAdditionDeduction]) AS vwPortalPayAdditionDeduction
+WHERE lngFKPay = @lngFKPay
+GO

@@ -69,3 +69,16 @@ AS
 DELETE FROM [dbo].[tblPayHoliday]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPayHoliday, written as a subquery, gives the columns of
+-- dstxPortalPayHoliday.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayHolidayByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayHoliday,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPayHoliday]) AS vwPortalPayHoliday
+WHERE lngFKPay = @lngFKPay
+GO

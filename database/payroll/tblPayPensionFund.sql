@@ -224,3 +224,23 @@ WHERE (@lngFKPensionFund = 0 OR lngFKPensionFund = @lngFKPensionFund)
         WHERE (@lngFKCompany = 0 OR e.lngFKCompany = @lngFKCompany)
         AND (@lngFKLUPayFrequency = 0 OR p.lngFKLUPayFrequency = @lngFKLUPayFrequency) AND (@lngPayWM = 0 OR p.lngPayWM = @lngPayWM))
 GO
+
+-- The portal reader: the view vwPortalPayPensionFund, written as a subquery, gives the columns of
+-- dstxPortalPayPensionFund.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayPensionFundByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayPensionFund,
+       lngFKAEGroup,
+       lngFKLUPensionSchemeType,
+       lngFKPay,
+       lngFKPaymentSource,
+       lngFKPensionFund,
+       blnSubmittedThroughAPI,
+       dblEEContribution,
+       dblERContribution
+FROM (SELECT *
+    FROM [dbo].[tblPayPensionFund]) AS vwPortalPayPensionFund
+WHERE lngFKPay = @lngFKPay
+GO

@@ -69,3 +69,16 @@ AS
 DELETE FROM [dbo].[tblPaySAP]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPaySAP, written as a subquery, gives the columns of
+-- dstxPortalPaySAP.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySAPByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPaySAP,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySAP]) AS vwPortalPaySAP
+WHERE lngFKPay = @lngFKPay
+GO

@@ -69,3 +69,16 @@ AS
 DELETE FROM [dbo].[tblPaySMP]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPaySMP, written as a subquery, gives the columns of
+-- dstxPortalPaySMP.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySMPByPay]
+    @lngFK [int]
+AS
+SELECT lngPKPaySMP,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySMP]) AS vwPortalPaySMP
+WHERE lngFKPay = @lngFK
+GO

@@ -69,3 +69,16 @@ AS
 DELETE FROM [dbo].[tblPaySPP]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPaySPP, written as a subquery, gives the columns of
+-- dstxPortalPaySPP.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySPPByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPaySPP,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySPP]) AS vwPortalPaySPP
+WHERE lngFKPay = @lngFKPay
+GO

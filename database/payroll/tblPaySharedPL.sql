@@ -93,3 +93,17 @@ AS
 DELETE FROM [dbo].[tblPaySharedPL]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPaySharedPL, written as a subquery, gives the columns of
+-- dstxPortalPaySharedPL.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySharedPLByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPaySharedPL,
+       lngFKPartnerDetails,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySharedPL]) AS vwPortalPaySharedPL
+WHERE lngFKPay = @lngFKPay
+GO

@@ -69,3 +69,16 @@ AS
 DELETE FROM [dbo].[tblPaySick]
 WHERE lngFKPay = @lngFK
 GO
+
+-- The portal reader: the view vwPortalPaySick, written as a subquery, gives the columns of
+-- dstxPortalPaySick.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySickByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPaySick,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySick]) AS vwPortalPaySick
+WHERE lngFKPay = @lngFKPay
+GO

@@ -1316,3 +1316,40 @@ SELECT blnDefaultAEPension,
 FROM (SELECT *
     FROM [dbo].[tblPensionFund]) AS vwPortalPensionFund
 GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPensionFundPendingUploadByCompany]
+    @lngFKCompany [int]
+AS
+SELECT blnDefaultAEPension,
+       blnERNISavingIncluded,
+       blnEmployeeCalcBetweenAELowerAndUpper,
+       blnErCalcBetweenAELowerAndUpper,
+       blnMaxContribution,
+       blnNetPayArrangement,
+       blnPapdisFormat,
+       blnQualifyingScheme,
+       blnSalaryExchange,
+       blnSelfCertified,
+       dblEePercentage,
+       dblErNICReinvestment,
+       dblErPercentage,
+       dblMaximumContribution,
+       dblMinEEContribution,
+       dblMinTotalContribution,
+       lngAEPensionType,
+       lngFKAEGroup,
+       lngFKBeneficiary,
+       lngFKCompany,
+       lngFKPaymentSource,
+       lngPKPensionFund,
+       lngWPKPensionFund,
+       lngenmPortalRowStatus,
+       strNOWERCode,
+       strNOWPayCode,
+       strNOWSchemeCode,
+       strPensionFundName,
+       strSchemeRef
+FROM (SELECT *
+    FROM [dbo].[tblPensionFund]) AS vwPortalPensionFund
+WHERE lngFKCompany = @lngFKCompany AND lngenmPortalRowStatus <> 0
+GO

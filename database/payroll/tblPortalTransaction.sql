@@ -4,8 +4,8 @@ CREATE TABLE [dbo].[tblPortalTransaction](
     [lngPKPortalTransaction] [int] IDENTITY(1,1) NOT NULL,
     [lngFKUser] [int] NOT NULL DEFAULT 0,
     [strURI] [nvarchar](255) NOT NULL DEFAULT '',
-    [strDataSent] [nvarchar](255) NOT NULL DEFAULT '',
-    [strDataReceived] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDataSent] [nvarchar](max) NOT NULL DEFAULT '',
+    [strDataReceived] [nvarchar](max) NOT NULL DEFAULT '',
     [strToken] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPortalTransaction] PRIMARY KEY ([lngPKPortalTransaction])
 )
@@ -50,8 +50,8 @@ GO
 CREATE PROCEDURE [dbo].[spInsertPortalTransaction]
     @lngFKUser [int],
     @strURI [nvarchar](255),
-    @strDataSent [nvarchar](255),
-    @strDataReceived [nvarchar](255),
+    @strDataSent [nvarchar](max),
+    @strDataReceived [nvarchar](max),
     @strToken [nvarchar](255)
 AS
 INSERT INTO [dbo].[tblPortalTransaction] (lngFKUser, strURI, strDataSent, strDataReceived, strToken)
@@ -65,8 +65,8 @@ CREATE PROCEDURE [dbo].[spUpdatePortalTransaction]
     @lngPK [int],
     @lngFKUser [int],
     @strURI [nvarchar](255),
-    @strDataSent [nvarchar](255),
-    @strDataReceived [nvarchar](255),
+    @strDataSent [nvarchar](max),
+    @strDataReceived [nvarchar](max),
     @strToken [nvarchar](255)
 AS
 UPDATE [dbo].[tblPortalTransaction]

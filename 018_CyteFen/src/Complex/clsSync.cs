@@ -2,9 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 
-using OBROTOR;
+using CALDATIX;
 using OBROTOR.Classes.WebAPI;
-using OBROTOR.Classes.WebAPI.Standard;
 using OBROTOR.Classes.WebAPI.Complex;
 using OBROTOR.Classes.WebAPI.Responses;
 using WebAPIStandard = OBROTOR.Classes.WebAPI.Standard;
@@ -12,6 +11,8 @@ using WebAPIComplex = OBROTOR.Classes.WebAPI.Complex;
 
 namespace CyteFen.Complex
 {
+    using OBROTOR.Classes.WebAPI.Standard;
+
     /// <summary>
     /// Gathers one company's records that are pending upload, together with its child records,
     /// employees and pays, into a single package and submits it to the portal. Progress is reported
@@ -110,13 +111,13 @@ namespace CyteFen.Complex
             clsPortalEOYTotal lclsPortalEOYTotal = new clsPortalEOYTotal();
             clsPortalPensionFund lclsPortalPensionFund = new clsPortalPensionFund();
             
-            QUAVOLIX.Datasets.Extended.dstxPortalCompany.vwPortalCompanyDataTable ldstPortalCompany = new QUAVOLIX.Datasets.Extended.dstxPortalCompany.vwPortalCompanyDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable ldstPortalAdditionDeduction = new QUAVOLIX.Datasets.Extended.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalDivision.vwPortalDivisionDataTable ldstPortalDivision = new QUAVOLIX.Datasets.Extended.dstxPortalDivision.vwPortalDivisionDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalDepartment.vwPortalDepartmentDataTable ldstPortalDepartment = new QUAVOLIX.Datasets.Extended.dstxPortalDepartment.vwPortalDepartmentDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalLocation.vwPortalLocationDataTable ldstPortalLocation = new QUAVOLIX.Datasets.Extended.dstxPortalLocation.vwPortalLocationDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable ldstEOYTotal = new QUAVOLIX.Datasets.Extended.dstxPortalEOYTotal.vwPortalEOYTotalDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPensionFund.vwPortalPensionFundDataTable ldstPortalPensionFund = new QUAVOLIX.Datasets.Extended.dstxPortalPensionFund.vwPortalPensionFundDataTable();
+            BELNETIX.dstxPortalCompany.vwPortalCompanyDataTable ldstPortalCompany = new BELNETIX.dstxPortalCompany.vwPortalCompanyDataTable();
+            BELNETIX.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable ldstPortalAdditionDeduction = new BELNETIX.dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable();
+            BELNETIX.dstxPortalDivision.vwPortalDivisionDataTable ldstPortalDivision = new BELNETIX.dstxPortalDivision.vwPortalDivisionDataTable();
+            BELNETIX.dstxPortalDepartment.vwPortalDepartmentDataTable ldstPortalDepartment = new BELNETIX.dstxPortalDepartment.vwPortalDepartmentDataTable();
+            BELNETIX.dstxPortalLocation.vwPortalLocationDataTable ldstPortalLocation = new BELNETIX.dstxPortalLocation.vwPortalLocationDataTable();
+            BELNETIX.dstxPortalEOYTotal.vwPortalEOYTotalDataTable ldstEOYTotal = new BELNETIX.dstxPortalEOYTotal.vwPortalEOYTotalDataTable();
+            BELNETIX.dstxPortalPensionFund.vwPortalPensionFundDataTable ldstPortalPensionFund = new BELNETIX.dstxPortalPensionFund.vwPortalPensionFundDataTable();
             
             WebAPIStandard.clsCompany lclsCompany = new WebAPIStandard.clsCompany();
             clsAdditionDeduction lclsAdditionDeduction = new clsAdditionDeduction();
@@ -281,8 +282,8 @@ namespace CyteFen.Complex
             clsPortalEmployee lclsPortalEmployee = new clsPortalEmployee();
             clsPortalEmployeePensionFund lclsPortalEmployeePensionFund = new clsPortalEmployeePensionFund();
             
-            QUAVOLIX.Datasets.Extended.dstxPortalEmployee.vwPortalEmployeeDataTable ldstPortalEmployee = new QUAVOLIX.Datasets.Extended.dstxPortalEmployee.vwPortalEmployeeDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable ldstPortalEmployeePensionFund = new QUAVOLIX.Datasets.Extended.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable();
+            BELNETIX.dstxPortalEmployee.vwPortalEmployeeDataTable ldstPortalEmployee = new BELNETIX.dstxPortalEmployee.vwPortalEmployeeDataTable();
+            BELNETIX.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable ldstPortalEmployeePensionFund = new BELNETIX.dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable();
             
             WebAPIComplex.clsEmployee lclsEmployeeComplex = new WebAPIComplex.clsEmployee();
             List<WebAPIComplex.clsPay> llstPayComplex = new List<WebAPIComplex.clsPay>();
@@ -304,7 +305,7 @@ namespace CyteFen.Complex
                 if (lclsPortalEmployee.GetPortalEmployeeRowsPendingUploadByCompany(vlngFKCompany, ref ldstPortalEmployee))
                 {
                     //itterate through employee data
-                    foreach (QUAVOLIX.Datasets.Extended.dstxPortalEmployee.vwPortalEmployeeRow lrowEmp in ldstPortalEmployee.Rows)
+                    foreach (BELNETIX.dstxPortalEmployee.vwPortalEmployeeRow lrowEmp in ldstPortalEmployee.Rows)
                     {
                         // Fresh instances are created for each row, so one employee's pension
                         // funds and pays are never attached to the next employee.
@@ -385,17 +386,17 @@ namespace CyteFen.Complex
             clsPortalPaySharedPL lclsPortalPaySharedPL = new clsPortalPaySharedPL();
             clsPortalPaySick lclsPortalPaySick = new clsPortalPaySick();
             
-            QUAVOLIX.Datasets.Extended.dstxPortalPay.vwPortalPayDataTable ldstPortalPay = new QUAVOLIX.Datasets.Extended.dstxPortalPay.vwPortalPayDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable ldstPortalPayAdditionDeduction = new QUAVOLIX.Datasets.Extended.dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPayAEO.vwPortalPayAEODataTable ldstPortalPayAEO = new QUAVOLIX.Datasets.Extended.dstxPortalPayAEO.vwPortalPayAEODataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPayHoliday.vwPortalPayHolidayDataTable ldstPortalPayHoliday = new QUAVOLIX.Datasets.Extended.dstxPortalPayHoliday.vwPortalPayHolidayDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPaySAP.vwPortalPaySAPDataTable ldstPortalPaySAP = new QUAVOLIX.Datasets.Extended.dstxPortalPaySAP.vwPortalPaySAPDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPaySMP.vwPortalPaySMPDataTable ldstPortalPaySMP = new QUAVOLIX.Datasets.Extended.dstxPortalPaySMP.vwPortalPaySMPDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPayNI.vwPortalPayNIDataTable ldstPortalPayNI = new QUAVOLIX.Datasets.Extended.dstxPortalPayNI.vwPortalPayNIDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable ldstPortalPayPensionFund = new QUAVOLIX.Datasets.Extended.dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPaySPP.vwPortalPaySPPDataTable ldstPortalPaySPP = new QUAVOLIX.Datasets.Extended.dstxPortalPaySPP.vwPortalPaySPPDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable ldstPortalPaySharedPL = new QUAVOLIX.Datasets.Extended.dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable();
-            QUAVOLIX.Datasets.Extended.dstxPortalPaySick.vwPortalPaySickDataTable ldstPortalPaySick = new QUAVOLIX.Datasets.Extended.dstxPortalPaySick.vwPortalPaySickDataTable();
+            BELNETIX.dstxPortalPay.vwPortalPayDataTable ldstPortalPay = new BELNETIX.dstxPortalPay.vwPortalPayDataTable();
+            BELNETIX.dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable ldstPortalPayAdditionDeduction = new BELNETIX.dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable();
+            BELNETIX.dstxPortalPayAEO.vwPortalPayAEODataTable ldstPortalPayAEO = new BELNETIX.dstxPortalPayAEO.vwPortalPayAEODataTable();
+            BELNETIX.dstxPortalPayHoliday.vwPortalPayHolidayDataTable ldstPortalPayHoliday = new BELNETIX.dstxPortalPayHoliday.vwPortalPayHolidayDataTable();
+            BELNETIX.dstxPortalPaySAP.vwPortalPaySAPDataTable ldstPortalPaySAP = new BELNETIX.dstxPortalPaySAP.vwPortalPaySAPDataTable();
+            BELNETIX.dstxPortalPaySMP.vwPortalPaySMPDataTable ldstPortalPaySMP = new BELNETIX.dstxPortalPaySMP.vwPortalPaySMPDataTable();
+            BELNETIX.dstxPortalPayNI.vwPortalPayNIDataTable ldstPortalPayNI = new BELNETIX.dstxPortalPayNI.vwPortalPayNIDataTable();
+            BELNETIX.dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable ldstPortalPayPensionFund = new BELNETIX.dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable();
+            BELNETIX.dstxPortalPaySPP.vwPortalPaySPPDataTable ldstPortalPaySPP = new BELNETIX.dstxPortalPaySPP.vwPortalPaySPPDataTable();
+            BELNETIX.dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable ldstPortalPaySharedPL = new BELNETIX.dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable();
+            BELNETIX.dstxPortalPaySick.vwPortalPaySickDataTable ldstPortalPaySick = new BELNETIX.dstxPortalPaySick.vwPortalPaySickDataTable();
             
             WebAPIStandard.clsPay lclsPay = new WebAPIStandard.clsPay();
             clsPayAdditionDeduction lclsPayAdditionDeduction = new clsPayAdditionDeduction();
@@ -429,7 +430,7 @@ namespace CyteFen.Complex
                 if (lclsPortalPay.GetPortalPayPendingUploadByEmployee(vlngFKEmployee, ref ldstPortalPay))
                 {
                     //itterate through pay data
-                    foreach (QUAVOLIX.Datasets.Extended.dstxPortalPay.vwPortalPayRow lrowPay in ldstPortalPay.Rows)
+                    foreach (BELNETIX.dstxPortalPay.vwPortalPayRow lrowPay in ldstPortalPay.Rows)
                     {
                         // A new complex pay is created for each row. The sub-lists are only
                         // assigned when their lookup succeeds, so a pay with no rows in a category

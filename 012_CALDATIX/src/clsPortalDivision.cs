@@ -1,0 +1,36 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using System;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// The divisions of the portal view vwPortalDivision.
+    /// </summary>
+    public class clsPortalDivision
+    {
+        /// <summary>
+        /// The company's divisions waiting for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalDivisionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDivision.vwPortalDivisionDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalDivision objDAL = new clsDALPortalDivision();
+            try
+            {
+                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,36 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using System;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// The locations of the portal view vwPortalLocation.
+    /// </summary>
+    public class clsPortalLocation
+    {
+        /// <summary>
+        /// The company's locations waiting for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalLocationRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalLocation.vwPortalLocationDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalLocation objDAL = new clsDALPortalLocation();
+            try
+            {
+                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}

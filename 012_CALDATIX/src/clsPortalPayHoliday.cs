@@ -1,0 +1,36 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using System;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// A pay's holiday rows of the portal view vwPortalPayHoliday.
+    /// </summary>
+    public class clsPortalPayHoliday
+    {
+        /// <summary>
+        /// The pay's holiday rows for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalPayHolidayRowByPay(int vintFKPay, ref dstxPortalPayHoliday.vwPortalPayHolidayDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalPayHoliday objDAL = new clsDALPortalPayHoliday();
+            try
+            {
+                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,36 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using System;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// A pay's NI rows of the portal view vwPortalPayNI.
+    /// </summary>
+    public class clsPortalPayNI
+    {
+        /// <summary>
+        /// The pay's NI rows for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalPayNIRowByPay(int vintFKPay, ref dstxPortalPayNI.vwPortalPayNIDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalPayNI objDAL = new clsDALPortalPayNI();
+            try
+            {
+                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}

@@ -1,0 +1,36 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using System;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// A pay's SMP rows of the portal view vwPortalPaySMP.
+    /// </summary>
+    public class clsPortalPaySMP
+    {
+        /// <summary>
+        /// The pay's SMP rows for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalPaySMPRowByPay(int vintFKPay, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalPaySMP objDAL = new clsDALPortalPaySMP();
+            try
+            {
+                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}

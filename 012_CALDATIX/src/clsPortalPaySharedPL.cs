@@ -1,0 +1,36 @@
+namespace CALDATIX
+{
+    using BELNETIX;
+    using System;
+    using System.Data.SqlClient;
+
+    /// <summary>
+    /// A pay's shared parental leave rows of the portal view vwPortalPaySharedPL.
+    /// </summary>
+    public class clsPortalPaySharedPL
+    {
+        /// <summary>
+        /// The pay's shared parental leave rows for upload to the portal; true when there are any.
+        /// </summary>
+        public bool GetPortalPaySharedPLByPay(int vintFKPay, ref dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable rdt)
+        {
+            bool flag = true;
+            clsDALPortalPaySharedPL objDAL = new clsDALPortalPaySharedPL();
+            try
+            {
+                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+            }
+            catch (SqlException exception)
+            {
+                flag = false;
+                throw exception;
+            }
+            catch (Exception exception2)
+            {
+                flag = false;
+                throw exception2;
+            }
+            return flag;
+        }
+    }
+}
