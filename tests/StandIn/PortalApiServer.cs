@@ -32,7 +32,7 @@ namespace StandIn
             {
                 if (mobjPortalApi == null || mobjPortalApi.HasExited)
                 {
-                    mobjPortalApi = Run(Path.Combine(mstrFolder, "data"));
+                    mobjPortalApi = Run($"\"{DataFolder}\"");
                 }
                 else if (Listening())
                 {
@@ -44,6 +44,9 @@ namespace StandIn
                 }
             }
         }
+
+        /// <summary>The folder where the stand-in keeps what it was sent.</summary>
+        public string DataFolder => Path.Combine(mstrFolder, "data");
 
         /// <summary>Adds a portal user, as the README says a user is added.</summary>
         public void AddUser(string vstrEmail, string vstrPassword, string vstrForename, string vstrSurname)

@@ -1,0 +1,68 @@
+using System;
+using System.Collections.Generic;
+using System.Data.SqlClient;
+using System.IO;
+using System.Linq;
+using CALDATIX;
+using DraleRix.Generic;
+using StandIn;
+using Xunit;
+
+namespace CyteFen.Tests
+{
+    /// <summary>
+    /// Starts, once for the run, the SQL stand-in with a payroll and a portal database and the portal
+    /// Web API stand-in on the portal one with the user payroll@example.com; the payroll database
+    /// holds that user's login as its stored portal login, as the payroll program saves it.
+    /// </summary>
+    public sealed class PortalFixture : IDisposable
+    {
+        private readonly StandInServer mobjSqlServer = new StandInServer("payroll", "portal");
+        private readonly PortalApiServer mobjPortalApi;
+
+        public PortalFixture()
+        {
+            mobjSqlServer.WriteIni(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datafiles", "payroll.ini"), "payroll");
+            mobjSqlServer.WriteIni(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datafiles", "portal.ini"), "portal");
+            mobjPortalApi = new PortalApiServer(mobjSqlServer, "portal");
+            mobjPortalApi.AddUser("payroll@example.com", "pw-1", "Pay", "Roll");
+
+            var drCredential = new BELNETIX.dstCredential.tblCredentialDataTable().NewtblCredentialRow();
+            drCredential.strUsername = "payroll@example.com";
+            drCredential.strPassword = "pw-1";
+            var drAccount = new BELNETIX.dstAccount.tblAccountDataTable().NewtblAccountRow();
+            drAccount.lngenmAccountType = (int)Enums.AccountType.Portal;
+            var lsMessages = new List<clsBLLMessage>();
+            Assert.True(new clsAccount().SaveDBAccount(drCredential, drAccount, ref lsMessages));
+        }
+
+        /// <summary>Where the portal Web API stand-in keeps what it was sent.</summary>
+        public string PortalData => mobjPortalApi.DataFolder;
+
+        /// <summary>Inserts a payroll row with the given columns (the others take their defaults) and returns its key.</summary>
+        public int Insert(string vstrTable, params (string Column, object Value)[] vvalues)
+        {
+            using (SqlConnection cnn = new SqlConnection(mobjSqlServer.ConnectionString("payroll")))
+            {
+                cnn.Open();
+                SqlCommand cmd = new SqlCommand($"INSERT INTO {vstrTable} ({string.Join(", ", vvalues.Select(v => v.Column))}) VALUES ({string.Join(", ", vvalues.Select(v => "@" + v.Column))}); SELECT CAST(SCOPE_IDENTITY() AS int)", cnn);
+                foreach (var v in vvalues)
+                {
+                    cmd.Parameters.AddWithValue("@" + v.Column, v.Value);
+                }
+                return (int)cmd.ExecuteScalar();
+            }
+        }
+
+        public void Dispose()
+        {
+            mobjPortalApi.Dispose();
+            mobjSqlServer.Dispose();
+        }
+    }
+
+    [CollectionDefinition("portal")]
+    public class PortalCollection : ICollectionFixture<PortalFixture>
+    {
+    }
+}

@@ -1,0 +1,86 @@
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using CALDATIX;
+using CyteFen.Complex;
+using DraleRix.Generic;
+using IxneRex;
+using IxneRex.Datasets.Standard;
+using Newtonsoft.Json.Linq;
+using OBROTOR.Classes.WebAPI.Responses;
+using Xunit;
+
+namespace CyteFen.Tests
+{
+    /// <summary>
+    /// The payroll side's portal jobs, signing in with the stored portal login and uploading a
+    /// company, against the portal Web API stand-in.
+    /// </summary>
+    [Collection("portal")]
+    public class PortalUploadTests
+    {
+        private readonly PortalFixture mobjPortal;
+        private List<clsMessage> mlsMessages = new List<clsMessage>();
+
+        public PortalUploadTests(PortalFixture vobjPortal)
+        {
+            mobjPortal = vobjPortal;
+        }
+
+        [Fact]
+        public void Signing_in_gives_a_session_and_logs_the_exchange_against_the_user()
+        {
+            clsUserSession objSession = new clsUserSession();
+            Assert.True(clsMain.AuthenticateOnPortal(42, ref mlsMessages, ref objSession));
+            Assert.NotEmpty(objSession.strSessionToken);
+            Assert.NotEmpty(objSession.strRefreshToken);
+
+            var dtTransaction = new BELNETIX.dstPortalTransaction.tblPortalTransactionDataTable();
+            Assert.True(new clsPortalTransaction().GetRowsByFKUser(42, ref dtTransaction));
+            var drTransaction = Assert.Single(dtTransaction.Rows.Cast<BELNETIX.dstPortalTransaction.tblPortalTransactionRow>());
+            Assert.Equal(objSession.strSessionToken, drTransaction.strToken);
+            Assert.Equal("/User/Authenticate", drTransaction.strURI);
+            Assert.Equal("payroll@example.com", drTransaction.strDataSent);
+            Assert.Contains(objSession.strRefreshToken, drTransaction.strDataReceived);
+        }
+
+        [Fact]
+        public void A_sign_in_without_a_user_to_log_it_against_fails_with_a_message()
+        {
+            clsUserSession objSession = new clsUserSession();
+            Assert.False(clsMain.AuthenticateOnPortal(0, ref mlsMessages, ref objSession));
+            Assert.Equal("lngFKUser is not set.", Assert.Single(mlsMessages).MessageDescription);
+        }
+
+        [Fact]
+        public void A_company_with_two_employees_and_their_pays_is_uploaded_and_the_portal_holds_it()
+        {
+            int intCompany = mobjPortal.Insert("tblCompany", ("strCompanyName", "Upload Ltd"), ("strTaxRef", "475/U123"), ("lngenmPortalRowStatus", 1));
+            mobjPortal.Insert("tblDepartment", ("lngFKCompany", intCompany), ("strDepartmentName", "Packing"));
+            int intAnn = mobjPortal.Insert("tblEmployee", ("lngFKCompany", intCompany), ("strSurname", "Ash"), ("strForenames", "Ann"), ("lngenmPortalRowStatus", 1));
+            int intBob = mobjPortal.Insert("tblEmployee", ("lngFKCompany", intCompany), ("strSurname", "Birch"), ("strForenames", "Bob"), ("lngenmPortalRowStatus", 1));
+            int intAnnPay = mobjPortal.Insert("tblPay", ("lngFKEmployee", intAnn), ("lngFKCompany", intCompany), ("lngTaxWM", 1), ("dtmPayDate", new System.DateTime(2016, 4, 29)), ("dblGrossPay", 1500.0), ("dblNetPay", 1250.0));
+            int intBobPay = mobjPortal.Insert("tblPay", ("lngFKEmployee", intBob), ("lngFKCompany", intCompany), ("lngTaxWM", 1), ("dtmPayDate", new System.DateTime(2016, 4, 29)), ("dblGrossPay", 900.0), ("dblNetPay", 820.0));
+            mobjPortal.Insert("tblPayNI", ("lngFKPay", intAnnPay), ("dblNIEE", 95.04), ("dblNIER", 109.3));
+            mobjPortal.Insert("tblPaySick", ("lngFKPay", intBobPay));
+
+            Assert.True(new clsSync().SendComplexCompany(intCompany, false, 41, ref mlsMessages));
+
+            JObject objHeld = JObject.Parse(File.ReadAllText(Path.Combine(mobjPortal.PortalData, "Company.json")));
+            Assert.Equal("Upload Ltd", (string)objHeld["Company"]["strCompanyName"]);
+            Assert.Equal(new[] { "Packing" }, objHeld["Departments"].Select(d => (string)d["strDepartmentName"]));
+            JToken[] objEmployees = objHeld["Employee"].ToArray();
+            Assert.Equal(new[] { "Ash", "Birch" }, objEmployees.Select(e => (string)e["Employee"]["strSurname"]));
+            Assert.Equal(1500.0, (double)objEmployees[0]["Pays"].Single()["Pay"]["dblGrossPay"]);
+            Assert.Equal(95.04, (double)objEmployees[0]["Pays"].Single()["PayNIs"].Single()["dblNIEE"]);
+            Assert.Equal(820.0, (double)objEmployees[1]["Pays"].Single()["Pay"]["dblNetPay"]);
+
+            // The rows the portal keeps in its database.
+            var dtDepartment = new dstPortalDepartment.tblPortalDepartmentDataTable();
+            Assert.True(new clsDALPortalDepartment().SelectRows(ref dtDepartment));
+            Assert.Contains(dtDepartment.Cast<dstPortalDepartment.tblPortalDepartmentRow>(), r => r.strDepartmentName == "Packing");
+            var dtSick = new dstPortalPaySick.tblPortalPaySickDataTable();
+            Assert.True(new clsDALPortalPaySick().SelectByFKPay(intBobPay, ref dtSick));
+        }
+    }
+}
