@@ -49,7 +49,6 @@ CREATE TABLE [dbo].[tblPayNI](
     [dblNIER] [float] NOT NULL DEFAULT 0,
     [dblNIErRebate] [float] NOT NULL DEFAULT 0,
     [dblNIErRefund] [float] NOT NULL DEFAULT 0,
-    [dblNIGrs] [float] NOT NULL DEFAULT 0,
     [dblNIHolAmt] [float] NOT NULL DEFAULT 0,
     [dblNITotal] [float] NOT NULL DEFAULT 0,
     [dblPriTToSecTEarn] [float] NOT NULL DEFAULT 0,
