@@ -1,7 +1,6 @@
 using System;
 using System.Diagnostics;
 using System.IO;
-using System.Net.Sockets;
 using System.Threading;
 
 namespace StandIn
@@ -28,15 +27,12 @@ namespace StandIn
             vobjSqlServer.WriteIni(Path.Combine(mstrFolder, "datafiles", "portal.ini"), vstrDatabase);
             File.AppendAllLines(Path.Combine(mstrFolder, "datafiles", "portal.ini"), new[] { "ConnectString=Password=sa;Pooling=false" });
 
-            for (DateTime dtmGiveUp = DateTime.Now.AddMinutes(10); ; Thread.Sleep(500))
+            // It says when it listens; while another run holds the port it exits, and is started again.
+            for (DateTime dtmGiveUp = DateTime.Now.AddMinutes(10); !mblnListening; Thread.Sleep(500))
             {
                 if (mobjPortalApi == null || mobjPortalApi.HasExited)
                 {
-                    mobjPortalApi = Run($"\"{DataFolder}\"");
-                }
-                else if (Listening())
-                {
-                    break;
+                    mobjPortalApi = Run($"\"{DataFolder}\"", true);
                 }
                 if (DateTime.Now > dtmGiveUp)
                 {
@@ -44,6 +40,8 @@ namespace StandIn
                 }
             }
         }
+
+        private volatile bool mblnListening;
 
         /// <summary>The folder where the stand-in keeps what it was sent.</summary>
         public string DataFolder => Path.Combine(mstrFolder, "data");
@@ -54,24 +52,19 @@ namespace StandIn
             Run($"adduser \"{vstrEmail}\" \"{vstrPassword}\" \"{vstrForename}\" \"{vstrSurname}\"").WaitForExit();
         }
 
-        private Process Run(string vstrArguments)
+        private Process Run(string vstrArguments, bool vblnServer = false)
         {
-            return Process.Start(new ProcessStartInfo("mono", $"\"{Path.Combine(mstrFolder, "PortalApi.exe")}\" {vstrArguments}") { UseShellExecute = false });
-        }
-
-        private static bool Listening()
-        {
-            try
+            Process objProcess = new Process { StartInfo = new ProcessStartInfo("mono", $"\"{Path.Combine(mstrFolder, "PortalApi.exe")}\" {vstrArguments}") { UseShellExecute = false, RedirectStandardOutput = vblnServer } };
+            if (vblnServer)
             {
-                using (TcpClient objClient = new TcpClient("localhost", 55038))
-                {
-                    return true;
-                }
+                objProcess.OutputDataReceived += (sender, e) => mblnListening |= e.Data != null && e.Data.StartsWith("PortalApi listening");
             }
-            catch (SocketException)
+            objProcess.Start();
+            if (vblnServer)
             {
-                return false;
+                objProcess.BeginOutputReadLine();
             }
+            return objProcess;
         }
 
         public void Dispose()
