@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblEmployee](
     [lngPKEmployee] [int] IDENTITY(1,1) NOT NULL,
+    [blnQualTransferToAE] [bit] NOT NULL DEFAULT 0,
+    [dtmBFAlreadyPayingIntoAEScheme] [datetime] NOT NULL DEFAULT '19000101',
     [lngCurTaxAtWM] [int] NOT NULL DEFAULT 0,
     [lngCurTaxPeriodWM] [int] NOT NULL DEFAULT 0,
     [blnFPSSubmitted] [bit] NOT NULL DEFAULT 0,
