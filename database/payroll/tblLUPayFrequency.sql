@@ -3,6 +3,8 @@
 CREATE TABLE [dbo].[tblLUPayFrequency](
     [lngPKLUPayFrequency] [int] IDENTITY(1,1) NOT NULL,
     [strPayFrequency] [nvarchar](255) NOT NULL DEFAULT '',
+    [lngSortOrder] [int] NOT NULL DEFAULT 0,
+    [blnModifiable] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKLUPayFrequency] PRIMARY KEY ([lngPKLUPayFrequency])
 )
 GO
@@ -85,5 +87,15 @@ AS
 SELECT *
 FROM (SELECT lngPKLUPayFrequency, strPayFrequency
     FROM [dbo].[tblLUPayFrequency]) AS vwLUPayFrequencyKeyFields
+ORDER BY lngPKLUPayFrequency
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectLUPayFrequencyInOperationForCompany]
+    @lngPKCompany [int]
+AS
+SELECT lngPKLUPayFrequency, strPayFrequency
+FROM [dbo].[tblLUPayFrequency]
+WHERE lngPKLUPayFrequency IN (SELECT lngFKLUPayFrequency FROM [dbo].[tblEmployee]
+    WHERE lngFKCompany = @lngPKCompany AND (dtmLeaveDate IS NULL OR dtmLeaveDate <= '19000101'))
 ORDER BY lngPKLUPayFrequency
 GO

@@ -5,6 +5,7 @@ CREATE TABLE [dbo].[tblPensionExport](
     [strFileDefinitionName] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKBeneficiary] [int] NOT NULL DEFAULT 0,
     [strDefinitionName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSQLFrom] [nvarchar](max) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKPensionExport] PRIMARY KEY ([lngPKPensionExport])
 )
 GO

@@ -1,0 +1,85 @@
+Option Strict Off
+Option Explicit On
+''' <summary>
+''' Plain property holder for one PensionFund row (table tblPensionFund):
+''' the columns that the migration utility reads, each named as the column without its type
+''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' </summary>
+<System.Runtime.InteropServices.ProgId("clsPensionFund_NET.clsPensionFund")> Public Class clsPensionFund
+	
+	' The name of this module for error-reporting purposes
+	
+	Private Const mstr_MODULE_NAME As String = "clsPensionFund"
+	
+	'Properties
+	Private mlngPKPensionFund As Integer
+	Private mlngFKAEGroup As Integer
+	Private mlngFKBeneficiary As Integer
+	Private mlngFKCompany As Integer
+	Private mlngFKGeneralLedger As Integer
+	Private mlngFKPaymentSource As Integer
+	Private mstrPensionFundName As String
+	
+	Public Property PKPensionFund() As Integer
+		Get
+			PKPensionFund = mlngPKPensionFund
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPKPensionFund = Value
+		End Set
+	End Property
+	
+	Public Property FKAEGroup() As Integer
+		Get
+			FKAEGroup = mlngFKAEGroup
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKAEGroup = Value
+		End Set
+	End Property
+	
+	Public Property FKBeneficiary() As Integer
+		Get
+			FKBeneficiary = mlngFKBeneficiary
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKBeneficiary = Value
+		End Set
+	End Property
+	
+	Public Property FKCompany() As Integer
+		Get
+			FKCompany = mlngFKCompany
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKCompany = Value
+		End Set
+	End Property
+	
+	Public Property FKGeneralLedger() As Integer
+		Get
+			FKGeneralLedger = mlngFKGeneralLedger
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKGeneralLedger = Value
+		End Set
+	End Property
+	
+	Public Property FKPaymentSource() As Integer
+		Get
+			FKPaymentSource = mlngFKPaymentSource
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKPaymentSource = Value
+		End Set
+	End Property
+	
+	Public Property PensionFundName() As String
+		Get
+			PensionFundName = mstrPensionFundName
+		End Get
+		Set(ByVal Value As String)
+			mstrPensionFundName = Value
+		End Set
+	End Property
+End Class
