@@ -130,8 +130,10 @@ Public Class frmAEFlagsTests
             Dim objStart As New ProcessStartInfo("mono", $"""{GetType(modStopTest).Assembly.Location}""") With {
                 .UseShellExecute = False, .RedirectStandardOutput = True}
             Using objProgram = Process.Start(objStart)
+                Dim blnStopped = objProgram.WaitForExit(60000)
+                If Not blnStopped Then objProgram.Kill()
                 Dim strOutput = objProgram.StandardOutput.ReadToEnd()
-                Assert.True(objProgram.WaitForExit(60000))
+                Assert.True(blnStopped)
                 Assert.Contains("Payroll.ini is missing", strOutput)
                 Assert.DoesNotContain("not stopped", strOutput)
             End Using
