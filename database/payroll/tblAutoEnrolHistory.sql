@@ -2,6 +2,10 @@
 
 CREATE TABLE [dbo].[tblAutoEnrolHistory](
     [lngPKAutoEnrolHistory] [int] IDENTITY(1,1) NOT NULL,
+    [dtmCreated] [datetime] NOT NULL DEFAULT '19000101',
+    [lngenmSubmissionStatus] [int] NOT NULL DEFAULT 0,
+    [dtmModified] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmPertinentDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKEmployee] [int] NOT NULL DEFAULT 0,
     [lngFKpay] [int] NOT NULL DEFAULT 0,
     [dtmTypeDate] [datetime] NOT NULL DEFAULT '19000101',
@@ -124,4 +128,14 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForAutoEnrolHistoryBypay]
 AS
 DELETE FROM [dbo].[tblAutoEnrolHistory]
 WHERE lngFKpay = @lngFK
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectAutoEnrolHistoryByFKCompanyAndType]
+    @lngFKCompany [int],
+    @lngAutoEnrolType [int]
+AS
+SELECT h.*
+FROM [dbo].[tblAutoEnrolHistory] h
+INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+WHERE e.lngFKCompany = @lngFKCompany AND h.lngAutoEnrolType = @lngAutoEnrolType
 GO

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblCompany](
     [lngPKCompany] [int] IDENTITY(1,1) NOT NULL,
+    [dtmNextThreeYearAnniversary] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmReEnrolmentDate] [datetime] NOT NULL DEFAULT '19000101',
     [lngFKBankAccount] [int] NOT NULL DEFAULT 0,
     [lngFKLUPayFrequency] [int] NOT NULL DEFAULT 0,
     [lngFKLUBACSFileFormat] [int] NOT NULL DEFAULT 0,
@@ -1788,9 +1790,11 @@ SELECT blnAllowQtacToAssessWorkers,
        strTaxRef,
        strVATNo,
        lngPKCompany,
-       strCompanyName
-FROM (SELECT *, blnAllowTalmevikToAssessWorkers AS blnAllowQtacToAssessWorkers
-    FROM [dbo].[tblCompany]) AS vwPortalCompany
+       strCompanyName,
+       strTaxDistrict
+FROM (SELECT c.*, c.blnAllowTalmevikToAssessWorkers AS blnAllowQtacToAssessWorkers, ISNULL(t.strTaxDistrict, '') AS strTaxDistrict
+    FROM [dbo].[tblCompany] c
+    LEFT JOIN [dbo].[tblTaxDistrict] t ON t.lngPKTaxDistrict = c.lngFKTaxDistrict) AS vwPortalCompany
 WHERE lngPKCompany = @lngPKCompany AND lngenmPortalRowStatus <> 0
 GO
 

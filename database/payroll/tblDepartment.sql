@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblDepartment](
     [lngPKDepartment] [int] IDENTITY(1,1) NOT NULL,
+    [strShortCode] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [strDepartmentName] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKDepartment] PRIMARY KEY ([lngPKDepartment])
@@ -75,4 +76,18 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForDepartmentByCompany]
 AS
 DELETE FROM [dbo].[tblDepartment]
 WHERE lngFKCompany = @lngFK
+GO
+
+-- The portal reader: the view vwPortalDepartment, written as a subquery, gives the columns of
+-- dstxPortalDepartment; the department rows carry no upload state, so all of a company's rows wait for upload.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalDepartmentPendingUploadByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT lngPKDepartment,
+       lngFKCompany,
+       strDepartmentName
+FROM (SELECT *
+    FROM [dbo].[tblDepartment]) AS vwPortalDepartment
+WHERE lngFKCompany = @lngFKCompany
 GO

@@ -2,6 +2,7 @@
 
 CREATE TABLE [dbo].[tblEOYTotal](
     [lngPKEOYTotal] [int] IDENTITY(1,1) NOT NULL,
+    [blnAlreadySentByBacs] [bit] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
     [lngFKRTILog] [int] NOT NULL DEFAULT 0,
     [lngMonthNumber] [int] NOT NULL DEFAULT 0,
@@ -207,4 +208,22 @@ SELECT lngFKCompany,
        lngWPKEOYTotal
 FROM (SELECT *
     FROM [dbo].[tblEOYTotal]) AS vwPortalEOYTotal
+GO
+
+-- The year-end totals carry no upload state, so all of a company's totals wait for upload.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalEOYTotalPendingUploadByFKCompany]
+    @lngFKCompany [int]
+AS
+SELECT lngFKCompany,
+       lngPKEOYTotal,
+       lngWPKEOYTotal,
+       lngMonthNumber,
+       dblEmploymentAllowance,
+       dblIRPayment,
+       dblCalculatedIRReturns,
+       blnSubmittedInEPS
+FROM (SELECT *
+    FROM [dbo].[tblEOYTotal]) AS vwPortalEOYTotal
+WHERE lngFKCompany = @lngFKCompany
 GO

@@ -2,6 +2,35 @@
 
 CREATE TABLE [dbo].[tblEmployee](
     [lngPKEmployee] [int] IDENTITY(1,1) NOT NULL,
+    [blnQualTransferToAE] [bit] NOT NULL DEFAULT 0,
+    [dtmBFAlreadyPayingIntoAEScheme] [datetime] NOT NULL DEFAULT '19000101',
+    [lngCurTaxAtWM] [int] NOT NULL DEFAULT 0,
+    [lngCurTaxPeriodWM] [int] NOT NULL DEFAULT 0,
+    [blnFPSSubmitted] [bit] NOT NULL DEFAULT 0,
+    [lngLastPayStatus] [int] NOT NULL DEFAULT 0,
+    [lngLastPayWM] [int] NOT NULL DEFAULT 0,
+    [dtmLastPIWDate] [datetime] NOT NULL DEFAULT '19000101',
+    [lngLastTaxWM] [int] NOT NULL DEFAULT 0,
+    [blnLocked] [bit] NOT NULL DEFAULT 0,
+    [strLockedBy] [nvarchar](255) NOT NULL DEFAULT '',
+    [strNewTaxCode] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnNewTaxCodeTaxBasis] [bit] NOT NULL DEFAULT 0,
+    [lngNoWeeksSSP] [int] NOT NULL DEFAULT 0,
+    [blnP38Sdeclaration] [bit] NOT NULL DEFAULT 0,
+    [strP451CorrelationID] [nvarchar](255) NOT NULL DEFAULT '',
+    [strP451Status] [nvarchar](255) NOT NULL DEFAULT '',
+    [dtmP45EnteredDate] [datetime] NOT NULL DEFAULT '19000101',
+    [lngProRataCalculationType] [int] NOT NULL DEFAULT 0,
+    [lngProRataDaysWorked] [int] NOT NULL DEFAULT 0,
+    [blnProRataFirstPayment] [bit] NOT NULL DEFAULT 0,
+    [dtmSLoanStopDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmSSPStartDate] [datetime] NOT NULL DEFAULT '19000101',
+    [lngStartPayWM] [int] NOT NULL DEFAULT 0,
+    [dtmStudentLoanStartDate] [datetime] NOT NULL DEFAULT '19000101',
+    [dtmTUPE] [datetime] NOT NULL DEFAULT '19000101',
+    [strWNUCorrelationID] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnWNUDue] [bit] NOT NULL DEFAULT 0,
+    [strWNUStatus] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKAEGroup] [int] NOT NULL DEFAULT 0,
     [lngFKBankAccount] [int] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
@@ -95,6 +124,19 @@ CREATE TABLE [dbo].[tblEmployee](
     [strSurname] [nvarchar](255) NOT NULL DEFAULT '',
     [strTradingName] [nvarchar](255) NOT NULL DEFAULT '',
     [strVATNumber] [nvarchar](255) NOT NULL DEFAULT '',
+    [dblBFHolidayCreditsAccrued] [float] NOT NULL DEFAULT 0,
+    [dblBFHolidayCreditsAdjustment] [float] NOT NULL DEFAULT 0,
+    [dblBFHolidayCreditsTaken] [float] NOT NULL DEFAULT 0,
+    [dblCFHolidayCreditsAccrued] [float] NOT NULL DEFAULT 0,
+    [dblCFHolidayCreditsAdjustment] [float] NOT NULL DEFAULT 0,
+    [dblCFHolidayCreditsTaken] [float] NOT NULL DEFAULT 0,
+    [lngCalculationType] [int] NOT NULL DEFAULT 0,
+    [dblHolidayGPPer] [float] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag1] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag2] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag3] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag4] [bit] NOT NULL DEFAULT 0,
+    [blnUserDefinedFlag5] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKEmployee] PRIMARY KEY ([lngPKEmployee])
 )
 GO
@@ -1295,4 +1337,22 @@ FROM (SELECT *
     FROM [dbo].[tblEmployee]) AS vwPortalEmployee
 WHERE lngFKCompany IN (SELECT lngPKCompany FROM [dbo].[tblCompany] WHERE lngFKSection = @lngFKSection)
     AND lngenmPortalRowStatus <> 0
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectHMRCIntermediaryReport]
+    @strPKCompanies [nvarchar](4000),
+    @dtmFromDate [datetime],
+    @dtmToDate [datetime]
+AS
+SELECT c.strCompanyName, e.strStaffNo, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4,
+       e.strPostcode, e.strNINumber, e.dtmDOB, e.lngGender,
+       MIN(p.dtmPayDate) AS dtmFirstPayDate, MAX(p.dtmPayDate) AS dtmLastPayDate, SUM(p.dblGrossPay) AS dblGrossPay
+FROM [dbo].[tblPay] p
+INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee
+INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+WHERE p.dtmPayDate BETWEEN @dtmFromDate AND @dtmToDate
+    AND (@strPKCompanies = '' OR CHARINDEX(',' + CAST(e.lngFKCompany AS nvarchar(10)) + ',', ',' + @strPKCompanies) > 0)
+GROUP BY c.strCompanyName, e.lngPKEmployee, e.strStaffNo, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4,
+       e.strPostcode, e.strNINumber, e.dtmDOB, e.lngGender
+ORDER BY c.strCompanyName, e.strSurname, e.strForenames
 GO

@@ -4,7 +4,9 @@ CREATE TABLE [dbo].[tblLUActivityType](
     [lngPKLUActivityType] [int] IDENTITY(1,1) NOT NULL,
     [lngPositionRelativeToPayslipDate] [int] NOT NULL DEFAULT 0,
     [lngenmRescheduleAction] [int] NOT NULL DEFAULT 0,
+    [lngenmDefaultAction] [int] NOT NULL DEFAULT 0,
     [strActivityTypeName] [nvarchar](255) NOT NULL DEFAULT '',
+    [strDescription] [nvarchar](255) NOT NULL DEFAULT '',
     CONSTRAINT [lngPKLUActivityType] PRIMARY KEY ([lngPKLUActivityType])
 )
 GO
@@ -15,6 +17,7 @@ AS
 SELECT lngPKLUActivityType,
        lngPositionRelativeToPayslipDate,
        lngenmRescheduleAction,
+       lngenmDefaultAction,
        strActivityTypeName
 FROM [dbo].[tblLUActivityType]
 WHERE lngPKLUActivityType = @lngPK
@@ -25,6 +28,7 @@ AS
 SELECT lngPKLUActivityType,
        lngPositionRelativeToPayslipDate,
        lngenmRescheduleAction,
+       lngenmDefaultAction,
        strActivityTypeName
 FROM [dbo].[tblLUActivityType]
 GO
@@ -44,10 +48,11 @@ GO
 CREATE PROCEDURE [dbo].[spInsertLUActivityType]
     @lngPositionRelativeToPayslipDate [int],
     @lngenmRescheduleAction [int],
+    @lngenmDefaultAction [int],
     @strActivityTypeName [nvarchar](255)
 AS
-INSERT INTO [dbo].[tblLUActivityType] (lngPositionRelativeToPayslipDate, lngenmRescheduleAction, strActivityTypeName)
-VALUES (@lngPositionRelativeToPayslipDate, @lngenmRescheduleAction, @strActivityTypeName)
+INSERT INTO [dbo].[tblLUActivityType] (lngPositionRelativeToPayslipDate, lngenmRescheduleAction, lngenmDefaultAction, strActivityTypeName)
+VALUES (@lngPositionRelativeToPayslipDate, @lngenmRescheduleAction, @lngenmDefaultAction, @strActivityTypeName)
 
 -- The data layer reads the new key as an int.
 SELECT CAST(SCOPE_IDENTITY() AS [int])
@@ -57,11 +62,13 @@ CREATE PROCEDURE [dbo].[spUpdateLUActivityType]
     @lngPK [int],
     @lngPositionRelativeToPayslipDate [int],
     @lngenmRescheduleAction [int],
+    @lngenmDefaultAction [int],
     @strActivityTypeName [nvarchar](255)
 AS
 UPDATE [dbo].[tblLUActivityType]
 SET lngPositionRelativeToPayslipDate = @lngPositionRelativeToPayslipDate,
     lngenmRescheduleAction = @lngenmRescheduleAction,
+    lngenmDefaultAction = @lngenmDefaultAction,
     strActivityTypeName = @strActivityTypeName
 WHERE lngPKLUActivityType = @lngPK
 GO

@@ -5,6 +5,10 @@ CREATE TABLE [dbo].[tblPayAEO](
     [lngFKEmployeeAEO] [int] NOT NULL DEFAULT 0,
     [lngFKLUAEO] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
+    [dblBFLoanAmount] [float] NOT NULL DEFAULT 0,
+    [dblBFLoanDeduction] [float] NOT NULL DEFAULT 0,
+    [dblCFDeficitAmount] [float] NOT NULL DEFAULT 0,
+    [dblCFPERAmount] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayAEO] PRIMARY KEY ([lngPKPayAEO])
 )
 GO
@@ -118,4 +122,19 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForPayAEOByPay]
 AS
 DELETE FROM [dbo].[tblPayAEO]
 WHERE lngFKPay = @lngFK
+GO
+
+-- The portal reader: the view vwPortalPayAEO, written as a subquery, gives the columns of
+-- dstxPortalPayAEO.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayAEOByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayAEO,
+       lngFKEmployeeAEO,
+       lngFKLUAEO,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPayAEO]) AS vwPortalPayAEO
+WHERE lngFKPay = @lngFKPay
 GO

@@ -10,6 +10,9 @@ CREATE TABLE [dbo].[tblPayAdditionDeduction](
     [lngFKGeneralLedger] [int] NOT NULL DEFAULT 0,
     [lngFKLUPaymentMethod] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
+    [dblAmount] [float] NOT NULL DEFAULT 0,
+    [dblNumberOfHours] [float] NOT NULL DEFAULT 0,
+    [blnSalaryExchange] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayAdditionDeduction] PRIMARY KEY ([lngPKPayAdditionDeduction])
 )
 GO
@@ -278,4 +281,24 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForPayAdditionDeductionByPay]
 AS
 DELETE FROM [dbo].[tblPayAdditionDeduction]
 WHERE lngFKPay = @lngFK
+GO
+
+-- The portal reader: the view vwPortalPayAdditionDeduction, written as a subquery, gives the columns of
+-- dstxPortalPayAdditionDeduction.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayAdditionDeductionByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayAdditionDeduction,
+       lngFKAdditionDeduction,
+       lngFKBankAccount,
+       lngFKBillingRate,
+       lngFKCustomer,
+       lngFKDepartment,
+       lngFKGeneralLedger,
+       lngFKLUPaymentMethod,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPayAdditionDeduction]) AS vwPortalPayAdditionDeduction
+WHERE lngFKPay = @lngFKPay
 GO

@@ -10,6 +10,11 @@ CREATE TABLE [dbo].[tblPayPensionFund](
     [blnSubmittedThroughAPI] [bit] NOT NULL DEFAULT 0,
     [dblEEContribution] [float] NOT NULL DEFAULT 0,
     [dblERContribution] [float] NOT NULL DEFAULT 0,
+    [blnAEPension] [bit] NOT NULL DEFAULT 0,
+    [dblEmpAVCValue] [float] NOT NULL DEFAULT 0,
+    [dblGovPenContribution] [float] NOT NULL DEFAULT 0,
+    [dblMPEE] [float] NOT NULL DEFAULT 0,
+    [dblMPER] [float] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPayPensionFund] PRIMARY KEY ([lngPKPayPensionFund])
 )
 GO
@@ -223,4 +228,24 @@ WHERE (@lngFKPensionFund = 0 OR lngFKPensionFund = @lngFKPensionFund)
     AND lngFKPay IN (SELECT p.lngPKPay FROM [dbo].[tblPay] p INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = p.lngFKEmployee
         WHERE (@lngFKCompany = 0 OR e.lngFKCompany = @lngFKCompany)
         AND (@lngFKLUPayFrequency = 0 OR p.lngFKLUPayFrequency = @lngFKLUPayFrequency) AND (@lngPayWM = 0 OR p.lngPayWM = @lngPayWM))
+GO
+
+-- The portal reader: the view vwPortalPayPensionFund, written as a subquery, gives the columns of
+-- dstxPortalPayPensionFund.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPayPensionFundByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPayPensionFund,
+       lngFKAEGroup,
+       lngFKLUPensionSchemeType,
+       lngFKPay,
+       lngFKPaymentSource,
+       lngFKPensionFund,
+       blnSubmittedThroughAPI,
+       dblEEContribution,
+       dblERContribution
+FROM (SELECT *
+    FROM [dbo].[tblPayPensionFund]) AS vwPortalPayPensionFund
+WHERE lngFKPay = @lngFKPay
 GO

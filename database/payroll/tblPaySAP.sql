@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPaySAP](
     [lngPKPaySAP] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFKITDays] [float] NOT NULL DEFAULT 0,
+    [dblKITDays] [float] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySAP] PRIMARY KEY ([lngPKPaySAP])
 )
@@ -68,4 +70,17 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForPaySAPByPay]
 AS
 DELETE FROM [dbo].[tblPaySAP]
 WHERE lngFKPay = @lngFK
+GO
+
+-- The portal reader: the view vwPortalPaySAP, written as a subquery, gives the columns of
+-- dstxPortalPaySAP.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySAPByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPaySAP,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySAP]) AS vwPortalPaySAP
+WHERE lngFKPay = @lngFKPay
 GO

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPaySMP](
     [lngPKPaySMP] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFKITDays] [float] NOT NULL DEFAULT 0,
+    [dblKITDays] [float] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySMP] PRIMARY KEY ([lngPKPaySMP])
 )
@@ -67,5 +69,18 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForPaySMPByPay]
     @lngFK [int]
 AS
 DELETE FROM [dbo].[tblPaySMP]
+WHERE lngFKPay = @lngFK
+GO
+
+-- The portal reader: the view vwPortalPaySMP, written as a subquery, gives the columns of
+-- dstxPortalPaySMP.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySMPByPay]
+    @lngFK [int]
+AS
+SELECT lngPKPaySMP,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySMP]) AS vwPortalPaySMP
 WHERE lngFKPay = @lngFK
 GO

@@ -2,6 +2,8 @@
 
 CREATE TABLE [dbo].[tblPaySharedPL](
     [lngPKPaySharedPL] [int] IDENTITY(1,1) NOT NULL,
+    [dblBFSplitDaysTaken] [float] NOT NULL DEFAULT 0,
+    [dblSplitDaysTakenThisPeriod] [float] NOT NULL DEFAULT 0,
     [lngFKPartnerDetails] [int] NOT NULL DEFAULT 0,
     [lngFKPay] [int] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKPaySharedPL] PRIMARY KEY ([lngPKPaySharedPL])
@@ -92,4 +94,18 @@ CREATE PROCEDURE [dbo].[spDeleteByFKForPaySharedPLByPay]
 AS
 DELETE FROM [dbo].[tblPaySharedPL]
 WHERE lngFKPay = @lngFK
+GO
+
+-- The portal reader: the view vwPortalPaySharedPL, written as a subquery, gives the columns of
+-- dstxPortalPaySharedPL.
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPaySharedPLByPay]
+    @lngFKPay [int]
+AS
+SELECT lngPKPaySharedPL,
+       lngFKPartnerDetails,
+       lngFKPay
+FROM (SELECT *
+    FROM [dbo].[tblPaySharedPL]) AS vwPortalPaySharedPL
+WHERE lngFKPay = @lngFKPay
 GO

@@ -5,6 +5,15 @@
 
 CREATE TABLE [dbo].[tblPensionFund](
     [lngPKPensionFund] [int] IDENTITY(1,1) NOT NULL,
+    [lngECONSCONSelection] [int] NOT NULL DEFAULT 0,
+    [blnEeCalcBetweenLELandUEL] [bit] NOT NULL DEFAULT 0,
+    [blnErCalcBetweenLELandUEL] [bit] NOT NULL DEFAULT 0,
+    [blnErPaysEeNIRebate] [bit] NOT NULL DEFAULT 0,
+    [blnIRAPP] [bit] NOT NULL DEFAULT 0,
+    [strSCONCOMP] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSCONCOMPSuffix] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSCONCOSR] [nvarchar](255) NOT NULL DEFAULT '',
+    [strSCONCOSRSuffix] [nvarchar](255) NOT NULL DEFAULT '',
     [lngFKAEGroup] [int] NOT NULL DEFAULT 0,
     [lngFKBeneficiary] [int] NOT NULL DEFAULT 0,
     [lngFKCompany] [int] NOT NULL DEFAULT 0,
@@ -427,6 +436,59 @@ FROM (SELECT l.*, 'Letter' AS strDocument
             LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
             WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
 WHERE lngenmLetterStatus = 0 AND lngFKSection = @lngFKSection
+ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectAllAutoEnrolmentLettersWhereRequired]
+AS
+SELECT *
+FROM (SELECT l.*, 'Letter' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentLetter AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
+    UNION ALL
+    SELECT i.*, 'Insert' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentInsert AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
+WHERE lngenmLetterStatus = 0
+ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectAutoEnrolmentLettersByAutoEnrolHistoryPKs]
+    @strAutoEnrolHistoryPKs [nvarchar](255)
+AS
+SELECT *
+FROM (SELECT l.*, 'Letter' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentLetter AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS l
+    UNION ALL
+    SELECT i.*, 'Insert' AS strDocument
+    FROM (SELECT h.lngPKAutoEnrolHistory, h.lngFKEmployee, h.lngAutoEnrolType, h.dtmTypeDate, h.lngenmLetterStatus, h.dtmLetterSent,
+                e.lngFKCompany, e.strForenames, e.strSurname, e.strAddress1, e.strAddress2, e.strAddress3, e.strAddress4, e.strPostcode,
+                p.lngPayWM, p.lngFKLUPayFrequency, c.strCompanyName, c.lngFKSection, c.strAutoEnrolmentInsert AS strTemplate
+            FROM [dbo].[tblAutoEnrolHistory] h
+            INNER JOIN [dbo].[tblEmployee] e ON e.lngPKEmployee = h.lngFKEmployee
+            INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = e.lngFKCompany
+            LEFT JOIN [dbo].[tblPay] p ON p.lngPKPay = h.lngFKpay
+            WHERE h.lngAutoEnrolType IN (0, 1, 2, 3, 10, 11)) AS i) AS vwAutoEnrolmentLetters
+WHERE ',' + REPLACE(@strAutoEnrolHistoryPKs, ' ', '') + ',' LIKE '%,' + CAST(lngPKAutoEnrolHistory AS nvarchar(20)) + ',%'
 ORDER BY lngFKCompany, strSurname, strForenames, dtmTypeDate
 GO
 
@@ -1315,4 +1377,41 @@ SELECT blnDefaultAEPension,
        strSchemeRef
 FROM (SELECT *
     FROM [dbo].[tblPensionFund]) AS vwPortalPensionFund
+GO
+
+CREATE PROCEDURE [dbo].[spxSelectPortalPensionFundPendingUploadByCompany]
+    @lngFKCompany [int]
+AS
+SELECT blnDefaultAEPension,
+       blnERNISavingIncluded,
+       blnEmployeeCalcBetweenAELowerAndUpper,
+       blnErCalcBetweenAELowerAndUpper,
+       blnMaxContribution,
+       blnNetPayArrangement,
+       blnPapdisFormat,
+       blnQualifyingScheme,
+       blnSalaryExchange,
+       blnSelfCertified,
+       dblEePercentage,
+       dblErNICReinvestment,
+       dblErPercentage,
+       dblMaximumContribution,
+       dblMinEEContribution,
+       dblMinTotalContribution,
+       lngAEPensionType,
+       lngFKAEGroup,
+       lngFKBeneficiary,
+       lngFKCompany,
+       lngFKPaymentSource,
+       lngPKPensionFund,
+       lngWPKPensionFund,
+       lngenmPortalRowStatus,
+       strNOWERCode,
+       strNOWPayCode,
+       strNOWSchemeCode,
+       strPensionFundName,
+       strSchemeRef
+FROM (SELECT *
+    FROM [dbo].[tblPensionFund]) AS vwPortalPensionFund
+WHERE lngFKCompany = @lngFKCompany AND lngenmPortalRowStatus <> 0
 GO
