@@ -194,6 +194,7 @@ PROC_ERR:
         Dim lcolSourceReports As New RALNOVEL.clsReports
         Dim lcolSourcePensionExportDetails As New RALNOVEL.clsPensionExportDetails
         Dim lobjSection As RALNOVEL.clsSection
+        Dim lstrError As String
 
         On Error GoTo PROC_ERR
 
@@ -281,8 +282,9 @@ PROC_ERR:
         If UCase$(Err.Source) = UCase$(gobjGlobalData.ApplicationTitle) Then
             Err.Source = mstr_MODULE_NAME & "." & mstrFUNCTION_NAME
         End If
-        WriteToFile("Migration stopped", False, Err.Description)
+        lstrError = Err.Description
         DisplayErrorMessage(Err)
+        WriteToFile("Migration stopped", False, lstrError)
 
     End Function
 
