@@ -53,6 +53,8 @@ Module modCopyClass
 
         With robjTarget
             .PKCompany = vobjSource.PKCompany
+            .NextThreeYearAnniversary = vobjSource.NextThreeYearAnniversary
+            .ReEnrolmentDate = vobjSource.ReEnrolmentDate
             .FKLUPayFrequency = vobjSource.FKLUPayFrequency
             .FKPayslipReport = vobjSource.FKPayslipReport
             .CompanyName = vobjSource.CompanyName
@@ -120,6 +122,7 @@ Module modCopyClass
 
         With robjTarget
             .PKCompanyAutomatedReport = vobjSource.PKCompanyAutomatedReport
+            .ReportNumber = vobjSource.ReportNumber
             .FKCompany = vobjSource.FKCompany
         End With
 
@@ -129,6 +132,9 @@ Module modCopyClass
 
         With robjTarget
             .PKCompanyExtension = vobjSource.PKCompanyExtension
+            .AutoRepPayPeriod = vobjSource.AutoRepPayPeriod
+            .ContractorUTR = vobjSource.ContractorUTR
+            .NextCISDue = vobjSource.NextCISDue
             .FKCompany = vobjSource.FKCompany
         End With
 
@@ -138,12 +144,12 @@ Module modCopyClass
 
         With robjTarget
             .PKContact = vobjSource.PKContact
-            .FKLUTitle = vobjSource.FKLUTitle
             .Email = vobjSource.Email
             .FaxNumber = vobjSource.FaxNumber
             .Forename = vobjSource.Forename
             .Surname = vobjSource.Surname
             .TelephoneNumber = vobjSource.TelephoneNumber
+            .FKLUTitle = vobjSource.FKLUTitle
         End With
 
     End Sub
@@ -152,6 +158,13 @@ Module modCopyClass
 
         With robjTarget
             .PKDefaultCompany = vobjSource.PKDefaultCompany
+            .EmpOutOfUK = vobjSource.EmpOutOfUK
+            .EmpPaidtoThirdParty = vobjSource.EmpPaidtoThirdParty
+            .ExpensesorBenefits = vobjSource.ExpensesorBenefits
+            .FreeOfTaxPayments = vobjSource.FreeOfTaxPayments
+            .NormalHoursWorked = vobjSource.NormalHoursWorked
+            .P11DDue = vobjSource.P11DDue
+            .ServicePayments = vobjSource.ServicePayments
             .FKContact = vobjSource.FKContact
             .FKLUBACSFileFormat = vobjSource.FKLUBACSFileFormat
             .FKLUNICode = vobjSource.FKLUNICode
@@ -175,6 +188,7 @@ Module modCopyClass
 
         With robjTarget
             .PKDepartment = vobjSource.PKDepartment
+            .ShortCode = vobjSource.ShortCode
             .FKCompany = vobjSource.FKCompany
             .DepartmentName = vobjSource.DepartmentName
         End With
@@ -205,6 +219,33 @@ Module modCopyClass
 
         With robjTarget
             .PKEmployee = vobjSource.PKEmployee
+            .CurTaxAtWM = vobjSource.CurTaxAtWM
+            .CurTaxPeriodWM = vobjSource.CurTaxPeriodWM
+            .FPSSubmitted = vobjSource.FPSSubmitted
+            .LastPayStatus = vobjSource.LastPayStatus
+            .LastPayWM = vobjSource.LastPayWM
+            .LastPIWDate = vobjSource.LastPIWDate
+            .LastTaxWM = vobjSource.LastTaxWM
+            .Locked = vobjSource.Locked
+            .LockedBy = vobjSource.LockedBy
+            .NewTaxCode = vobjSource.NewTaxCode
+            .NewTaxCodeTaxBasis = vobjSource.NewTaxCodeTaxBasis
+            .NoWeeksSSP = vobjSource.NoWeeksSSP
+            .P38Sdeclaration = vobjSource.P38Sdeclaration
+            .P451CorrelationID = vobjSource.P451CorrelationID
+            .P451Status = vobjSource.P451Status
+            .P45EnteredDate = vobjSource.P45EnteredDate
+            .ProRataCalculationType = vobjSource.ProRataCalculationType
+            .ProRataDaysWorked = vobjSource.ProRataDaysWorked
+            .ProRataFirstPayment = vobjSource.ProRataFirstPayment
+            .SLoanStopDate = vobjSource.SLoanStopDate
+            .SSPStartDate = vobjSource.SSPStartDate
+            .StartPayWM = vobjSource.StartPayWM
+            .StudentLoanStartDate = vobjSource.StudentLoanStartDate
+            .TUPE = vobjSource.TUPE
+            .WNUCorrelationID = vobjSource.WNUCorrelationID
+            .WNUDue = vobjSource.WNUDue
+            .WNUStatus = vobjSource.WNUStatus
             .FKLUNICode = vobjSource.FKLUNICode
             .FKLUPayFrequency = vobjSource.FKLUPayFrequency
             .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
@@ -229,7 +270,6 @@ Module modCopyClass
             .IRPRNumber = vobjSource.IRPRNumber
             .NormalHoursWorked = vobjSource.NormalHoursWorked
             .Surname = vobjSource.Surname
-            .NewTaxCode = vobjSource.NewTaxCode
         End With
 
     End Sub
@@ -238,13 +278,13 @@ Module modCopyClass
 
         With robjTarget
             .PKEmployeeAEO = vobjSource.PKEmployeeAEO
-            .FKEmployee = vobjSource.FKEmployee
-            .FKLUAEO = vobjSource.FKLUAEO
             .AEOReferenceNumber = vobjSource.AEOReferenceNumber
             .AOEIssuingBodyReference = vobjSource.AOEIssuingBodyReference
             .LoanAmount = vobjSource.LoanAmount
             .LoanDeduction = vobjSource.LoanDeduction
             .RBStartDate = vobjSource.RBStartDate
+            .FKEmployee = vobjSource.FKEmployee
+            .FKLUAEO = vobjSource.FKLUAEO
         End With
 
     End Sub
@@ -269,6 +309,10 @@ Module modCopyClass
 
         With robjTarget
             .PKAutoEnrolHistory = vobjSource.PKAutoEnrolHistory
+            .Created = vobjSource.Created
+            .enmSubmissionStatus = vobjSource.enmSubmissionStatus
+            .Modified = vobjSource.Modified
+            .PertinentDate = vobjSource.PertinentDate
             .FKEmployee = vobjSource.FKEmployee
             .FKpay = vobjSource.FKpay
             .TypeDate = vobjSource.TypeDate
@@ -338,6 +382,9 @@ Module modCopyClass
 
         With robjTarget
             .PKFBIRegistration = vobjSource.PKFBIRegistration
+            .AgentID = vobjSource.AgentID
+            .AuthenicationValue = vobjSource.AuthenicationValue
+            .SenderId = vobjSource.SenderId
             .FKContact = vobjSource.FKContact
         End With
 
@@ -347,9 +394,10 @@ Module modCopyClass
 
         With robjTarget
             .PKGeneralLedger = vobjSource.PKGeneralLedger
+            .GLCode = vobjSource.GLCode
+            .Modifiable = vobjSource.Modifiable
             .FKCompany = vobjSource.FKCompany
             .GLDescription = vobjSource.GLDescription
-            .GLCode = vobjSource.GLCode
         End With
 
     End Sub
@@ -358,6 +406,7 @@ Module modCopyClass
 
         With robjTarget
             .PKLUBank = vobjSource.PKLUBank
+            .BankSortCode = vobjSource.BankSortCode
         End With
 
     End Sub
@@ -376,8 +425,8 @@ Module modCopyClass
 
         With robjTarget
             .PKLUVPDBName = vobjSource.PKLUVPDBName
-            .VPDBName = vobjSource.VPDBName
             .SortOrder = vobjSource.SortOrder
+            .VPDBName = vobjSource.VPDBName
         End With
 
     End Sub
@@ -425,8 +474,8 @@ Module modCopyClass
 
         With robjTarget
             .PKPensionExport = vobjSource.PKPensionExport
-            .FKBeneficiary = vobjSource.FKBeneficiary
             .FileDefinitionName = vobjSource.FileDefinitionName
+            .FKBeneficiary = vobjSource.FKBeneficiary
         End With
 
     End Sub
@@ -435,11 +484,11 @@ Module modCopyClass
 
         With robjTarget
             .PKPensionExportDetail = vobjSource.PKPensionExportDetail
+            .ColumnName = vobjSource.ColumnName
+            .RowOrder = vobjSource.RowOrder
             .FKPensionExport = vobjSource.FKPensionExport
             .FKPensionExportField = vobjSource.FKPensionExportField
             .FKPensionExportGroup = vobjSource.FKPensionExportGroup
-            .ColumnName = vobjSource.ColumnName
-            .RowOrder = vobjSource.RowOrder
         End With
 
     End Sub
@@ -448,6 +497,15 @@ Module modCopyClass
 
         With robjTarget
             .PKPensionFund = vobjSource.PKPensionFund
+            .ECONSCONSelection = vobjSource.ECONSCONSelection
+            .EeCalcBetweenLELandUEL = vobjSource.EeCalcBetweenLELandUEL
+            .ErCalcBetweenLELandUEL = vobjSource.ErCalcBetweenLELandUEL
+            .ErPaysEeNIRebate = vobjSource.ErPaysEeNIRebate
+            .IRAPP = vobjSource.IRAPP
+            .SCONCOMP = vobjSource.SCONCOMP
+            .SCONCOMPSuffix = vobjSource.SCONCOMPSuffix
+            .SCONCOSR = vobjSource.SCONCOSR
+            .SCONCOSRSuffix = vobjSource.SCONCOSRSuffix
             .FKAEGroup = vobjSource.FKAEGroup
             .FKBeneficiary = vobjSource.FKBeneficiary
             .FKCompany = vobjSource.FKCompany
@@ -471,10 +529,13 @@ Module modCopyClass
 
         With robjTarget
             .PKRegistration = vobjSource.PKRegistration
-            .RegistrationName = vobjSource.RegistrationName
             .LicenseExpiryDate = vobjSource.LicenseExpiryDate
+            .RegistrationCompany = vobjSource.RegistrationCompany
             .RegistrationPINGroup1 = vobjSource.RegistrationPINGroup1
             .RegistrationPINGroup2 = vobjSource.RegistrationPINGroup2
+            .RegistrationPINGroup3 = vobjSource.RegistrationPINGroup3
+            .RegistrationPINGroup4 = vobjSource.RegistrationPINGroup4
+            .RegistrationName = vobjSource.RegistrationName
         End With
 
     End Sub
@@ -492,6 +553,8 @@ Module modCopyClass
 
         With robjTarget
             .PKUser = vobjSource.PKUser
+            .HideXMLMsg = vobjSource.HideXMLMsg
+            .RTIUIEnabled = vobjSource.RTIUIEnabled
             .Supervisor = vobjSource.Supervisor
             .UserName = vobjSource.UserName
         End With
@@ -502,6 +565,8 @@ Module modCopyClass
 
         With robjTarget
             .PKUserCompany = vobjSource.PKUserCompany
+            .RTIActionAfterP32 = vobjSource.RTIActionAfterP32
+            .RTIActionAfterPayslip = vobjSource.RTIActionAfterPayslip
             .FKCompany = vobjSource.FKCompany
             .FKUser = vobjSource.FKUser
             .CompanyEdit = vobjSource.CompanyEdit

@@ -9,6 +9,9 @@ namespace DRADANIX
         public bool Addition { get; set; }
         public bool BACSDeduction { get; set; }
         public string Description { get; set; }
+        public int FKCompany { get; set; }
+        public int FKDepartment { get; set; }
+        public int FKGeneralLedger { get; set; }
     }
 
     public class clsAdditionDeductions : clsEntityCollection<clsAdditionDeduction>

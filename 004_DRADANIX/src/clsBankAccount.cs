@@ -8,6 +8,7 @@ namespace DRADANIX
         public int PKBankAccount { get; set; }
         public string BankAccountName { get; set; }
         public int FKLUBank { get; set; }
+        public string BankAccountNo { get; set; }
     }
 
     public class clsBankAccounts : clsEntityCollection<clsBankAccount>

@@ -9,4 +9,8 @@ namespace DRADANIX
         public int FKCustomer { get; set; }
         public string RateCode { get; set; }
     }
+
+    public class clsBillingRates : clsEntityCollection<clsBillingRate>
+    {
+    }
 }

@@ -56,6 +56,27 @@ namespace DRADANIX
         public string TaxRef { get; set; }
         public DateTime ThreeYearAnniversary { get; set; }
         public double TotalDue { get; set; }
+        public int FKBankAccount { get; set; }
+        public int FKLUBACSFileFormat { get; set; }
+        public int FKContact { get; set; }
+        public bool PayPeriodsAccepted { get; set; }
+        public bool Locked { get; set; }
+        public bool TaxCodesUplifted { get; set; }
+        public string LockedBy { get; set; }
+        public double HolidayGPPer { get; set; }
+        public bool ShowHolidayCredits { get; set; }
+        public string ClientNumber { get; set; }
+        public int FontSize { get; set; }
+        public int FKSection { get; set; }
+        public DateTime CessationDate { get; set; }
+        public string UserDefinedLabel1 { get; set; }
+        public string UserDefinedLabel2 { get; set; }
+        public string UserDefinedLabel3 { get; set; }
+        public string UserDefinedLabel4 { get; set; }
+        public string UserDefinedLabel5 { get; set; }
+        public int TargetPK { get; set; }
+        public int FKContactBureau { get; set; }
+        public int FKBankAccountHMRC { get; set; }
     }
 
     public class clsCompanys : clsEntityCollection<clsCompany>

@@ -9,4 +9,8 @@ namespace DRADANIX
         public string CustomerCode { get; set; }
         public string CustomerName { get; set; }
     }
+
+    public class clsCustomers : clsEntityCollection<clsCustomer>
+    {
+    }
 }

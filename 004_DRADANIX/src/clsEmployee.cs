@@ -59,6 +59,31 @@ namespace DRADANIX
         public bool WNUDue { get; set; }
         public string WNUStatus { get; set; }
         public DateTime WorkerPostponeDate { get; set; }
+        public int FKAEGroup { get; set; }
+        public int FKBankAccount { get; set; }
+        public int FKCompany { get; set; }
+        public int FKDepartment { get; set; }
+        public int FKDivision { get; set; }
+        public int FKLUPayrollStatus { get; set; }
+        public int FKLUTitle { get; set; }
+        public int FKLUVPDBName { get; set; }
+        public int FKLocation { get; set; }
+        public int FKPaymentSource { get; set; }
+        public bool QPayMode { get; set; }
+        public string StaffNo { get; set; }
+        public double BFHolidayCreditsAccrued { get; set; }
+        public double BFHolidayCreditsAdjustment { get; set; }
+        public double BFHolidayCreditsTaken { get; set; }
+        public double CFHolidayCreditsAccrued { get; set; }
+        public double CFHolidayCreditsAdjustment { get; set; }
+        public double CFHolidayCreditsTaken { get; set; }
+        public int CalculationType { get; set; }
+        public double HolidayGPPer { get; set; }
+        public bool UserDefinedFlag1 { get; set; }
+        public bool UserDefinedFlag2 { get; set; }
+        public bool UserDefinedFlag3 { get; set; }
+        public bool UserDefinedFlag4 { get; set; }
+        public bool UserDefinedFlag5 { get; set; }
     }
 
     public class clsEmployees : clsEntityCollection<clsEmployee>

@@ -15,6 +15,11 @@ namespace DRADANIX
         public double LoanAmount { get; set; }
         public double LoanDeduction { get; set; }
         public DateTime RBStartDate { get; set; }
+        public double BFLoanAmount { get; set; }
+        public double BFLoanDeduction { get; set; }
+        public bool PaymentsFinished { get; set; }
+        public double ProtectedEarnings { get; set; }
+        public double Value { get; set; }
     }
 
     public class clsEmployeeAEOs : clsEntityCollection<clsEmployeeAEO>

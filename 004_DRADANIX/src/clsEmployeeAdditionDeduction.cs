@@ -14,5 +14,10 @@ namespace DRADANIX
         public int FKEmployee { get; set; }
         public int FKGeneralLedger { get; set; }
         public int FKLUPaymentMethod { get; set; }
+        public double BFLoanAmount { get; set; }
+        public double BFLoanDeduction { get; set; }
+        public double LoanAmount { get; set; }
+        public double LoanDeduction { get; set; }
+        public double Value { get; set; }
     }
 }

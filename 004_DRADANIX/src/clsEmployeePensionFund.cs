@@ -1,3 +1,5 @@
+using System;
+
 namespace DRADANIX
 {
     /// <summary>
@@ -12,6 +14,8 @@ namespace DRADANIX
         public int FKLUPensionSchemeType { get; set; }
         public int FKPaymentSource { get; set; }
         public int FKPensionFund { get; set; }
+        public bool Limits { get; set; }
+        public DateTime PensionEndDate { get; set; }
     }
 
     public class clsEmployeePensionFunds : clsEntityCollection<clsEmployeePensionFund>

@@ -1,3 +1,5 @@
+using System;
+
 namespace DRADANIX
 {
     /// <summary>
@@ -7,6 +9,8 @@ namespace DRADANIX
     {
         public int PKEmployeeSAP { get; set; }
         public int FKEmployee { get; set; }
+        public DateTime NotifiedLeaveStart { get; set; }
+        public DateTime SAPStop { get; set; }
     }
 
     public class clsEmployeeSAPs : clsEntityCollection<clsEmployeeSAP>

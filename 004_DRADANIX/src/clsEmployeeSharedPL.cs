@@ -1,3 +1,5 @@
+using System;
+
 namespace DRADANIX
 {
     /// <summary>
@@ -9,6 +11,8 @@ namespace DRADANIX
         public int FKEmployee { get; set; }
         public int FKPartnerDetails { get; set; }
         public int FKRTILog { get; set; }
+        public DateTime LeaveStartDate { get; set; }
+        public DateTime LeaveStopDate { get; set; }
     }
 
     public class clsEmployeeSharedPLs : clsEntityCollection<clsEmployeeSharedPL>

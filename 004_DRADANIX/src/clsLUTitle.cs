@@ -8,6 +8,8 @@ namespace DRADANIX
         public int PKLUTitle { get; set; }
         public int SortOrder { get; set; }
         public string Title { get; set; }
+        public bool Modifiable { get; set; }
+        public int Gender { get; set; }
     }
 
     public class clsLUTitles : clsEntityCollection<clsLUTitle>

@@ -5,6 +5,7 @@ CREATE TABLE [dbo].[tblBankAccount](
     [lngFKLUBank] [int] NOT NULL DEFAULT 0,
     [strBankAccountName] [nvarchar](255) NOT NULL DEFAULT '',
     [strBankAccountNo] [nvarchar](255) NOT NULL DEFAULT '',
+    [blnBlank] [bit] NOT NULL DEFAULT 0,
     CONSTRAINT [lngPKBankAccount] PRIMARY KEY ([lngPKBankAccount])
 )
 GO

@@ -61,6 +61,7 @@ CREATE TABLE [dbo].[tblEmployee](
     [blnQPayMode] [bit] NOT NULL DEFAULT 0,
     [blnSalaried] [bit] NOT NULL DEFAULT 0,
     [blnStudentLoan] [bit] NOT NULL DEFAULT 0,
+    [blnMigrationDone] [bit] NOT NULL DEFAULT 0,
     [blnSubcontractor] [bit] NOT NULL DEFAULT 0,
     [dblHolsAllowance] [float] NOT NULL DEFAULT 0,
     [dblHolsTaken] [float] NOT NULL DEFAULT 0,
