@@ -194,6 +194,8 @@ PROC_ERR:
         Dim lcolSourceReports As New RALNOVEL.clsReports
         Dim lcolSourcePensionExportDetails As New RALNOVEL.clsPensionExportDetails
         Dim lobjSection As RALNOVEL.clsSection
+        Dim lcolCompanys As RALNOVEL.clsCompanys
+        Dim lobjCompany As RALNOVEL.clsCompany
         Dim lstrError As String
 
         On Error GoTo PROC_ERR
@@ -267,7 +269,14 @@ PROC_ERR:
             End If
         Next
 
-        ' The chosen companies.
+        ' The chosen companies, read afresh in the list's order, so that a second run sees what an
+        ' earlier one recorded on them.
+        lcolCompanys = New RALNOVEL.clsCompanys
+        For Each lobjCompany In mcolCompanys.CollectionObj
+            SelectSourceCompany(lobjCompany.PKCompany, lobjCompany)
+            lcolCompanys.CollectionObj.Add(lobjCompany)
+        Next
+        mcolCompanys = lcolCompanys
         Migrate = ProcessCompanies(mcolCompanys, lblnCancelled, CStr(cboPayFrequency.SelectedItem), lblnRTIEnabled)
 
         DisplayProgress()

@@ -32,6 +32,9 @@ Module modCopyClass
 
         With robjTarget
             .PKAdditionDeduction = vobjSource.PKAdditionDeduction
+            .FKCompany = vobjSource.FKCompany
+            .FKDepartment = vobjSource.FKDepartment
+            .FKGeneralLedger = vobjSource.FKGeneralLedger
             .Addition = vobjSource.Addition
             .BACSDeduction = vobjSource.BACSDeduction
             .Description = vobjSource.Description
@@ -45,6 +48,7 @@ Module modCopyClass
             .PKBankAccount = vobjSource.PKBankAccount
             .FKLUBank = vobjSource.FKLUBank
             .BankAccountName = vobjSource.BankAccountName
+            .BankAccountNo = vobjSource.BankAccountNo
         End With
 
     End Sub
@@ -55,20 +59,33 @@ Module modCopyClass
             .PKCompany = vobjSource.PKCompany
             .NextThreeYearAnniversary = vobjSource.NextThreeYearAnniversary
             .ReEnrolmentDate = vobjSource.ReEnrolmentDate
+            .FKBankAccount = vobjSource.FKBankAccount
             .FKLUPayFrequency = vobjSource.FKLUPayFrequency
+            .FKLUBACSFileFormat = vobjSource.FKLUBACSFileFormat
+            .FKContact = vobjSource.FKContact
             .FKPayslipReport = vobjSource.FKPayslipReport
             .CompanyName = vobjSource.CompanyName
             .TaxRef = vobjSource.TaxRef
             .NICMethod = vobjSource.NICMethod
             .CalculationType = vobjSource.CalculationType
+            .PayPeriodsAccepted = vobjSource.PayPeriodsAccepted
             .Closed = vobjSource.Closed
+            .Locked = vobjSource.Locked
+            .TaxCodesUplifted = vobjSource.TaxCodesUplifted
             .MigrationToNextTaxYear = vobjSource.MigrationToNextTaxYear
             .ECON = vobjSource.ECON
             .ECONSuffix = vobjSource.ECONSuffix
             .ECONSchemeType = vobjSource.ECONSchemeType
+            .LockedBy = vobjSource.LockedBy
+            .HolidayGPPer = vobjSource.HolidayGPPer
+            .ShowHolidayCredits = vobjSource.ShowHolidayCredits
             .FKTaxDistrict = vobjSource.FKTaxDistrict
             .SenderId = vobjSource.SenderId
+            .ClientNumber = vobjSource.ClientNumber
+            .FontSize = vobjSource.FontSize
+            .FKSection = vobjSource.FKSection
             .AccountOfficeRef = vobjSource.AccountOfficeRef
+            .CessationDate = vobjSource.CessationDate
             .EOYCorreleationID = vobjSource.EOYCorreleationID
             .EOYStatus = vobjSource.EOYStatus
             .EOYP35PartCorreleationID = vobjSource.EOYP35PartCorreleationID
@@ -78,7 +95,13 @@ Module modCopyClass
             .EOYError = vobjSource.EOYError
             .EOYP35PartError = vobjSource.EOYP35PartError
             .EOYP14PartError = vobjSource.EOYP14PartError
+            .UserDefinedLabel1 = vobjSource.UserDefinedLabel1
+            .UserDefinedLabel2 = vobjSource.UserDefinedLabel2
+            .UserDefinedLabel3 = vobjSource.UserDefinedLabel3
+            .UserDefinedLabel4 = vobjSource.UserDefinedLabel4
+            .UserDefinedLabel5 = vobjSource.UserDefinedLabel5
             .PayFreqMigrated = vobjSource.PayFreqMigrated
+            .TargetPK = vobjSource.TargetPK
             .RTIEnabled = vobjSource.RTIEnabled
             .FKRTILog = vobjSource.FKRTILog
             .RTIOnboarded = vobjSource.RTIOnboarded
@@ -88,11 +111,13 @@ Module modCopyClass
             .FKLUNICode = vobjSource.FKLUNICode
             .TotalDue = vobjSource.TotalDue
             .EOYTotalSSPRecovery = vobjSource.EOYTotalSSPRecovery
+            .FKContactBureau = vobjSource.FKContactBureau
             .DutyStart = vobjSource.DutyStart
             .AllowTalmevikToAssessWorkers = vobjSource.AllowTalmevikToAssessWorkers
             .FKAEPensionSchemeType = vobjSource.FKAEPensionSchemeType
             .ThreeYearAnniversary = vobjSource.ThreeYearAnniversary
             .COTAXUTR = vobjSource.COTAXUTR
+            .FKBankAccountHMRC = vobjSource.FKBankAccountHMRC
             .MicroEmployerTempRelaxation = vobjSource.MicroEmployerTempRelaxation
             .PRPalignedToTaxperiod = vobjSource.PRPalignedToTaxperiod
             .BFEmpAllowance = vobjSource.BFEmpAllowance
@@ -246,12 +271,23 @@ Module modCopyClass
             .WNUCorrelationID = vobjSource.WNUCorrelationID
             .WNUDue = vobjSource.WNUDue
             .WNUStatus = vobjSource.WNUStatus
+            .FKAEGroup = vobjSource.FKAEGroup
+            .FKBankAccount = vobjSource.FKBankAccount
+            .FKCompany = vobjSource.FKCompany
+            .FKDepartment = vobjSource.FKDepartment
+            .FKDivision = vobjSource.FKDivision
             .FKLUNICode = vobjSource.FKLUNICode
             .FKLUPayFrequency = vobjSource.FKLUPayFrequency
             .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .FKLUPayrollStatus = vobjSource.FKLUPayrollStatus
+            .FKLUTitle = vobjSource.FKLUTitle
+            .FKLUVPDBName = vobjSource.FKLUVPDBName
+            .FKLocation = vobjSource.FKLocation
+            .FKPaymentSource = vobjSource.FKPaymentSource
             .ActiveAEPension = vobjSource.ActiveAEPension
             .CumulativeTaxBasis = vobjSource.CumulativeTaxBasis
             .IrregularPayment = vobjSource.IrregularPayment
+            .QPayMode = vobjSource.QPayMode
             .Salaried = vobjSource.Salaried
             .StudentLoan = vobjSource.StudentLoan
             .P45GP = vobjSource.P45GP
@@ -269,7 +305,21 @@ Module modCopyClass
             .Forenames = vobjSource.Forenames
             .IRPRNumber = vobjSource.IRPRNumber
             .NormalHoursWorked = vobjSource.NormalHoursWorked
+            .StaffNo = vobjSource.StaffNo
             .Surname = vobjSource.Surname
+            .BFHolidayCreditsAccrued = vobjSource.BFHolidayCreditsAccrued
+            .BFHolidayCreditsAdjustment = vobjSource.BFHolidayCreditsAdjustment
+            .BFHolidayCreditsTaken = vobjSource.BFHolidayCreditsTaken
+            .CFHolidayCreditsAccrued = vobjSource.CFHolidayCreditsAccrued
+            .CFHolidayCreditsAdjustment = vobjSource.CFHolidayCreditsAdjustment
+            .CFHolidayCreditsTaken = vobjSource.CFHolidayCreditsTaken
+            .CalculationType = vobjSource.CalculationType
+            .HolidayGPPer = vobjSource.HolidayGPPer
+            .UserDefinedFlag1 = vobjSource.UserDefinedFlag1
+            .UserDefinedFlag2 = vobjSource.UserDefinedFlag2
+            .UserDefinedFlag3 = vobjSource.UserDefinedFlag3
+            .UserDefinedFlag4 = vobjSource.UserDefinedFlag4
+            .UserDefinedFlag5 = vobjSource.UserDefinedFlag5
         End With
 
     End Sub
@@ -285,6 +335,11 @@ Module modCopyClass
             .RBStartDate = vobjSource.RBStartDate
             .FKEmployee = vobjSource.FKEmployee
             .FKLUAEO = vobjSource.FKLUAEO
+            .BFLoanAmount = vobjSource.BFLoanAmount
+            .BFLoanDeduction = vobjSource.BFLoanDeduction
+            .PaymentsFinished = vobjSource.PaymentsFinished
+            .ProtectedEarnings = vobjSource.ProtectedEarnings
+            .Value = vobjSource.Value
         End With
 
     End Sub
@@ -301,6 +356,11 @@ Module modCopyClass
             .FKEmployee = vobjSource.FKEmployee
             .FKGeneralLedger = vobjSource.FKGeneralLedger
             .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .BFLoanAmount = vobjSource.BFLoanAmount
+            .BFLoanDeduction = vobjSource.BFLoanDeduction
+            .LoanAmount = vobjSource.LoanAmount
+            .LoanDeduction = vobjSource.LoanDeduction
+            .Value = vobjSource.Value
         End With
 
     End Sub
@@ -332,6 +392,8 @@ Module modCopyClass
             .FKPaymentSource = vobjSource.FKPaymentSource
             .FKPensionFund = vobjSource.FKPensionFund
             .AEPension = vobjSource.AEPension
+            .Limits = vobjSource.Limits
+            .PensionEndDate = vobjSource.PensionEndDate
         End With
 
     End Sub
@@ -341,6 +403,8 @@ Module modCopyClass
         With robjTarget
             .PKEmployeeSAP = vobjSource.PKEmployeeSAP
             .FKEmployee = vobjSource.FKEmployee
+            .NotifiedLeaveStart = vobjSource.NotifiedLeaveStart
+            .SAPStop = vobjSource.SAPStop
         End With
 
     End Sub
@@ -352,8 +416,16 @@ Module modCopyClass
             .FKEmployee = vobjSource.FKEmployee
             .ExpectedDate = vobjSource.ExpectedDate
             .ActualDate = vobjSource.ActualDate
+            .StillBirth = vobjSource.StillBirth
             .PRIstart = vobjSource.PRIstart
             .NotifiedLeaveStart = vobjSource.NotifiedLeaveStart
+            .SMPStop = vobjSource.SMPStop
+            .MAPaid = vobjSource.MAPaid
+            .BasicAdjustment = vobjSource.BasicAdjustment
+            .AverageWeeklyEarnings = vobjSource.AverageWeeklyEarnings
+            .MATB1Provided = vobjSource.MATB1Provided
+            .LEL = vobjSource.LEL
+            .LatestWeekNo = vobjSource.LatestWeekNo
         End With
 
     End Sub
@@ -363,6 +435,17 @@ Module modCopyClass
         With robjTarget
             .PKEmployeeSPP = vobjSource.PKEmployeeSPP
             .FKEmployee = vobjSource.FKEmployee
+            .Adoption = vobjSource.Adoption
+            .MatchNotified = vobjSource.MatchNotified
+            .ExpectedDate = vobjSource.ExpectedDate
+            .ActualDate = vobjSource.ActualDate
+            .StillBirth = vobjSource.StillBirth
+            .NotifiedLeaveStart = vobjSource.NotifiedLeaveStart
+            .SPPStop = vobjSource.SPPStop
+            .BasicAdjustment = vobjSource.BasicAdjustment
+            .AverageWeeklyEarnings = vobjSource.AverageWeeklyEarnings
+            .SC3Provided = vobjSource.SC3Provided
+            .LEL = vobjSource.LEL
         End With
 
     End Sub
@@ -374,6 +457,8 @@ Module modCopyClass
             .FKEmployee = vobjSource.FKEmployee
             .FKPartnerDetails = vobjSource.FKPartnerDetails
             .FKRTILog = vobjSource.FKRTILog
+            .LeaveStartDate = vobjSource.LeaveStartDate
+            .LeaveStopDate = vobjSource.LeaveStopDate
         End With
 
     End Sub
@@ -416,7 +501,9 @@ Module modCopyClass
         With robjTarget
             .PKLUTitle = vobjSource.PKLUTitle
             .SortOrder = vobjSource.SortOrder
+            .Modifiable = vobjSource.Modifiable
             .Title = vobjSource.Title
+            .Gender = vobjSource.Gender
         End With
 
     End Sub
