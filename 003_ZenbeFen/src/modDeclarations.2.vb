@@ -1,3 +1,6 @@
+' The tests start the program at modMain.Main and work its main window.
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("ZenbeFen.Tests")>
+
 Partial Module modDeclarations
 
 #Region "Constants"
