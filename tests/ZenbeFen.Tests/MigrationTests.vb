@@ -132,6 +132,22 @@ Public Class MigrateAllTests
         Assert.Contains("Company ""Alpha Ltd"" has already been migrated to this database for 2016-2017.", objRun.Log)
     End Sub
 
+End Class
+
+<Collection("migration")>
+Public Class SystemWideTests
+    Implements IClassFixture(Of MigrationFixture)
+
+    Private ReadOnly mobjDatabases As MigrationFixture
+
+    Public Sub New(ByVal vobjDatabases As MigrationFixture)
+        mobjDatabases = vobjDatabases
+    End Sub
+
+    Private Function Target(ByVal vstrSQL As String) As Object
+        Return mobjDatabases.Execute("PAYROLL1617", vstrSQL)
+    End Function
+
     <Fact>
     Public Sub TheSystemWideAndWorkManagementRecordsReachTheTargetOnce()
         Target("INSERT INTO tblCredential (strUsername, strPassword) VALUES ('gateway', 'secret')")
