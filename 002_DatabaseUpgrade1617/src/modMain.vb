@@ -10,7 +10,7 @@ Imports System.Runtime.CompilerServices
 ''' </summary>
 Module modMain
 
-  Private Const mstrMODULE_NAME As String = "modMain"
+  Private Const mstr_MODULE_NAME As String = "modMain"
 
   Public Function Main() As Integer
 
@@ -25,7 +25,7 @@ Module modMain
         MsgBox(If(blnUpgraded, "The database " & cnn.Database & " has been upgraded to 2016/17.", "The upgrade of the database " & cnn.Database & " did not finish."))
       End Using
     Catch ex As Exception
-      DisplayError(ex, mstrMODULE_NAME & ".Main")
+      DisplayError(ex, mstr_MODULE_NAME & ".Main")
     End Try
 
     Return If(blnUpgraded, 0, 1)

@@ -9,10 +9,10 @@ using System.Runtime.CompilerServices;
 namespace PastelMigration
 {
     /// <summary>
-    /// PastelMigration.exe [data path [company query]]: lists the Pastel companies of the data
-    /// path's Company.ini (the default Keytime data path when none is given; a given one ends in a
-    /// separator, as the default does) and, given a company and a query, prints the query's rows
-    /// from that company's data.
+    /// PastelMigration.exe [data path [company query]]: lists the companies of the data path's
+    /// Company.ini (the default data path when none is given; a given one ends in a separator, as
+    /// the default does) and, given a company and a query, prints the query's rows from that
+    /// company's data.
     /// </summary>
     internal static class Program
     {
@@ -24,7 +24,7 @@ namespace PastelMigration
 
             if (!objPastel.ValidateINIFile(strDataPath + "\\Company.ini"))
             {
-                Console.Error.WriteLine("No Pastel companies in " + strDataPath + "\\Company.ini");
+                Console.Error.WriteLine("No companies in " + strDataPath + "\\Company.ini");
                 return 1;
             }
             objPastel.GetPastelCompanies(ref lstCompanies, strDataPath);

@@ -1,7 +1,7 @@
 namespace PastelMigration
 {
     /// <summary>
-    /// One company line of a Pastel Company.ini: the name as the file gives it and the folder that
+    /// One company line of a Company.ini: the name as the file gives it and the folder that
     /// holds the company's data.
     /// </summary>
     internal class clsCompanyINIDetail

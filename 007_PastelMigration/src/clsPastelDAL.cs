@@ -6,10 +6,9 @@ using System.Data.SqlClient;
 namespace PastelMigration
 {
     /// <summary>
-    /// Runs SQL text against a Pastel company's data. The data location names the database that
-    /// holds it: its last folder, so "...\Keytime Data\Payroll\Demo" reads database Demo, on the
-    /// SQL Server that datafiles\payroll.ini beside the program names. Errors are rethrown to the
-    /// caller.
+    /// Runs SQL text against a company's data. The data location names the database that holds
+    /// it: its last folder, so "...\Payroll\Demo" reads database Demo, on the SQL Server that
+    /// datafiles\payroll.ini beside the program names. Errors are rethrown to the caller.
     /// </summary>
     internal class clsPastelDAL
     {

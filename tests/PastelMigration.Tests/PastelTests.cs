@@ -9,7 +9,7 @@ using Xunit;
 namespace PastelMigration.Tests
 {
     /// <summary>
-    /// The Pastel companies of a Company.ini and a query against one company's data, which the
+    /// The companies of a Company.ini and a query against one company's data, which the
     /// SQL Server stand-in serves as database Demo (the demo company's folder name).
     /// </summary>
     public sealed class PastelTests : IDisposable

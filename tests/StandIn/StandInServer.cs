@@ -11,7 +11,8 @@ namespace StandIn
     /// <summary>
     /// Starts the SQL Server stand-in (stubs/SqlServer) on a free port, each database named made afresh
     /// from a folder of database/ ("payroll2" or "payroll2=payroll" from database/payroll, "portal" from
-    /// database/portal), and writes the payroll.ini files that point a program at one of them.
+    /// database/portal) or another folder ("Demo=/tmp/x/sql"), and writes the payroll.ini files that
+    /// point a program at one of them.
     /// </summary>
     public sealed class StandInServer : IDisposable
     {
