@@ -136,13 +136,6 @@ namespace SqlServerStandIn
             _ => throw new TsqlError(155, $"'{p}' is not a recognized datepart option.", 15)
         };
 
-        static long DatePart(string p, DateTime d) => Part(p) switch
-        {
-            "year" => d.Year, "quarter" => (d.Month - 1) / 3 + 1, "month" => d.Month, "dayofyear" => d.DayOfYear, "day" => d.Day,
-            "week" => (d.DayOfYear + (int)new DateTime(d.Year, 1, 1).DayOfWeek - 1) / 7 + 1, "weekday" => (int)d.DayOfWeek + 1,
-            "hour" => d.Hour, "minute" => d.Minute, "second" => d.Second, _ => d.Millisecond
-        };
-
         static DateTime DateAdd(string p, long n, DateTime d) => Part(p) switch
         {
             "year" => d.AddYears((int)n), "quarter" => d.AddMonths((int)n * 3), "month" => d.AddMonths((int)n),
@@ -150,46 +143,19 @@ namespace SqlServerStandIn
             "minute" => d.AddMinutes(n), "second" => d.AddSeconds(n), _ => d.AddMilliseconds(n)
         };
 
-        static long DateDiff(string p, DateTime a, DateTime b) => Part(p) switch
-        {
-            "year" => b.Year - a.Year, "quarter" => (b.Year - a.Year) * 4 + (b.Month - 1) / 3 - (a.Month - 1) / 3,
-            "month" => (b.Year - a.Year) * 12 + b.Month - a.Month, "dayofyear" or "day" or "weekday" => (long)(b.Date - a.Date).TotalDays,
-            "week" => (long)(b.Date.AddDays(-(int)b.DayOfWeek) - a.Date.AddDays(-(int)a.DayOfWeek)).TotalDays / 7,
-            "hour" => (long)(Trunc(b, TimeSpan.TicksPerHour) - Trunc(a, TimeSpan.TicksPerHour)).TotalHours,
-            "minute" => (long)(Trunc(b, TimeSpan.TicksPerMinute) - Trunc(a, TimeSpan.TicksPerMinute)).TotalMinutes,
-            "second" => (long)(Trunc(b, TimeSpan.TicksPerSecond) - Trunc(a, TimeSpan.TicksPerSecond)).TotalSeconds,
-            _ => (long)(b - a).TotalMilliseconds
-        };
-        static DateTime Trunc(DateTime d, long unit) => new(d.Ticks / unit * unit);
-
         static object Num(object v) => v is string s ? (double.TryParse(s.Trim(), System.Globalization.NumberStyles.Float, Conv.Inv, out var d) ? d : throw new TsqlError(245, $"Conversion failed when converting the varchar value '{s}' to data type int.")) : v;
 
         public static void Register(SqliteConnection c, Session s)
         {
             c.CreateCollation("TSQL", (a, b) => string.Compare(a.TrimEnd(' '), b.TrimEnd(' '), StringComparison.OrdinalIgnoreCase));
             c.CreateFunction("getdate", () => Conv.Now());
-            c.CreateFunction("getutcdate", () => Conv.Dt(DateTime.UtcNow));
-            c.CreateFunction("newid", () => Guid.NewGuid().ToString("D").ToUpperInvariant());
             c.CreateFunction("_dbname", () => s.Db);
-            c.CreateFunction("_db_id", (object n) => Null(n) ? null : s.DatabaseExists(S(n)) ? (object)(ObjectId(S(n)) & 0x7FFF) : null);
             c.CreateFunction("_objid", (object n) => Null(n) ? null : (object)ObjectId((string)n));
-            c.CreateFunction("_objname", (object n) => Null(n) ? null : (object)Regex.Replace(S(n), @"^(tempdb\.\.|(\[?\w+\]?\.)?\[?dbo\]?\.)", "", RegexOptions.IgnoreCase).Trim('[', ']'));
             c.CreateFunction("_typeinfo", (string t, long k) => TypeInfo(t, k));
             c.CreateFunction("_constraints", (string sql) => Constraints(sql));
             c.CreateFunction("_conv", (string t, object v) => W(() => Conv.To(TType.Parse(t), v)));
             c.CreateFunction("_cast", (string t, object v, object style, string src) => W(() => Conv.To(TType.Parse(t), v, TType.Parse(src), Null(style) ? -1 : (int)L(style), true)));
             c.CreateFunction("_dateadd", (string p, object n, object d) => W(() => Null(n, d) ? null : Conv.Dt(DateAdd(p, L(n), D(d)))));
-            c.CreateFunction("_datediff", (string p, object a, object b) => W(() => Null(a, b) ? null : (object)DateDiff(p, D(a), D(b))));
-            c.CreateFunction("_datepart", (string p, object d) => W(() => Null(d) ? null : (object)DatePart(p, D(d))));
-            c.CreateFunction("_datename", (string p, object d) => W(() => Null(d) ? null : Part(p) switch
-            {
-                "month" => D(d).ToString("MMMM", Conv.Inv), "weekday" => D(d).DayOfWeek.ToString(), _ => DatePart(p, D(d)).ToString(Conv.Inv)
-            }));
-            c.CreateFunction("_eomonth", (object d) => W(() => Null(d) ? null : Conv.Dt(new DateTime(D(d).Year, D(d).Month, 1).AddMonths(1).AddDays(-1))));
-            c.CreateFunction("_len", (object v) => Null(v) ? null : (object)(long)S(v).TrimEnd(' ').Length);
-            c.CreateFunction("_datalength", (object v, long uni) => Null(v) ? null : (object)(long)(v switch { byte[] b => b.Length, string x => x.Length * (uni == 1 ? 2 : 1), long => 8, _ => 8 }));
-            c.CreateFunction("_left", (object v, object n) => Null(v, n) ? null : (object)new string(S(v).Take((int)Math.Max(0, L(n))).ToArray()));
-            c.CreateFunction("_right", (object v, object n) => Null(v, n) ? null : (object)(S(v).Length <= L(n) ? S(v) : S(v)[(S(v).Length - (int)Math.Max(0, L(n)))..]));
             c.CreateFunction("_plus", (object a, object b) => W(() =>
             {
                 if (Null(a, b)) return null;
@@ -204,47 +170,13 @@ namespace SqlServerStandIn
                 if (Convert.ToDouble(b, Conv.Inv) == 0) throw new TsqlError(8134, "Divide by zero error encountered.");
                 return a is long la && b is long lb ? (object)(la / lb) : Convert.ToDouble(a, Conv.Inv) / Convert.ToDouble(b, Conv.Inv);
             }));
-            c.CreateFunction("_round", (object x, object n) => Round(x, n, 0L));
-            c.CreateFunction("_round", (object x, object n, object f) => Round(x, n, f));
-            c.CreateFunction("_floor", (object x) => Null(x) ? null : Num(x) is long l ? l : (object)Math.Floor(Convert.ToDouble(Num(x), Conv.Inv)));
-            c.CreateFunction("_ceiling", (object x) => Null(x) ? null : Num(x) is long l ? l : (object)Math.Ceiling(Convert.ToDouble(Num(x), Conv.Inv)));
-            c.CreateFunction("_power", (object x, object y) => Null(x, y) ? null : (object)Math.Pow(Convert.ToDouble(Num(x), Conv.Inv), Convert.ToDouble(Num(y), Conv.Inv)));
-            c.CreateFunction("_sqrt", (object x) => Null(x) ? null : (object)Math.Sqrt(Convert.ToDouble(Num(x), Conv.Inv)));
-            c.CreateFunction("_replicate", (object v, object n) => Null(v, n) ? null : (object)string.Concat(Enumerable.Repeat(S(v), (int)Math.Max(0, L(n)))));
-            c.CreateFunction("_space", (object n) => Null(n) ? null : (object)new string(' ', (int)Math.Max(0, L(n))));
             c.CreateFunction("_charindex", (object f, object v) => Null(f, v) ? null : (object)(long)(S(v).IndexOf(S(f), StringComparison.OrdinalIgnoreCase) + 1));
-            c.CreateFunction("_charindex", (object f, object v, object st) => Null(f, v) ? null
-                : (object)(long)(S(v).IndexOf(S(f), Math.Min(S(v).Length, Math.Max(0, (int)(Null(st) ? 1 : L(st)) - 1)), StringComparison.OrdinalIgnoreCase) + 1));
-            c.CreateFunction("_isnumeric", (object v) => v is long or double ? 1L : v is string x && double.TryParse(x.Trim(), System.Globalization.NumberStyles.Any, Conv.Inv, out _) ? 1L : 0L);
-            c.CreateFunction("_isdate", (object v) => { try { return v is string x && Conv.ParseDate(x) > DateTime.MinValue ? 1L : 0L; } catch (TsqlError) { return 0L; } });
-            c.CreateFunction("_str", (object x) => Str(x, 10L, 0L));
-            c.CreateFunction("_str", (object x, object len) => Str(x, len, 0L));
-            c.CreateFunction("_str", (object x, object len, object dec) => Str(x, len, dec));
             foreach (var (name, cols, sql) in views)
                 using (var cmd = c.CreateCommand())
                 {
                     cmd.CommandText = $"CREATE TEMP VIEW IF NOT EXISTS [{name}] ({string.Join(", ", cols.Select(x => x.Split(' ')[0]))}) AS {sql}";
                     cmd.ExecuteNonQuery();
                 }
-        }
-
-        static object Round(object x, object n, object f)
-        {
-            if (Null(x, n)) return null;
-            int digits = (int)L(n); bool trunc = !Null(f) && L(f) != 0;
-            x = Num(x);
-            if (x is long l && digits >= 0) return l;
-            double d = Convert.ToDouble(x, Conv.Inv), scale = Math.Pow(10, digits);
-            double r = trunc ? Math.Truncate(d * scale) / scale : digits >= 0 ? Math.Round(d, Math.Min(digits, 15), MidpointRounding.AwayFromZero) : Math.Round(d * scale, MidpointRounding.AwayFromZero) / scale;
-            return x is long ? (object)(long)r : r;
-        }
-
-        static object Str(object x, object len, object dec)
-        {
-            if (Null(x)) return null;
-            string s = Convert.ToDouble(Num(x), Conv.Inv).ToString("F" + (Null(dec) ? 0 : L(dec)), Conv.Inv);
-            int n = (int)L(len);
-            return s.Length > n ? new string('*', n) : s.PadLeft(n);
         }
     }
 }

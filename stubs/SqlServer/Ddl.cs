@@ -137,9 +137,7 @@ namespace SqlServerStandIn
         string DefaultSql(ScalarExpression e, TType t, bool forAdd)
         {
             while (e is ParenthesisExpression p) e = p.Expression;
-            string fn = (e as FunctionCall)?.FunctionName.Value.ToUpperInvariant() ?? (e is ParameterlessCall { ParameterlessCallType: ParameterlessCallType.CurrentTimestamp } ? "GETDATE" : null);
-            if (fn is "GETDATE" or "SYSDATETIME" or "GETUTCDATE") return forAdd ? Conv.Literal(Conv.Now()) : "(strftime('%Y-%m-%d %H:%M:%f','now','localtime'))";
-            if (fn == "NEWID") return forAdd ? Conv.Literal(Guid.NewGuid().ToString("D").ToUpperInvariant()) : "(newid())";
+            if ((e as FunctionCall)?.FunctionName.Value.ToUpperInvariant() == "GETDATE") return forAdd ? Conv.Literal(Conv.Now()) : "(strftime('%Y-%m-%d %H:%M:%f','now','localtime'))";
             return Conv.Literal(Conv.To(t, Eval(e, new Frame(this, false, 0))));
         }
 

@@ -64,15 +64,8 @@ namespace SqlServerStandIn
                     };
                 case BinaryExpression b: return Binary(b);
                 case FunctionCall fc: return Func(fc);
-                case LeftFunctionCall l: return $"_left({Expr(l.Parameters[0])}, {Expr(l.Parameters[1])})";
-                case RightFunctionCall r: return $"_right({Expr(r.Parameters[0])}, {Expr(r.Parameters[1])})";
                 case CastCall c: return Cast(c.DataType, c.Parameter, null);
                 case ConvertCall c: return Cast(c.DataType, c.Parameter, c.Style);
-                case TryCastCall c: return Cast(c.DataType, c.Parameter, null);
-                case TryConvertCall c: return Cast(c.DataType, c.Parameter, c.Style);
-                case CoalesceExpression c: return "coalesce(" + string.Join(", ", c.Expressions.Select(Expr)) + ")";
-                case NullIfExpression n: return $"nullif({Expr(n.FirstExpression)}, {Expr(n.SecondExpression)})";
-                case IIfCall i: return $"(CASE WHEN {Pred(i.Predicate)} THEN {Expr(i.ThenExpression)} ELSE {Expr(i.ElseExpression)} END)";
                 case SearchedCaseExpression sc:
                     return "(CASE" + string.Concat(sc.WhenClauses.Select(w => $" WHEN {Pred(w.WhenExpression)} THEN {Expr(w.ThenExpression)}"))
                         + (sc.ElseExpression != null ? " ELSE " + Expr(sc.ElseExpression) : "") + " END)";
@@ -80,7 +73,6 @@ namespace SqlServerStandIn
                     return "(CASE " + Expr(sc.InputExpression) + string.Concat(sc.WhenClauses.Select(w => $" WHEN {Expr(w.WhenExpression)} THEN {Expr(w.ThenExpression)}"))
                         + (sc.ElseExpression != null ? " ELSE " + Expr(sc.ElseExpression) : "") + " END)";
                 case ScalarSubquery sq: return "(" + Query(sq.QueryExpression, out _) + ")";
-                case ParameterlessCall p: return p.ParameterlessCallType == ParameterlessCallType.CurrentTimestamp ? "getdate()" : Lit("dbo");
             }
             throw new TsqlError(40000, $"The stand-in does not support the expression {e.GetType().Name}.");
         }
@@ -140,8 +132,7 @@ namespace SqlServerStandIn
             if (fc.OverClause != null) throw new TsqlError(40000, "The stand-in does not support OVER.");
             switch (n)
             {
-                case "GETDATE": case "SYSDATETIME": case "CURRENT_TIMESTAMP": return "getdate()";
-                case "GETUTCDATE": case "SYSUTCDATETIME": return "getutcdate()";
+                case "GETDATE": return "getdate()";
                 case "ISNULL":
                     {
                         var t0 = TypeOf(p[0]); var t1 = TypeOf(p[1]);
@@ -149,39 +140,13 @@ namespace SqlServerStandIn
                         return $"ifnull({A(0)}, {b})";
                     }
                 case "DATEADD": return $"_dateadd('{DatePart(p[0])}', {A(1)}, {A(2)})";
-                case "DATEDIFF": return $"_datediff('{DatePart(p[0])}', {A(1)}, {A(2)})";
-                case "DATEPART": return $"_datepart('{DatePart(p[0])}', {A(1)})";
-                case "DATENAME": return $"_datename('{DatePart(p[0])}', {A(1)})";
-                case "YEAR": case "MONTH": case "DAY": return $"_datepart('{n}', {A(0)})";
-                case "EOMONTH": return $"_eomonth({A(0)})";
-                case "LEN": return $"_len({A(0)})";
-                case "DATALENGTH": return $"_datalength({A(0)}, {(TypeOf(p[0])?.IsUnicode == false ? 0 : 1)})";
                 case "SUBSTRING": return $"substr({All()})";
-                case "UPPER": case "LOWER": case "LTRIM": case "RTRIM": case "REPLACE": case "ABS": case "SIGN": case "TRIM":
-                    return $"{n.ToLowerInvariant()}({All()})";
-                case "ROUND": return p.Count == 3 ? $"_round({All()})" : $"_round({All()}, 0)";
-                case "FLOOR": case "CEILING": case "POWER": case "SQRT": case "REPLICATE": case "CHARINDEX": case "ISNUMERIC": case "ISDATE": case "STR": case "SPACE":
-                    return $"_{n.ToLowerInvariant()}({All()})";
-                case "CONCAT": return "(" + string.Join(" || ", p.Select(x => $"ifnull(_cast('nvarchar(max)', {Expr(x)}, -1, '{TypeOf(x)?.Decl}'), '')")) + ")";
-                case "NEWID": return "newid()";
+                case "REPLACE": return $"replace({All()})";
+                case "CHARINDEX": return $"_charindex({All()})";
                 case "SCOPE_IDENTITY": return Arg(f.ScopeIdentity);
-                case "IDENT_CURRENT": return $"(SELECT seq FROM main.sqlite_sequence WHERE name = _objname({A(0)}) COLLATE NOCASE)";
-                case "OBJECT_ID": return $"(SELECT object_id FROM temp.[sys.objects] WHERE name = _objname({A(0)}) COLLATE TSQL)";
-                case "DB_ID": return p.Count == 0 ? "1" : $"_db_id({A(0)})";
-                case "DB_NAME": return Arg(S.Db);
-                case "USER_NAME": case "SUSER_SNAME": case "SUSER_NAME": case "CURRENT_USER": return Lit("dbo");
-                case "HOST_NAME": return Lit(Environment.MachineName);
-                case "APP_NAME": return Lit("");
-                case "ERROR_MESSAGE": return Arg(f.Error?.Message);
-                case "ERROR_NUMBER": return Arg(f.Error?.Number);
-                case "ERROR_SEVERITY": return Arg(f.Error?.Class);
-                case "ERROR_STATE": return Arg(f.Error == null ? null : 1);
-                case "ERROR_LINE": return Arg(f.Error == null ? null : 1);
-                case "ERROR_PROCEDURE": return Arg(f.Error == null ? null : f.ProcName);
-                case "COUNT": case "COUNT_BIG":
+                case "COUNT":
                     return p.Count == 1 && p[0] is ColumnReferenceExpression { ColumnType: ColumnType.Wildcard } ? "count(*)" : $"count({distinct}{A(0)})";
                 case "SUM": case "MIN": case "MAX": return $"{n.ToLowerInvariant()}({distinct}{A(0)})";
-                case "AVG": return TypeOf(p[0])?.IsInteger == true ? $"CAST(avg({distinct}{A(0)}) AS INTEGER)" : $"avg({distinct}{A(0)})";
             }
             throw new TsqlError(195, $"'{fc.FunctionName.Value}' is not a recognized built-in function name.", 15);
         }
@@ -213,13 +178,6 @@ namespace SqlServerStandIn
                     }
                 case CastCall c: return TType.From(c.DataType, true);
                 case ConvertCall c: return TType.From(c.DataType, true);
-                case TryCastCall c: return TType.From(c.DataType, true);
-                case TryConvertCall c: return TType.From(c.DataType, true);
-                case LeftFunctionCall lf: return StringOf(TypeOf(lf.Parameters[0]));
-                case RightFunctionCall r: return StringOf(TypeOf(r.Parameters[0]));
-                case CoalesceExpression c: return c.Expressions.Select(TypeOf).Aggregate((TType)null, TType.Higher);
-                case NullIfExpression n: return TypeOf(n.FirstExpression);
-                case IIfCall i: return TType.Higher(TypeOf(i.ThenExpression), TypeOf(i.ElseExpression));
                 case CaseExpression ce:
                     {
                         var ts = (ce is SearchedCaseExpression s ? s.WhenClauses.Cast<WhenClause>() : ((SimpleCaseExpression)ce).WhenClauses).Select(w => TypeOf(w.ThenExpression)).ToList();
@@ -227,32 +185,19 @@ namespace SqlServerStandIn
                         return ts.Aggregate((TType)null, TType.Higher);
                     }
                 case ScalarSubquery sq: { Query(sq.QueryExpression, out var cols); return cols?.FirstOrDefault()?.Type; }
-                case ParameterlessCall p: return p.ParameterlessCallType == ParameterlessCallType.CurrentTimestamp ? TType.DateTime : TType.NVarChar;
                 case FunctionCall fc:
                     {
                         var p = fc.Parameters; TType P(int i) => i < p.Count ? TypeOf(p[i]) : null;
                         switch (fc.FunctionName.Value.ToUpperInvariant())
                         {
-                            case "GETDATE": case "GETUTCDATE": case "SYSDATETIME": case "SYSUTCDATETIME": return TType.DateTime;
+                            case "GETDATE": return TType.DateTime;
                             case "ISNULL": return P(0) ?? P(1);
                             case "DATEADD": return P(2)?.IsDate == true ? P(2) : TType.DateTime;
-                            case "EOMONTH": return new TType("date");
-                            case "DATEDIFF": case "DATEPART": case "YEAR": case "MONTH": case "DAY": case "LEN": case "CHARINDEX": case "DATALENGTH":
-                            case "ISNUMERIC": case "ISDATE": case "OBJECT_ID": case "DB_ID": case "COUNT": case "ERROR_NUMBER": case "ERROR_SEVERITY":
-                            case "ERROR_STATE": case "ERROR_LINE":
-                                return TType.Int;
-                            case "COUNT_BIG": return TType.BigInt;
-                            case "DATENAME": case "DB_NAME": case "USER_NAME": case "SUSER_SNAME": case "SUSER_NAME": case "HOST_NAME": case "APP_NAME":
-                            case "ERROR_MESSAGE": case "ERROR_PROCEDURE": case "STR": case "SPACE":
-                                return TType.NVarChar;
-                            case "SUBSTRING": case "UPPER": case "LOWER": case "LTRIM": case "RTRIM": case "TRIM": case "REPLACE": case "REPLICATE":
-                                return StringOf(P(0));
-                            case "CONCAT": return new TType("nvarchar", -1);
-                            case "ABS": case "ROUND": case "FLOOR": case "CEILING": case "SIGN": case "MIN": case "MAX": return P(0);
-                            case "POWER": case "SQRT": return TType.Float;
-                            case "NEWID": return TType.Guid;
-                            case "SCOPE_IDENTITY": case "IDENT_CURRENT": return TType.Identity;
-                            case "SUM": case "AVG":
+                            case "CHARINDEX": case "COUNT": return TType.Int;
+                            case "SUBSTRING": case "REPLACE": return StringOf(P(0));
+                            case "MIN": case "MAX": return P(0);
+                            case "SCOPE_IDENTITY": return TType.Identity;
+                            case "SUM":
                                 {
                                     var t = P(0);
                                     if (t == null) return null;
