@@ -35,18 +35,6 @@ namespace SqlServerStandIn
                         Raw($"DROP TABLE [{t}]");
                     }
                     break;
-                case CreateIndexStatement ci:
-                    {
-                        string t = ci.OnName.BaseIdentifier.Value;
-                        Raw($"CREATE {(ci.Unique ? "UNIQUE " : "")}INDEX [{t}__{ci.Name.Value}] ON [{t}] ("
-                            + string.Join(", ", ci.Columns.Select(c => $"[{c.Column.MultiPartIdentifier.Identifiers[^1].Value}]{(c.SortOrder == SortOrder.Descending ? " DESC" : "")}")) + ")");
-                        break;
-                    }
-                case DropIndexStatement di:
-                    foreach (var c in di.DropIndexClauses)
-                        if (c is DropIndexClause dc) Raw($"DROP INDEX {(di.IsIfExists ? "IF EXISTS " : "")}[{dc.Object.BaseIdentifier.Value}__{dc.Index.Value}]");
-                        else if (c is BackwardsCompatibleDropIndexClause bc) Raw($"DROP INDEX [{bc.Index.BaseIdentifier.Value}__{bc.Index.ChildIdentifier.Value}]");
-                    break;
                 default: throw new TsqlError(40000, $"The stand-in does not support the statement {st.GetType().Name}.");
             }
             SchemaChanged();

@@ -12,14 +12,14 @@ namespace SqlServerStandIn
 {
     sealed class Var { public TType Type; public object Value; }
     sealed class ColMeta { public string Name; public TType Type; public bool NotNull, Identity; public string Default; }
-    enum Flow { Next, Return, Break, Continue }
+    enum Flow { Next, Return }
 
     /// <summary>One scope of execution: a batch, a procedure call, sp_executesql or EXEC('...').</summary>
     sealed class Frame
     {
         public readonly Session S; public readonly bool Top; public readonly int Depth;
         public readonly Dictionary<string, Var> Vars = new(StringComparer.OrdinalIgnoreCase);
-        public object ScopeIdentity; public string ProcName, Text; public int? Return; public TsqlError Error;
+        public object ScopeIdentity; public string ProcName, Text; public int? Return;
         public Frame(Session s, bool top, int depth) { S = s; Top = top; Depth = depth; }
         public Var Get(string name) => Vars.TryGetValue(name, out var v) ? v : null;
     }
@@ -31,7 +31,7 @@ namespace SqlServerStandIn
         public TdsWriter Out;
         public string Db, LoginDb; public SqliteConnection Conn;
         public int TranCount; long tranId; readonly HashSet<string> savepoints = new(StringComparer.OrdinalIgnoreCase);
-        public long RowCount; public object Identity; public int ErrorNo;
+        public long RowCount; public object Identity;
         public bool NoCount, Mdy;
         readonly Dictionary<string, List<ColMeta>> colCache = new(StringComparer.OrdinalIgnoreCase);
         long schemaVersion = -1;
@@ -134,7 +134,6 @@ namespace SqlServerStandIn
         void Fail(Exception e, byte token)
         {
             var te = Map(e);
-            ErrorNo = te.Number;
             Out.Message(true, te.Number, te.Class, te.Message, "", 1);
             Out.Done(token, 0x02, 0, 0);
         }
@@ -205,13 +204,8 @@ namespace SqlServerStandIn
         }
         public void SchemaChanged() => colCache.Clear();
 
-        public object Global(string name, Frame f) => name.ToUpperInvariant() switch
-        {
-            "@@ROWCOUNT" => RowCount, "@@IDENTITY" => Identity, "@@ERROR" => (long)ErrorNo, "@@TRANCOUNT" => (long)TranCount,
-            "@@SPID" => (long)Spid, "@@FETCH_STATUS" => -1L, "@@LANGUAGE" => "British", "@@SERVERNAME" => "SQLSTANDIN",
-            "@@VERSION" => "Microsoft SQL Server stand-in (SQLite)", "@@NESTLEVEL" => (long)f.Depth,
-            _ => throw new TsqlError(40000, $"The stand-in does not support {name}.")
-        };
+        public object Global(string name) => name.Equals("@@IDENTITY", StringComparison.OrdinalIgnoreCase) ? Identity
+            : throw new TsqlError(40000, $"The stand-in does not support {name}.");
 
         // ---------- scripts and statements ----------
         static TSqlScript Parse(string sql)
@@ -250,10 +244,8 @@ namespace SqlServerStandIn
                 case BeginEndBlockStatement b: return ExecList(b.StatementList, f);
                 case IfStatement i: return Truth(i.Predicate, f) ? Exec(i.ThenStatement, f) : i.ElseStatement != null ? Exec(i.ElseStatement, f) : Flow.Next;
                 case WhileStatement w:
-                    while (Truth(w.Predicate, f)) { var r = Exec(w.Statement, f); if (r == Flow.Break) break; if (r == Flow.Return) return r; }
+                    while (Truth(w.Predicate, f)) if (Exec(w.Statement, f) == Flow.Return) return Flow.Return;
                     return Flow.Next;
-                case BreakStatement: return Flow.Break;
-                case ContinueStatement: return Flow.Continue;
                 case ReturnStatement r: f.Return = r.Expression == null ? 0 : (int)(long)(Conv.To(TType.Int, Eval(r.Expression, f)) ?? 0L); return Flow.Return;
                 case DeclareVariableStatement d:
                     foreach (var el in d.Declarations)
@@ -290,7 +282,6 @@ namespace SqlServerStandIn
                 case BeginTransactionStatement: BeginTran(); return Flow.Next;
                 case CommitTransactionStatement: Commit(); return Flow.Next;
                 case RollbackTransactionStatement r: Rollback(r.Name?.Value); return Flow.Next;
-                case SaveTransactionStatement s: Save(s.Name.Value); return Flow.Next;
                 case PredicateSetStatement p:
                     if (p.Options.HasFlag(SetOptions.NoCount)) NoCount = p.IsOn;
                     return Flow.Next;
@@ -299,35 +290,7 @@ namespace SqlServerStandIn
                         Conv.Mdy = Mdy = (Eval(c.Parameter, f) as string ?? (c.Parameter as ColumnReferenceExpression)?.MultiPartIdentifier.Identifiers[0].Value ?? "").StartsWith("m", StringComparison.OrdinalIgnoreCase);
                     return Flow.Next;
                 case SetIdentityInsertStatement or SetTransactionIsolationLevelStatement or SetOnOffStatement: return Flow.Next;
-                case PrintStatement p: Out.Message(false, 0, 0, Conv.To(TType.NVarChar, Eval(p.Expression, f)) as string ?? "", f.ProcName, 1); return Flow.Next;
-                case RaiseErrorStatement r:
-                    {
-                        string msg = Convert.ToString(Eval(r.FirstParameter, f)) ?? "";
-                        var args = r.OptionalParameters.Select(x => Eval(x, f)).ToArray(); int ai = 0;
-                        msg = System.Text.RegularExpressions.Regex.Replace(msg, @"%[-+ 0#]*\d*(\.\d+)?[dsiuxXo]", m => ai < args.Length ? Convert.ToString(args[ai++]) : m.Value);
-                        long sev = Convert.ToInt64(Eval(r.SecondParameter, f));
-                        if (sev <= 10) { Out.Message(false, 50000, (byte)sev, msg, f.ProcName, 1); return Flow.Next; }
-                        throw new TsqlError(50000, msg, (byte)sev);
-                    }
-                case ThrowStatement t:
-                    if (t.ErrorNumber == null) throw f.Error ?? new TsqlError(10704, "To rethrow an error, a THROW statement must be used inside a CATCH block.");
-                    throw new TsqlError((int)Convert.ToInt64(Eval(t.ErrorNumber, f)), Convert.ToString(Eval(t.Message, f)));
-                case TryCatchStatement tc:
-                    try { return ExecList(tc.TryStatements, f); }
-                    catch (Exception e) when (e is TsqlError or SqliteException)
-                    {
-                        f.Error = Map(e); ErrorNo = f.Error.Number;
-                        return ExecList(tc.CatchStatements, f);
-                    }
-                case UseStatement u: Use(u.DatabaseName.Value); return Flow.Next;
-                case CreateDatabaseStatement c: CreateDatabase(c.DatabaseName.Value); return Flow.Next;
-                case DropDatabaseStatement d: foreach (var db in d.Databases) DropDatabase(db.Value, d.IsIfExists); return Flow.Next;
                 case CreateProcedureStatement or AlterProcedureStatement or CreateOrAlterProcedureStatement: SaveProc((ProcedureStatementBody)st, f); return Flow.Next;
-                case DropProcedureStatement d:
-                    foreach (var o in d.Objects)
-                        if (NonQuery("DELETE FROM __procs WHERE name = @n", A("@n", o.BaseIdentifier.Value)) == 0 && !d.IsIfExists)
-                            throw new TsqlError(3701, $"Cannot drop the procedure '{o.BaseIdentifier.Value}', because it does not exist or you do not have permission.", 11);
-                    return Flow.Next;
             }
             Ddl(st, f);
             return Flow.Next;
@@ -639,15 +602,6 @@ namespace SqlServerStandIn
             Raw($"SAVEPOINT [{name}]"); savepoints.Add(name);
         }
 
-        void Use(string db)
-        {
-            if (!Exists(db)) throw new TsqlError(911, $"Database '{db}' does not exist. Make sure that the name is entered correctly.");
-            if (TranCount > 0) throw new TsqlError(40000, "The stand-in cannot change database inside a transaction.");
-            string old = Db; Open(db);
-            Out.EnvChange(1, db, old);
-            Out.Message(false, 5701, 0, $"Changed database context to '{db}'.", "", 1);
-        }
-
         public void CreateDatabase(string db)
         {
             if (Exists(db)) throw new TsqlError(1801, $"Database '{db}' already exists. Choose a different database name.");
@@ -655,13 +609,6 @@ namespace SqlServerStandIn
             // Opening makes the empty file; a session's Open prepares it (WAL, the procedure table) on first use.
             using var c = new SqliteConnection($"Data Source={FileOf(dir, db)};Pooling=False");
             c.Open();
-        }
-
-        public void DropDatabase(string db, bool ifExists)
-        {
-            if (!File.Exists(FileOf(dir, db))) { if (ifExists) return; throw new TsqlError(3701, $"Cannot drop the database '{db}', because it does not exist or you do not have permission.", 11); }
-            if (db.Equals(Db, StringComparison.OrdinalIgnoreCase)) throw new TsqlError(3702, $"Cannot drop database \"{db}\" because it is currently in use.");
-            foreach (var suffix in new[] { "", "-wal", "-shm" }) File.Delete(FileOf(dir, db) + suffix);
         }
     }
 }

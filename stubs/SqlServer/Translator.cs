@@ -52,7 +52,7 @@ namespace SqlServerStandIn
                 case IdentifierLiteral il: return Lit(il.Value);
                 case DefaultLiteral: throw new TsqlError(40000, "DEFAULT is only supported as a whole INSERT value.");
                 case VariableReference v: return Var(v.Name);
-                case GlobalVariableExpression g: return Arg(S.Global(g.Name, f));
+                case GlobalVariableExpression g: return Arg(S.Global(g.Name));
                 case ColumnReferenceExpression c: return Col(c);
                 case ParenthesisExpression p: return "(" + Expr(p.Expression) + ")";
                 case UnaryExpression u:
@@ -163,8 +163,7 @@ namespace SqlServerStandIn
                 case StringLiteral s: return new TType(s.IsNational ? "nvarchar" : "varchar", Math.Max(1, s.Value.Length));
                 case BinaryLiteral: return TType.VarBinary;
                 case VariableReference v: return f.Get(v.Name)?.Type;
-                case GlobalVariableExpression g:
-                    return g.Name.ToUpperInvariant() switch { "@@IDENTITY" => TType.Identity, "@@VERSION" or "@@SERVERNAME" or "@@LANGUAGE" => TType.NVarChar, _ => TType.Int };
+                case GlobalVariableExpression: return TType.Identity;
                 case ColumnReferenceExpression c: return ColType(c);
                 case ParenthesisExpression p: return TypeOf(p.Expression);
                 case UnaryExpression u: return TypeOf(u.Expression);
