@@ -47,18 +47,10 @@ namespace SqlServerStandIn
             ("INFORMATION_SCHEMA.VIEWS", new[] { "TABLE_CATALOG nvarchar(128)", "TABLE_SCHEMA nvarchar(128)", "TABLE_NAME nvarchar(128)", "VIEW_DEFINITION nvarchar(4000)" },
                 "SELECT _dbname(), 'dbo', m.name, substr(m.sql, 1, 4000) FROM main.sqlite_master m WHERE m.type = 'view'"),
             ("sys.objects", new[] { "name nvarchar(128)", "object_id int", "schema_id int", "parent_object_id int", "type char(2)", "type_desc nvarchar(60)" }, Objects),
-            ("sysobjects", new[] { "name nvarchar(128)", "id int", "xtype char(2)", "type char(2)", "parent_obj int" },
-                "SELECT name, object_id, type, type, parent_object_id FROM temp.[sys.objects]"),
         };
 
         public static readonly Dictionary<string, List<ColInfo>> SysViewCols = views.ToDictionary(v => v.Name,
             v => v.Cols.Select(c => new ColInfo(c.Split(' ')[0], TType.Parse(c.Split(' ')[1]))).ToList(), StringComparer.OrdinalIgnoreCase);
-
-        static Catalog()
-        {
-            SysViewCols["sys.sysobjects"] = SysViewCols["sysobjects"];
-        }
-        public static string ViewName(string key) => key.Equals("sys.sysobjects", StringComparison.OrdinalIgnoreCase) ? "sysobjects" : key;
 
         /// <summary>A stable object_id for a name.</summary>
         public static long ObjectId(string name)

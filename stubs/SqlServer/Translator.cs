@@ -382,7 +382,7 @@ namespace SqlServerStandIn
                         if (Catalog.SysViewCols.TryGetValue(key, out var vcols))
                         {
                             Scope.Add(new Source { Alias = alias ?? name, Table = key, Cols = vcols });
-                            return "temp." + Q(Catalog.ViewName(key)) + " AS " + Q(alias ?? name);
+                            return "temp." + Q(key) + " AS " + Q(alias ?? name);
                         }
                         if (schema != null && (Eq(schema, "INFORMATION_SCHEMA") || Eq(schema, "sys")))
                             throw new TsqlError(208, $"Invalid object name '{schema}.{name}'.");
