@@ -30,7 +30,7 @@ namespace SqlServerStandIn
         readonly string dir; public readonly int Spid;
         public TdsWriter Out;
         public string Db, LoginDb; public SqliteConnection Conn;
-        public int TranCount; long tranId; readonly HashSet<string> savepoints = new(StringComparer.OrdinalIgnoreCase);
+        public int TranCount; long tranId;
         public long RowCount; public object Identity;
         public bool NoCount, Mdy;
         readonly Dictionary<string, List<ColMeta>> colCache = new(StringComparer.OrdinalIgnoreCase);
@@ -61,7 +61,7 @@ namespace SqlServerStandIn
             Catalog.Register(Conn, this);
             Raw("PRAGMA journal_mode=WAL");
             Raw("CREATE TABLE IF NOT EXISTS __procs (name TEXT PRIMARY KEY COLLATE NOCASE, body TEXT NOT NULL)");
-            Db = db; colCache.Clear(); schemaVersion = -1; TranCount = 0; savepoints.Clear();
+            Db = db; colCache.Clear(); schemaVersion = -1; TranCount = 0;
         }
 
         /// <summary>sp_reset_connection: a pooled connection is handed to a new user.</summary>
@@ -279,9 +279,6 @@ namespace SqlServerStandIn
                 case UpdateStatement u: Update(u.UpdateSpecification, f); return Flow.Next;
                 case DeleteStatement d: Delete(d.DeleteSpecification, f); return Flow.Next;
                 case ExecuteStatement e: ExecStmt(e.ExecuteSpecification, f); return Flow.Next;
-                case BeginTransactionStatement: BeginTran(); return Flow.Next;
-                case CommitTransactionStatement: Commit(); return Flow.Next;
-                case RollbackTransactionStatement r: Rollback(r.Name?.Value); return Flow.Next;
                 case PredicateSetStatement p:
                     if (p.Options.HasFlag(SetOptions.NoCount)) NoCount = p.IsOn;
                     return Flow.Next;
@@ -585,21 +582,14 @@ namespace SqlServerStandIn
         public void Commit()
         {
             if (TranCount == 0) throw new TsqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-            if (--TranCount == 0) { Raw("COMMIT"); Hold(false); savepoints.Clear(); Out.EnvChange(9, Array.Empty<byte>(), Descriptor()); }
+            if (--TranCount == 0) { Raw("COMMIT"); Hold(false); Out.EnvChange(9, Array.Empty<byte>(), Descriptor()); }
         }
 
-        public void Rollback(string name)
+        public void Rollback()
         {
             if (TranCount == 0) throw new TsqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
-            if (name != null && savepoints.Contains(name)) { Raw($"ROLLBACK TO [{name}]"); return; }
-            Raw("ROLLBACK"); Hold(false); TranCount = 0; savepoints.Clear(); SchemaChanged();
+            Raw("ROLLBACK"); Hold(false); TranCount = 0; SchemaChanged();
             Out.EnvChange(10, Array.Empty<byte>(), Descriptor());
-        }
-
-        public void Save(string name)
-        {
-            if (TranCount == 0) throw new TsqlError(628, "Cannot issue SAVE TRANSACTION when there is no active transaction.");
-            Raw($"SAVEPOINT [{name}]"); savepoints.Add(name);
         }
 
         public void CreateDatabase(string db)

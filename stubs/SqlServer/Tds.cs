@@ -397,8 +397,7 @@ namespace SqlServerStandIn
                 {
                     case 5: session.BeginTran(); break;
                     case 7: session.Commit(); break;
-                    case 8: session.Rollback(null); break;
-                    case 9: { r.ReadByte(); session.Save(TdsReader.ReadUtf16(r, r.ReadByte())); break; }
+                    case 8: session.Rollback(); break;
                     default: throw new TsqlError(40000, "The stand-in does not support this transaction manager request.");
                 }
                 session.Out.Done(0xFD, 0, 0, 0);
