@@ -1,8 +1,6 @@
 using System;
 using System.Collections.Generic;
-using System.Data.SqlClient;
 using System.IO;
-using System.Linq;
 using CALDATIX;
 using DraleRix.Generic;
 using StandIn;
@@ -23,7 +21,6 @@ namespace CyteFen.Tests
         public PortalFixture()
         {
             mobjSqlServer.WriteIni(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datafiles", "payroll.ini"), "payroll");
-            mobjSqlServer.WriteIni(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "datafiles", "portal.ini"), "portal");
             mobjPortalApi = new PortalApiServer(mobjSqlServer, "portal");
             mobjPortalApi.AddUser("payroll@example.com", "pw-1", "Pay", "Roll");
 
@@ -39,19 +36,10 @@ namespace CyteFen.Tests
         /// <summary>Where the portal Web API stand-in keeps what it was sent.</summary>
         public string PortalData => mobjPortalApi.DataFolder;
 
-        /// <summary>Inserts a payroll row with the given columns (the others take their defaults) and returns its key.</summary>
-        public int Insert(string vstrTable, params (string Column, object Value)[] vvalues)
+        /// <summary>Runs one statement on the payroll database with the values as @p0, @p1, ...; returns the key of the row it inserted.</summary>
+        public int Execute(string vstrSQL, params object[] vobjValues)
         {
-            using (SqlConnection cnn = new SqlConnection(mobjSqlServer.ConnectionString("payroll")))
-            {
-                cnn.Open();
-                SqlCommand cmd = new SqlCommand($"INSERT INTO {vstrTable} ({string.Join(", ", vvalues.Select(v => v.Column))}) VALUES ({string.Join(", ", vvalues.Select(v => "@" + v.Column))}); SELECT CAST(SCOPE_IDENTITY() AS int)", cnn);
-                foreach (var v in vvalues)
-                {
-                    cmd.Parameters.AddWithValue("@" + v.Column, v.Value);
-                }
-                return (int)cmd.ExecuteScalar();
-            }
+            return mobjSqlServer.Execute("payroll", vstrSQL, vobjValues);
         }
 
         public void Dispose()

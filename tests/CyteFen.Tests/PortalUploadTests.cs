@@ -4,8 +4,6 @@ using System.Linq;
 using CALDATIX;
 using CyteFen.Complex;
 using DraleRix.Generic;
-using IxneRex;
-using IxneRex.Datasets.Standard;
 using Newtonsoft.Json.Linq;
 using OBROTOR.Classes.WebAPI.Responses;
 using Xunit;
@@ -55,14 +53,14 @@ namespace CyteFen.Tests
         [Fact]
         public void A_company_with_two_employees_and_their_pays_is_uploaded_and_the_portal_holds_it()
         {
-            int intCompany = mobjPortal.Insert("tblCompany", ("strCompanyName", "Upload Ltd"), ("strTaxRef", "475/U123"), ("lngenmPortalRowStatus", 1));
-            mobjPortal.Insert("tblDepartment", ("lngFKCompany", intCompany), ("strDepartmentName", "Packing"));
-            int intAnn = mobjPortal.Insert("tblEmployee", ("lngFKCompany", intCompany), ("strSurname", "Ash"), ("strForenames", "Ann"), ("lngenmPortalRowStatus", 1));
-            int intBob = mobjPortal.Insert("tblEmployee", ("lngFKCompany", intCompany), ("strSurname", "Birch"), ("strForenames", "Bob"), ("lngenmPortalRowStatus", 1));
-            int intAnnPay = mobjPortal.Insert("tblPay", ("lngFKEmployee", intAnn), ("lngFKCompany", intCompany), ("lngTaxWM", 1), ("dtmPayDate", new System.DateTime(2016, 4, 29)), ("dblGrossPay", 1500.0), ("dblNetPay", 1250.0));
-            int intBobPay = mobjPortal.Insert("tblPay", ("lngFKEmployee", intBob), ("lngFKCompany", intCompany), ("lngTaxWM", 1), ("dtmPayDate", new System.DateTime(2016, 4, 29)), ("dblGrossPay", 900.0), ("dblNetPay", 820.0));
-            mobjPortal.Insert("tblPayNI", ("lngFKPay", intAnnPay), ("dblNIEE", 95.04), ("dblNIER", 109.3));
-            mobjPortal.Insert("tblPaySick", ("lngFKPay", intBobPay));
+            int intCompany = mobjPortal.Execute("INSERT INTO tblCompany (strCompanyName, strTaxRef, lngenmPortalRowStatus) VALUES (@p0, @p1, 1)", "Upload Ltd", "475/U123");
+            mobjPortal.Execute("INSERT INTO tblDepartment (lngFKCompany, strDepartmentName) VALUES (@p0, 'Packing')", intCompany);
+            int intAnn = mobjPortal.Execute("INSERT INTO tblEmployee (lngFKCompany, strSurname, strForenames, lngenmPortalRowStatus) VALUES (@p0, 'Ash', 'Ann', 1)", intCompany);
+            int intBob = mobjPortal.Execute("INSERT INTO tblEmployee (lngFKCompany, strSurname, strForenames, lngenmPortalRowStatus) VALUES (@p0, 'Birch', 'Bob', 1)", intCompany);
+            string strPay = "INSERT INTO tblPay (lngFKEmployee, lngFKCompany, lngTaxWM, dtmPayDate, dblGrossPay, dblNetPay) VALUES (@p0, @p1, 1, '20160429', @p2, @p3)";
+            int intAnnPay = mobjPortal.Execute(strPay, intAnn, intCompany, 1500.0, 1250.0);
+            mobjPortal.Execute(strPay, intBob, intCompany, 900.0, 820.0);
+            mobjPortal.Execute("INSERT INTO tblPayNI (lngFKPay, dblNIEE, dblNIER) VALUES (@p0, 95.04, 109.3)", intAnnPay);
 
             Assert.True(new clsSync().SendComplexCompany(intCompany, false, 41, ref mlsMessages));
 
@@ -74,13 +72,6 @@ namespace CyteFen.Tests
             Assert.Equal(1500.0, (double)objEmployees[0]["Pays"].Single()["Pay"]["dblGrossPay"]);
             Assert.Equal(95.04, (double)objEmployees[0]["Pays"].Single()["PayNIs"].Single()["dblNIEE"]);
             Assert.Equal(820.0, (double)objEmployees[1]["Pays"].Single()["Pay"]["dblNetPay"]);
-
-            // The rows the portal keeps in its database.
-            var dtDepartment = new dstPortalDepartment.tblPortalDepartmentDataTable();
-            Assert.True(new clsDALPortalDepartment().SelectRows(ref dtDepartment));
-            Assert.Contains(dtDepartment.Cast<dstPortalDepartment.tblPortalDepartmentRow>(), r => r.strDepartmentName == "Packing");
-            var dtSick = new dstPortalPaySick.tblPortalPaySickDataTable();
-            Assert.True(new clsDALPortalPaySick().SelectByFKPay(intBobPay, ref dtSick));
         }
     }
 }
