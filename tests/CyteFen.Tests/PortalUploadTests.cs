@@ -55,7 +55,7 @@ namespace CyteFen.Tests
         {
             int intCompany = mobjPortal.Execute("INSERT INTO tblCompany (strCompanyName, strTaxRef, lngenmPortalRowStatus) VALUES (@p0, @p1, 1)", "Upload Ltd", "475/U123");
             mobjPortal.Execute("INSERT INTO tblDepartment (lngFKCompany, strDepartmentName) VALUES (@p0, 'Packing')", intCompany);
-            int intAnn = mobjPortal.Execute("INSERT INTO tblEmployee (lngFKCompany, strSurname, strForenames, lngenmPortalRowStatus) VALUES (@p0, 'Ash', 'Ann', 1)", intCompany);
+            int intAnn = mobjPortal.Execute("INSERT INTO tblEmployee (lngFKCompany, strSurname, strForenames, dtmDOB, lngenmPortalRowStatus) VALUES (@p0, 'Ash', 'Ann', '19800215', 1)", intCompany);
             int intBob = mobjPortal.Execute("INSERT INTO tblEmployee (lngFKCompany, strSurname, strForenames, lngenmPortalRowStatus) VALUES (@p0, 'Birch', 'Bob', 1)", intCompany);
             string strPay = "INSERT INTO tblPay (lngFKEmployee, lngFKCompany, lngTaxWM, dtmPayDate, dblGrossPay, dblNetPay) VALUES (@p0, @p1, 1, '20160429', @p2, @p3)";
             int intAnnPay = mobjPortal.Execute(strPay, intAnn, intCompany, 1500.0, 1250.0);
@@ -69,6 +69,7 @@ namespace CyteFen.Tests
             Assert.Equal(new[] { "Packing" }, objHeld["Departments"].Select(d => (string)d["strDepartmentName"]));
             JToken[] objEmployees = objHeld["Employee"].ToArray();
             Assert.Equal(new[] { "Ash", "Birch" }, objEmployees.Select(e => (string)e["Employee"]["strSurname"]));
+            Assert.Equal(new System.DateTime(1980, 2, 15), (System.DateTime)objEmployees[0]["Employee"]["dtmDOB"]);
             Assert.Equal(1500.0, (double)objEmployees[0]["Pays"].Single()["Pay"]["dblGrossPay"]);
             Assert.Equal(95.04, (double)objEmployees[0]["Pays"].Single()["PayNIs"].Single()["dblNIEE"]);
             Assert.Equal(820.0, (double)objEmployees[1]["Pays"].Single()["Pay"]["dblNetPay"]);

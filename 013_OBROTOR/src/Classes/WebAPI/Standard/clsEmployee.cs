@@ -1,3 +1,5 @@
+using System;
+
 namespace OBROTOR.Classes.WebAPI.Standard
 {
     /// <summary>
@@ -33,6 +35,22 @@ namespace OBROTOR.Classes.WebAPI.Standard
         private double _dblSalary = 0;
         private double _dblStdHours = 0;
         private double _dblSubContractorUTR = 0;
+        private DateTime _dtmAEEmployeeEligibleDate = DateTime.MinValue;
+        private DateTime _dtmAESchemeJoinDate = DateTime.MinValue;
+        private DateTime _dtmCategorisationDate = DateTime.MinValue;
+        private DateTime _dtmContractualEnrolment = DateTime.MinValue;
+        private DateTime _dtmDOB = DateTime.MinValue;
+        private DateTime _dtmDateEmpCeasedContribs = DateTime.MinValue;
+        private DateTime _dtmDateEmpLastOptedOut = DateTime.MinValue;
+        private DateTime _dtmDirectorDate = DateTime.MinValue;
+        private DateTime _dtmEJPostponementDate = DateTime.MinValue;
+        private DateTime _dtmEmpPostponementEndDate = DateTime.MinValue;
+        private DateTime _dtmJobholderOptOut = DateTime.MinValue;
+        private DateTime _dtmJoinDate = DateTime.MinValue;
+        private DateTime _dtmLeaveDate = DateTime.MinValue;
+        private DateTime _dtmOptInEnrolment = DateTime.MinValue;
+        private DateTime _dtmPayDate = DateTime.MinValue;
+        private DateTime _dtmWorkerPostponeDate = DateTime.MinValue;
         private int _lngAECategory = 0;
         private int _lngBusinessType = 0;
         private int _lngFKAEGroup = 0;
@@ -385,6 +403,198 @@ namespace OBROTOR.Classes.WebAPI.Standard
             set
             {
                 _dblSubContractorUTR = value;
+            }
+        }
+
+        public DateTime dtmAEEmployeeEligibleDate
+        {
+            get
+            {
+                return _dtmAEEmployeeEligibleDate;
+            }
+            set
+            {
+                _dtmAEEmployeeEligibleDate = value;
+            }
+        }
+
+        public DateTime dtmAESchemeJoinDate
+        {
+            get
+            {
+                return _dtmAESchemeJoinDate;
+            }
+            set
+            {
+                _dtmAESchemeJoinDate = value;
+            }
+        }
+
+        public DateTime dtmCategorisationDate
+        {
+            get
+            {
+                return _dtmCategorisationDate;
+            }
+            set
+            {
+                _dtmCategorisationDate = value;
+            }
+        }
+
+        public DateTime dtmContractualEnrolment
+        {
+            get
+            {
+                return _dtmContractualEnrolment;
+            }
+            set
+            {
+                _dtmContractualEnrolment = value;
+            }
+        }
+
+        public DateTime dtmDOB
+        {
+            get
+            {
+                return _dtmDOB;
+            }
+            set
+            {
+                _dtmDOB = value;
+            }
+        }
+
+        public DateTime dtmDateEmpCeasedContribs
+        {
+            get
+            {
+                return _dtmDateEmpCeasedContribs;
+            }
+            set
+            {
+                _dtmDateEmpCeasedContribs = value;
+            }
+        }
+
+        public DateTime dtmDateEmpLastOptedOut
+        {
+            get
+            {
+                return _dtmDateEmpLastOptedOut;
+            }
+            set
+            {
+                _dtmDateEmpLastOptedOut = value;
+            }
+        }
+
+        public DateTime dtmDirectorDate
+        {
+            get
+            {
+                return _dtmDirectorDate;
+            }
+            set
+            {
+                _dtmDirectorDate = value;
+            }
+        }
+
+        public DateTime dtmEJPostponementDate
+        {
+            get
+            {
+                return _dtmEJPostponementDate;
+            }
+            set
+            {
+                _dtmEJPostponementDate = value;
+            }
+        }
+
+        public DateTime dtmEmpPostponementEndDate
+        {
+            get
+            {
+                return _dtmEmpPostponementEndDate;
+            }
+            set
+            {
+                _dtmEmpPostponementEndDate = value;
+            }
+        }
+
+        public DateTime dtmJobholderOptOut
+        {
+            get
+            {
+                return _dtmJobholderOptOut;
+            }
+            set
+            {
+                _dtmJobholderOptOut = value;
+            }
+        }
+
+        public DateTime dtmJoinDate
+        {
+            get
+            {
+                return _dtmJoinDate;
+            }
+            set
+            {
+                _dtmJoinDate = value;
+            }
+        }
+
+        public DateTime dtmLeaveDate
+        {
+            get
+            {
+                return _dtmLeaveDate;
+            }
+            set
+            {
+                _dtmLeaveDate = value;
+            }
+        }
+
+        public DateTime dtmOptInEnrolment
+        {
+            get
+            {
+                return _dtmOptInEnrolment;
+            }
+            set
+            {
+                _dtmOptInEnrolment = value;
+            }
+        }
+
+        public DateTime dtmPayDate
+        {
+            get
+            {
+                return _dtmPayDate;
+            }
+            set
+            {
+                _dtmPayDate = value;
+            }
+        }
+
+        public DateTime dtmWorkerPostponeDate
+        {
+            get
+            {
+                return _dtmWorkerPostponeDate;
+            }
+            set
+            {
+                _dtmWorkerPostponeDate = value;
             }
         }
 

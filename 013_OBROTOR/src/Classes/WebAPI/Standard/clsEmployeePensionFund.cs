@@ -1,3 +1,5 @@
+using System;
+
 namespace OBROTOR.Classes.WebAPI.Standard
 {
     /// <summary>
@@ -25,6 +27,7 @@ namespace OBROTOR.Classes.WebAPI.Standard
         private double _dblErPercent = 0;
         private double _dblMPEE = 0;
         private double _dblMPER = 0;
+        private DateTime _dtmPensionEndDate = DateTime.MinValue;
         private int _lngFKAEGroup = 0;
         private int _lngFKEmployee = 0;
         private int _lngFKLUPensionSchemeType = 0;
@@ -242,6 +245,18 @@ namespace OBROTOR.Classes.WebAPI.Standard
             set
             {
                 _dblMPER = value;
+            }
+        }
+
+        public DateTime dtmPensionEndDate
+        {
+            get
+            {
+                return _dtmPensionEndDate;
+            }
+            set
+            {
+                _dtmPensionEndDate = value;
             }
         }
 
