@@ -42,7 +42,7 @@ namespace IxneRex
                 // The e-mail address is passed through unchanged. Any case or whitespace matching
                 // is left to the procedure.
                 cmd.Parameters.Add("@strEmailAddress", SqlDbType.NVarChar).Value = vstrEmailAddress;
-                cmd.Parameters.Add("@lngenmStatus", SqlDbType.Int).Value = vintStatus;
+                cmd.Parameters.Add("@lngenmStatus ", SqlDbType.Int).Value = vintStatus;
                 
                 cmd.Connection = cnn;
                 cnn.Open();

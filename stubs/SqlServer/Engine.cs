@@ -556,7 +556,7 @@ namespace SqlServerStandIn
             for (int i = 0; i < ps.Count; i++)
             {
                 var p = ps[i]; string pn = p.VariableName.Value; var t = TType.From(p.DataType);
-                int ai = args.FindIndex(a => pn.Equals(a.Name, StringComparison.OrdinalIgnoreCase));
+                int ai = args.FindIndex(a => pn.Equals(a.Name?.TrimEnd(), StringComparison.OrdinalIgnoreCase));   // trailing spaces do not count, as in the TSQL collation
                 if (ai < 0 && i < args.Count && string.IsNullOrEmpty(args[i].Name)) ai = i;
                 object v;
                 if (ai >= 0) map[ai] = pn;
