@@ -1,5 +1,4 @@
 using System;
-using System.Data.SqlClient;
 using System.IO;
 using System.Linq;
 using DraleRix.AutoEnrolment.Enums;
@@ -29,16 +28,7 @@ namespace LORVAFEN.Tests
 
         private int Execute(string vstrSQL, params object[] vobjValues)
         {
-            using (SqlConnection cnn = new SqlConnection(mobjStandIn.ConnectionString("payroll")))
-            using (SqlCommand cmd = new SqlCommand(vstrSQL + "; SELECT CAST(SCOPE_IDENTITY() AS int)", cnn))
-            {
-                for (int i = 0; i < vobjValues.Length; i++)
-                {
-                    cmd.Parameters.AddWithValue("@p" + i, vobjValues[i]);
-                }
-                cnn.Open();
-                return Convert.ToInt32(cmd.ExecuteScalar());
-            }
+            return mobjStandIn.Execute("payroll", vstrSQL, vobjValues);
         }
 
         [Fact]

@@ -1,5 +1,4 @@
 using System;
-using System.Data.SqlClient;
 using System.IO;
 using StandIn;
 using Xunit;
@@ -21,21 +20,11 @@ namespace PayrollManagementControlCentre1617.Tests
         }
 
         /// <summary>
-        /// Runs one parameterised statement; @p0, @p1, ... take the values. Returns the new key
-        /// when the statement is an INSERT.
+        /// Runs one INSERT with the values as @p0, @p1, ...; returns the new row's key.
         /// </summary>
         public int Execute(string vstrSQL, params object[] vobjValues)
         {
-            using (SqlConnection cnn = new SqlConnection(mobjStandIn.ConnectionString("payroll")))
-            using (SqlCommand cmd = new SqlCommand(vstrSQL + (vstrSQL.StartsWith("INSERT") ? "; SELECT CAST(SCOPE_IDENTITY() AS int)" : ""), cnn))
-            {
-                for (int i = 0; i < vobjValues.Length; i++)
-                {
-                    cmd.Parameters.AddWithValue("@p" + i, vobjValues[i]);
-                }
-                cnn.Open();
-                return Convert.ToInt32(cmd.ExecuteScalar() ?? 0);
-            }
+            return mobjStandIn.Execute("payroll", vstrSQL, vobjValues);
         }
 
         public void Dispose()
