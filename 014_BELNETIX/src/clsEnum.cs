@@ -2,7 +2,7 @@ namespace BELNETIX
 {
     /// <summary>
     /// Enumerations of the data layer. Members are those that callers name; the values follow the
-    /// order of declaration.
+    /// order of declaration, except the activity columns', which take DraleRix's numbers for them.
     /// </summary>
     public class clsEnum
     {
