@@ -49,11 +49,6 @@ namespace Microsoft.Reporting.WinForms
             }
         }
 
-        public void SetParameters(ReportParameter parameter)
-        {
-            SetParameters(new[] { parameter });
-        }
-
         /// <summary>Renders into streams that the callback gives: one for "PDF", one per page for "Image" (EMF).</summary>
         public void Render(string format, string deviceInfo, CreateStreamCallback createStream, out Warning[] warnings)
         {

@@ -18,8 +18,6 @@ namespace Microsoft.Reporting.WinForms
     /// <summary>A problem the renderer met without failing; this renderer reports none.</summary>
     public sealed class Warning
     {
-        public string Code { get; internal set; }
-        public string Message { get; internal set; }
     }
 
     /// <summary>Thrown when a report cannot be processed: a missing definition or an undeclared parameter.</summary>
