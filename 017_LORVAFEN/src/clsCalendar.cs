@@ -19,7 +19,6 @@ namespace LORVAFEN
         public DateTime dtmEndDate { get; set; }
         public int intStartMonth { get; set; }
         public int intStartMonthAdjustment { get; set; }
-        public CalendarType enmCalendarType { get; set; }
 
         public List<clsSelectedDates> lstSelectedDates
         {
@@ -36,7 +35,6 @@ namespace LORVAFEN
         /// </summary>
         public clsCalendar(int vintFontSize, CalendarType venmCalendarType)
         {
-            enmCalendarType = venmCalendarType;
             this.Font = new Font(this.Font.FontFamily, vintFontSize);
             if (venmCalendarType == CalendarType.Periods)
             {
