@@ -34,6 +34,7 @@ GO
 
 INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (1, 1, 1, 1, 1, 3, '20160428', 2000, 1600)
 INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (1, 1, 1, 2, 2, 3, '20160527', 2000, 1600)
+INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (1, 1, 1, 12, 12, 3, '20170328', 2000, 1600)
 INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (2, 1, 1, 1, 1, 3, '20160428', 1500, 1250)
 INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (3, 2, 2, 1, 1, 3, '20160408', 400, 360)
 GO
