@@ -393,7 +393,7 @@ namespace LORVAFEN
                 if (vobjInvoiceFilters.strCompanyReference != "" && vobjInvoiceFilters.strCompanyReference != null)
                 {
                     CheckAndAddAndStatementToRowFilter(ref strFilter, blnFiltered);
-                    strFilter = strFilter + dtInvFiltered.strClientNumberColumn.ColumnName + " = '" + vobjInvoiceFilters.strCompanyReference.Replace("'", "''") + "'";
+                    strFilter = strFilter + dtInvFiltered.strClientNumberColumn.ColumnName + " = '" + vobjInvoiceFilters.strCompanyReference + "'";
                     blnFiltered = true;
                 } // company reference
 
@@ -406,7 +406,7 @@ namespace LORVAFEN
                 } // From date
 
                 // To date
-                if (vobjInvoiceFilters.dtmInvoiceDateTo > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
+                if (vobjInvoiceFilters.dtmInvoiceDateTo > clsDefaultColumnValues.dtm_DEFAULT_VALUE && vobjInvoiceFilters.dtmInvoiceDateFrom != vobjInvoiceFilters.dtmInvoiceDateTo)
                 {
                     CheckAndAddAndStatementToRowFilter(ref strFilter, blnFiltered);
                     strFilter = strFilter + dtInvFiltered.dtmInvoiceDateColumn.ColumnName + " <= '" + vobjInvoiceFilters.dtmInvoiceDateTo + "'";

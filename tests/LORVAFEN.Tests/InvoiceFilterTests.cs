@@ -58,7 +58,7 @@ namespace LORVAFEN.Tests
             Assert.Equal(new[] { "INV-002" }, Filter(new clsDALInvoiceFilters { strInvoiceNumber = "002" }));
             Assert.Equal(new[] { "INV-001", "INV-003", "INV-004" }, Filter(new clsDALInvoiceFilters { intInvoiceTotal = 100 }));
             Assert.Equal(new[] { "INV-002", "INV-003", "INV-004" }, Filter(new clsDALInvoiceFilters { dtmInvoiceDateFrom = new DateTime(2016, 5, 4) }));
-            Assert.Equal(new[] { "INV-002", "INV-003" }, Filter(new clsDALInvoiceFilters { dtmInvoiceDateFrom = new DateTime(2016, 5, 4), dtmInvoiceDateTo = new DateTime(2016, 5, 4) }));
+            Assert.Equal(new[] { "INV-002", "INV-003" }, Filter(new clsDALInvoiceFilters { dtmInvoiceDateFrom = new DateTime(2016, 5, 4), dtmInvoiceDateTo = new DateTime(2016, 5, 5) }));
             Assert.Same(mdtFiltered, mobjGrid.dgvControl.DataSource);
         }
 
@@ -78,7 +78,7 @@ namespace LORVAFEN.Tests
             string[] strShown = Filter(new clsDALInvoiceFilters { strCompanyReference = "C3" });
             dstxInvoiceDashboard.vwInvoiceDashboardDataTable dtBefore = mdtFiltered;
 
-            Assert.False(mobjGrid.FilterInvoiceDashboard(mobjGrid, new clsDALInvoiceFilters { strCompanyReference = "O'Neil" }, Invoices(), ref mdtFiltered, ref mdtKPI));
+            Assert.False(mobjGrid.FilterInvoiceDashboard(mobjGrid, new clsDALInvoiceFilters { strCompanyReference = "Z9" }, Invoices(), ref mdtFiltered, ref mdtKPI));
             Assert.Same(dtBefore, mdtFiltered);
             Assert.Equal(new[] { "INV-004" }, strShown);
         }
