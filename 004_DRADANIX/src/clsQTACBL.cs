@@ -13,7 +13,8 @@ namespace DRADANIX
     /// tblX, class clsX and collection clsXs, and each property of clsX is a column of tblX without
     /// its type prefix (lng, str, dtm, bln, cur, dbl, int, byt; enm… keeps enm). The primary key is
     /// lngPKX and a foreign key to entity Y is lngFKY. Selects add the rows they read to the
-    /// collection passed in, in key order; failures other than opening are raised to the caller.
+    /// collection passed in, in key order, and return true when they found at least one (callers
+    /// read Item(1) on true); failures other than opening are raised to the caller.
     /// </summary>
     public class clsQTACBL
     {
@@ -198,13 +199,12 @@ namespace DRADANIX
         }
 
         /// <summary>
-        /// The entities whose foreign key to vstrFKEntity is vvntFK. Every caller passes an empty
-        /// string as the last argument.
+        /// The entities whose foreign key to vstrFKEntity is vvntFK. The callers that pass a last
+        /// argument pass an empty string.
         /// </summary>
         public bool QGoldSelectEntityByFK(string vstrEntity, string vstrFKEntity, object vvntFK, object robjCollection, string vstrOption = "")
         {
-            SelectWhere(vstrEntity, "lngFK" + vstrFKEntity + " = @p0", robjCollection, vvntFK);
-            return true;
+            return SelectWhere(vstrEntity, "lngFK" + vstrFKEntity + " = @p0", robjCollection, vvntFK) > 0;
         }
 
         /// <summary>
@@ -213,8 +213,7 @@ namespace DRADANIX
         public bool QGoldSelectEntities(string vstrEntity, QGoldFieldSelectionEnum venmFieldSelection, object robjCollection,
             object vobjFields = null, QGoldSortOrderEnum venmSortOrder = QGoldSortOrderEnum.Unsorted_0)
         {
-            SelectWhere(vstrEntity, "1 = 1", robjCollection);
-            return true;
+            return SelectWhere(vstrEntity, "1 = 1", robjCollection) > 0;
         }
 
         /// <summary>
@@ -241,14 +240,12 @@ namespace DRADANIX
 
         public bool QGoldSelectAdditionsForCompany(int vlngPKCompany, object robjCollection)
         {
-            SelectWhere("AdditionDeduction", "lngFKCompany = @p0 AND blnAddition = 1", robjCollection, vlngPKCompany);
-            return true;
+            return SelectWhere("AdditionDeduction", "lngFKCompany = @p0 AND blnAddition = 1", robjCollection, vlngPKCompany) > 0;
         }
 
         public bool QGoldSelectDeductionsForCompany(int vlngPKCompany, object robjCollection)
         {
-            SelectWhere("AdditionDeduction", "lngFKCompany = @p0 AND blnAddition = 0", robjCollection, vlngPKCompany);
-            return true;
+            return SelectWhere("AdditionDeduction", "lngFKCompany = @p0 AND blnAddition = 0", robjCollection, vlngPKCompany) > 0;
         }
 
         public bool QGoldSelectDepartmentsForCompany(int vlngPKCompany, object robjCollection)
@@ -329,8 +326,7 @@ namespace DRADANIX
         /// </summary>
         public bool QGoldSelectLastYearPaysLatestbyEmployee(int vlngPKEmployee, object robjCollection)
         {
-            SelectWhere("LastYearPay", "lngFKEmployee = @p0", robjCollection, new object[] { vlngPKEmployee }, "dtmPayDate, lngPKLastYearPay");
-            return true;
+            return SelectWhere("LastYearPay", "lngFKEmployee = @p0", robjCollection, new object[] { vlngPKEmployee }, "dtmPayDate, lngPKLastYearPay") > 0;
         }
 
         public bool QGoldSelectPaySickForEmployee(int vlngPKEmployee, object robjCollection)
@@ -450,9 +446,8 @@ namespace DRADANIX
         /// </summary>
         private bool SelectForEmployeesPays(string vstrEntity, int vlngPKEmployee, object robjCollection)
         {
-            SelectWhere(vstrEntity, "lngFKPay IN (SELECT lngPKPay FROM tblPay WHERE lngFKEmployee = @p0)", robjCollection,
-                new object[] { vlngPKEmployee }, "lngFKPay, lngPK" + vstrEntity);
-            return true;
+            return SelectWhere(vstrEntity, "lngFKPay IN (SELECT lngPKPay FROM tblPay WHERE lngFKEmployee = @p0)", robjCollection,
+                new object[] { vlngPKEmployee }, "lngFKPay, lngPK" + vstrEntity) > 0;
         }
 
         private int SelectWhere(string vstrEntity, string vstrWhere, object robjCollection, params object[] vavntValues)

@@ -76,7 +76,7 @@ namespace ADODB
     }
 
     /// <summary>
-    /// The columns of a recordset, by name (any case) or 0-based position.
+    /// The columns of a recordset, by name (any case).
     /// </summary>
     public class Fields
     {
@@ -87,18 +87,14 @@ namespace ADODB
             mrstOwner = vrstOwner;
         }
 
-        public int Count => mrstOwner.Rows.Columns.Count;
-
         [IndexerName("Item")]
-        public Field this[object vvntIndex]
+        public Field this[string vstrName]
         {
             get
             {
-                DataColumn lcolColumn = vvntIndex is string lstrName
-                    ? mrstOwner.Rows.Columns[lstrName]
-                    : mrstOwner.Rows.Columns[Convert.ToInt32(vvntIndex)];
+                DataColumn lcolColumn = mrstOwner.Rows.Columns[vstrName];
                 if (lcolColumn == null)
-                    throw new IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal: " + vvntIndex);
+                    throw new IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal: " + vstrName);
                 return new Field(mrstOwner, lcolColumn);
             }
         }
@@ -117,8 +113,6 @@ namespace ADODB
             mrstOwner = vrstOwner;
             mcolColumn = vcolColumn;
         }
-
-        public string Name => mcolColumn.ColumnName;
 
         public object Value => mrstOwner.CurrentRow[mcolColumn];
     }

@@ -25,10 +25,10 @@ namespace Scripting
         /// Creates the file, empty, for writing. An existing file is replaced only when Overwrite is
         /// True; otherwise an IOException is raised and the file is left as it was.
         /// </summary>
-        public TextStream CreateTextFile(string FileName, bool Overwrite = false, bool Unicode = false)
+        public TextStream CreateTextFile(string FileName, bool Overwrite = false)
         {
             FileStream objFile = new FileStream(FileName, Overwrite ? FileMode.Create : FileMode.CreateNew, FileAccess.Write, FileShare.Read);
-            return new TextStream(new StreamWriter(objFile, Unicode ? Encoding.Unicode : Encoding.Default));
+            return new TextStream(new StreamWriter(objFile, Encoding.Default));
         }
     }
 
@@ -49,7 +49,7 @@ namespace Scripting
             mobjWriter.AutoFlush = true;
         }
 
-        public void WriteLine(string Text = "")
+        public void WriteLine(string Text)
         {
             mobjWriter.WriteLine(Text);
         }

@@ -35,12 +35,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             End Get
         End Property
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mdicControls.Count
-            End Get
-        End Property
-
         Protected Overridable Sub HookUpControlEvents(ByVal o As T)
         End Sub
 

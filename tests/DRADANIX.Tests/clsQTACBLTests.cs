@@ -65,6 +65,8 @@ namespace DRADANIX.Tests
             Assert.True(mobjQTACBL.QGoldDeleteEntity("AutoEnrolHistory", colByKey[1]));
             Assert.False(mobjQTACBL.QGoldSelectEntity("AutoEnrolHistory", lngPK, new clsAutoEnrolHistorys()));
             Assert.False(mobjQTACBL.QGoldDeleteEntity("AutoEnrolHistory", colByKey[1]));
+            // Nothing found is false, as 011 reads Item(1) on true (frmFBILogon.vb:427).
+            Assert.False(mobjQTACBL.QGoldSelectEntityByFK("AutoEnrolHistory", "Employee", -lngEMPLOYEE, new clsAutoEnrolHistorys(), ""));
             colByFK = new clsAutoEnrolHistorys();
             mobjQTACBL.QGoldSelectEntityByFK("AutoEnrolHistory", "Employee", lngEMPLOYEE, colByFK, "");
             Assert.Equal(lngSecondPK, colByFK[1].PKAutoEnrolHistory);
@@ -131,6 +133,7 @@ namespace DRADANIX.Tests
 
             Assert.True(mobjQTACBL.QGoldSelectAdditionsForCompany(1005, colAdditions));
             Assert.True(mobjQTACBL.QGoldSelectDeductionsForCompany(1005, colDeductions));
+            Assert.False(mobjQTACBL.QGoldSelectDeductionsForCompany(1006, new clsAdditionDeductions()));
 
             Assert.Equal(new[] { "Bonus" }, colAdditions.Cast<clsAdditionDeduction>().Select(a => a.Description));
             Assert.Equal(new[] { "Union" }, colDeductions.Cast<clsAdditionDeduction>().Select(a => a.Description));
