@@ -93,13 +93,13 @@ Imports System.Reflection
 	End Function
 
 	''' <summary>The rows of vstrEntity whose lngFK&lt;vstrFKEntity&gt; is vlngFK; callers pass "" as the last argument.</summary>
-	Public Function QGoldSelectEntityByFK(ByVal vstrEntity As String, ByVal vstrFKEntity As String, ByVal vlngFK As Integer, ByRef robjCollection As Object, Optional ByVal vstrOrderBy As String = "") As Boolean
-		QGoldSelectEntityByFK = SelectRows(vstrEntity, "SELECT * FROM tbl" & vstrEntity & " WHERE lngFK" & vstrFKEntity & " = @P0" & OrderBy(vstrEntity, vstrOrderBy), robjCollection, vlngFK)
+	Public Function QGoldSelectEntityByFK(ByVal vstrEntity As String, ByVal vstrFKEntity As String, ByVal vlngFK As Integer, ByRef robjCollection As Object, Optional ByVal vstrOption As String = "") As Boolean
+		QGoldSelectEntityByFK = SelectRows(vstrEntity, "SELECT * FROM tbl" & vstrEntity & " WHERE lngFK" & vstrFKEntity & " = @P0 ORDER BY lngPK" & vstrEntity, robjCollection, vlngFK)
 	End Function
 
 	''' <summary>Every row of vstrEntity; callers pass Nothing as the criteria.</summary>
 	Public Function QGoldSelectEntities(ByVal vstrEntity As String, ByVal venmFieldSelection As QGoldFieldSelectionEnum, ByRef robjCollection As Object, Optional ByVal vobjCriteria As Object = Nothing, Optional ByVal venmSortOrder As QGoldSortOrderEnum = QGoldSortOrderEnum.qgNoOrder) As Boolean
-		QGoldSelectEntities = SelectRows(vstrEntity, "SELECT * FROM tbl" & vstrEntity & OrderBy(vstrEntity, ""), robjCollection)
+		QGoldSelectEntities = SelectRows(vstrEntity, "SELECT * FROM tbl" & vstrEntity & " ORDER BY lngPK" & vstrEntity, robjCollection)
 	End Function
 
 	Public Function QGoldSelectDepartmentsForCompany(ByVal vlngPKCompany As Integer, ByRef robjDepartments As Object) As Boolean
@@ -177,10 +177,6 @@ Imports System.Reflection
 
 	Private Function SelectEmployeeAdditionDeductions(ByVal vlngPKEmployee As Integer, ByVal vblnAddition As Boolean, ByRef robjEmployeeAdditionDeductions As Object) As Boolean
 		SelectEmployeeAdditionDeductions = SelectRows("EmployeeAdditionDeduction", "SELECT tblEmployeeAdditionDeduction.* FROM tblEmployeeAdditionDeduction INNER JOIN tblAdditionDeduction ON tblAdditionDeduction.lngPKAdditionDeduction = tblEmployeeAdditionDeduction.lngFKAdditionDeduction WHERE tblEmployeeAdditionDeduction.lngFKEmployee = @P0 AND tblAdditionDeduction.blnAddition = @P1 ORDER BY tblEmployeeAdditionDeduction.lngPKEmployeeAdditionDeduction", robjEmployeeAdditionDeductions, vlngPKEmployee, vblnAddition)
-	End Function
-
-	Private Function OrderBy(ByVal vstrEntity As String, ByVal vstrOrderBy As String) As String
-		OrderBy = " ORDER BY " & If(Trim(vstrOrderBy) = "", "lngPK" & vstrEntity, vstrOrderBy)
 	End Function
 
 	''' <summary>
