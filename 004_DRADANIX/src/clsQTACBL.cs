@@ -156,7 +156,10 @@ namespace DRADANIX
                 {
                     rrstRecordset = new Recordset();
                 }
-                rrstRecordset.Open(vstrSQL, mcnnQGold);
+                using (SqlCommand cmdSelect = NewCommand(vstrSQL))
+                {
+                    rrstRecordset.Open(cmdSelect);
+                }
                 return true;
             }
             catch (Exception)

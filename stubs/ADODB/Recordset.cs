@@ -19,17 +19,6 @@ namespace ADODB
         private int mintPosition;
 
         /// <summary>
-        /// Runs the query on the open connection and holds its rows, the first one current.
-        /// </summary>
-        public void Open(string vstrSource, SqlConnection vcnnConnection)
-        {
-            using (SqlCommand lcmdCommand = new SqlCommand(vstrSource, vcnnConnection))
-            {
-                Open(lcmdCommand);
-            }
-        }
-
-        /// <summary>
         /// Runs the command, with its parameters, and holds its rows, the first one current.
         /// </summary>
         public void Open(SqlCommand vcmdSource)
