@@ -19,17 +19,6 @@ namespace ADODB
         private int mintPosition;
 
         /// <summary>
-        /// Runs the query on the open connection and holds its rows, the first one current.
-        /// </summary>
-        public void Open(string vstrSource, SqlConnection vcnnConnection)
-        {
-            using (SqlCommand lcmdCommand = new SqlCommand(vstrSource, vcnnConnection))
-            {
-                Open(lcmdCommand);
-            }
-        }
-
-        /// <summary>
         /// Runs the command, with its parameters, and holds its rows, the first one current.
         /// </summary>
         public void Open(SqlCommand vcmdSource)
@@ -76,7 +65,7 @@ namespace ADODB
     }
 
     /// <summary>
-    /// The columns of a recordset, by name (any case) or 0-based position.
+    /// The columns of a recordset, by name (any case).
     /// </summary>
     public class Fields
     {
@@ -87,18 +76,14 @@ namespace ADODB
             mrstOwner = vrstOwner;
         }
 
-        public int Count => mrstOwner.Rows.Columns.Count;
-
         [IndexerName("Item")]
-        public Field this[object vvntIndex]
+        public Field this[string vstrName]
         {
             get
             {
-                DataColumn lcolColumn = vvntIndex is string lstrName
-                    ? mrstOwner.Rows.Columns[lstrName]
-                    : mrstOwner.Rows.Columns[Convert.ToInt32(vvntIndex)];
+                DataColumn lcolColumn = mrstOwner.Rows.Columns[vstrName];
                 if (lcolColumn == null)
-                    throw new IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal: " + vvntIndex);
+                    throw new IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal: " + vstrName);
                 return new Field(mrstOwner, lcolColumn);
             }
         }
@@ -117,8 +102,6 @@ namespace ADODB
             mrstOwner = vrstOwner;
             mcolColumn = vcolColumn;
         }
-
-        public string Name => mcolColumn.ColumnName;
 
         public object Value => mrstOwner.CurrentRow[mcolColumn];
     }
