@@ -33,17 +33,20 @@ Partial Class frmMain
         cboSection.Items.Add("All sections")
         mcolSectionKeys.Add(mlngALL_SECTIONS)
 
+        cboSection.SelectedIndex = 0
+
+        ' Without a source connection the list stays empty until another source folder is given.
         If OpenSourceConnection() Then
             SelectSourceSectionRecords()
             For Each lobjSection In gobjGlobalData.SourceSections.CollectionObj
                 cboSection.Items.Add(lobjSection.Description)
                 mcolSectionKeys.Add(lobjSection.PKSection)
             Next
+            mblnLoading = False
+            ListCompanies()
         End If
 
-        cboSection.SelectedIndex = 0
         mblnLoading = False
-        ListCompanies()
 
         Exit Sub
 
