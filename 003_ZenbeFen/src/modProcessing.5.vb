@@ -743,7 +743,7 @@ ProcessPortalSetting_Error:
 							.lngPKPerson = -1
 
 							' FK Fields.
-							.lngFKLUCompany = vlngTargetPKCompany
+							.lngFKCompany = vlngTargetPKCompany
 							' The title lookup lists come from gobjGlobalData and are not loaded
 							' here, so they must already be filled before this function is called.
 							Call IdentifyTargetLUTitlePK(objSourcetblPersonRow.lngFKLUTitle, gobjGlobalData.SourceLUTitles, gobjGlobalData.TargetLUTitles, lngFKLUTitle)

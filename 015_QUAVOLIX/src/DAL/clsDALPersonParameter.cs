@@ -24,13 +24,13 @@ namespace QUAVOLIX
                 {
                     rcmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vdrPerson.lngPKPerson;
                 }
-                if (vdrPerson.IsNull("lngFKLUCompany"))
+                if (vdrPerson.IsNull("lngFKCompany"))
                 {
                     rcmd.Parameters.Add("@lngFKLUCompany", SqlDbType.Int).Value = 0;
                 }
                 else
                 {
-                    rcmd.Parameters.Add("@lngFKLUCompany", SqlDbType.Int).Value = vdrPerson.lngFKLUCompany;
+                    rcmd.Parameters.Add("@lngFKLUCompany", SqlDbType.Int).Value = vdrPerson.lngFKCompany;
                 }
                 if (vdrPerson.IsNull("lngFKLUTitle"))
                 {

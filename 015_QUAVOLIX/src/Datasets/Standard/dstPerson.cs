@@ -19,7 +19,7 @@ namespace QUAVOLIX.Datasets.Standard {
                 columnlngPKPerson.AutoIncrementStep = -1;
                 columnlngPKPerson.AllowDBNull = false;
                 this.PrimaryKey = new global::System.Data.DataColumn[] { columnlngPKPerson };
-                this.Columns.Add("lngFKLUCompany", typeof(int));
+                this.Columns.Add("lngFKCompany", typeof(int));
                 this.Columns.Add("lngFKLUTitle", typeof(int));
                 this.Columns.Add("lngenmContactType", typeof(int));
             }
@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 get {
                     return this.Rows.Count;
                 }
-            }
-            
-            public tblPersonRow this[int index] {
-                get {
-                    return ((tblPersonRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblPersonRow NewtblPersonRow() {
-                return ((tblPersonRow)(this.NewRow()));
             }
             
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
@@ -67,17 +57,17 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public int lngFKLUCompany {
+            public int lngFKCompany {
                 get {
                     try {
-                        return ((int)(this["lngFKLUCompany"]));
+                        return ((int)(this["lngFKCompany"]));
                     }
                     catch (global::System.InvalidCastException e) {
-                        throw new global::System.Data.StrongTypingException("The value for column \'lngFKLUCompany\' in table \'tblPerson\' is DBNull.", e);
+                        throw new global::System.Data.StrongTypingException("The value for column \'lngFKCompany\' in table \'tblPerson\' is DBNull.", e);
                     }
                 }
                 set {
-                    this["lngFKLUCompany"] = value;
+                    this["lngFKCompany"] = value;
                 }
             }
             
