@@ -16,7 +16,7 @@ Partial Module modProcessing
       .FKCompany = 1
       .FKEmployee = 1
       .DateChanged = Now
-      .TimeChanged = Now
+      .TimeChanged = TimeOfDay
       .ChangeDescription = "Tables populated by Year End migration from " & gobjGlobalData.SourceDBFile & " database in " & gobjGlobalData.SourceFolder
       .OldValue = CStr(1)
       .NewValue = CStr(1)

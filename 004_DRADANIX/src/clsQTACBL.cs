@@ -491,7 +491,10 @@ namespace DRADANIX
             SqlCommand cmdNew = new SqlCommand(vstrSQL, mcnnQGold);
             for (int intIndex = 0; intIndex < vavntValues.Length; intIndex++)
             {
-                cmdNew.Parameters.AddWithValue("@p" + intIndex, vavntValues[intIndex] ?? DBNull.Value);
+                object objValue = vavntValues[intIndex];
+                // A time of day alone (date 01/01/0001) goes as ADO's date variant carries it, on 30/12/1899.
+                if (objValue is DateTime dtmValue && dtmValue.Ticks < TimeSpan.TicksPerDay) objValue = DateTime.FromOADate(dtmValue.ToOADate());
+                cmdNew.Parameters.AddWithValue("@p" + intIndex, objValue ?? DBNull.Value);
             }
             return cmdNew;
         }
