@@ -30,16 +30,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblAccountRow this[int index] {
-                get {
-                    return ((tblAccountRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblAccountRow NewtblAccountRow() {
-                return ((tblAccountRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblAccountRow(builder);
             }

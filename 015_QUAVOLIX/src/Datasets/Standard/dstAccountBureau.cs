@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblAccountBureauRow this[int index] {
-                get {
-                    return ((tblAccountBureauRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblAccountBureauRow NewtblAccountBureauRow() {
-                return ((tblAccountBureauRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblAccountBureauRow(builder);
             }

@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblAccountCompanyRow this[int index] {
-                get {
-                    return ((tblAccountCompanyRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblAccountCompanyRow NewtblAccountCompanyRow() {
-                return ((tblAccountCompanyRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblAccountCompanyRow(builder);
             }

@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblAccountDBRow this[int index] {
-                get {
-                    return ((tblAccountDBRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblAccountDBRow NewtblAccountDBRow() {
-                return ((tblAccountDBRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblAccountDBRow(builder);
             }

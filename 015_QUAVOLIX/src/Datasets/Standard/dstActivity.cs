@@ -53,16 +53,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblActivityRow this[int index] {
-                get {
-                    return ((tblActivityRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblActivityRow NewtblActivityRow() {
-                return ((tblActivityRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblActivityRow(builder);
             }

@@ -33,16 +33,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblActivityDetailRow this[int index] {
-                get {
-                    return ((tblActivityDetailRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblActivityDetailRow NewtblActivityDetailRow() {
-                return ((tblActivityDetailRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblActivityDetailRow(builder);
             }

@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblBureauRow this[int index] {
-                get {
-                    return ((tblBureauRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblBureauRow NewtblBureauRow() {
-                return ((tblBureauRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblBureauRow(builder);
             }

@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblCompanyActivityRow this[int index] {
-                get {
-                    return ((tblCompanyActivityRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblCompanyActivityRow NewtblCompanyActivityRow() {
-                return ((tblCompanyActivityRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblCompanyActivityRow(builder);
             }

@@ -30,16 +30,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblCompanyBeneficaryCredentialRow this[int index] {
-                get {
-                    return ((tblCompanyBeneficaryCredentialRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblCompanyBeneficaryCredentialRow NewtblCompanyBeneficaryCredentialRow() {
-                return ((tblCompanyBeneficaryCredentialRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblCompanyBeneficaryCredentialRow(builder);
             }

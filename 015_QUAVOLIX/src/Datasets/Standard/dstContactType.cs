@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblContactTypeRow this[int index] {
-                get {
-                    return ((tblContactTypeRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblContactTypeRow NewtblContactTypeRow() {
-                return ((tblContactTypeRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblContactTypeRow(builder);
             }

@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblCredentialRow this[int index] {
-                get {
-                    return ((tblCredentialRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblCredentialRow NewtblCredentialRow() {
-                return ((tblCredentialRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblCredentialRow(builder);
             }

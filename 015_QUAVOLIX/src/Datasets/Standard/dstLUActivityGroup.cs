@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblLUActivityGroupRow this[int index] {
-                get {
-                    return ((tblLUActivityGroupRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblLUActivityGroupRow NewtblLUActivityGroupRow() {
-                return ((tblLUActivityGroupRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblLUActivityGroupRow(builder);
             }

@@ -30,16 +30,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblLUActivityTypeRow this[int index] {
-                get {
-                    return ((tblLUActivityTypeRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblLUActivityTypeRow NewtblLUActivityTypeRow() {
-                return ((tblLUActivityTypeRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblLUActivityTypeRow(builder);
             }

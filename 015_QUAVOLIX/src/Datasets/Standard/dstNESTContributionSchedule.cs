@@ -31,16 +31,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblNESTContributionScheduleRow this[int index] {
-                get {
-                    return ((tblNESTContributionScheduleRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblNESTContributionScheduleRow NewtblNESTContributionScheduleRow() {
-                return ((tblNESTContributionScheduleRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblNESTContributionScheduleRow(builder);
             }

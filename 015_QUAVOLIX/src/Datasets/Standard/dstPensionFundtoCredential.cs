@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblPensionFundtoCredentialRow this[int index] {
-                get {
-                    return ((tblPensionFundtoCredentialRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblPensionFundtoCredentialRow NewtblPensionFundtoCredentialRow() {
-                return ((tblPensionFundtoCredentialRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblPensionFundtoCredentialRow(builder);
             }

@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblPlannedPeriodRow this[int index] {
-                get {
-                    return ((tblPlannedPeriodRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblPlannedPeriodRow NewtblPlannedPeriodRow() {
-                return ((tblPlannedPeriodRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblPlannedPeriodRow(builder);
             }

@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblPlannedResourceRow this[int index] {
-                get {
-                    return ((tblPlannedResourceRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblPlannedResourceRow NewtblPlannedResourceRow() {
-                return ((tblPlannedResourceRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblPlannedResourceRow(builder);
             }

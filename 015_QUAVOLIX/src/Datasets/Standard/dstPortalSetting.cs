@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblPortalSettingRow this[int index] {
-                get {
-                    return ((tblPortalSettingRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblPortalSettingRow NewtblPortalSettingRow() {
-                return ((tblPortalSettingRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblPortalSettingRow(builder);
             }

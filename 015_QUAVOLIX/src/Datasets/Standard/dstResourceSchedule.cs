@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblResourceScheduleRow this[int index] {
-                get {
-                    return ((tblResourceScheduleRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblResourceScheduleRow NewtblResourceScheduleRow() {
-                return ((tblResourceScheduleRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblResourceScheduleRow(builder);
             }

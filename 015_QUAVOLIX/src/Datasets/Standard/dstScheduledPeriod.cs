@@ -28,16 +28,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblScheduledPeriodRow this[int index] {
-                get {
-                    return ((tblScheduledPeriodRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblScheduledPeriodRow NewtblScheduledPeriodRow() {
-                return ((tblScheduledPeriodRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblScheduledPeriodRow(builder);
             }

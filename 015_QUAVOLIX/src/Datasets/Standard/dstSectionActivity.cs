@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblSectionActivityRow this[int index] {
-                get {
-                    return ((tblSectionActivityRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblSectionActivityRow NewtblSectionActivityRow() {
-                return ((tblSectionActivityRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblSectionActivityRow(builder);
             }

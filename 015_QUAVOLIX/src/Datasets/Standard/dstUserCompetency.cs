@@ -29,16 +29,6 @@ namespace QUAVOLIX.Datasets.Standard {
                 }
             }
             
-            public tblUserCompetencyRow this[int index] {
-                get {
-                    return ((tblUserCompetencyRow)(this.Rows[index]));
-                }
-            }
-            
-            public tblUserCompetencyRow NewtblUserCompetencyRow() {
-                return ((tblUserCompetencyRow)(this.NewRow()));
-            }
-            
             protected override global::System.Data.DataRow NewRowFromBuilder(global::System.Data.DataRowBuilder builder) {
                 return new tblUserCompetencyRow(builder);
             }
