@@ -315,10 +315,6 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        If rcolCompanyMonths Is Nothing Then
-            rcolCompanyMonths = New RALNOVEL.clsCompanyMonths
-        End If
-
         SelectSourceCompanyMonths = gobjQTACBLSource.QGoldSelectEntityByFK("CompanyMonth", "Company", vlngPKCompany, rcolCompanyMonths, "lngMonthNumber")
 
         Exit Function
@@ -340,10 +336,6 @@ ErrLabel:
         Const strPROCEDURE_NAME As String = mstr_MODULE_NAME & ".SelectSourceCompanyWeeks"
 
         On Error GoTo ErrLabel
-
-        If rcolCompanyWeeks Is Nothing Then
-            rcolCompanyWeeks = New RALNOVEL.clsCompanyWeeks
-        End If
 
         SelectSourceCompanyWeeks = gobjQTACBLSource.QGoldSelectEntityByFK("CompanyWeek", "Company", vlngPKCompany, rcolCompanyWeeks, "lngWeekNumber")
 
@@ -367,10 +359,6 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        If rcolCompanyTwoWeeks Is Nothing Then
-            rcolCompanyTwoWeeks = New RALNOVEL.clsCompanyTwoWeeks
-        End If
-
         SelectSourceCompanyTwoWeeks = gobjQTACBLSource.QGoldSelectEntityByFK("CompanyTwoWeek", "Company", vlngPKCompany, rcolCompanyTwoWeeks, "lngWeekNumber")
 
         Exit Function
@@ -392,10 +380,6 @@ ErrLabel:
         Const strPROCEDURE_NAME As String = mstr_MODULE_NAME & ".SelectSourceCompanyFourWeeks"
 
         On Error GoTo ErrLabel
-
-        If rcolCompanyFourWeeks Is Nothing Then
-            rcolCompanyFourWeeks = New RALNOVEL.clsCompanyFourWeeks
-        End If
 
         SelectSourceCompanyFourWeeks = gobjQTACBLSource.QGoldSelectEntityByFK("CompanyFourWeek", "Company", vlngPKCompany, rcolCompanyFourWeeks, "lngWeekNumber")
 
@@ -419,10 +403,6 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        If rcolUserCompanys Is Nothing Then
-            rcolUserCompanys = New RALNOVEL.clsUserCompanys
-        End If
-
         SelectSourceUserCompanys = gobjQTACBLSource.QGoldSelectEntityByFK("UserCompany", "Company", vlngPKCompany, rcolUserCompanys)
 
         Exit Function
@@ -444,10 +424,6 @@ ErrLabel:
         Const strPROCEDURE_NAME As String = mstr_MODULE_NAME & ".SelectSourceCompanyExtensions"
 
         On Error GoTo ErrLabel
-
-        If rcolCompanyExtensions Is Nothing Then
-            rcolCompanyExtensions = New RALNOVEL.clsCompanyExtensions
-        End If
 
         SelectSourceCompanyExtensions = gobjQTACBLSource.QGoldSelectEntityByFK("CompanyExtension", "Company", vlngPKCompany, rcolCompanyExtensions)
 
@@ -471,10 +447,6 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        If rcolPaymentSources Is Nothing Then
-            rcolPaymentSources = New RALNOVEL.clsPaymentSources
-        End If
-
         SelectSourcePaymentSource = gobjQTACBLSource.QGoldSelectEntityByFK("PaymentSource", "Company", vlngPKCompany, rcolPaymentSources)
 
         Exit Function
@@ -496,10 +468,6 @@ ErrLabel:
         Const strPROCEDURE_NAME As String = mstr_MODULE_NAME & ".SelectSourceAEGroupRecords"
 
         On Error GoTo ErrLabel
-
-        If rcolAEGroups Is Nothing Then
-            rcolAEGroups = New RALNOVEL.clsAEGroups
-        End If
 
         SelectSourceAEGroupRecords = gobjQTACBLSource.QGoldSelectEntityByFK("AEGroup", "Company", vlngPKCompany, rcolAEGroups)
 
@@ -551,10 +519,6 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        If rcolCompanys Is Nothing Then
-            rcolCompanys = New RALNOVEL.clsCompanys
-        End If
-
         SelectSourceCompanyRecords = gobjQTACBLSource.QGoldSelectEntities("Company", RALNOVEL.clsQTACBL.QGoldFieldSelectionEnum.qgFieldsAll, rcolCompanys)
 
         Exit Function
@@ -578,10 +542,6 @@ ErrLabel:
         Const strPROCEDURE_NAME As String = mstr_MODULE_NAME & ".SelectSourceEmployeesForCompany"
 
         On Error GoTo ErrLabel
-
-        If rcolEmployees Is Nothing Then
-            rcolEmployees = New RALNOVEL.clsEmployeesForCompanys
-        End If
 
         SelectSourceEmployeesForCompany = gobjQTACBLSource.QGoldSelectEntityByFK("Employee", "Company", vlngPKCompany, rcolEmployees)
 
@@ -1080,10 +1040,6 @@ ErrLabel:
         Const strPROCEDURE_NAME As String = mstr_MODULE_NAME & ".SelectSourceReportRecords"
 
         On Error GoTo ErrLabel
-
-        If rcolReports Is Nothing Then
-            rcolReports = New RALNOVEL.clsReports
-        End If
 
         SelectSourceReportRecords = gobjQTACBLSource.QGoldSelectEntities("Report", RALNOVEL.clsQTACBL.QGoldFieldSelectionEnum.qgFieldsAll, rcolReports)
 
