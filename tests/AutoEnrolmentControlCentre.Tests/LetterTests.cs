@@ -9,6 +9,7 @@ using CALDATIX;
 using DraleRix.Payroll;
 using DraleRix.Reports.Enums;
 using Microsoft.Reporting.WinForms;
+using StandIn;
 using Xunit;
 using static DraleRix.Generic.Enums;
 
@@ -27,10 +28,10 @@ namespace AutoEnrolmentControlCentre.Tests
         /// <summary>A company of the section, one employee for each letter status given, and one history row each.</summary>
         private static (int intCompany, int[] intHistories, int[] intEmployees) Company(string vstrName, int vintSection, params int[] vintLetterStatuses)
         {
-            int intCompany = StandInFixture.Execute("INSERT INTO tblCompany (strCompanyName, lngFKSection) VALUES (@p0, @p1)", vstrName, vintSection);
-            int[] intEmployees = vintLetterStatuses.Select((s, i) => StandInFixture.Execute(
+            int intCompany = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName, lngFKSection) VALUES (@p0, @p1)", vstrName, vintSection);
+            int[] intEmployees = vintLetterStatuses.Select((s, i) => PayrollFixture.Execute(
                 "INSERT INTO tblEmployee (lngFKCompany, strForenames, strSurname) VALUES (@p0, @p1, @p2)", intCompany, "Ann", "Worker" + i)).ToArray();
-            int[] intHistories = vintLetterStatuses.Select((s, i) => StandInFixture.Execute(
+            int[] intHistories = vintLetterStatuses.Select((s, i) => PayrollFixture.Execute(
                 "INSERT INTO tblAutoEnrolHistory (lngFKEmployee, dtmTypeDate, lngAutoEnrolType, lngenmLetterStatus) VALUES (@p0, @p1, 1, @p2)",
                 intEmployees[i], new DateTime(2016, 5, 1), s)).ToArray();
             return (intCompany, intHistories, intEmployees);

@@ -6,6 +6,7 @@ using System.Reflection;
 using System.Windows.Forms;
 using BELNETIX;
 using CALDATIX;
+using StandIn;
 using Xunit;
 
 namespace PayrollManagementControlCentre1617.Tests
@@ -17,25 +18,18 @@ namespace PayrollManagementControlCentre1617.Tests
     [Collection("stand-in")]
     public class ControlCentreTests
     {
-        private readonly StandInFixture mobjDatabase;
-
-        public ControlCentreTests(StandInFixture vobjDatabase)
-        {
-            mobjDatabase = vobjDatabase;
-        }
-
         private int NewUser(string vstrUserName, string vstrLastName, string vstrPassword)
         {
-            return mobjDatabase.Execute("INSERT INTO tblUser (strUserName, strFirstName, strLastName, strPassword) VALUES (@p0, 'Jo', @p1, @p2)", vstrUserName, vstrLastName, vstrPassword);
+            return PayrollFixture.Execute("INSERT INTO tblUser (strUserName, strFirstName, strLastName, strPassword) VALUES (@p0, 'Jo', @p1, @p2)", vstrUserName, vstrLastName, vstrPassword);
         }
 
         private int NewCompany(string vstrName, params Tuple<string, bool>[] vobjEmployees)
         {
-            int intCompany = mobjDatabase.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", vstrName);
+            int intCompany = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", vstrName);
             foreach (Tuple<string, bool> objEmployee in vobjEmployees)
             {
-                int intPayFrequency = mobjDatabase.Execute("INSERT INTO tblLUPayFrequency (strPayFrequency) VALUES (@p0)", objEmployee.Item1);
-                mobjDatabase.Execute("INSERT INTO tblEmployee (lngFKCompany, lngFKLUPayFrequency, dtmLeaveDate) VALUES (@p0, @p1, @p2)",
+                int intPayFrequency = PayrollFixture.Execute("INSERT INTO tblLUPayFrequency (strPayFrequency) VALUES (@p0)", objEmployee.Item1);
+                PayrollFixture.Execute("INSERT INTO tblEmployee (lngFKCompany, lngFKLUPayFrequency, dtmLeaveDate) VALUES (@p0, @p1, @p2)",
                     intCompany, intPayFrequency, objEmployee.Item2 ? new DateTime(2016, 3, 31) : new DateTime(1900, 1, 1));
             }
             return intCompany;
@@ -79,11 +73,11 @@ namespace PayrollManagementControlCentre1617.Tests
             int intOwner = NewUser("zowner", "Owner", "x");
             int intAssignee = NewUser("zassignee", "Assignee", "x");
             NewUser("zcreator", "Creator", "pw");
-            mobjDatabase.Execute("INSERT INTO tblLUActivityType (strActivityTypeName, lngenmRescheduleAction, lngenmDefaultAction) VALUES ('Payroll run', 3, 4)");
-            mobjDatabase.Execute("INSERT INTO tblLUActivityType (strActivityTypeName, lngenmRescheduleAction, lngenmDefaultAction) VALUES ('Staff review', 1, 4)");
+            PayrollFixture.Execute("INSERT INTO tblLUActivityType (strActivityTypeName, lngenmRescheduleAction, lngenmDefaultAction) VALUES ('Payroll run', 3, 4)");
+            PayrollFixture.Execute("INSERT INTO tblLUActivityType (strActivityTypeName, lngenmRescheduleAction, lngenmDefaultAction) VALUES ('Staff review', 1, 4)");
             int intNew = NewCompany("Alpha Ltd", Tuple.Create("Monthly", false));
             int intBusy = NewCompany("Beta Ltd", Tuple.Create("Monthly", false));
-            mobjDatabase.Execute("INSERT INTO tblCompanyActivity (lngFKActivity, lngFKCompany) VALUES (0, @p0)", intBusy);
+            PayrollFixture.Execute("INSERT INTO tblCompanyActivity (lngFKActivity, lngFKCompany) VALUES (0, @p0)", intBusy);
             // As Program.Main does for the user named on its command line.
             dstUser.tblUserDataTable dtUser = (dstUser.tblUserDataTable)typeof(frmCreateActivitiesGlobally).Assembly
                 .GetType("PayrollManagementControlCentre1617.Program").GetField("gdtUser").GetValue(null);

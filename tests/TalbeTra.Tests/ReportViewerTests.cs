@@ -6,6 +6,7 @@ using System.Windows.Forms;
 using DraleRix.Payroll;
 using DraleRix.Reports.Enums;
 using Microsoft.Reporting.WinForms;
+using StandIn;
 using Xunit;
 
 namespace TalbeTra.Tests
@@ -22,24 +23,24 @@ namespace TalbeTra.Tests
 
         static ReportViewerTests()
         {
-            StandInFixture.Execute("INSERT INTO tblReport (lngReportNumber, strReportName, strReportFileName, strQueryName, lngFKReportMessage) VALUES (@p0, @p1, @p2, @p3, -1)",
+            PayrollFixture.Execute("INSERT INTO tblReport (lngReportNumber, strReportName, strReportFileName, strQueryName, lngFKReportMessage) VALUES (@p0, @p1, @p2, @p3, -1)",
                 mintREPORT_ID, "HMRC P32 Report", "rptReportHMRCRemittance.rdlc", "spxSelectReportHMRCRemittance");
         }
 
         /// <summary>A report run of the user for the company, with one row of amounts for each month given.</summary>
         private static void Run(int vintCompany, int vintUser, params int[] vintMonths)
         {
-            int intRun = StandInFixture.Execute("INSERT INTO tblReportIRRemittance (lngFKCompany, lngFKLUPayFrequency, lngFKLUTaxYear, lngFKUser) VALUES (@p0, 1, 1, @p1)", vintCompany, vintUser);
+            int intRun = PayrollFixture.Execute("INSERT INTO tblReportIRRemittance (lngFKCompany, lngFKLUPayFrequency, lngFKLUTaxYear, lngFKUser) VALUES (@p0, 1, 1, @p1)", vintCompany, vintUser);
             foreach (int intMonth in vintMonths)
             {
-                StandInFixture.Execute("INSERT INTO tblIRRemittanceExcludeCT (lngPKReportIRRemittance, lngFKCompany, lngFKUser, lngPayPeriod, lngSortOrder, strPayPeriodDesc, dblIncomeTax, dblNetNic) " +
+                PayrollFixture.Execute("INSERT INTO tblIRRemittanceExcludeCT (lngPKReportIRRemittance, lngFKCompany, lngFKUser, lngPayPeriod, lngSortOrder, strPayPeriodDesc, dblIncomeTax, dblNetNic) " +
                     "VALUES (@p0, @p1, @p2, @p3, @p3, @p4, @p5, @p6)", intRun, vintCompany, vintUser, intMonth, "Month " + intMonth, 1000.0 + intMonth, 400.25);
             }
         }
 
         private static int Runs(int vintUser)
         {
-            return StandInFixture.Execute("SELECT (SELECT COUNT(*) FROM tblReportIRRemittance WHERE lngFKUser = @p0) + (SELECT COUNT(*) FROM tblIRRemittanceExcludeCT WHERE lngFKUser = @p0)", vintUser);
+            return PayrollFixture.Execute("SELECT (SELECT COUNT(*) FROM tblReportIRRemittance WHERE lngFKUser = @p0) + (SELECT COUNT(*) FROM tblIRRemittanceExcludeCT WHERE lngFKUser = @p0)", vintUser);
         }
 
         private static frmSSRSViewer Viewer(int vintCompany, int vintUser, int vintStart, int vintEnd, ReportAction venmAction)
@@ -55,7 +56,7 @@ namespace TalbeTra.Tests
         [Fact]
         public void The_report_shows_on_screen_the_runs_months_and_the_run_is_removed_on_close()
         {
-            int intCompany = StandInFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Screen Remittance Ltd");
+            int intCompany = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Screen Remittance Ltd");
             Run(intCompany, 501, 1, 2);
             frmSSRSViewer frmViewer = Viewer(intCompany, 501, 1, 2, ReportAction.Review);
 
@@ -75,7 +76,7 @@ namespace TalbeTra.Tests
         [Fact]
         public void The_report_exports_a_pdf_named_for_the_company_and_its_months_and_the_run_is_removed()
         {
-            int intCompany = StandInFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Export Remittance Ltd");
+            int intCompany = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Export Remittance Ltd");
             string strFolder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PDF");
 
             Run(intCompany, 502, 1, 2, 3);
