@@ -4,6 +4,7 @@ using System.Data;
 using System.Linq;
 using System.Reflection;
 using Xunit;
+using static StandIn.RowValues;
 
 namespace CALDATIX.Tests
 {
@@ -61,26 +62,6 @@ namespace CALDATIX.Tests
         private static MethodInfo Method(object vobjBLL, string vstrName, int vintArguments)
         {
             return vobjBLL.GetType().GetMethods().FirstOrDefault(m => m.Name == vstrName && m.GetParameters().Length == vintArguments);
-        }
-
-        // A value that the column's type takes, different for each column and each pass.
-        private static object Value(DataColumn vcol, int vintPass)
-        {
-            int intSeed = vcol.Ordinal + 10 * vintPass;
-            switch (Type.GetTypeCode(vcol.DataType))
-            {
-                case TypeCode.String: return "v" + intSeed;
-                case TypeCode.Int32: return intSeed;
-                case TypeCode.Int64: return (long)intSeed;
-                case TypeCode.Int16: return (short)intSeed;
-                case TypeCode.Byte: return (byte)intSeed;
-                case TypeCode.Boolean: return vintPass == 1;
-                case TypeCode.Double: return intSeed + 0.5;
-                case TypeCode.Single: return intSeed + 0.5f;
-                case TypeCode.Decimal: return intSeed + 0.25m;
-                case TypeCode.DateTime: return new DateTime(2016, 4, 6).AddDays(intSeed);
-                default: return vcol.DataType == typeof(byte[]) ? new byte[] { 1, (byte)intSeed } : (object)DBNull.Value;
-            }
         }
 
         private static string Messages(object vobjMessages)

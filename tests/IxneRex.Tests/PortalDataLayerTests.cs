@@ -4,6 +4,7 @@ using System.Linq;
 using System.Reflection;
 using IxneRex.Datasets.Standard;
 using Xunit;
+using static StandIn.RowValues;
 
 namespace IxneRex.Tests
 {
@@ -117,19 +118,5 @@ namespace IxneRex.Tests
         }
 
         // A value that the column's type takes, different for each column and each pass.
-        private static object Value(DataColumn vcol, int vintPass)
-        {
-            int intSeed = vcol.Ordinal + 10 * vintPass;
-            switch (Type.GetTypeCode(vcol.DataType))
-            {
-                case TypeCode.String: return "v" + intSeed;
-                case TypeCode.Int32: return intSeed;
-                case TypeCode.Int64: return (long)intSeed;
-                case TypeCode.Boolean: return vintPass == 1;
-                case TypeCode.Double: return intSeed + 0.5;
-                case TypeCode.DateTime: return new DateTime(2016, 4, 6).AddDays(intSeed);
-                default: return new byte[] { 1, (byte)intSeed };
-            }
-        }
     }
 }
