@@ -116,7 +116,5 @@ namespace IxneRex.Tests
         {
             return vobjDAL.GetType().GetMethods().First(m => m.Name == vstrName && m.GetParameters().Length == vintArguments);
         }
-
-        // A value that the column's type takes, different for each column and each pass.
     }
 }
