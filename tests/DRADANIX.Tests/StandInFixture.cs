@@ -1,5 +1,4 @@
 using System;
-using System.Data.SqlClient;
 using StandIn;
 using Xunit;
 
@@ -25,15 +24,10 @@ namespace DRADANIX.Tests
 
         public string DataSource => "127.0.0.1," + mobjStandIn.Port;
 
-        /// <summary>Runs SQL that puts a test's rows in place; returns the first value it selects.</summary>
-        public object Execute(string vstrSQL)
+        /// <summary>Runs SQL that puts a test's rows in place; returns the key of the row it inserted.</summary>
+        public int Execute(string vstrSQL)
         {
-            using (SqlConnection cnn = new SqlConnection(mobjStandIn.ConnectionString("payroll")))
-            using (SqlCommand cmd = new SqlCommand(vstrSQL, cnn))
-            {
-                cnn.Open();
-                return cmd.ExecuteScalar();
-            }
+            return mobjStandIn.Execute("payroll", vstrSQL);
         }
 
         public void Dispose()

@@ -157,8 +157,8 @@ namespace DRADANIX.Tests
         [Fact]
         public void An_employees_pay_linked_rows_come_through_the_employees_pays_in_pay_order()
         {
-            int lngLaterPay = Convert.ToInt32(mobjFixture.Execute("INSERT INTO tblPay (lngFKEmployee, dtmPayDate) VALUES (1009, '20160501'); SELECT SCOPE_IDENTITY()"));
-            int lngOtherPay = Convert.ToInt32(mobjFixture.Execute("INSERT INTO tblPay (lngFKEmployee, dtmPayDate) VALUES (1010, '20160501'); SELECT SCOPE_IDENTITY()"));
+            int lngLaterPay = mobjFixture.Execute("INSERT INTO tblPay (lngFKEmployee, dtmPayDate) VALUES (1009, '20160501')");
+            int lngOtherPay = mobjFixture.Execute("INSERT INTO tblPay (lngFKEmployee, dtmPayDate) VALUES (1010, '20160501')");
             Insert("PaySick", new clsPaySick { FKPay = lngLaterPay, SickStartDate = new DateTime(2016, 4, 20), WaitingDays = 3 });
             Insert("PaySick", new clsPaySick { FKPay = lngOtherPay, SickStartDate = new DateTime(2016, 4, 21) });
             clsPaySicks colPaySicks = new clsPaySicks();
