@@ -15,7 +15,7 @@ namespace CALDATIX
         /// vstrSQL is passed on unchanged. The text and its parameters are entirely the caller's
         /// responsibility.
         /// </summary>
-        public bool GetDynamicSQL(ref DataTable rdtDynamicSQL, string vstrSQL)
+        public bool GetDynamicSQL(ref DataTable rdtDynamicSQL, string vstrSQL, params SqlParameter[] vobjParameters)
         {
             // declare output variable
             bool _blnReturn = true;
@@ -24,7 +24,7 @@ namespace CALDATIX
 
             try
             {
-                _blnReturn = _clsDALDynamicSQL.SelectRows(ref rdtDynamicSQL, vstrSQL);
+                _blnReturn = _clsDALDynamicSQL.SelectRows(ref rdtDynamicSQL, vstrSQL, vobjParameters);
             }
             catch (SqlException)
             {

@@ -5,12 +5,13 @@ using System.Data.SqlClient;
 namespace BELNETIX
 {
 	/// <summary>
-	/// Runs SQL text that the business layer composes (CommandType.Text) and loads the result.
+	/// Runs SQL text that the business layer composes (CommandType.Text), with the parameters given,
+	/// and loads the result.
 	/// The connection is its own, from clsConnection. Errors are rethrown to the caller.
 	/// </summary>
 	public class clsDALDynamicSQL
 	{
-		public bool SelectRows(ref DataTable rdtDynamicSQL, string vstrSQL)
+		public bool SelectRows(ref DataTable rdtDynamicSQL, string vstrSQL, params SqlParameter[] vobjParameters)
 		{
 			bool blnRowFound = true;
 			string strObjectName = "";
@@ -24,6 +25,7 @@ namespace BELNETIX
 				cmd.CommandType = CommandType.Text;
 				strObjectName = vstrSQL;
 				cmd.CommandText = strObjectName;
+				cmd.Parameters.AddRange(vobjParameters);
 				cmd.Connection = conn;
 				conn.Open();
 				rdtDynamicSQL.Load(cmd.ExecuteReader());

@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Data;
+using System.Data.SqlClient;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.Drawing.Printing;
@@ -9,6 +10,7 @@ using System.Text;
 using Microsoft.Reporting.WinForms;
 using BELNETIX;
 using CALDATIX;
+using DraleRix.Payroll;
 
 namespace TalbeTra
 {
@@ -19,10 +21,11 @@ namespace TalbeTra
     {
         /// <summary>
         /// Reads the report's tblReport row by its number, points the report at its definition
-        /// file in the report folder and gives it the rows of its query as the data set "dsReport".
-        /// A report number that is not registered throws.
+        /// file in the report folder and gives it the rows of its query for the selection's user,
+        /// company and pay periods as the data set "dsReport". A report number that is not
+        /// registered throws.
         /// </summary>
-        public bool LoadReportData(ref LocalReport rrptLocal, clsMain.ReportData vobjReportData)
+        public bool LoadReportData(ref LocalReport rrptLocal, clsMain.ReportData vobjReportData, clsSelectionIRRemittance vobjSelection)
         {
             clsReport objReport = new clsReport();
             clsDynamicSQL objDynamicSQL = new clsDynamicSQL();
@@ -37,7 +40,9 @@ namespace TalbeTra
                 }
                 // The file and query columns come with the row as read (tblReport's upgrade columns).
                 rrptLocal.ReportPath = DraleRix.Generic.clsIO.GetApplicationReportPath() + "\\" + dtReport[0]["strReportFileName"];
-                objDynamicSQL.GetDynamicSQL(ref dtData, "EXEC [dbo].[" + dtReport[0]["strQueryName"] + "]");
+                objDynamicSQL.GetDynamicSQL(ref dtData, "EXEC [dbo].[" + dtReport[0]["strQueryName"] + "] @lngFKUser, @lngFKCompany, @lngStartPayPeriod, @lngEndPayPeriod",
+                    new SqlParameter("@lngFKUser", vobjSelection.intFKUser), new SqlParameter("@lngFKCompany", vobjSelection.intFKCompany),
+                    new SqlParameter("@lngStartPayPeriod", vobjSelection.intStartPayPeriod), new SqlParameter("@lngEndPayPeriod", vobjSelection.intEndPayPeriod));
                 rrptLocal.DataSources.Clear();
                 rrptLocal.DataSources.Add(new ReportDataSource("dsReport", dtData));
             }

@@ -142,7 +142,7 @@ namespace TalbeTra
                 objLocalReport = this.ReportViewer2.LocalReport;
 
                 //Initialize the Report Object
-                objclsReportPrinting.LoadReportData(ref objLocalReport, mobjReportData);
+                objclsReportPrinting.LoadReportData(ref objLocalReport, mobjReportData, mobjSelection);
 
                 // Setup SSRS report parameters
                 objclsReports.SetSSRSParams(ref objLocalReport, mobjReportData.intReportID);

@@ -148,9 +148,14 @@ DELETE FROM [dbo].[tblReportIRRemittance]
 WHERE lngFKUser = @lngFK
 GO
 
--- The HMRC remittance report (report 2001): the pay period rows of each report run, which the
--- payroll program writes before the report is shown and which the report's post-processing removes.
+-- The HMRC remittance report (report 2001): the pay period rows of the user's report run for the
+-- company in the pay periods chosen, which the payroll program writes before the report is shown
+-- and which the report's post-processing removes.
 CREATE PROCEDURE [dbo].[spxSelectReportHMRCRemittance]
+    @lngFKUser [int],
+    @lngFKCompany [int],
+    @lngStartPayPeriod [int],
+    @lngEndPayPeriod [int]
 AS
 SELECT c.strCompanyName, d.strPayPeriodDesc, d.dblIncomeTax, d.dblSLoan, d.dblTaxCredits, d.dblNetNic,
        d.dblSicknessPaymentRec, d.dblMaternityPaymentRec, d.dblMaternityPaymentNIComp, d.dblPaternityPaymentRec,
@@ -158,5 +163,7 @@ SELECT c.strCompanyName, d.strPayPeriodDesc, d.dblIncomeTax, d.dblSLoan, d.dblTa
 FROM [dbo].[tblReportIRRemittance] r
 INNER JOIN [dbo].[tblIRRemittanceExcludeCT] d ON d.lngPKReportIRRemittance = r.lngPKReportIRRemittance
 INNER JOIN [dbo].[tblCompany] c ON c.lngPKCompany = r.lngFKCompany
+WHERE r.lngFKUser = @lngFKUser AND r.lngFKCompany = @lngFKCompany
+  AND d.lngPayPeriod BETWEEN @lngStartPayPeriod AND @lngEndPayPeriod
 ORDER BY c.strCompanyName, d.lngSortOrder, d.lngPayPeriod
 GO

@@ -95,11 +95,27 @@ namespace TalbeTra.Tests
         }
 
         [Fact]
+        public void The_export_holds_only_the_users_run_for_the_company_in_the_months_chosen()
+        {
+            int intHeron = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Heron Bakery");
+            int intOtter = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Otter Haulage");
+            Run(intHeron, 503, 1, 2, 3);
+            Run(intOtter, 504, 1);
+
+            Viewer(intHeron, 503, 1, 2, ReportAction.Export).Show();
+
+            string strPDF = Encoding.GetEncoding(28591).GetString(File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PDF", "Heron Bakery HMRC Remittance Month 1 to 2.pdf")));
+            Assert.Contains("dsReport: 2 row", strPDF);
+            Assert.DoesNotContain("Month 3", strPDF);
+            Assert.DoesNotContain("Otter", strPDF);
+        }
+
+        [Fact]
         public void A_report_number_that_is_not_registered_is_refused()
         {
             LocalReport rptLocal = new LocalReport();
 
-            Exception exc = Assert.ThrowsAny<Exception>(() => new clsReportPrinting().LoadReportData(ref rptLocal, new clsMain.ReportData { strReportName = "None", intReportID = 999 }));
+            Exception exc = Assert.ThrowsAny<Exception>(() => new clsReportPrinting().LoadReportData(ref rptLocal, new clsMain.ReportData { strReportName = "None", intReportID = 999 }, new clsSelectionIRRemittance()));
 
             Assert.Equal("Report 999 is not registered.", exc.Message);
         }
