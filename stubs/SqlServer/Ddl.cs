@@ -32,6 +32,8 @@ namespace SqlServerStandIn
                     {
                         string t = o.BaseIdentifier.Value;
                         if (Columns(t) == null) { if (d.IsIfExists) continue; throw new TsqlError(3701, $"Cannot drop the table '{t}', because it does not exist or you do not have permission.", 11); }
+                        if (Scalar("SELECT 1 FROM main.sqlite_master m, pragma_foreign_key_list(m.name) k WHERE m.type = 'table' AND k.\"table\" = @n COLLATE NOCASE AND m.name <> @n COLLATE NOCASE", A("@n", t)) != null)
+                            throw new TsqlError(3726, $"Could not drop object '{t}' because it is referenced by a FOREIGN KEY constraint.");
                         Raw($"DROP TABLE [{t}]");
                     }
                     break;

@@ -107,6 +107,18 @@ Public Class UpgradeTests
     End Sub
 
     <Fact>
+    Public Sub AnInvoiceEnteredAfterTheFirstRunOutlastsTheSecond()
+        Dim lstMessages As List(Of String) = Nothing
+        Assert.Equal(0, Start(lstMessages))
+        Execute("INSERT INTO tblInvoice (strInvoiceNumber) VALUES ('INV1')",
+                "INSERT INTO tblInvoiceItem (lngFKInvoice, strName) VALUES (@@IDENTITY, 'Payroll')")
+
+        ' the rerun's version-gated DROP TABLE tblInvoice is refused: tblInvoiceItem's key references it
+        Assert.Equal(0, Start(lstMessages))
+        Assert.Equal({"INV1 Payroll"}, Values("SELECT strInvoiceNumber + ' ' + strName FROM tblInvoice INNER JOIN tblInvoiceItem ON lngFKInvoice = lngPKInvoice"))
+    End Sub
+
+    <Fact>
     Public Sub AStatementThatFailsIsShownAndTheUpgradeStopsThere()
         Dim lstMessages As List(Of String) = Nothing
         Execute("CREATE TABLE tblAccountBureau (lngPKAccountBureau int NOT NULL)")
