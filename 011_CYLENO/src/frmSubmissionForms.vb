@@ -1,5 +1,5 @@
 ''' <summary>
-''' The forms that frmFBILogon, frmRegistration, frmPortalSettings and modAbsenceRecording open or
+''' The forms that frmFBILogon, frmRegistration and modAbsenceRecording open or
 ''' read and that these files do not hold: each has the members its callers use and shows what they
 ''' set for it. The HMRC documents themselves are built and sent by code that is not part of these
 ''' files.
@@ -70,18 +70,6 @@ Friend Class frmPayAdditionDeductions
         Controls.AddRange(New Control() {mecStartDate, mecEndDate})
         Text = "Pay Additions and Deductions"
     End Sub
-End Class
-
-Friend Class frmPortalSettingsActivateLink
-    Inherits frmSubmission
-
-    Public Sub New()
-        MyBase.New("Activate Link")
-    End Sub
-
-    Protected Overrides Function Details() As String
-        Return "Link this payroll to the portal."
-    End Function
 End Class
 
 ''' <summary>

@@ -219,4 +219,45 @@ Public Class ProgramTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ConfigureLinkStoresThePortalLoginThatCyteFenReadsAndSignsIn()
+        mobjDb.PortalApi().AddUser("link@example.com", "pw-link", "Lin", "Kerr")
+        mobjDb.UseCompany(mobjDb.NewCompany("Link Co"))
+        gobjGlobalData.CurrentUser = New DRADANIX.clsUser With {.PKUser = 1}
+        Using lfrmLink As New frmPortalSettingsActivateLink
+            lfrmLink.Show()
+            lfrmLink.txtEmail.Text = "link@example.com"
+            lfrmLink.txtPassword.Text = "pw-link"
+            lfrmLink.btnLink.PerformClick()
+            Assert.Equal("Signed in to the portal: the link between Talmevik Portal and Talmevik Payroll is configured.", lfrmLink.lblNotificationDescription.Text)
+        End Using
+        Dim lstrUsername = "", lstrPassword = ""
+        Assert.True(CALDATIX.clsAccount.GetLoginForPortal(lstrUsername, lstrPassword))
+        Assert.Equal({"link@example.com", "pw-link"}, {lstrUsername, lstrPassword})
+        Assert.Equal("link@example.com", mobjDb.Scalar("SELECT c.strUsername FROM tblPortalSetting s INNER JOIN tblCredential c ON c.lngPKCredential = s.lngFKCredential"))
+    End Sub
+
+    <Fact>
+    Public Sub ConfigureLinkStoresNothingWithoutEMailOrPasswordAndShowsThePortalsRefusalOfAWrongPassword()
+        mobjDb.PortalApi().AddUser("refused@example.com", "pw-right", "Ref", "Used")
+        mobjDb.UseCompany(mobjDb.NewCompany("Refused Co"))
+        gobjGlobalData.CurrentUser = New DRADANIX.clsUser With {.PKUser = 1}
+        Using lfrmLink As New frmPortalSettingsActivateLink
+            lfrmLink.Show()
+            lfrmLink.txtEmail.Text = " "
+            lfrmLink.txtPassword.Text = "pw-right"
+            lfrmLink.btnLink.PerformClick()
+            Assert.Equal("Link error: The portal e-mail address must be specified", lfrmLink.lblNotificationDescription.Text)
+            lfrmLink.txtEmail.Text = "refused@example.com"
+            lfrmLink.txtPassword.Text = ""
+            lfrmLink.btnLink.PerformClick()
+            Assert.Equal("Link error: The portal password must be specified", lfrmLink.lblNotificationDescription.Text)
+            Assert.Equal(0, CInt(mobjDb.Scalar("SELECT COUNT(*) FROM tblCredential WHERE strUsername IN ('', @p0)", "refused@example.com")))
+
+            lfrmLink.txtPassword.Text = "pw-wrong"
+            lfrmLink.btnLink.PerformClick()
+            Assert.Equal("Login Failed: The e-mail address or password is wrong.", lfrmLink.lblNotificationDescription.Text)
+        End Using
+    End Sub
+
 End Class

@@ -3,15 +3,16 @@ Imports System.IO
 
 ''' <summary>
 ''' Starts the SQL Server stand-in once for the run with a payroll database made from
-''' database/payroll/, points datafiles\payroll.ini beside the tests at it (the program and its
-''' business layer read it there), and puts in what every job of the program needs: a variant and
-''' its configuration, the pay frequencies and a user. The program's globals are then set as
-''' frmMDI sets them.
+''' database/payroll/ and a portal database, points datafiles\payroll.ini beside the tests at the
+''' payroll one (the program and its business layer read it there), and puts in what every job of
+''' the program needs: a variant and its configuration, the pay frequencies and a user. The
+''' program's globals are then set as frmMDI sets them.
 ''' </summary>
 Public NotInheritable Class StandInFixture
     Implements IDisposable
 
-    Private ReadOnly mobjStandIn As New StandIn.StandInServer("payroll")
+    Private ReadOnly mobjStandIn As New StandIn.StandInServer("payroll", "portal")
+    Private mobjPortalApi As StandIn.PortalApiServer
 
     Public ReadOnly Property ConnectionString As String
         Get
@@ -109,7 +110,16 @@ Public NotInheritable Class StandInFixture
         Return llngPKPay
     End Function
 
+    ''' <summary>
+    ''' The portal Web API stand-in on the portal database, started when first asked for.
+    ''' </summary>
+    Public Function PortalApi() As StandIn.PortalApiServer
+        If mobjPortalApi Is Nothing Then mobjPortalApi = New StandIn.PortalApiServer(mobjStandIn, "portal")
+        Return mobjPortalApi
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        If mobjPortalApi IsNot Nothing Then mobjPortalApi.Dispose()
         mobjStandIn.Dispose()
     End Sub
 
