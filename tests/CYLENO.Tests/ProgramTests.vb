@@ -222,7 +222,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub ConfigureLinkStoresThePortalLoginThatCyteFenReadsAndSignsIn()
         mobjDb.PortalApi().AddUser("link@example.com", "pw-link", "Lin", "Kerr")
-        mobjDb.UseCompany(mobjDb.NewCompany("Link Co"))
+        mobjDb.UseCompany(0)
         gobjGlobalData.CurrentUser = New DRADANIX.clsUser With {.PKUser = 1}
         Using lfrmLink As New frmPortalSettingsActivateLink
             lfrmLink.Show()
@@ -240,7 +240,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub ConfigureLinkStoresNothingWithoutEMailOrPasswordAndShowsThePortalsRefusalOfAWrongPassword()
         mobjDb.PortalApi().AddUser("refused@example.com", "pw-right", "Ref", "Used")
-        mobjDb.UseCompany(mobjDb.NewCompany("Refused Co"))
+        mobjDb.UseCompany(0)
         gobjGlobalData.CurrentUser = New DRADANIX.clsUser With {.PKUser = 1}
         Using lfrmLink As New frmPortalSettingsActivateLink
             lfrmLink.Show()
