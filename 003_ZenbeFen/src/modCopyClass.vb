@@ -12,8 +12,20 @@ Module modCopyClass
             .PKAEContact = vobjSource.PKAEContact
             .FKCompany = vobjSource.FKCompany
             .FKLUTitle = vobjSource.FKLUTitle
+            .ContactType = vobjSource.ContactType
+            .WPKAEContact = vobjSource.WPKAEContact
+            .enmPortalRowStatus = vobjSource.enmPortalRowStatus
+            .Address1 = vobjSource.Address1
+            .Address2 = vobjSource.Address2
+            .Address3 = vobjSource.Address3
+            .Address4 = vobjSource.Address4
+            .CompanyName = vobjSource.CompanyName
+            .Country = vobjSource.Country
+            .Email = vobjSource.Email
             .Forename = vobjSource.Forename
+            .Postcode = vobjSource.Postcode
             .Surname = vobjSource.Surname
+            .TelephoneNumber = vobjSource.TelephoneNumber
         End With
 
     End Sub
@@ -32,12 +44,35 @@ Module modCopyClass
 
         With robjTarget
             .PKAdditionDeduction = vobjSource.PKAdditionDeduction
+            .FKBillingRate = vobjSource.FKBillingRate
             .FKCompany = vobjSource.FKCompany
+            .FKCustomer = vobjSource.FKCustomer
             .FKDepartment = vobjSource.FKDepartment
             .FKGeneralLedger = vobjSource.FKGeneralLedger
             .Addition = vobjSource.Addition
+            .AttachableEarnings = vobjSource.AttachableEarnings
             .BACSDeduction = vobjSource.BACSDeduction
+            .CISDedn = vobjSource.CISDedn
+            .CarryForwardDeficit = vobjSource.CarryForwardDeficit
+            .GrossUp = vobjSource.GrossUp
+            .Holiday = vobjSource.Holiday
+            .HolidayCredits = vobjSource.HolidayCredits
+            .HolidayPay = vobjSource.HolidayPay
+            .NIC = vobjSource.NIC
+            .Pension = vobjSource.Pension
+            .QualifyingEarnings = vobjSource.QualifyingEarnings
+            .ReducingBalance = vobjSource.ReducingBalance
+            .SalaryExchange = vobjSource.SalaryExchange
+            .Tax = vobjSource.Tax
+            .UmbrellaExp = vobjSource.UmbrellaExp
+            .Var = vobjSource.Var
+            .Multiplier = vobjSource.Multiplier
+            .OptionalRate = vobjSource.OptionalRate
+            .PayslipPriority = vobjSource.PayslipPriority
+            .WPKAdditionDeduction = vobjSource.WPKAdditionDeduction
+            .enmPortalRowStatus = vobjSource.enmPortalRowStatus
             .Description = vobjSource.Description
+            .ShortDesc = vobjSource.ShortDesc
         End With
 
     End Sub
@@ -49,6 +84,7 @@ Module modCopyClass
             .FKLUBank = vobjSource.FKLUBank
             .BankAccountName = vobjSource.BankAccountName
             .BankAccountNo = vobjSource.BankAccountNo
+            .Blank = vobjSource.Blank
         End With
 
     End Sub
@@ -64,28 +100,111 @@ Module modCopyClass
             .FKLUBACSFileFormat = vobjSource.FKLUBACSFileFormat
             .FKContact = vobjSource.FKContact
             .FKPayslipReport = vobjSource.FKPayslipReport
+            .GLCode = vobjSource.GLCode
+            .GLCodeCompanyLength = vobjSource.GLCodeCompanyLength
+            .GLCodeDivisionLength = vobjSource.GLCodeDivisionLength
+            .GLCodeDepartmentLength = vobjSource.GLCodeDepartmentLength
+            .GLCodeLocationLength = vobjSource.GLCodeLocationLength
+            .GLCodeEventLength = vobjSource.GLCodeEventLength
+            .GLCodeCompanyPosition = vobjSource.GLCodeCompanyPosition
+            .GLCodeDivisionPosition = vobjSource.GLCodeDivisionPosition
+            .GLCodeDepartmentPosition = vobjSource.GLCodeDepartmentPosition
+            .GLCodeLocationPosition = vobjSource.GLCodeLocationPosition
+            .GLCodeEventPosition = vobjSource.GLCodeEventPosition
+            .VPCompanyRef = vobjSource.VPCompanyRef
             .CompanyName = vobjSource.CompanyName
+            .Address1 = vobjSource.Address1
+            .Address2 = vobjSource.Address2
+            .Address3 = vobjSource.Address3
+            .Address4 = vobjSource.Address4
+            .Postcode = vobjSource.Postcode
+            .Country = vobjSource.Country
+            .PhoneNumber = vobjSource.PhoneNumber
             .TaxRef = vobjSource.TaxRef
+            .AutoPayRef = vobjSource.AutoPayRef
+            .AutoPayAcNo = vobjSource.AutoPayAcNo
+            .AutoPayCustomerNumber = vobjSource.AutoPayCustomerNumber
+            .Department = vobjSource.Department
+            .Division = vobjSource.Division
+            .Location = vobjSource.Location
+            .ViewByDepartment = vobjSource.ViewByDepartment
+            .ViewByDivision = vobjSource.ViewByDivision
+            .ViewByLocation = vobjSource.ViewByLocation
             .NICMethod = vobjSource.NICMethod
             .CalculationType = vobjSource.CalculationType
+            .SERelief = vobjSource.SERelief
+            .ForenamesOnPayslip = vobjSource.ForenamesOnPayslip
+            .DisplayForenames = vobjSource.DisplayForenames
+            .ShowPayMethod = vobjSource.ShowPayMethod
+            .PrintZeroNetPay = vobjSource.PrintZeroNetPay
+            .EOYPermit = vobjSource.EOYPermit
+            .Rounding = vobjSource.Rounding
+            .StaffNoLength = vobjSource.StaffNoLength
             .PayPeriodsAccepted = vobjSource.PayPeriodsAccepted
             .Closed = vobjSource.Closed
             .Locked = vobjSource.Locked
             .TaxCodesUplifted = vobjSource.TaxCodesUplifted
+            .PrintSecurityPayslipBoxes = vobjSource.PrintSecurityPayslipBoxes
+            .SortByStaffNumber = vobjSource.SortByStaffNumber
+            .SortByStaffName = vobjSource.SortByStaffName
+            .SortByCurrentTaxPeriod = vobjSource.SortByCurrentTaxPeriod
+            .IncludeLeavers = vobjSource.IncludeLeavers
+            .AlwaysExpandDisplayTree = vobjSource.AlwaysExpandDisplayTree
             .MigrationToNextTaxYear = vobjSource.MigrationToNextTaxYear
+            .SinglePayslipPerPage = vobjSource.SinglePayslipPerPage
+            .ShowBACSHeader = vobjSource.ShowBACSHeader
+            .SchemeType = vobjSource.SchemeType
             .ECON = vobjSource.ECON
             .ECONSuffix = vobjSource.ECONSuffix
             .ECONSchemeType = vobjSource.ECONSchemeType
+            .LockedDate = vobjSource.LockedDate
             .LockedBy = vobjSource.LockedBy
+            .CreationDate = vobjSource.CreationDate
+            .ModificationDate = vobjSource.ModificationDate
+            .BACSDefaultPath = vobjSource.BACSDefaultPath
+            .ShowHolidayPay = vobjSource.ShowHolidayPay
+            .ShowEmployersPension = vobjSource.ShowEmployersPension
+            .PrintSalutation = vobjSource.PrintSalutation
+            .SuppressTitles = vobjSource.SuppressTitles
+            .ShowAddressOnPayrollLabels = vobjSource.ShowAddressOnPayrollLabels
+            .PayifNoHours = vobjSource.PayifNoHours
             .HolidayGPPer = vobjSource.HolidayGPPer
+            .GrossPayLimit = vobjSource.GrossPayLimit
+            .TreeViewDisplayOrder = vobjSource.TreeViewDisplayOrder
             .ShowHolidayCredits = vobjSource.ShowHolidayCredits
+            .RemittersNarrative = vobjSource.RemittersNarrative
+            .BeneficiaryNarrative = vobjSource.BeneficiaryNarrative
+            .PageThrowSections = vobjSource.PageThrowSections
+            .SupressSupercededP11 = vobjSource.SupressSupercededP11
+            .ParallelRun = vobjSource.ParallelRun
+            .BacsReportIncOpenedEmp = vobjSource.BacsReportIncOpenedEmp
+            .GoLiveDate = vobjSource.GoLiveDate
             .FKTaxDistrict = vobjSource.FKTaxDistrict
+            .CompanyGLCode = vobjSource.CompanyGLCode
+            .DisableHolCreditWarning = vobjSource.DisableHolCreditWarning
+            .CalcAuditNINetRebate = vobjSource.CalcAuditNINetRebate
+            .SuppressTitleShading = vobjSource.SuppressTitleShading
+            .HolCreditsIncStatPayments = vobjSource.HolCreditsIncStatPayments
             .SenderId = vobjSource.SenderId
+            .AuthenicationValue = vobjSource.AuthenicationValue
+            .P14UniqueID = vobjSource.P14UniqueID
+            .DefaultPayslipType = vobjSource.DefaultPayslipType
+            .EOYAccepted = vobjSource.EOYAccepted
             .ClientNumber = vobjSource.ClientNumber
+            .CompanyIndex = vobjSource.CompanyIndex
+            .AverageHoursPeriod = vobjSource.AverageHoursPeriod
             .FontSize = vobjSource.FontSize
+            .ShowEeCostIRRem = vobjSource.ShowEeCostIRRem
+            .EmployeePayAdvice = vobjSource.EmployeePayAdvice
             .FKSection = vobjSource.FKSection
+            .EmailAddress = vobjSource.EmailAddress
             .AccountOfficeRef = vobjSource.AccountOfficeRef
+            .AccountOffice = vobjSource.AccountOffice
+            .EmailPassword = vobjSource.EmailPassword
             .CessationDate = vobjSource.CessationDate
+            .FBI2Registered = vobjSource.FBI2Registered
+            .CHAPSAdviceIndicator = vobjSource.CHAPSAdviceIndicator
+            .CHAPSPaymentNarrative = vobjSource.CHAPSPaymentNarrative
             .EOYCorreleationID = vobjSource.EOYCorreleationID
             .EOYStatus = vobjSource.EOYStatus
             .EOYP35PartCorreleationID = vobjSource.EOYP35PartCorreleationID
@@ -95,36 +214,185 @@ Module modCopyClass
             .EOYError = vobjSource.EOYError
             .EOYP35PartError = vobjSource.EOYP35PartError
             .EOYP14PartError = vobjSource.EOYP14PartError
+            .YTDIRRem = vobjSource.YTDIRRem
             .UserDefinedLabel1 = vobjSource.UserDefinedLabel1
             .UserDefinedLabel2 = vobjSource.UserDefinedLabel2
             .UserDefinedLabel3 = vobjSource.UserDefinedLabel3
             .UserDefinedLabel4 = vobjSource.UserDefinedLabel4
             .UserDefinedLabel5 = vobjSource.UserDefinedLabel5
+            .FKCompanyExtension = vobjSource.FKCompanyExtension
+            .WindowedOHPZ1 = vobjSource.WindowedOHPZ1
+            .LogoLocation = vobjSource.LogoLocation
+            .Logo = vobjSource.Logo
+            .CoRegNo = vobjSource.CoRegNo
+            .VATNo = vobjSource.VATNo
+            .AccountNo = vobjSource.AccountNo
+            .PrePrintedStationary = vobjSource.PrePrintedStationary
+            .NonDisclosure = vobjSource.NonDisclosure
+            .NextInvoiceNo = vobjSource.NextInvoiceNo
+            .PaymentTerms = vobjSource.PaymentTerms
+            .InvoiceSchedule = vobjSource.InvoiceSchedule
+            .InvoiceTemplate = vobjSource.InvoiceTemplate
+            .InvoiceLines = vobjSource.InvoiceLines
+            .InvCellEmployeeNo = vobjSource.InvCellEmployeeNo
+            .InvCellEmployeeName = vobjSource.InvCellEmployeeName
+            .InvCellPosition = vobjSource.InvCellPosition
+            .InvCellDescription = vobjSource.InvCellDescription
+            .InvCellRate = vobjSource.InvCellRate
+            .InvCellHours = vobjSource.InvCellHours
+            .InvCellValue = vobjSource.InvCellValue
+            .InvCellReference = vobjSource.InvCellReference
+            .InvCellCoRegNo = vobjSource.InvCellCoRegNo
+            .InvCellVATNo = vobjSource.InvCellVATNo
+            .InvCellInvoiceNo = vobjSource.InvCellInvoiceNo
+            .InvCellInvoiceDate = vobjSource.InvCellInvoiceDate
+            .InvCellPONumber = vobjSource.InvCellPONumber
+            .InvCellAccountNo = vobjSource.InvCellAccountNo
+            .InvCellPaymentTerms = vobjSource.InvCellPaymentTerms
+            .InvCellLogo = vobjSource.InvCellLogo
+            .InvCellTotalNet = vobjSource.InvCellTotalNet
+            .InvCellTotalVAT = vobjSource.InvCellTotalVAT
+            .InvCellInvoiceTotal = vobjSource.InvCellInvoiceTotal
+            .InvoiceDetailStartRow = vobjSource.InvoiceDetailStartRow
+            .InvCellInvoiceHeading = vobjSource.InvCellInvoiceHeading
+            .InvoiceFolder = vobjSource.InvoiceFolder
+            .InvCellCustomerAddress = vobjSource.InvCellCustomerAddress
+            .SuppressTreeView = vobjSource.SuppressTreeView
+            .SubmissionSerialNo = vobjSource.SubmissionSerialNo
+            .CompanyBacsNo = vobjSource.CompanyBacsNo
+            .ShowERNI = vobjSource.ShowERNI
+            .AllowHolAccRelease = vobjSource.AllowHolAccRelease
+            .TemplateRef = vobjSource.TemplateRef
+            .MAMUTCompanyDatabaseID = vobjSource.MAMUTCompanyDatabaseID
+            .BasicPayAdjustment = vobjSource.BasicPayAdjustment
+            .ThreePartP45Stat = vobjSource.ThreePartP45Stat
+            .BacsPaymentType = vobjSource.BacsPaymentType
+            .ExcludeOnHold = vobjSource.ExcludeOnHold
+            .ShowErsNIEarnOnCalcAudit = vobjSource.ShowErsNIEarnOnCalcAudit
+            .PrintBoxesOnMasterMailer = vobjSource.PrintBoxesOnMasterMailer
+            .BankOfAmericaFormat = vobjSource.BankOfAmericaFormat
+            .CMECReference = vobjSource.CMECReference
+            .DEOFormat = vobjSource.DEOFormat
+            .Encryptemail = vobjSource.Encryptemail
+            .SuppressAddressOPHZ = vobjSource.SuppressAddressOPHZ
+            .APACSBACSNumber = vobjSource.APACSBACSNumber
+            .AutoReportsFolder = vobjSource.AutoReportsFolder
+            .EmailPayslipToEmp = vobjSource.EmailPayslipToEmp
             .PayFreqMigrated = vobjSource.PayFreqMigrated
+            .Salaried = vobjSource.Salaried
             .TargetPK = vobjSource.TargetPK
             .RTIEnabled = vobjSource.RTIEnabled
+            .BACSTELIP = vobjSource.BACSTELIP
             .FKRTILog = vobjSource.FKRTILog
             .RTIOnboarded = vobjSource.RTIOnboarded
+            .FinalSubmissionSubmitted = vobjSource.FinalSubmissionSubmitted
+            .IrregularPayment = vobjSource.IrregularPayment
             .NormalHoursWorked = vobjSource.NormalHoursWorked
+            .HolidayHours = vobjSource.HolidayHours
+            .HolsAllowance = vobjSource.HolsAllowance
             .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .PayRate = vobjSource.PayRate
+            .StdHours = vobjSource.StdHours
             .FKLUPensionSchemeType = vobjSource.FKLUPensionSchemeType
             .FKLUNICode = vobjSource.FKLUNICode
+            .FKPensionFund = vobjSource.FKPensionFund
+            .FaxNumber = vobjSource.FaxNumber
+            .Website = vobjSource.Website
+            .HMRCPaymentQuarterly = vobjSource.HMRCPaymentQuarterly
+            .WorkTimes = vobjSource.WorkTimes
+            .QuarterlyRptText = vobjSource.QuarterlyRptText
+            .QuartRptModified = vobjSource.QuartRptModified
+            .Signature = vobjSource.Signature
+            .PayDirect = vobjSource.PayDirect
             .TotalDue = vobjSource.TotalDue
             .EOYTotalSSPRecovery = vobjSource.EOYTotalSSPRecovery
+            .Footer = vobjSource.Footer
             .FKContactBureau = vobjSource.FKContactBureau
+            .TotalLinesOnUmbrella = vobjSource.TotalLinesOnUmbrella
             .DutyStart = vobjSource.DutyStart
+            .DBPasingEnd = vobjSource.DBPasingEnd
+            .WeeklyPostponement = vobjSource.WeeklyPostponement
+            .TwoWeeklyPostponement = vobjSource.TwoWeeklyPostponement
+            .FourWeeklyPostponement = vobjSource.FourWeeklyPostponement
+            .MonthlyPostponement = vobjSource.MonthlyPostponement
+            .EASNumberOfParts = vobjSource.EASNumberOfParts
+            .EASUniquePartID = vobjSource.EASUniquePartID
+            .EPSInactivityDate = vobjSource.EPSInactivityDate
+            .AnnualTaxMonth = vobjSource.AnnualTaxMonth
+            .HMRCPayment = vobjSource.HMRCPayment
+            .SplitPAYEScheme = vobjSource.SplitPAYEScheme
+            .OnePageCalcAuditReport = vobjSource.OnePageCalcAuditReport
+            .ForiegnTaxDeduction = vobjSource.ForiegnTaxDeduction
+            .FKAdditionDeductionForiegnTax = vobjSource.FKAdditionDeductionForiegnTax
             .AllowTalmevikToAssessWorkers = vobjSource.AllowTalmevikToAssessWorkers
             .FKAEPensionSchemeType = vobjSource.FKAEPensionSchemeType
             .ThreeYearAnniversary = vobjSource.ThreeYearAnniversary
+            .StagingAssesmentRun = vobjSource.StagingAssesmentRun
+            .EmploymentAllowance = vobjSource.EmploymentAllowance
             .COTAXUTR = vobjSource.COTAXUTR
+            .SAUTR = vobjSource.SAUTR
             .FKBankAccountHMRC = vobjSource.FKBankAccountHMRC
+            .UseBankForHMRCREpayments = vobjSource.UseBankForHMRCREpayments
+            .BankAccountDetailsSentToHMRC = vobjSource.BankAccountDetailsSentToHMRC
+            .EmpAllowSubmissionDate = vobjSource.EmpAllowSubmissionDate
             .MicroEmployerTempRelaxation = vobjSource.MicroEmployerTempRelaxation
+            .PostponeAssessonStaging = vobjSource.PostponeAssessonStaging
+            .PostponeNewEmployees = vobjSource.PostponeNewEmployees
+            .EnableEJPostponement = vobjSource.EnableEJPostponement
             .PRPalignedToTaxperiod = vobjSource.PRPalignedToTaxperiod
+            .ProRataAgreement = vobjSource.ProRataAgreement
+            .DelayAssessmentDate = vobjSource.DelayAssessmentDate
+            .WeeklyPostponementNewEmp = vobjSource.WeeklyPostponementNewEmp
+            .TwoWeeklyPostponementNewEmp = vobjSource.TwoWeeklyPostponementNewEmp
+            .FourWeeklyPostponementNewEmp = vobjSource.FourWeeklyPostponementNewEmp
+            .MonthlyPostponementNewEmp = vobjSource.MonthlyPostponementNewEmp
+            .PostponeAllNewEmps = vobjSource.PostponeAllNewEmps
+            .WeeklyPostponementEJ = vobjSource.WeeklyPostponementEJ
+            .TwoWeeklyPostponementEJ = vobjSource.TwoWeeklyPostponementEJ
+            .FourWeeklyPostponementEJ = vobjSource.FourWeeklyPostponementEJ
+            .MonthlyPostponementEJ = vobjSource.MonthlyPostponementEJ
+            .PostponeAllEJs = vobjSource.PostponeAllEJs
+            .DefineOwnPostponementOnStaging = vobjSource.DefineOwnPostponementOnStaging
+            .WholeMonthPostponementOnNewEmp = vobjSource.WholeMonthPostponementOnNewEmp
+            .WholeMonthPostponementOnEJ = vobjSource.WholeMonthPostponementOnEJ
+            .EffectiveDateOption = vobjSource.EffectiveDateOption
+            .EmailDeliveryMethodEnum = vobjSource.EmailDeliveryMethodEnum
+            .EmailSmtpServer = vobjSource.EmailSmtpServer
+            .EmailSmtpPortNo = vobjSource.EmailSmtpPortNo
+            .EmailLoginName = vobjSource.EmailLoginName
+            .EmailLoginPassword = vobjSource.EmailLoginPassword
+            .EmailSenderName = vobjSource.EmailSenderName
             .BFEmpAllowance = vobjSource.BFEmpAllowance
             .EASetAndEPSSubmittedPeriod = vobjSource.EASetAndEPSSubmittedPeriod
+            .EmailSmtpSSL = vobjSource.EmailSmtpSSL
+            .EmailSenderAddress = vobjSource.EmailSenderAddress
             .LastDateOfReportedInactivity = vobjSource.LastDateOfReportedInactivity
+            .EmailSubject = vobjSource.EmailSubject
+            .EmailMessage = vobjSource.EmailMessage
+            .enmPortalStatus = vobjSource.enmPortalStatus
+            .WPKCompany = vobjSource.WPKCompany
+            .enmPortalRowStatus = vobjSource.enmPortalRowStatus
             .EABroughtForwardPeriod = vobjSource.EABroughtForwardPeriod
+            .AEActionPlanCreated = vobjSource.AEActionPlanCreated
+            .AECostAnalysisProduced = vobjSource.AECostAnalysisProduced
+            .AEEmployerDataVerified = vobjSource.AEEmployerDataVerified
+            .AEDeclarationOfComplianceSubmitted = vobjSource.AEDeclarationOfComplianceSubmitted
+            .TalmevikToSubmitAEComms = vobjSource.TalmevikToSubmitAEComms
+            .TalmevikToProduceAELetters = vobjSource.TalmevikToProduceAELetters
+            .CompanyEmailSubject = vobjSource.CompanyEmailSubject
+            .CompanyEmailMessage = vobjSource.CompanyEmailMessage
+            .enmPensionCalculated = vobjSource.enmPensionCalculated
+            .NestRetrieveCurrentSetupDetails = vobjSource.NestRetrieveCurrentSetupDetails
+            .enmMonthlyPayslipDateSetting = vobjSource.enmMonthlyPayslipDateSetting
+            .DayOfMonth = vobjSource.DayOfMonth
+            .enmWeekInMonth = vobjSource.enmWeekInMonth
+            .enmDayOfWeek = vobjSource.enmDayOfWeek
+            .AutoEnrolmentNotes = vobjSource.AutoEnrolmentNotes
             .enmPayPeriodPRPType = vobjSource.enmPayPeriodPRPType
+            .AutoEnrolmentLetter = vobjSource.AutoEnrolmentLetter
+            .AutoEnrolmentInsert = vobjSource.AutoEnrolmentInsert
+            .NonEnrolmentLetter = vobjSource.NonEnrolmentLetter
+            .PostponementLetter = vobjSource.PostponementLetter
         End With
 
     End Sub
@@ -149,6 +417,11 @@ Module modCopyClass
             .PKCompanyAutomatedReport = vobjSource.PKCompanyAutomatedReport
             .ReportNumber = vobjSource.ReportNumber
             .FKCompany = vobjSource.FKCompany
+            .FKLUPayFrequency = vobjSource.FKLUPayFrequency
+            .FinalReport = vobjSource.FinalReport
+            .CheckingReport = vobjSource.CheckingReport
+            .EnumAction = vobjSource.EnumAction
+            .enmRecipient = vobjSource.enmRecipient
         End With
 
     End Sub
@@ -161,6 +434,9 @@ Module modCopyClass
             .ContractorUTR = vobjSource.ContractorUTR
             .NextCISDue = vobjSource.NextCISDue
             .FKCompany = vobjSource.FKCompany
+            .BACSListDates = vobjSource.BACSListDates
+            .ShowRetainedHolidayPay = vobjSource.ShowRetainedHolidayPay
+            .Costings = vobjSource.Costings
         End With
 
     End Sub
@@ -190,13 +466,25 @@ Module modCopyClass
             .NormalHoursWorked = vobjSource.NormalHoursWorked
             .P11DDue = vobjSource.P11DDue
             .ServicePayments = vobjSource.ServicePayments
+            .FKBankAccount = vobjSource.FKBankAccount
             .FKContact = vobjSource.FKContact
             .FKLUBACSFileFormat = vobjSource.FKLUBACSFileFormat
+            .FKLUCHAPSFileFormat = vobjSource.FKLUCHAPSFileFormat
             .FKLUNICode = vobjSource.FKLUNICode
             .FKLUPayFrequency = vobjSource.FKLUPayFrequency
             .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
+            .FKLUPensionSchemeType = vobjSource.FKLUPensionSchemeType
             .FKPayslipReport = vobjSource.FKPayslipReport
+            .FKSection = vobjSource.FKSection
             .FKTaxDistrict = vobjSource.FKTaxDistrict
+            .FirstFourWeeklyPayPeriodEndDate = vobjSource.FirstFourWeeklyPayPeriodEndDate
+            .FirstFourWeeklyPayslipDate = vobjSource.FirstFourWeeklyPayslipDate
+            .FirstMonthlyPayPeriodEndDate = vobjSource.FirstMonthlyPayPeriodEndDate
+            .FirstMonthlyPayslipDate = vobjSource.FirstMonthlyPayslipDate
+            .FirstTwoWeeklyPayPeriodEndDate = vobjSource.FirstTwoWeeklyPayPeriodEndDate
+            .FirstTwoWeeklyPayslipDate = vobjSource.FirstTwoWeeklyPayslipDate
+            .FirstWeeklyPayPeriodEndDate = vobjSource.FirstWeeklyPayPeriodEndDate
+            .FirstWeeklyPayslipDate = vobjSource.FirstWeeklyPayslipDate
         End With
 
     End Sub
@@ -205,6 +493,19 @@ Module modCopyClass
 
         With robjTarget
             .PKDefaultUserManagement = vobjSource.PKDefaultUserManagement
+            .ChangeEmployee = vobjSource.ChangeEmployee
+            .DeleteEmployee = vobjSource.DeleteEmployee
+            .ViewEmployee = vobjSource.ViewEmployee
+            .BackProcessEmployee = vobjSource.BackProcessEmployee
+            .ChangeCompany = vobjSource.ChangeCompany
+            .ViewCompany = vobjSource.ViewCompany
+            .CreateCompanies = vobjSource.CreateCompanies
+            .Supervisor = vobjSource.Supervisor
+            .FBI = vobjSource.FBI
+            .BackupAllowed = vobjSource.BackupAllowed
+            .ShowReportSelection = vobjSource.ShowReportSelection
+            .HideBulletinMsg = vobjSource.HideBulletinMsg
+            .AllowPayrollMode = vobjSource.AllowPayrollMode
         End With
 
     End Sub
@@ -244,6 +545,8 @@ Module modCopyClass
 
         With robjTarget
             .PKEmployee = vobjSource.PKEmployee
+            .QualTransferToAE = vobjSource.QualTransferToAE
+            .BFAlreadyPayingIntoAEScheme = vobjSource.BFAlreadyPayingIntoAEScheme
             .CurTaxAtWM = vobjSource.CurTaxAtWM
             .CurTaxPeriodWM = vobjSource.CurTaxPeriodWM
             .FPSSubmitted = vobjSource.FPSSubmitted
@@ -280,33 +583,91 @@ Module modCopyClass
             .FKLUPayFrequency = vobjSource.FKLUPayFrequency
             .FKLUPaymentMethod = vobjSource.FKLUPaymentMethod
             .FKLUPayrollStatus = vobjSource.FKLUPayrollStatus
+            .FKLUPensionSchemeType = vobjSource.FKLUPensionSchemeType
             .FKLUTitle = vobjSource.FKLUTitle
             .FKLUVPDBName = vobjSource.FKLUVPDBName
             .FKLocation = vobjSource.FKLocation
             .FKPaymentSource = vobjSource.FKPaymentSource
             .ActiveAEPension = vobjSource.ActiveAEPension
+            .AlreadyInQualifyingScheme = vobjSource.AlreadyInQualifyingScheme
+            .ApplyDirectorNIRules = vobjSource.ApplyDirectorNIRules
             .CumulativeTaxBasis = vobjSource.CumulativeTaxBasis
+            .Director = vobjSource.Director
+            .EJTriggeredDuringQualifyingPension = vobjSource.EJTriggeredDuringQualifyingPension
+            .EmpInQualifyingSchemePriorToStaging = vobjSource.EmpInQualifyingSchemePriorToStaging
+            .ExludedFromAE = vobjSource.ExludedFromAE
+            .HolidayHours = vobjSource.HolidayHours
             .IrregularPayment = vobjSource.IrregularPayment
+            .NoPostponement = vobjSource.NoPostponement
+            .OldPayrollIDUnknown = vobjSource.OldPayrollIDUnknown
+            .PostponementLetterReceived = vobjSource.PostponementLetterReceived
             .QPayMode = vobjSource.QPayMode
             .Salaried = vobjSource.Salaried
             .StudentLoan = vobjSource.StudentLoan
+            .MigrationDone = vobjSource.MigrationDone
+            .Subcontractor = vobjSource.Subcontractor
+            .HolsAllowance = vobjSource.HolsAllowance
+            .HolsTaken = vobjSource.HolsTaken
             .P45GP = vobjSource.P45GP
             .P45Tax = vobjSource.P45Tax
+            .PartnershipUTR = vobjSource.PartnershipUTR
             .PayRate = vobjSource.PayRate
+            .QualifyingEarnings = vobjSource.QualifyingEarnings
             .Salary = vobjSource.Salary
             .StdHours = vobjSource.StdHours
+            .SubContractorUTR = vobjSource.SubContractorUTR
+            .AEEmployeeEligibleDate = vobjSource.AEEmployeeEligibleDate
+            .AESchemeJoinDate = vobjSource.AESchemeJoinDate
+            .CategorisationDate = vobjSource.CategorisationDate
             .ContractualEnrolment = vobjSource.ContractualEnrolment
+            .DOB = vobjSource.DOB
+            .DateEmpCeasedContribs = vobjSource.DateEmpCeasedContribs
+            .DateEmpLastOptedOut = vobjSource.DateEmpLastOptedOut
             .DirectorDate = vobjSource.DirectorDate
+            .EJPostponementDate = vobjSource.EJPostponementDate
+            .EmpPostponementEndDate = vobjSource.EmpPostponementEndDate
             .JobholderOptOut = vobjSource.JobholderOptOut
             .JoinDate = vobjSource.JoinDate
+            .LeaveDate = vobjSource.LeaveDate
             .OptInEnrolment = vobjSource.OptInEnrolment
+            .PayDate = vobjSource.PayDate
             .WorkerPostponeDate = vobjSource.WorkerPostponeDate
+            .AECategory = vobjSource.AECategory
+            .BusinessType = vobjSource.BusinessType
+            .Gender = vobjSource.Gender
+            .MaritalStatus = vobjSource.MaritalStatus
+            .NOWPensionRecordType = vobjSource.NOWPensionRecordType
+            .RetirementAge = vobjSource.RetirementAge
+            .TaxTreatment = vobjSource.TaxTreatment
+            .WPKEmployee = vobjSource.WPKEmployee
+            .enmPortalRowStatus = vobjSource.enmPortalRowStatus
+            .Address1 = vobjSource.Address1
+            .Address2 = vobjSource.Address2
+            .Address3 = vobjSource.Address3
+            .Address4 = vobjSource.Address4
+            .CISCorrelationID = vobjSource.CISCorrelationID
+            .CISError = vobjSource.CISError
+            .CISStatus = vobjSource.CISStatus
+            .CompanyRegistrationNumber = vobjSource.CompanyRegistrationNumber
             .CurTaxCode = vobjSource.CurTaxCode
+            .EmailAddress = vobjSource.EmailAddress
+            .ForeignCountry = vobjSource.ForeignCountry
             .Forenames = vobjSource.Forenames
+            .HRVerificatioNo = vobjSource.HRVerificatioNo
             .IRPRNumber = vobjSource.IRPRNumber
+            .NINumber = vobjSource.NINumber
             .NormalHoursWorked = vobjSource.NormalHoursWorked
+            .OptoutRef = vobjSource.OptoutRef
+            .PartnershipName = vobjSource.PartnershipName
+            .PassportNo = vobjSource.PassportNo
+            .PhoneNumber = vobjSource.PhoneNumber
+            .PhoneNumber2 = vobjSource.PhoneNumber2
+            .Postcode = vobjSource.Postcode
             .StaffNo = vobjSource.StaffNo
+            .SubcontractorVerificationNumber = vobjSource.SubcontractorVerificationNumber
             .Surname = vobjSource.Surname
+            .TradingName = vobjSource.TradingName
+            .VATNumber = vobjSource.VATNumber
             .BFHolidayCreditsAccrued = vobjSource.BFHolidayCreditsAccrued
             .BFHolidayCreditsAdjustment = vobjSource.BFHolidayCreditsAdjustment
             .BFHolidayCreditsTaken = vobjSource.BFHolidayCreditsTaken
@@ -378,6 +739,7 @@ Module modCopyClass
             .TypeDate = vobjSource.TypeDate
             .AutoEnrolType = vobjSource.AutoEnrolType
             .enmLetterStatus = vobjSource.enmLetterStatus
+            .LetterSent = vobjSource.LetterSent
         End With
 
     End Sub
@@ -392,8 +754,28 @@ Module modCopyClass
             .FKPaymentSource = vobjSource.FKPaymentSource
             .FKPensionFund = vobjSource.FKPensionFund
             .AEPension = vobjSource.AEPension
+            .DBTransitionalPeriod = vobjSource.DBTransitionalPeriod
+            .EeAVCPercentage = vobjSource.EeAVCPercentage
+            .EmployeePercentage = vobjSource.EmployeePercentage
+            .EmployerPaysEeNIRebate = vobjSource.EmployerPaysEeNIRebate
+            .EmployerPercentage = vobjSource.EmployerPercentage
             .Limits = vobjSource.Limits
+            .MainPension = vobjSource.MainPension
+            .OptedOut = vobjSource.OptedOut
+            .SalaryExchange = vobjSource.SalaryExchange
+            .EEPerAVCValue = vobjSource.EEPerAVCValue
+            .EePercent = vobjSource.EePercent
+            .EmpAVCValue = vobjSource.EmpAVCValue
+            .ErNICReinvestment = vobjSource.ErNICReinvestment
+            .ErPercent = vobjSource.ErPercent
+            .MPEE = vobjSource.MPEE
+            .MPER = vobjSource.MPER
             .PensionEndDate = vobjSource.PensionEndDate
+            .OptIn = vobjSource.OptIn
+            .PenNo = vobjSource.PenNo
+            .WPKEmployeePensionFund = vobjSource.WPKEmployeePensionFund
+            .enmPortalRowStatus = vobjSource.enmPortalRowStatus
+            .EmployeeSchemeRef = vobjSource.EmployeeSchemeRef
         End With
 
     End Sub
@@ -471,6 +853,7 @@ Module modCopyClass
             .AuthenicationValue = vobjSource.AuthenicationValue
             .SenderId = vobjSource.SenderId
             .FKContact = vobjSource.FKContact
+            .FKLUSender = vobjSource.FKLUSender
         End With
 
     End Sub
@@ -492,6 +875,7 @@ Module modCopyClass
         With robjTarget
             .PKLUBank = vobjSource.PKLUBank
             .BankSortCode = vobjSource.BankSortCode
+            .BankName = vobjSource.BankName
         End With
 
     End Sub
@@ -543,6 +927,7 @@ Module modCopyClass
             .PKPayHistory = vobjSource.PKPayHistory
             .FKEmployee = vobjSource.FKEmployee
             .FKPayFrequency = vobjSource.FKPayFrequency
+            .PayDate = vobjSource.PayDate
         End With
 
     End Sub
@@ -553,6 +938,10 @@ Module modCopyClass
             .PKPaymentSource = vobjSource.PKPaymentSource
             .FKCompany = vobjSource.FKCompany
             .PaymentSource = vobjSource.PaymentSource
+            .WPKPortalPaymentSource = vobjSource.WPKPortalPaymentSource
+            .WFKCompany = vobjSource.WFKCompany
+            .enmPortalStatus = vobjSource.enmPortalStatus
+            .NESTPaymentSourceReference = vobjSource.NESTPaymentSourceReference
         End With
 
     End Sub
@@ -563,6 +952,8 @@ Module modCopyClass
             .PKPensionExport = vobjSource.PKPensionExport
             .FileDefinitionName = vobjSource.FileDefinitionName
             .FKBeneficiary = vobjSource.FKBeneficiary
+            .DefinitionName = vobjSource.DefinitionName
+            .SQLFrom = vobjSource.SQLFrom
         End With
 
     End Sub
@@ -598,7 +989,35 @@ Module modCopyClass
             .FKCompany = vobjSource.FKCompany
             .FKGeneralLedger = vobjSource.FKGeneralLedger
             .FKPaymentSource = vobjSource.FKPaymentSource
+            .DefaultAEPension = vobjSource.DefaultAEPension
+            .ERNISavingIncluded = vobjSource.ERNISavingIncluded
+            .EmployeeCalcBetweenAELowerAndUpper = vobjSource.EmployeeCalcBetweenAELowerAndUpper
+            .ErCalcBetweenAELowerAndUpper = vobjSource.ErCalcBetweenAELowerAndUpper
+            .MaxContribution = vobjSource.MaxContribution
+            .NetPayArrangement = vobjSource.NetPayArrangement
+            .PapdisFormat = vobjSource.PapdisFormat
+            .QualifyingScheme = vobjSource.QualifyingScheme
+            .SalaryExchange = vobjSource.SalaryExchange
+            .SelfCertified = vobjSource.SelfCertified
+            .EePercentage = vobjSource.EePercentage
+            .ErNICReinvestment = vobjSource.ErNICReinvestment
+            .ErPercentage = vobjSource.ErPercentage
+            .MaximumContribution = vobjSource.MaximumContribution
+            .MinEEContribution = vobjSource.MinEEContribution
+            .MinTotalContribution = vobjSource.MinTotalContribution
+            .AEPensionType = vobjSource.AEPensionType
+            .WPKPensionFund = vobjSource.WPKPensionFund
+            .enmPortalRowStatus = vobjSource.enmPortalRowStatus
+            .NOWERCode = vobjSource.NOWERCode
+            .NOWPayCode = vobjSource.NOWPayCode
+            .NOWSchemeCode = vobjSource.NOWSchemeCode
             .PensionFundName = vobjSource.PensionFundName
+            .SchemeRef = vobjSource.SchemeRef
+            .UsePensionProviderAPI = vobjSource.UsePensionProviderAPI
+            .enmPaymentStatus = vobjSource.enmPaymentStatus
+            .AcknowledgementID = vobjSource.AcknowledgementID
+            .PensionSync = vobjSource.PensionSync
+            .NESTGroupReference = vobjSource.NESTGroupReference
         End With
 
     End Sub
@@ -608,6 +1027,7 @@ Module modCopyClass
         With robjTarget
             .PKPrinter = vobjSource.PKPrinter
             .DeviceName = vobjSource.DeviceName
+            .PrinterName = vobjSource.PrinterName
         End With
 
     End Sub
@@ -632,6 +1052,7 @@ Module modCopyClass
         With robjTarget
             .PKReportDeptDivLoc = vobjSource.PKReportDeptDivLoc
             .FKCompany = vobjSource.FKCompany
+            .FKReport = vobjSource.FKReport
         End With
 
     End Sub
@@ -642,8 +1063,14 @@ Module modCopyClass
             .PKUser = vobjSource.PKUser
             .HideXMLMsg = vobjSource.HideXMLMsg
             .RTIUIEnabled = vobjSource.RTIUIEnabled
+            .FKCompany = vobjSource.FKCompany
+            .FKCurrentSection = vobjSource.FKCurrentSection
+            .FKEmployee = vobjSource.FKEmployee
             .Supervisor = vobjSource.Supervisor
             .UserName = vobjSource.UserName
+            .FirstName = vobjSource.FirstName
+            .LastName = vobjSource.LastName
+            .Password = vobjSource.Password
         End With
 
     End Sub

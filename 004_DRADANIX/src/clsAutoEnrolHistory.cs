@@ -14,6 +14,7 @@ namespace DRADANIX
         public int enmSubmissionStatus { get; set; }
         public int FKEmployee { get; set; }
         public int FKpay { get; set; }
+        public DateTime LetterSent { get; set; }
         public DateTime Modified { get; set; }
         public DateTime PertinentDate { get; set; }
         public DateTime TypeDate { get; set; }

@@ -9,6 +9,7 @@ namespace DRADANIX
         public string BankAccountName { get; set; }
         public int FKLUBank { get; set; }
         public string BankAccountNo { get; set; }
+        public bool Blank { get; set; }
     }
 
     public class clsBankAccounts : clsEntityCollection<clsBankAccount>

@@ -7,9 +7,12 @@ namespace DRADANIX
     {
         public int PKCompanyExtension { get; set; }
         public int AutoRepPayPeriod { get; set; }
+        public bool BACSListDates { get; set; }
         public double ContractorUTR { get; set; }
+        public int Costings { get; set; }
         public int FKCompany { get; set; }
         public double NextCISDue { get; set; }
+        public bool ShowRetainedHolidayPay { get; set; }
     }
 
     public class clsCompanyExtensions : clsEntityCollection<clsCompanyExtension>

@@ -84,6 +84,66 @@ namespace DRADANIX
         public bool UserDefinedFlag3 { get; set; }
         public bool UserDefinedFlag4 { get; set; }
         public bool UserDefinedFlag5 { get; set; }
+        public string Address1 { get; set; }
+        public string Address2 { get; set; }
+        public string Address3 { get; set; }
+        public string Address4 { get; set; }
+        public int AECategory { get; set; }
+        public DateTime AEEmployeeEligibleDate { get; set; }
+        public DateTime AESchemeJoinDate { get; set; }
+        public bool AlreadyInQualifyingScheme { get; set; }
+        public bool ApplyDirectorNIRules { get; set; }
+        public DateTime BFAlreadyPayingIntoAEScheme { get; set; }
+        public int BusinessType { get; set; }
+        public DateTime CategorisationDate { get; set; }
+        public string CISCorrelationID { get; set; }
+        public string CISError { get; set; }
+        public string CISStatus { get; set; }
+        public string CompanyRegistrationNumber { get; set; }
+        public DateTime DateEmpCeasedContribs { get; set; }
+        public DateTime DateEmpLastOptedOut { get; set; }
+        public bool Director { get; set; }
+        public DateTime DOB { get; set; }
+        public DateTime EJPostponementDate { get; set; }
+        public bool EJTriggeredDuringQualifyingPension { get; set; }
+        public string EmailAddress { get; set; }
+        public bool EmpInQualifyingSchemePriorToStaging { get; set; }
+        public DateTime EmpPostponementEndDate { get; set; }
+        public int enmPortalRowStatus { get; set; }
+        public bool ExludedFromAE { get; set; }
+        public int FKLUPensionSchemeType { get; set; }
+        public string ForeignCountry { get; set; }
+        public int Gender { get; set; }
+        public bool HolidayHours { get; set; }
+        public double HolsAllowance { get; set; }
+        public double HolsTaken { get; set; }
+        public string HRVerificatioNo { get; set; }
+        public DateTime LeaveDate { get; set; }
+        public int MaritalStatus { get; set; }
+        public bool MigrationDone { get; set; }
+        public string NINumber { get; set; }
+        public bool NoPostponement { get; set; }
+        public int NOWPensionRecordType { get; set; }
+        public bool OldPayrollIDUnknown { get; set; }
+        public string OptoutRef { get; set; }
+        public string PartnershipName { get; set; }
+        public double PartnershipUTR { get; set; }
+        public string PassportNo { get; set; }
+        public DateTime PayDate { get; set; }
+        public string PhoneNumber { get; set; }
+        public string PhoneNumber2 { get; set; }
+        public string Postcode { get; set; }
+        public bool PostponementLetterReceived { get; set; }
+        public double QualifyingEarnings { get; set; }
+        public bool QualTransferToAE { get; set; }
+        public int RetirementAge { get; set; }
+        public bool Subcontractor { get; set; }
+        public double SubContractorUTR { get; set; }
+        public string SubcontractorVerificationNumber { get; set; }
+        public int TaxTreatment { get; set; }
+        public string TradingName { get; set; }
+        public string VATNumber { get; set; }
+        public int WPKEmployee { get; set; }
     }
 
     public class clsEmployees : clsEntityCollection<clsEmployee>

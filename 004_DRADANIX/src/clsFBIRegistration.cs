@@ -9,6 +9,7 @@ namespace DRADANIX
         public string AgentID { get; set; }
         public string AuthenicationValue { get; set; }
         public int FKContact { get; set; }
+        public int FKLUSender { get; set; }
         public string SenderId { get; set; }
     }
 

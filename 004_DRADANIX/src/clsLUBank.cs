@@ -6,6 +6,7 @@ namespace DRADANIX
     public class clsLUBank
     {
         public int PKLUBank { get; set; }
+        public string BankName { get; set; }
         public string BankSortCode { get; set; }
     }
 

@@ -1,3 +1,5 @@
+using System;
+
 namespace DRADANIX
 {
     /// <summary>
@@ -8,5 +10,6 @@ namespace DRADANIX
         public int PKPayHistory { get; set; }
         public int FKEmployee { get; set; }
         public int FKPayFrequency { get; set; }
+        public DateTime PayDate { get; set; }
     }
 }

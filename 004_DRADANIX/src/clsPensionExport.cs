@@ -6,8 +6,10 @@ namespace DRADANIX
     public class clsPensionExport
     {
         public int PKPensionExport { get; set; }
+        public string DefinitionName { get; set; }
         public string FileDefinitionName { get; set; }
         public int FKBeneficiary { get; set; }
+        public string SQLFrom { get; set; }
     }
 
     public class clsPensionExports : clsEntityCollection<clsPensionExport>

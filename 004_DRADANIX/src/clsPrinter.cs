@@ -7,6 +7,7 @@ namespace DRADANIX
     {
         public int PKPrinter { get; set; }
         public string DeviceName { get; set; }
+        public string PrinterName { get; set; }
     }
 
     public class clsPrinters : clsEntityCollection<clsPrinter>

@@ -11,7 +11,7 @@ namespace DRADANIX
     /// <summary>
     /// The entity layer's way into the payroll database. Entities are named: entity X is table
     /// tblX, class clsX and collection clsXs, and each property of clsX is a column of tblX without
-    /// its type prefix (lng, str, dtm, bln, cur, dbl, int, byt; enm… keeps enm). The primary key is
+    /// its type prefix (lng, str, dtm, bln, cur, dbl, int, byt, img; enm… keeps enm). The primary key is
     /// lngPKX and a foreign key to entity Y is lngFKY. Selects add the rows they read to the
     /// collection passed in, in key order, and return true when they found at least one (callers
     /// read Item(1) on true); failures other than opening are raised to the caller.
@@ -19,7 +19,7 @@ namespace DRADANIX
     public class clsQTACBL
     {
         private const string mstr_MODULE_NAME = "clsQTACBL";
-        private static readonly string[] mastrTYPE_PREFIXES = { "lng", "str", "dtm", "bln", "cur", "dbl", "int", "byt" };
+        private static readonly string[] mastrTYPE_PREFIXES = { "lng", "str", "dtm", "bln", "cur", "dbl", "int", "byt", "img" };
 
         /// <summary>
         /// Which fields a select is to fill. Every select reads all columns of its table, so each

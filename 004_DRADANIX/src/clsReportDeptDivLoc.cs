@@ -7,6 +7,7 @@ namespace DRADANIX
     {
         public int PKReportDeptDivLoc { get; set; }
         public int FKCompany { get; set; }
+        public int FKReport { get; set; }
     }
 
     public class clsReportDeptDivLocs : clsEntityCollection<clsReportDeptDivLoc>

@@ -6,7 +6,13 @@ namespace DRADANIX
     public class clsUser
     {
         public int PKUser { get; set; }
+        public string FirstName { get; set; }
+        public int FKCompany { get; set; }
+        public int FKCurrentSection { get; set; }
+        public int FKEmployee { get; set; }
         public bool HideXMLMsg { get; set; }
+        public string LastName { get; set; }
+        public string Password { get; set; }
         public bool RTIUIEnabled { get; set; }
         public bool Supervisor { get; set; }
         public string UserName { get; set; }

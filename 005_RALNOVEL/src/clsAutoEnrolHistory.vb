@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one AutoEnrolHistory row (table tblAutoEnrolHistory):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsAutoEnrolHistory_NET.clsAutoEnrolHistory")> Public Class clsAutoEnrolHistory
 	
@@ -22,6 +22,7 @@ Option Explicit On
 	Private mdtmTypeDate As Date
 	Private mlngAutoEnrolType As Integer
 	Private mlngenmLetterStatus As Integer
+	Private mdtmLetterSent As Date
 	
 	Public Property PKAutoEnrolHistory() As Integer
 		Get
@@ -110,6 +111,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngenmLetterStatus = Value
+		End Set
+	End Property
+	
+	Public Property LetterSent() As Date
+		Get
+			LetterSent = mdtmLetterSent
+		End Get
+		Set(ByVal Value As Date)
+			mdtmLetterSent = Value
 		End Set
 	End Property
 End Class

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one BankAccount row (table tblBankAccount):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsBankAccount_NET.clsBankAccount")> Public Class clsBankAccount
 	
@@ -16,6 +16,7 @@ Option Explicit On
 	Private mlngFKLUBank As Integer
 	Private mstrBankAccountName As String
 	Private mstrBankAccountNo As String
+	Private mblnBlank As Boolean
 	
 	Public Property PKBankAccount() As Integer
 		Get
@@ -50,6 +51,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrBankAccountNo = Value
+		End Set
+	End Property
+	
+	Public Property Blank() As Boolean
+		Get
+			Blank = mblnBlank
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnBlank = Value
 		End Set
 	End Property
 End Class

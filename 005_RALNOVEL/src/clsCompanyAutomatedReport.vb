@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one CompanyAutomatedReport row (table tblCompanyAutomatedReport):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsCompanyAutomatedReport_NET.clsCompanyAutomatedReport")> Public Class clsCompanyAutomatedReport
 	
@@ -15,6 +15,11 @@ Option Explicit On
 	Private mlngPKCompanyAutomatedReport As Integer
 	Private mlngReportNumber As Integer
 	Private mlngFKCompany As Integer
+	Private mlngFKLUPayFrequency As Integer
+	Private mblnFinalReport As Boolean
+	Private mblnCheckingReport As Boolean
+	Private mlngEnumAction As Integer
+	Private mlngenmRecipient As Integer
 	
 	Public Property PKCompanyAutomatedReport() As Integer
 		Get
@@ -40,6 +45,51 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKCompany = Value
+		End Set
+	End Property
+	
+	Public Property FKLUPayFrequency() As Integer
+		Get
+			FKLUPayFrequency = mlngFKLUPayFrequency
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUPayFrequency = Value
+		End Set
+	End Property
+	
+	Public Property FinalReport() As Boolean
+		Get
+			FinalReport = mblnFinalReport
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnFinalReport = Value
+		End Set
+	End Property
+	
+	Public Property CheckingReport() As Boolean
+		Get
+			CheckingReport = mblnCheckingReport
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnCheckingReport = Value
+		End Set
+	End Property
+	
+	Public Property EnumAction() As Integer
+		Get
+			EnumAction = mlngEnumAction
+		End Get
+		Set(ByVal Value As Integer)
+			mlngEnumAction = Value
+		End Set
+	End Property
+	
+	Public Property enmRecipient() As Integer
+		Get
+			enmRecipient = mlngenmRecipient
+		End Get
+		Set(ByVal Value As Integer)
+			mlngenmRecipient = Value
 		End Set
 	End Property
 End Class

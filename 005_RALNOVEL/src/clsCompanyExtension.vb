@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one CompanyExtension row (table tblCompanyExtension):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsCompanyExtension_NET.clsCompanyExtension")> Public Class clsCompanyExtension
 	
@@ -17,6 +17,9 @@ Option Explicit On
 	Private mdblContractorUTR As Double
 	Private mdblNextCISDue As Double
 	Private mlngFKCompany As Integer
+	Private mblnBACSListDates As Boolean
+	Private mblnShowRetainedHolidayPay As Boolean
+	Private mlngCostings As Integer
 	
 	Public Property PKCompanyExtension() As Integer
 		Get
@@ -60,6 +63,33 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKCompany = Value
+		End Set
+	End Property
+	
+	Public Property BACSListDates() As Boolean
+		Get
+			BACSListDates = mblnBACSListDates
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnBACSListDates = Value
+		End Set
+	End Property
+	
+	Public Property ShowRetainedHolidayPay() As Boolean
+		Get
+			ShowRetainedHolidayPay = mblnShowRetainedHolidayPay
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnShowRetainedHolidayPay = Value
+		End Set
+	End Property
+	
+	Public Property Costings() As Integer
+		Get
+			Costings = mlngCostings
+		End Get
+		Set(ByVal Value As Integer)
+			mlngCostings = Value
 		End Set
 	End Property
 End Class

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one DefaultCompany row (table tblDefaultCompany):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsDefaultCompany_NET.clsDefaultCompany")> Public Class clsDefaultCompany
 	
@@ -20,13 +20,25 @@ Option Explicit On
 	Private mstrNormalHoursWorked As String
 	Private mblnP11DDue As Boolean
 	Private mblnServicePayments As Boolean
+	Private mlngFKBankAccount As Integer
 	Private mlngFKContact As Integer
 	Private mlngFKLUBACSFileFormat As Integer
+	Private mlngFKLUCHAPSFileFormat As Integer
 	Private mlngFKLUNICode As Integer
 	Private mlngFKLUPayFrequency As Integer
 	Private mlngFKLUPaymentMethod As Integer
+	Private mlngFKLUPensionSchemeType As Integer
 	Private mlngFKPayslipReport As Integer
+	Private mlngFKSection As Integer
 	Private mlngFKTaxDistrict As Integer
+	Private mdtmFirstFourWeeklyPayPeriodEndDate As Date
+	Private mdtmFirstFourWeeklyPayslipDate As Date
+	Private mdtmFirstMonthlyPayPeriodEndDate As Date
+	Private mdtmFirstMonthlyPayslipDate As Date
+	Private mdtmFirstTwoWeeklyPayPeriodEndDate As Date
+	Private mdtmFirstTwoWeeklyPayslipDate As Date
+	Private mdtmFirstWeeklyPayPeriodEndDate As Date
+	Private mdtmFirstWeeklyPayslipDate As Date
 	
 	Public Property PKDefaultCompany() As Integer
 		Get
@@ -100,6 +112,15 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property FKBankAccount() As Integer
+		Get
+			FKBankAccount = mlngFKBankAccount
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKBankAccount = Value
+		End Set
+	End Property
+	
 	Public Property FKContact() As Integer
 		Get
 			FKContact = mlngFKContact
@@ -115,6 +136,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKLUBACSFileFormat = Value
+		End Set
+	End Property
+	
+	Public Property FKLUCHAPSFileFormat() As Integer
+		Get
+			FKLUCHAPSFileFormat = mlngFKLUCHAPSFileFormat
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUCHAPSFileFormat = Value
 		End Set
 	End Property
 	
@@ -145,6 +175,15 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property FKLUPensionSchemeType() As Integer
+		Get
+			FKLUPensionSchemeType = mlngFKLUPensionSchemeType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUPensionSchemeType = Value
+		End Set
+	End Property
+	
 	Public Property FKPayslipReport() As Integer
 		Get
 			FKPayslipReport = mlngFKPayslipReport
@@ -154,12 +193,93 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property FKSection() As Integer
+		Get
+			FKSection = mlngFKSection
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKSection = Value
+		End Set
+	End Property
+	
 	Public Property FKTaxDistrict() As Integer
 		Get
 			FKTaxDistrict = mlngFKTaxDistrict
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKTaxDistrict = Value
+		End Set
+	End Property
+	
+	Public Property FirstFourWeeklyPayPeriodEndDate() As Date
+		Get
+			FirstFourWeeklyPayPeriodEndDate = mdtmFirstFourWeeklyPayPeriodEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstFourWeeklyPayPeriodEndDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstFourWeeklyPayslipDate() As Date
+		Get
+			FirstFourWeeklyPayslipDate = mdtmFirstFourWeeklyPayslipDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstFourWeeklyPayslipDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstMonthlyPayPeriodEndDate() As Date
+		Get
+			FirstMonthlyPayPeriodEndDate = mdtmFirstMonthlyPayPeriodEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstMonthlyPayPeriodEndDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstMonthlyPayslipDate() As Date
+		Get
+			FirstMonthlyPayslipDate = mdtmFirstMonthlyPayslipDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstMonthlyPayslipDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstTwoWeeklyPayPeriodEndDate() As Date
+		Get
+			FirstTwoWeeklyPayPeriodEndDate = mdtmFirstTwoWeeklyPayPeriodEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstTwoWeeklyPayPeriodEndDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstTwoWeeklyPayslipDate() As Date
+		Get
+			FirstTwoWeeklyPayslipDate = mdtmFirstTwoWeeklyPayslipDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstTwoWeeklyPayslipDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstWeeklyPayPeriodEndDate() As Date
+		Get
+			FirstWeeklyPayPeriodEndDate = mdtmFirstWeeklyPayPeriodEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstWeeklyPayPeriodEndDate = Value
+		End Set
+	End Property
+	
+	Public Property FirstWeeklyPayslipDate() As Date
+		Get
+			FirstWeeklyPayslipDate = mdtmFirstWeeklyPayslipDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmFirstWeeklyPayslipDate = Value
 		End Set
 	End Property
 End Class

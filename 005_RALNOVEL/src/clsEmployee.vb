@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one Employee row (table tblEmployee):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsEmployee_NET.clsEmployee")> Public Class clsEmployee
 	
@@ -13,6 +13,8 @@ Option Explicit On
 	
 	'Properties
 	Private mlngPKEmployee As Integer
+	Private mblnQualTransferToAE As Boolean
+	Private mdtmBFAlreadyPayingIntoAEScheme As Date
 	Private mlngCurTaxAtWM As Integer
 	Private mlngCurTaxPeriodWM As Integer
 	Private mblnFPSSubmitted As Boolean
@@ -49,33 +51,91 @@ Option Explicit On
 	Private mlngFKLUPayFrequency As Integer
 	Private mlngFKLUPaymentMethod As Integer
 	Private mlngFKLUPayrollStatus As Integer
+	Private mlngFKLUPensionSchemeType As Integer
 	Private mlngFKLUTitle As Integer
 	Private mlngFKLUVPDBName As Integer
 	Private mlngFKLocation As Integer
 	Private mlngFKPaymentSource As Integer
 	Private mblnActiveAEPension As Boolean
+	Private mblnAlreadyInQualifyingScheme As Boolean
+	Private mblnApplyDirectorNIRules As Boolean
 	Private mblnCumulativeTaxBasis As Boolean
+	Private mblnDirector As Boolean
+	Private mblnEJTriggeredDuringQualifyingPension As Boolean
+	Private mblnEmpInQualifyingSchemePriorToStaging As Boolean
+	Private mblnExludedFromAE As Boolean
+	Private mblnHolidayHours As Boolean
 	Private mblnIrregularPayment As Boolean
+	Private mblnNoPostponement As Boolean
+	Private mblnOldPayrollIDUnknown As Boolean
+	Private mblnPostponementLetterReceived As Boolean
 	Private mblnQPayMode As Boolean
 	Private mblnSalaried As Boolean
 	Private mblnStudentLoan As Boolean
+	Private mblnMigrationDone As Boolean
+	Private mblnSubcontractor As Boolean
+	Private mdblHolsAllowance As Double
+	Private mdblHolsTaken As Double
 	Private mdblP45GP As Double
 	Private mdblP45Tax As Double
+	Private mdblPartnershipUTR As Double
 	Private mdblPayRate As Double
+	Private mdblQualifyingEarnings As Double
 	Private mdblSalary As Double
 	Private mdblStdHours As Double
+	Private mdblSubContractorUTR As Double
+	Private mdtmAEEmployeeEligibleDate As Date
+	Private mdtmAESchemeJoinDate As Date
+	Private mdtmCategorisationDate As Date
 	Private mdtmContractualEnrolment As Date
+	Private mdtmDOB As Date
+	Private mdtmDateEmpCeasedContribs As Date
+	Private mdtmDateEmpLastOptedOut As Date
 	Private mdtmDirectorDate As Date
+	Private mdtmEJPostponementDate As Date
+	Private mdtmEmpPostponementEndDate As Date
 	Private mdtmJobholderOptOut As Date
 	Private mdtmJoinDate As Date
+	Private mdtmLeaveDate As Date
 	Private mdtmOptInEnrolment As Date
+	Private mdtmPayDate As Date
 	Private mdtmWorkerPostponeDate As Date
+	Private mlngAECategory As Integer
+	Private mlngBusinessType As Integer
+	Private mlngGender As Integer
+	Private mlngMaritalStatus As Integer
+	Private mlngNOWPensionRecordType As Integer
+	Private mlngRetirementAge As Integer
+	Private mlngTaxTreatment As Integer
+	Private mlngWPKEmployee As Integer
+	Private mlngenmPortalRowStatus As Integer
+	Private mstrAddress1 As String
+	Private mstrAddress2 As String
+	Private mstrAddress3 As String
+	Private mstrAddress4 As String
+	Private mstrCISCorrelationID As String
+	Private mstrCISError As String
+	Private mstrCISStatus As String
+	Private mstrCompanyRegistrationNumber As String
 	Private mstrCurTaxCode As String
+	Private mstrEmailAddress As String
+	Private mstrForeignCountry As String
 	Private mstrForenames As String
+	Private mstrHRVerificatioNo As String
 	Private mstrIRPRNumber As String
+	Private mstrNINumber As String
 	Private mstrNormalHoursWorked As String
+	Private mstrOptoutRef As String
+	Private mstrPartnershipName As String
+	Private mstrPassportNo As String
+	Private mstrPhoneNumber As String
+	Private mstrPhoneNumber2 As String
+	Private mstrPostcode As String
 	Private mstrStaffNo As String
+	Private mstrSubcontractorVerificationNumber As String
 	Private mstrSurname As String
+	Private mstrTradingName As String
+	Private mstrVATNumber As String
 	Private mdblBFHolidayCreditsAccrued As Double
 	Private mdblBFHolidayCreditsAdjustment As Double
 	Private mdblBFHolidayCreditsTaken As Double
@@ -96,6 +156,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngPKEmployee = Value
+		End Set
+	End Property
+	
+	Public Property QualTransferToAE() As Boolean
+		Get
+			QualTransferToAE = mblnQualTransferToAE
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnQualTransferToAE = Value
+		End Set
+	End Property
+	
+	Public Property BFAlreadyPayingIntoAEScheme() As Date
+		Get
+			BFAlreadyPayingIntoAEScheme = mdtmBFAlreadyPayingIntoAEScheme
+		End Get
+		Set(ByVal Value As Date)
+			mdtmBFAlreadyPayingIntoAEScheme = Value
 		End Set
 	End Property
 	
@@ -423,6 +501,15 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property FKLUPensionSchemeType() As Integer
+		Get
+			FKLUPensionSchemeType = mlngFKLUPensionSchemeType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUPensionSchemeType = Value
+		End Set
+	End Property
+	
 	Public Property FKLUTitle() As Integer
 		Get
 			FKLUTitle = mlngFKLUTitle
@@ -468,6 +555,24 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property AlreadyInQualifyingScheme() As Boolean
+		Get
+			AlreadyInQualifyingScheme = mblnAlreadyInQualifyingScheme
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnAlreadyInQualifyingScheme = Value
+		End Set
+	End Property
+	
+	Public Property ApplyDirectorNIRules() As Boolean
+		Get
+			ApplyDirectorNIRules = mblnApplyDirectorNIRules
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnApplyDirectorNIRules = Value
+		End Set
+	End Property
+	
 	Public Property CumulativeTaxBasis() As Boolean
 		Get
 			CumulativeTaxBasis = mblnCumulativeTaxBasis
@@ -477,12 +582,84 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property Director() As Boolean
+		Get
+			Director = mblnDirector
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnDirector = Value
+		End Set
+	End Property
+	
+	Public Property EJTriggeredDuringQualifyingPension() As Boolean
+		Get
+			EJTriggeredDuringQualifyingPension = mblnEJTriggeredDuringQualifyingPension
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEJTriggeredDuringQualifyingPension = Value
+		End Set
+	End Property
+	
+	Public Property EmpInQualifyingSchemePriorToStaging() As Boolean
+		Get
+			EmpInQualifyingSchemePriorToStaging = mblnEmpInQualifyingSchemePriorToStaging
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmpInQualifyingSchemePriorToStaging = Value
+		End Set
+	End Property
+	
+	Public Property ExludedFromAE() As Boolean
+		Get
+			ExludedFromAE = mblnExludedFromAE
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnExludedFromAE = Value
+		End Set
+	End Property
+	
+	Public Property HolidayHours() As Boolean
+		Get
+			HolidayHours = mblnHolidayHours
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnHolidayHours = Value
+		End Set
+	End Property
+	
 	Public Property IrregularPayment() As Boolean
 		Get
 			IrregularPayment = mblnIrregularPayment
 		End Get
 		Set(ByVal Value As Boolean)
 			mblnIrregularPayment = Value
+		End Set
+	End Property
+	
+	Public Property NoPostponement() As Boolean
+		Get
+			NoPostponement = mblnNoPostponement
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnNoPostponement = Value
+		End Set
+	End Property
+	
+	Public Property OldPayrollIDUnknown() As Boolean
+		Get
+			OldPayrollIDUnknown = mblnOldPayrollIDUnknown
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnOldPayrollIDUnknown = Value
+		End Set
+	End Property
+	
+	Public Property PostponementLetterReceived() As Boolean
+		Get
+			PostponementLetterReceived = mblnPostponementLetterReceived
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnPostponementLetterReceived = Value
 		End Set
 	End Property
 	
@@ -513,6 +690,42 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property MigrationDone() As Boolean
+		Get
+			MigrationDone = mblnMigrationDone
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnMigrationDone = Value
+		End Set
+	End Property
+	
+	Public Property Subcontractor() As Boolean
+		Get
+			Subcontractor = mblnSubcontractor
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnSubcontractor = Value
+		End Set
+	End Property
+	
+	Public Property HolsAllowance() As Double
+		Get
+			HolsAllowance = mdblHolsAllowance
+		End Get
+		Set(ByVal Value As Double)
+			mdblHolsAllowance = Value
+		End Set
+	End Property
+	
+	Public Property HolsTaken() As Double
+		Get
+			HolsTaken = mdblHolsTaken
+		End Get
+		Set(ByVal Value As Double)
+			mdblHolsTaken = Value
+		End Set
+	End Property
+	
 	Public Property P45GP() As Double
 		Get
 			P45GP = mdblP45GP
@@ -531,12 +744,30 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property PartnershipUTR() As Double
+		Get
+			PartnershipUTR = mdblPartnershipUTR
+		End Get
+		Set(ByVal Value As Double)
+			mdblPartnershipUTR = Value
+		End Set
+	End Property
+	
 	Public Property PayRate() As Double
 		Get
 			PayRate = mdblPayRate
 		End Get
 		Set(ByVal Value As Double)
 			mdblPayRate = Value
+		End Set
+	End Property
+	
+	Public Property QualifyingEarnings() As Double
+		Get
+			QualifyingEarnings = mdblQualifyingEarnings
+		End Get
+		Set(ByVal Value As Double)
+			mdblQualifyingEarnings = Value
 		End Set
 	End Property
 	
@@ -558,6 +789,42 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property SubContractorUTR() As Double
+		Get
+			SubContractorUTR = mdblSubContractorUTR
+		End Get
+		Set(ByVal Value As Double)
+			mdblSubContractorUTR = Value
+		End Set
+	End Property
+	
+	Public Property AEEmployeeEligibleDate() As Date
+		Get
+			AEEmployeeEligibleDate = mdtmAEEmployeeEligibleDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmAEEmployeeEligibleDate = Value
+		End Set
+	End Property
+	
+	Public Property AESchemeJoinDate() As Date
+		Get
+			AESchemeJoinDate = mdtmAESchemeJoinDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmAESchemeJoinDate = Value
+		End Set
+	End Property
+	
+	Public Property CategorisationDate() As Date
+		Get
+			CategorisationDate = mdtmCategorisationDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmCategorisationDate = Value
+		End Set
+	End Property
+	
 	Public Property ContractualEnrolment() As Date
 		Get
 			ContractualEnrolment = mdtmContractualEnrolment
@@ -567,12 +834,57 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property DOB() As Date
+		Get
+			DOB = mdtmDOB
+		End Get
+		Set(ByVal Value As Date)
+			mdtmDOB = Value
+		End Set
+	End Property
+	
+	Public Property DateEmpCeasedContribs() As Date
+		Get
+			DateEmpCeasedContribs = mdtmDateEmpCeasedContribs
+		End Get
+		Set(ByVal Value As Date)
+			mdtmDateEmpCeasedContribs = Value
+		End Set
+	End Property
+	
+	Public Property DateEmpLastOptedOut() As Date
+		Get
+			DateEmpLastOptedOut = mdtmDateEmpLastOptedOut
+		End Get
+		Set(ByVal Value As Date)
+			mdtmDateEmpLastOptedOut = Value
+		End Set
+	End Property
+	
 	Public Property DirectorDate() As Date
 		Get
 			DirectorDate = mdtmDirectorDate
 		End Get
 		Set(ByVal Value As Date)
 			mdtmDirectorDate = Value
+		End Set
+	End Property
+	
+	Public Property EJPostponementDate() As Date
+		Get
+			EJPostponementDate = mdtmEJPostponementDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmEJPostponementDate = Value
+		End Set
+	End Property
+	
+	Public Property EmpPostponementEndDate() As Date
+		Get
+			EmpPostponementEndDate = mdtmEmpPostponementEndDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmEmpPostponementEndDate = Value
 		End Set
 	End Property
 	
@@ -594,12 +906,30 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property LeaveDate() As Date
+		Get
+			LeaveDate = mdtmLeaveDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmLeaveDate = Value
+		End Set
+	End Property
+	
 	Public Property OptInEnrolment() As Date
 		Get
 			OptInEnrolment = mdtmOptInEnrolment
 		End Get
 		Set(ByVal Value As Date)
 			mdtmOptInEnrolment = Value
+		End Set
+	End Property
+	
+	Public Property PayDate() As Date
+		Get
+			PayDate = mdtmPayDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmPayDate = Value
 		End Set
 	End Property
 	
@@ -612,12 +942,183 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property AECategory() As Integer
+		Get
+			AECategory = mlngAECategory
+		End Get
+		Set(ByVal Value As Integer)
+			mlngAECategory = Value
+		End Set
+	End Property
+	
+	Public Property BusinessType() As Integer
+		Get
+			BusinessType = mlngBusinessType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngBusinessType = Value
+		End Set
+	End Property
+	
+	Public Property Gender() As Integer
+		Get
+			Gender = mlngGender
+		End Get
+		Set(ByVal Value As Integer)
+			mlngGender = Value
+		End Set
+	End Property
+	
+	Public Property MaritalStatus() As Integer
+		Get
+			MaritalStatus = mlngMaritalStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngMaritalStatus = Value
+		End Set
+	End Property
+	
+	Public Property NOWPensionRecordType() As Integer
+		Get
+			NOWPensionRecordType = mlngNOWPensionRecordType
+		End Get
+		Set(ByVal Value As Integer)
+			mlngNOWPensionRecordType = Value
+		End Set
+	End Property
+	
+	Public Property RetirementAge() As Integer
+		Get
+			RetirementAge = mlngRetirementAge
+		End Get
+		Set(ByVal Value As Integer)
+			mlngRetirementAge = Value
+		End Set
+	End Property
+	
+	Public Property TaxTreatment() As Integer
+		Get
+			TaxTreatment = mlngTaxTreatment
+		End Get
+		Set(ByVal Value As Integer)
+			mlngTaxTreatment = Value
+		End Set
+	End Property
+	
+	Public Property WPKEmployee() As Integer
+		Get
+			WPKEmployee = mlngWPKEmployee
+		End Get
+		Set(ByVal Value As Integer)
+			mlngWPKEmployee = Value
+		End Set
+	End Property
+	
+	Public Property enmPortalRowStatus() As Integer
+		Get
+			enmPortalRowStatus = mlngenmPortalRowStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngenmPortalRowStatus = Value
+		End Set
+	End Property
+	
+	Public Property Address1() As String
+		Get
+			Address1 = mstrAddress1
+		End Get
+		Set(ByVal Value As String)
+			mstrAddress1 = Value
+		End Set
+	End Property
+	
+	Public Property Address2() As String
+		Get
+			Address2 = mstrAddress2
+		End Get
+		Set(ByVal Value As String)
+			mstrAddress2 = Value
+		End Set
+	End Property
+	
+	Public Property Address3() As String
+		Get
+			Address3 = mstrAddress3
+		End Get
+		Set(ByVal Value As String)
+			mstrAddress3 = Value
+		End Set
+	End Property
+	
+	Public Property Address4() As String
+		Get
+			Address4 = mstrAddress4
+		End Get
+		Set(ByVal Value As String)
+			mstrAddress4 = Value
+		End Set
+	End Property
+	
+	Public Property CISCorrelationID() As String
+		Get
+			CISCorrelationID = mstrCISCorrelationID
+		End Get
+		Set(ByVal Value As String)
+			mstrCISCorrelationID = Value
+		End Set
+	End Property
+	
+	Public Property CISError() As String
+		Get
+			CISError = mstrCISError
+		End Get
+		Set(ByVal Value As String)
+			mstrCISError = Value
+		End Set
+	End Property
+	
+	Public Property CISStatus() As String
+		Get
+			CISStatus = mstrCISStatus
+		End Get
+		Set(ByVal Value As String)
+			mstrCISStatus = Value
+		End Set
+	End Property
+	
+	Public Property CompanyRegistrationNumber() As String
+		Get
+			CompanyRegistrationNumber = mstrCompanyRegistrationNumber
+		End Get
+		Set(ByVal Value As String)
+			mstrCompanyRegistrationNumber = Value
+		End Set
+	End Property
+	
 	Public Property CurTaxCode() As String
 		Get
 			CurTaxCode = mstrCurTaxCode
 		End Get
 		Set(ByVal Value As String)
 			mstrCurTaxCode = Value
+		End Set
+	End Property
+	
+	Public Property EmailAddress() As String
+		Get
+			EmailAddress = mstrEmailAddress
+		End Get
+		Set(ByVal Value As String)
+			mstrEmailAddress = Value
+		End Set
+	End Property
+	
+	Public Property ForeignCountry() As String
+		Get
+			ForeignCountry = mstrForeignCountry
+		End Get
+		Set(ByVal Value As String)
+			mstrForeignCountry = Value
 		End Set
 	End Property
 	
@@ -630,12 +1131,30 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property HRVerificatioNo() As String
+		Get
+			HRVerificatioNo = mstrHRVerificatioNo
+		End Get
+		Set(ByVal Value As String)
+			mstrHRVerificatioNo = Value
+		End Set
+	End Property
+	
 	Public Property IRPRNumber() As String
 		Get
 			IRPRNumber = mstrIRPRNumber
 		End Get
 		Set(ByVal Value As String)
 			mstrIRPRNumber = Value
+		End Set
+	End Property
+	
+	Public Property NINumber() As String
+		Get
+			NINumber = mstrNINumber
+		End Get
+		Set(ByVal Value As String)
+			mstrNINumber = Value
 		End Set
 	End Property
 	
@@ -648,6 +1167,60 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property OptoutRef() As String
+		Get
+			OptoutRef = mstrOptoutRef
+		End Get
+		Set(ByVal Value As String)
+			mstrOptoutRef = Value
+		End Set
+	End Property
+	
+	Public Property PartnershipName() As String
+		Get
+			PartnershipName = mstrPartnershipName
+		End Get
+		Set(ByVal Value As String)
+			mstrPartnershipName = Value
+		End Set
+	End Property
+	
+	Public Property PassportNo() As String
+		Get
+			PassportNo = mstrPassportNo
+		End Get
+		Set(ByVal Value As String)
+			mstrPassportNo = Value
+		End Set
+	End Property
+	
+	Public Property PhoneNumber() As String
+		Get
+			PhoneNumber = mstrPhoneNumber
+		End Get
+		Set(ByVal Value As String)
+			mstrPhoneNumber = Value
+		End Set
+	End Property
+	
+	Public Property PhoneNumber2() As String
+		Get
+			PhoneNumber2 = mstrPhoneNumber2
+		End Get
+		Set(ByVal Value As String)
+			mstrPhoneNumber2 = Value
+		End Set
+	End Property
+	
+	Public Property Postcode() As String
+		Get
+			Postcode = mstrPostcode
+		End Get
+		Set(ByVal Value As String)
+			mstrPostcode = Value
+		End Set
+	End Property
+	
 	Public Property StaffNo() As String
 		Get
 			StaffNo = mstrStaffNo
@@ -657,12 +1230,39 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property SubcontractorVerificationNumber() As String
+		Get
+			SubcontractorVerificationNumber = mstrSubcontractorVerificationNumber
+		End Get
+		Set(ByVal Value As String)
+			mstrSubcontractorVerificationNumber = Value
+		End Set
+	End Property
+	
 	Public Property Surname() As String
 		Get
 			Surname = mstrSurname
 		End Get
 		Set(ByVal Value As String)
 			mstrSurname = Value
+		End Set
+	End Property
+	
+	Public Property TradingName() As String
+		Get
+			TradingName = mstrTradingName
+		End Get
+		Set(ByVal Value As String)
+			mstrTradingName = Value
+		End Set
+	End Property
+	
+	Public Property VATNumber() As String
+		Get
+			VATNumber = mstrVATNumber
+		End Get
+		Set(ByVal Value As String)
+			mstrVATNumber = Value
 		End Set
 	End Property
 	

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one EmployeePensionFund row (table tblEmployeePensionFund):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsEmployeePensionFund_NET.clsEmployeePensionFund")> Public Class clsEmployeePensionFund
 	
@@ -19,8 +19,28 @@ Option Explicit On
 	Private mlngFKPaymentSource As Integer
 	Private mlngFKPensionFund As Integer
 	Private mblnAEPension As Boolean
+	Private mblnDBTransitionalPeriod As Boolean
+	Private mblnEeAVCPercentage As Boolean
+	Private mblnEmployeePercentage As Boolean
+	Private mblnEmployerPaysEeNIRebate As Boolean
+	Private mblnEmployerPercentage As Boolean
 	Private mblnLimits As Boolean
+	Private mblnMainPension As Boolean
+	Private mblnOptedOut As Boolean
+	Private mblnSalaryExchange As Boolean
+	Private mdblEEPerAVCValue As Double
+	Private mdblEePercent As Double
+	Private mdblEmpAVCValue As Double
+	Private mdblErNICReinvestment As Double
+	Private mdblErPercent As Double
+	Private mdblMPEE As Double
+	Private mdblMPER As Double
 	Private mdtmPensionEndDate As Date
+	Private mlngOptIn As Integer
+	Private mlngPenNo As Integer
+	Private mlngWPKEmployeePensionFund As Integer
+	Private mlngenmPortalRowStatus As Integer
+	Private mstrEmployeeSchemeRef As String
 	
 	Public Property PKEmployeePensionFund() As Integer
 		Get
@@ -85,6 +105,51 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property DBTransitionalPeriod() As Boolean
+		Get
+			DBTransitionalPeriod = mblnDBTransitionalPeriod
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnDBTransitionalPeriod = Value
+		End Set
+	End Property
+	
+	Public Property EeAVCPercentage() As Boolean
+		Get
+			EeAVCPercentage = mblnEeAVCPercentage
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEeAVCPercentage = Value
+		End Set
+	End Property
+	
+	Public Property EmployeePercentage() As Boolean
+		Get
+			EmployeePercentage = mblnEmployeePercentage
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmployeePercentage = Value
+		End Set
+	End Property
+	
+	Public Property EmployerPaysEeNIRebate() As Boolean
+		Get
+			EmployerPaysEeNIRebate = mblnEmployerPaysEeNIRebate
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmployerPaysEeNIRebate = Value
+		End Set
+	End Property
+	
+	Public Property EmployerPercentage() As Boolean
+		Get
+			EmployerPercentage = mblnEmployerPercentage
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnEmployerPercentage = Value
+		End Set
+	End Property
+	
 	Public Property Limits() As Boolean
 		Get
 			Limits = mblnLimits
@@ -94,12 +159,147 @@ Option Explicit On
 		End Set
 	End Property
 	
+	Public Property MainPension() As Boolean
+		Get
+			MainPension = mblnMainPension
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnMainPension = Value
+		End Set
+	End Property
+	
+	Public Property OptedOut() As Boolean
+		Get
+			OptedOut = mblnOptedOut
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnOptedOut = Value
+		End Set
+	End Property
+	
+	Public Property SalaryExchange() As Boolean
+		Get
+			SalaryExchange = mblnSalaryExchange
+		End Get
+		Set(ByVal Value As Boolean)
+			mblnSalaryExchange = Value
+		End Set
+	End Property
+	
+	Public Property EEPerAVCValue() As Double
+		Get
+			EEPerAVCValue = mdblEEPerAVCValue
+		End Get
+		Set(ByVal Value As Double)
+			mdblEEPerAVCValue = Value
+		End Set
+	End Property
+	
+	Public Property EePercent() As Double
+		Get
+			EePercent = mdblEePercent
+		End Get
+		Set(ByVal Value As Double)
+			mdblEePercent = Value
+		End Set
+	End Property
+	
+	Public Property EmpAVCValue() As Double
+		Get
+			EmpAVCValue = mdblEmpAVCValue
+		End Get
+		Set(ByVal Value As Double)
+			mdblEmpAVCValue = Value
+		End Set
+	End Property
+	
+	Public Property ErNICReinvestment() As Double
+		Get
+			ErNICReinvestment = mdblErNICReinvestment
+		End Get
+		Set(ByVal Value As Double)
+			mdblErNICReinvestment = Value
+		End Set
+	End Property
+	
+	Public Property ErPercent() As Double
+		Get
+			ErPercent = mdblErPercent
+		End Get
+		Set(ByVal Value As Double)
+			mdblErPercent = Value
+		End Set
+	End Property
+	
+	Public Property MPEE() As Double
+		Get
+			MPEE = mdblMPEE
+		End Get
+		Set(ByVal Value As Double)
+			mdblMPEE = Value
+		End Set
+	End Property
+	
+	Public Property MPER() As Double
+		Get
+			MPER = mdblMPER
+		End Get
+		Set(ByVal Value As Double)
+			mdblMPER = Value
+		End Set
+	End Property
+	
 	Public Property PensionEndDate() As Date
 		Get
 			PensionEndDate = mdtmPensionEndDate
 		End Get
 		Set(ByVal Value As Date)
 			mdtmPensionEndDate = Value
+		End Set
+	End Property
+	
+	Public Property OptIn() As Integer
+		Get
+			OptIn = mlngOptIn
+		End Get
+		Set(ByVal Value As Integer)
+			mlngOptIn = Value
+		End Set
+	End Property
+	
+	Public Property PenNo() As Integer
+		Get
+			PenNo = mlngPenNo
+		End Get
+		Set(ByVal Value As Integer)
+			mlngPenNo = Value
+		End Set
+	End Property
+	
+	Public Property WPKEmployeePensionFund() As Integer
+		Get
+			WPKEmployeePensionFund = mlngWPKEmployeePensionFund
+		End Get
+		Set(ByVal Value As Integer)
+			mlngWPKEmployeePensionFund = Value
+		End Set
+	End Property
+	
+	Public Property enmPortalRowStatus() As Integer
+		Get
+			enmPortalRowStatus = mlngenmPortalRowStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngenmPortalRowStatus = Value
+		End Set
+	End Property
+	
+	Public Property EmployeeSchemeRef() As String
+		Get
+			EmployeeSchemeRef = mstrEmployeeSchemeRef
+		End Get
+		Set(ByVal Value As String)
+			mstrEmployeeSchemeRef = Value
 		End Set
 	End Property
 End Class

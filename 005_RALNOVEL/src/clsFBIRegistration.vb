@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one FBIRegistration row (table tblFBIRegistration):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsFBIRegistration_NET.clsFBIRegistration")> Public Class clsFBIRegistration
 	
@@ -17,6 +17,7 @@ Option Explicit On
 	Private mstrAuthenicationValue As String
 	Private mstrSenderId As String
 	Private mlngFKContact As Integer
+	Private mlngFKLUSender As Integer
 	
 	Public Property PKFBIRegistration() As Integer
 		Get
@@ -60,6 +61,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKContact = Value
+		End Set
+	End Property
+	
+	Public Property FKLUSender() As Integer
+		Get
+			FKLUSender = mlngFKLUSender
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKLUSender = Value
 		End Set
 	End Property
 End Class

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one LUBank row (table tblLUBank):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsLUBank_NET.clsLUBank")> Public Class clsLUBank
 	
@@ -14,6 +14,7 @@ Option Explicit On
 	'Properties
 	Private mlngPKLUBank As Integer
 	Private mstrBankSortCode As String
+	Private mstrBankName As String
 	
 	Public Property PKLUBank() As Integer
 		Get
@@ -30,6 +31,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrBankSortCode = Value
+		End Set
+	End Property
+	
+	Public Property BankName() As String
+		Get
+			BankName = mstrBankName
+		End Get
+		Set(ByVal Value As String)
+			mstrBankName = Value
 		End Set
 	End Property
 End Class

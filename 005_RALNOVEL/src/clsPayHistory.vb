@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one PayHistory row (table tblPayHistory):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPayHistory_NET.clsPayHistory")> Public Class clsPayHistory
 	
@@ -15,6 +15,7 @@ Option Explicit On
 	Private mlngPKPayHistory As Integer
 	Private mlngFKEmployee As Integer
 	Private mlngFKPayFrequency As Integer
+	Private mdtmPayDate As Date
 	
 	Public Property PKPayHistory() As Integer
 		Get
@@ -40,6 +41,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKPayFrequency = Value
+		End Set
+	End Property
+	
+	Public Property PayDate() As Date
+		Get
+			PayDate = mdtmPayDate
+		End Get
+		Set(ByVal Value As Date)
+			mdtmPayDate = Value
 		End Set
 	End Property
 End Class

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one PaymentSource row (table tblPaymentSource):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPaymentSource_NET.clsPaymentSource")> Public Class clsPaymentSource
 	
@@ -15,6 +15,10 @@ Option Explicit On
 	Private mlngPKPaymentSource As Integer
 	Private mlngFKCompany As Integer
 	Private mstrPaymentSource As String
+	Private mlngWPKPortalPaymentSource As Integer
+	Private mlngWFKCompany As Integer
+	Private mlngenmPortalStatus As Integer
+	Private mstrNESTPaymentSourceReference As String
 	
 	Public Property PKPaymentSource() As Integer
 		Get
@@ -40,6 +44,42 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrPaymentSource = Value
+		End Set
+	End Property
+	
+	Public Property WPKPortalPaymentSource() As Integer
+		Get
+			WPKPortalPaymentSource = mlngWPKPortalPaymentSource
+		End Get
+		Set(ByVal Value As Integer)
+			mlngWPKPortalPaymentSource = Value
+		End Set
+	End Property
+	
+	Public Property WFKCompany() As Integer
+		Get
+			WFKCompany = mlngWFKCompany
+		End Get
+		Set(ByVal Value As Integer)
+			mlngWFKCompany = Value
+		End Set
+	End Property
+	
+	Public Property enmPortalStatus() As Integer
+		Get
+			enmPortalStatus = mlngenmPortalStatus
+		End Get
+		Set(ByVal Value As Integer)
+			mlngenmPortalStatus = Value
+		End Set
+	End Property
+	
+	Public Property NESTPaymentSourceReference() As String
+		Get
+			NESTPaymentSourceReference = mstrNESTPaymentSourceReference
+		End Get
+		Set(ByVal Value As String)
+			mstrNESTPaymentSourceReference = Value
 		End Set
 	End Property
 End Class

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one PensionExport row (table tblPensionExport):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPensionExport_NET.clsPensionExport")> Public Class clsPensionExport
 	
@@ -15,6 +15,8 @@ Option Explicit On
 	Private mlngPKPensionExport As Integer
 	Private mstrFileDefinitionName As String
 	Private mlngFKBeneficiary As Integer
+	Private mstrDefinitionName As String
+	Private mstrSQLFrom As String
 	
 	Public Property PKPensionExport() As Integer
 		Get
@@ -40,6 +42,24 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKBeneficiary = Value
+		End Set
+	End Property
+	
+	Public Property DefinitionName() As String
+		Get
+			DefinitionName = mstrDefinitionName
+		End Get
+		Set(ByVal Value As String)
+			mstrDefinitionName = Value
+		End Set
+	End Property
+	
+	Public Property SQLFrom() As String
+		Get
+			SQLFrom = mstrSQLFrom
+		End Get
+		Set(ByVal Value As String)
+			mstrSQLFrom = Value
 		End Set
 	End Property
 End Class

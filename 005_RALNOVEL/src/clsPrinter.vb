@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one Printer row (table tblPrinter):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsPrinter_NET.clsPrinter")> Public Class clsPrinter
 	
@@ -14,6 +14,7 @@ Option Explicit On
 	'Properties
 	Private mlngPKPrinter As Integer
 	Private mstrDeviceName As String
+	Private mstrPrinterName As String
 	
 	Public Property PKPrinter() As Integer
 		Get
@@ -30,6 +31,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As String)
 			mstrDeviceName = Value
+		End Set
+	End Property
+	
+	Public Property PrinterName() As String
+		Get
+			PrinterName = mstrPrinterName
+		End Get
+		Set(ByVal Value As String)
+			mstrPrinterName = Value
 		End Set
 	End Property
 End Class

@@ -8,7 +8,7 @@ Imports System.Reflection
 ''' The 2015/16 entity layer's business object: opens a payroll database and fills entity
 ''' collections from it. Entity X is table tblX, class clsX and collection clsXs; each column fills
 ''' the property named as the column without its type prefix (lng, str, dtm, bln, cur, dbl, int,
-''' byt; lngenmX fills enmX). A column with no such property, or a NULL, is passed over.
+''' byt, img; lngenmX fills enmX). A column with no such property, or a NULL, is passed over.
 ''' Every select adds its rows, in key order unless named otherwise, to the collection handed in
 ''' (a new one when Nothing is handed in) and returns True when it found at least one row.
 ''' </summary>
@@ -226,7 +226,7 @@ Imports System.Reflection
 	Private Function PropertyName(ByVal vstrColumn As String) As String
 		Dim strPrefix As String
 
-		For Each strPrefix In New String() {"lng", "str", "dtm", "bln", "cur", "dbl", "int", "byt"}
+		For Each strPrefix In New String() {"lng", "str", "dtm", "bln", "cur", "dbl", "int", "byt", "img"}
 			If vstrColumn.StartsWith(strPrefix, StringComparison.Ordinal) AndAlso vstrColumn.Length > 3 Then
 				Return vstrColumn.Substring(3)
 			End If

@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 ''' <summary>
 ''' Plain property holder for one ReportDeptDivLoc row (table tblReportDeptDivLoc):
-''' the columns that the migration utility reads, each named as the column without its type
-''' prefix, as clsQTACBL fills them. No setter validates its value.
+''' every column of the table, each named as the column without its type prefix, as clsQTACBL
+''' fills them. No setter validates its value.
 ''' </summary>
 <System.Runtime.InteropServices.ProgId("clsReportDeptDivLoc_NET.clsReportDeptDivLoc")> Public Class clsReportDeptDivLoc
 	
@@ -14,6 +14,7 @@ Option Explicit On
 	'Properties
 	Private mlngPKReportDeptDivLoc As Integer
 	Private mlngFKCompany As Integer
+	Private mlngFKReport As Integer
 	
 	Public Property PKReportDeptDivLoc() As Integer
 		Get
@@ -30,6 +31,15 @@ Option Explicit On
 		End Get
 		Set(ByVal Value As Integer)
 			mlngFKCompany = Value
+		End Set
+	End Property
+	
+	Public Property FKReport() As Integer
+		Get
+			FKReport = mlngFKReport
+		End Get
+		Set(ByVal Value As Integer)
+			mlngFKReport = Value
 		End Set
 	End Property
 End Class

@@ -5,13 +5,14 @@ Imports Xunit
 
 ''' <summary>
 ''' Two payroll databases on the SQL Server stand-in, both made from database/payroll/: PAYROLL1516,
-''' the source, with two companies (Alpha Ltd paid monthly, Beta Ltd weekly, each with a month,
-''' week, two-week and four-week calendar, an employee, a pay, an AE pension fund and an AE history
-''' row) and the system-wide and work-management rows; PAYROLL1617, the target, with its look-ups
-''' and the 2016/17 periods. The program's Datafiles\payroll.ini points at the target and its
-''' DatabasePath; the target's configuration names the source folder, whose payroll.ini points at
-''' the source. Both folders hold the stand-in's database files under the .mdf names CheckFiles
-''' looks for.
+''' the source, with two companies (Alpha Ltd paid monthly, Beta Ltd weekly, each with an address,
+''' a month, week, two-week and four-week calendar, an employee with NI number, birth date, address
+''' and gender, a pay, an AE pension fund and link with percentages and an AE history row) and the
+''' system-wide and work-management rows (a user with first and last name); PAYROLL1617, the
+''' target, with its look-ups and the 2016/17 periods. The program's Datafiles\payroll.ini points at
+''' the target and its DatabasePath; the target's configuration names the source folder, whose
+''' payroll.ini points at the source. Both folders hold the stand-in's database files under the .mdf
+''' names CheckFiles looks for.
 ''' </summary>
 Public Class MigrationFixture
     Implements IDisposable
@@ -56,7 +57,7 @@ Public Class MigrationFixture
 
         Execute("PAYROLL1516", "INSERT INTO tblConfiguration (lngFKVariant) VALUES (1);
             INSERT INTO tblRegistration (dtmLicenseExpiryDate, strRegistrationName, strRegistrationPINGroup1, strRegistrationPINGroup2, strRegistrationPINGroup3) VALUES ('20170430', 'Demonstration', '0000', '000000', '000000');
-            INSERT INTO tblUser (blnSupervisor, strUserName) VALUES (0, 'JOE');
+            INSERT INTO tblUser (blnSupervisor, strUserName, strFirstName, strLastName) VALUES (0, 'JOE', 'Joe', 'Bloggs');
             INSERT INTO tblContact (lngFKLUTitle, strSurname) VALUES (1, 'Payroll contact');
             INSERT INTO tblTaxDistrict (strTaxDistrict, strDescription) VALUES ('123', 'Leeds');
             INSERT INTO tblCredential (strUsername, strPassword) VALUES ('gateway', 'secret');
@@ -66,8 +67,8 @@ Public Class MigrationFixture
         For Each objCompany In {New With {.PK = 1, .Name = "Alpha Ltd", .Client = "A001", .Frequency = 1},
                                 New With {.PK = 2, .Name = "Beta Ltd", .Client = "B001", .Frequency = 2}}
             Execute("PAYROLL1516", "INSERT INTO tblCompany (strCompanyName, strClientNumber, lngFKSection, lngFKLUPayFrequency, lngFKLUNICode, lngFKLUPaymentMethod,
-                lngFKContact, lngFKContactBureau, lngFKTaxDistrict, lngFKLUBACSFileFormat, lngFKPayslipReport, lngFontSize, dtmCessationDate, dtmLastDateOfReportedInactivity)
-                VALUES (@p0, @p1, 1, @p2, 1, 1, 1, 1, 1, 1, 1, 10, '18000101', '18000101')", objCompany.Name, objCompany.Client, objCompany.Frequency)
+                lngFKContact, lngFKContactBureau, lngFKTaxDistrict, lngFKLUBACSFileFormat, lngFKPayslipReport, lngFontSize, dtmCessationDate, dtmLastDateOfReportedInactivity, strAddress1, lngMonthlyPostponement)
+                VALUES (@p0, @p1, 1, @p2, 1, 1, 1, 1, 1, 1, 1, 10, '18000101', '18000101', '1 High Street', 3)", objCompany.Name, objCompany.Client, objCompany.Frequency)
             For intMonth = 1 To 12
                 Execute("PAYROLL1516", "INSERT INTO tblCompanyMonth (lngFKCompany, lngMonthNumber, dtmMonthStartDate, dtmMonthEndDate, dtmPayDate) VALUES (@p0, @p1, @p2, @p3, @p4)",
                         objCompany.PK, intMonth, New Date(2015, 4, 6).AddMonths(intMonth - 1), New Date(2015, 5, 5).AddMonths(intMonth - 1), New Date(2015, 4, 28).AddMonths(intMonth - 1))
@@ -80,10 +81,10 @@ Public Class MigrationFixture
                             objCompany.PK, intWeek, dtmStart, dtmStart.AddDays(objCalendar.Days - 1))
                 Next
             Next
-            Execute("PAYROLL1516", "INSERT INTO tblPensionFund (lngFKCompany, strPensionFundName, dblEePercentage, dblErPercentage) VALUES (@p0, @p1, 1, 1);
-                INSERT INTO tblEmployee (lngFKCompany, lngFKLUPayFrequency, lngFKLUNICode, lngFKLUPaymentMethod, lngFKLUPayrollStatus, lngFKLUTitle, strSurname, strForenames, strStaffNo, strCurTaxCode, blnQPayMode, dtmJoinDate)
-                    VALUES (@p0, @p2, 1, 1, 1, 1, @p3, 'John', @p4, '1060L', 1, '20140501');
-                INSERT INTO tblEmployeePensionFund (lngFKEmployee, lngFKPensionFund, lngFKLUPensionSchemeType, blnAEPension, blnLimits) VALUES (@p0, @p0, 1, 1, 1);
+            Execute("PAYROLL1516", "INSERT INTO tblPensionFund (lngFKCompany, strPensionFundName, dblEePercentage, dblErPercentage) VALUES (@p0, @p1, 5, 3);
+                INSERT INTO tblEmployee (lngFKCompany, lngFKLUPayFrequency, lngFKLUNICode, lngFKLUPaymentMethod, lngFKLUPayrollStatus, lngFKLUTitle, strSurname, strForenames, strStaffNo, strCurTaxCode, blnQPayMode, dtmJoinDate,
+                    strNINumber, dtmDOB, strAddress1, strPostcode, lngGender) VALUES (@p0, @p2, 1, 1, 1, 1, @p3, 'John', @p4, '1060L', 1, '20140501', 'AB123456C', '19800215', '2 Low Road', 'LS2 2BB', 1);
+                INSERT INTO tblEmployeePensionFund (lngFKEmployee, lngFKPensionFund, lngFKLUPensionSchemeType, blnAEPension, blnLimits, dblEePercent, dblErPercent) VALUES (@p0, @p0, 1, 1, 1, 5, 3);
                 INSERT INTO tblAutoEnrolHistory (lngFKEmployee, lngAutoEnrolType, dtmTypeDate, dtmCreated, dtmModified) VALUES (@p0, 0, '20160106', '20160106', '20160106');
                 INSERT INTO tblPay (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngFKLUTaxYear, lngTaxWM, lngPayWM, dblGrossPay, dblNetPay, dtmPayDate) VALUES (@p0, @p0, @p2, 1, 12, 12, 1500, 1200, '20160328')",
                 objCompany.PK, objCompany.Name & " AE pension", objCompany.Frequency, "Smith" & objCompany.PK, objCompany.PK & "01")

@@ -135,6 +135,34 @@ Public Class MigrateAllTests
 End Class
 
 <Collection("migration")>
+Public Class CopyTests
+    Implements IClassFixture(Of MigrationFixture)
+
+    Private ReadOnly mobjDatabases As MigrationFixture
+
+    Public Sub New(ByVal vobjDatabases As MigrationFixture)
+        mobjDatabases = vobjDatabases
+    End Sub
+
+    <Fact>
+    Public Sub TheMigratedRowsKeepTheSourcesColumns()
+        mobjDatabases.Run(New MigrateCompanies("ALL", False, "Alpha", "Beta"))
+
+        For Each objRow In {New With {.Row = "tblCompany WHERE strClientNumber = 'A001'", .Columns = {"strAddress1", "lngMonthlyPostponement"}},
+                            New With {.Row = "tblEmployee WHERE strSurname = 'Smith2'", .Columns = {"strNINumber", "dtmDOB", "strAddress1", "strPostcode", "lngGender"}},
+                            New With {.Row = "tblPensionFund WHERE strPensionFundName = 'Beta Ltd AE pension'", .Columns = {"dblEePercentage", "dblErPercentage"}},
+                            New With {.Row = "tblEmployeePensionFund WHERE lngFKEmployee = (SELECT lngPKEmployee FROM tblEmployee WHERE strSurname = 'Smith2')", .Columns = {"dblEePercent", "dblErPercent"}},
+                            New With {.Row = "tblUser WHERE strUserName = 'JOE'", .Columns = {"strFirstName", "strLastName"}}}
+            For Each strColumn In objRow.Columns
+                Dim strSQL As String = "SELECT " & strColumn & " FROM " & objRow.Row
+                Assert.Equal(strSQL & " = " & CStr(mobjDatabases.Execute("PAYROLL1516", strSQL)), strSQL & " = " & CStr(mobjDatabases.Execute("PAYROLL1617", strSQL)))
+            Next
+        Next
+    End Sub
+
+End Class
+
+<Collection("migration")>
 Public Class SystemWideTests
     Implements IClassFixture(Of MigrationFixture)
 
