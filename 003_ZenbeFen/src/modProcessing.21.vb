@@ -4,6 +4,8 @@ Partial Module modProcessing
   ''' Migrates the employees of one source company paid at the frequency being migrated (every
   ''' employee for ALL) into the target company, one ProcessEmployee each. The frequency is matched
   ''' on the name of the employee's source pay frequency (Monthly, 2-weekly, 4-weekly, Weekly).
+  ''' When the company already exists in the target, the employees of the pay frequencies already
+  ''' migrated for it (the M, T, F and W of the source company's PayFreqMigrated) are skipped.
   ''' Returns False when an employee was not inserted; the others still go.
   ''' </summary>
   Public Function ProcessCompanyEmployees(ByVal vlngSourcePKCompany As Integer, ByVal vlngTargetPKCompany As Integer, ByVal vstrPayFreqMigrate As String, ByVal vstrCompanyName As String, ByVal vblnCompanyAlreadyExists As Boolean) As Boolean
@@ -12,10 +14,15 @@ Partial Module modProcessing
     Dim lobjEmployee As RALNOVEL.clsEmployee
     Dim lobjLUPayFrequency As RALNOVEL.clsLUPayFrequency
     Dim lstrPayFrequency As String
+    Dim lobjCompany As New RALNOVEL.clsCompany
+    Dim lstrMigrated As String = ""
+    Dim lstrLetter As String
 
     On Error GoTo ErrLabel
 
     ProcessCompanyEmployees = True
+
+    If vblnCompanyAlreadyExists AndAlso SelectSourceCompany(vlngSourcePKCompany, lobjCompany) Then lstrMigrated = lobjCompany.PayFreqMigrated
 
     Call SelectSourceEmployeesForCompany(vlngSourcePKCompany, True, lcolEmployees)
 
@@ -29,7 +36,15 @@ Partial Module modProcessing
         End If
       Next
 
-      If UCase(vstrPayFreqMigrate) = "ALL" Or UCase(lstrPayFrequency) = UCase(vstrPayFreqMigrate) Then
+      lstrLetter = ""
+      Select Case UCase(lstrPayFrequency)
+        Case "MONTHLY" : lstrLetter = "M"
+        Case "2-WEEKLY" : lstrLetter = "T"
+        Case "4-WEEKLY" : lstrLetter = "F"
+        Case "WEEKLY" : lstrLetter = "W"
+      End Select
+
+      If (UCase(vstrPayFreqMigrate) = "ALL" Or UCase(lstrPayFrequency) = UCase(vstrPayFreqMigrate)) And (lstrLetter = "" OrElse Not lstrMigrated.Contains(lstrLetter)) Then
         If Not ProcessEmployee(vlngSourcePKCompany, vlngTargetPKCompany, lobjEmployee, vstrCompanyName) Then
           ProcessCompanyEmployees = False
         End If

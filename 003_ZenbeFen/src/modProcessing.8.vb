@@ -400,6 +400,11 @@ ErrHandler:
     'Process the Global collection of Pensions into the Target Database
     gobjGlobalData.TargetCompanyPensionFunds = New DRADANIX.clsPensionFunds
 
+    'Get the Target Pension Funds that an earlier pay frequency run migrated
+    If vblnAlreadyMigrated Then
+      lblnOK = gobjQTACBLTarget.QGoldSelectCompanyPensionFunds(vlngTargetPKCompany, gobjGlobalData.TargetCompanyPensionFunds)
+    End If
+
     If vcolSourceCompanyPensionFunds.Count > 0 Then
       For Each lclsSourcePensionFund In vcolSourceCompanyPensionFunds.CollectionObj
         With lclsSourcePensionFund

@@ -193,3 +193,27 @@ Public Class MigratePayFrequencyTests
     End Sub
 
 End Class
+
+<Collection("migration")>
+Public Class RepeatedRunTests
+    Implements IClassFixture(Of MigrationFixture)
+
+    Private ReadOnly mobjDatabases As MigrationFixture
+
+    Public Sub New(ByVal vobjDatabases As MigrationFixture)
+        mobjDatabases = vobjDatabases
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyThenWeeklyThenAllLeaveEachRowInTheTargetOnce()
+        For Each objRun In {New With {.Frequency = "MONTHLY", .ListAll = False}, New With {.Frequency = "WEEKLY", .ListAll = False}, New With {.Frequency = "ALL", .ListAll = True}}
+            Assert.All(mobjDatabases.Run(New MigrateCompanies(objRun.Frequency, objRun.ListAll, "Alpha", "Beta")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
+        Next
+
+        For Each strTable In {"tblCompany", "tblEmployee", "tblPensionFund", "tblEmployeePensionFund", "tblAutoEnrolHistory"}
+            Assert.Equal(2, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT COUNT(*) FROM " & strTable)))
+        Next
+        Assert.Equal(2, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT COUNT(*) FROM tblUser")))
+    End Sub
+
+End Class
