@@ -210,10 +210,9 @@ Public Class RepeatedRunTests
             Assert.All(mobjDatabases.Run(New MigrateCompanies(objRun.Frequency, objRun.ListAll, "Alpha", "Beta")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
         Next
 
-        For Each strTable In {"tblCompany", "tblEmployee", "tblPensionFund", "tblEmployeePensionFund", "tblAutoEnrolHistory"}
+        For Each strTable In {"tblCompany", "tblEmployee", "tblPensionFund", "tblEmployeePensionFund", "tblAutoEnrolHistory", "tblUser"}
             Assert.Equal(2, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT COUNT(*) FROM " & strTable)))
         Next
-        Assert.Equal(2, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT COUNT(*) FROM tblUser")))
     End Sub
 
 End Class
