@@ -1829,11 +1829,10 @@ namespace CALDATIX
 
                                 // This converts the worked date into the period number within the
                                 // next tax year. That number, not the reduced vlngTaxPeriod, is
-                                // what drives the dates below.
+                                // what drives the dates below: with the flag set, the start/end
+                                // call counts it on from this year's 52 weeks.
                                 objPay.GetTaxWMForNextYearFromPayslipDate(dtmPayDefaultDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1), vlngPayFrequency, ref vlngTaxWM);
-                                // The flag is reset before the start/end call, so the converted
-                                // period number is read as a plain period in that year.
-                                blnPrevTaxYearChecked = false;
+                                vlngTaxWM += 52;
 
                                 objPay.GetStartAndEndOfTaxPeriod(vlngTaxWM, strPayFrequencyDescription, blnPrevTaxYearChecked, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
                             }
@@ -1854,7 +1853,7 @@ namespace CALDATIX
                                 blnPrevTaxYearChecked = true;
                             }
 
-                            objPay.GetStartAndEndOfPayPeriodMultiTaxYear(blnPrevTaxYearChecked, vlngFKCompany, vlngTaxPeriod, strPayFrequencyDescription, ref dtmPayDefaultDate, ref dtmPayReferencePeriodDefaultEnd, ref dtmPRPStart, ref dtmPRPEnd);
+                            blnOK = objPay.GetStartAndEndOfPayPeriodMultiTaxYear(blnPrevTaxYearChecked, vlngFKCompany, vlngTaxPeriod, strPayFrequencyDescription, ref dtmPayDefaultDate, ref dtmPayReferencePeriodDefaultEnd, ref dtmPRPStart, ref dtmPRPEnd);
 
                             // RTI uses the helper's PRP pair. Otherwise the default start/end pair
                             // is used.
@@ -1890,9 +1889,10 @@ namespace CALDATIX
                                 vlngTaxPeriod = vlngTaxPeriod - 1;
                                 dtmPayDefaultDate = dtmPayDefaultDate.AddMonths(vlngTaxPeriod);
                                 objPay.GetTaxWMForNextYearFromPayslipDate(dtmPayDefaultDate, DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1), vlngPayFrequency, ref vlngTaxWM);
-                                blnPrevTaxYearChecked = false;
+                                vlngTaxWM += 12;
 
                                 objPay.GetStartAndEndOfTaxPeriod(vlngTaxWM, strPayFrequencyDescription, blnPrevTaxYearChecked, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
+                                blnOK = true;
                             }
                             else
                             {
@@ -1910,7 +1910,7 @@ namespace CALDATIX
                                 if (vlngTaxPeriod > 12)
                                 {
                                     blnPrevTaxYearChecked = true;
-                                    objPay.GetStartAndEndOfPayPeriodMultiTaxYear(blnPrevTaxYearChecked, vlngFKCompany, vlngTaxPeriod, strPayFrequencyDescription, ref dtmPayDefaultDate, ref dtmPayReferencePeriodDefaultEnd, ref dtmPRPStart, ref dtmPRPEnd);
+                                    blnOK = objPay.GetStartAndEndOfPayPeriodMultiTaxYear(blnPrevTaxYearChecked, vlngFKCompany, vlngTaxPeriod, strPayFrequencyDescription, ref dtmPayDefaultDate, ref dtmPayReferencePeriodDefaultEnd, ref dtmPRPStart, ref dtmPRPEnd);
                                     rdtmPayReferencePeriodStart = dtmPRPStart;
                                     rdtmPayReferencePeriodEnd = dtmPRPEnd;
                                 }
@@ -1977,7 +1977,7 @@ namespace CALDATIX
                                     blnPrevTaxYearChecked = true;
                                     // The second statement on this line takes the default start,
                                     // because this is the non-RTI path.
-                                    objPay.GetStartAndEndOfPayPeriodMultiTaxYear(blnPrevTaxYearChecked, vlngFKCompany, vlngTaxPeriod, strPayFrequencyDescription, ref dtmPayDefaultDate, ref dtmPayReferencePeriodDefaultEnd, ref dtmPRPStart, ref dtmPRPEnd); rdtmPayReferencePeriodStart = dtmPayDefaultDate;
+                                    blnOK = objPay.GetStartAndEndOfPayPeriodMultiTaxYear(blnPrevTaxYearChecked, vlngFKCompany, vlngTaxPeriod, strPayFrequencyDescription, ref dtmPayDefaultDate, ref dtmPayReferencePeriodDefaultEnd, ref dtmPRPStart, ref dtmPRPEnd); rdtmPayReferencePeriodStart = dtmPayDefaultDate;
                                     rdtmPayReferencePeriodEnd = dtmPayReferencePeriodDefaultEnd;
                                 }
                                 else

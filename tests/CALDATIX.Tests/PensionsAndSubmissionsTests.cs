@@ -70,15 +70,18 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
-        public void Weekly_pay_reference_period_comes_from_the_company_week_or_the_tax_week()
+        public void Weekly_pay_reference_period_comes_from_the_company_week_or_the_tax_week_also_past_the_year_end()
         {
             int intCompany = Company(new DateTime(2016, 4, 1));
             int intWeekly = Frequency("Weekly");
-            Insert(new clsCompanyWeek(), Row<dstCompanyWeek.tblCompanyWeekDataTable>(r =>
+            foreach (var (intWeek, dtmWeekStart, dtmPay) in new[] { (5, new DateTime(2016, 5, 2), new DateTime(2016, 5, 13)), (53, new DateTime(2017, 4, 5), new DateTime(2017, 4, 7)) })
             {
-                r["lngFKCompany"] = intCompany; r["lngWeekNumber"] = 5;
-                r["dtmWeekStartDate"] = new DateTime(2016, 5, 2); r["dtmWeekEndDate"] = new DateTime(2016, 5, 8); r["dtmPayDate"] = new DateTime(2016, 5, 13);
-            }));
+                Insert(new clsCompanyWeek(), Row<dstCompanyWeek.tblCompanyWeekDataTable>(r =>
+                {
+                    r["lngFKCompany"] = intCompany; r["lngWeekNumber"] = intWeek;
+                    r["dtmWeekStartDate"] = dtmWeekStart; r["dtmWeekEndDate"] = dtmWeekStart.AddDays(6); r["dtmPayDate"] = dtmPay;
+                }));
+            }
             clsPensionFund objPensionFund = new clsPensionFund();
             DateTime dtmStart = DateTime.MinValue, dtmEnd = DateTime.MinValue;
 
@@ -92,6 +95,12 @@ namespace CALDATIX.Tests
             // With the pay date given, the RTI period ends on it.
             Assert.True(objPensionFund.GetPayReferencePeriod(new DateTime(2016, 5, 20), ref dtmStart, ref dtmEnd, intWeekly, 5, 0, 1, PayPeriodPRPType.RTI_BASED, intCompany));
             Assert.Equal((new DateTime(2016, 5, 14), new DateTime(2016, 5, 20)), (dtmStart, dtmEnd));
+            // Past the year end (the re-enrolment calendar's overload) week 55 runs on two weeks from
+            // the company's week 53 or, aligned to the tax period, is tax week 3 of 2017-18.
+            Assert.True(objPensionFund.GetPayReferencePeriod(DateTime.MinValue, ref dtmStart, ref dtmEnd, intWeekly, 55, 0, 1, PayPeriodPRPType.RTI_BASED, intCompany, true));
+            Assert.Equal((new DateTime(2017, 4, 15), new DateTime(2017, 4, 21)), (dtmStart, dtmEnd));
+            Assert.True(objPensionFund.GetPayReferencePeriod(DateTime.MinValue, ref dtmStart, ref dtmEnd, intWeekly, 55, 0, 3, PayPeriodPRPType.RTI_BASED, intCompany, true));
+            Assert.Equal((new DateTime(2017, 4, 20), new DateTime(2017, 4, 26)), (dtmStart, dtmEnd));
         }
 
         [Fact]

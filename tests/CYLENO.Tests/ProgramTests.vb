@@ -107,9 +107,10 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub TheReEnrolmentCalendarRejectsADateUpToTheLatestPayPeriodAndSavesALaterOne()
+    Public Sub TheReEnrolmentCalendarBoldsThePayReferencePeriodStartsRefusesADateUpToTheLatestPayPeriodAndSavesOne()
         Dim llngPKCompany = mobjDb.NewCompany("AE Co", #6/15/2017#)
         mobjDb.NewPay(mobjDb.NewEmployee(llngPKCompany, "Paid"), 12, #3/31/2017#, 1000)
+        mobjDb.Exec("INSERT INTO tblCompanyMonth (lngFKCompany, lngMonthNumber, dtmMonthStartDate, dtmMonthEndDate, dtmPayDate) VALUES (@p0, 12, '20170306', '20170405', '20170331')", llngPKCompany)
         mobjDb.UseCompany(llngPKCompany)
         Using lobjWatcher As New DialogWatcher(), lfrmAE As New frmAEReEnrolment
             lfrmAE.Show()
@@ -119,19 +120,21 @@ Public Class ProgramTests
             ' Two months before to three months after the anniversary, less a day.
             Assert.Equal(#4/14/2017#, lobjCalendar.dtmStartDate)
             Assert.Equal(#9/14/2017#, lobjCalendar.dtmEndDate)
+            ' The pay reference periods run on a month at a time from month 12, paid on the 31st.
+            Assert.Equal({#9/1/2017#, #8/1/2017#, #7/1/2017#, #6/1/2017#, #5/1/2017#}, lobjCalendar.BoldedDates)
 
             ' Tax month 12 ends on 5 April 2017.
             lobjCalendar.SelectionStart = #4/5/2017#
             DialogWatcher.Pump()
             Assert.Equal("Selected date must be after latest employee pay date.", lobjWatcher.Messages.Single())
 
-            lobjCalendar.SetDate(#7/10/2017#)
-            GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lobjCalendar, {New DateRangeEventArgs(#7/10/2017#, #7/10/2017#)})
+            lobjCalendar.SetDate(#7/1/2017#)
+            GetType(MonthCalendar).GetMethod("OnDateSelected", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lobjCalendar, {New DateRangeEventArgs(#7/1/2017#, #7/1/2017#)})
             Assert.True(Find(Of Button)(lfrmAE, "btnSave").Enabled)
             Find(Of Button)(lfrmAE, "btnSave").PerformClick()
 
-            Assert.Equal(#7/10/2017#, CDate(mobjDb.Scalar("SELECT dtmReEnrolmentDate FROM tblCompany WHERE lngPKCompany = @p0", llngPKCompany)))
-            Assert.Equal(#7/10/2020#, CDate(mobjDb.Scalar("SELECT dtmNextThreeYearAnniversary FROM tblCompany WHERE lngPKCompany = @p0", llngPKCompany)))
+            Assert.Equal(#7/1/2017#, CDate(mobjDb.Scalar("SELECT dtmReEnrolmentDate FROM tblCompany WHERE lngPKCompany = @p0", llngPKCompany)))
+            Assert.Equal(#7/1/2020#, CDate(mobjDb.Scalar("SELECT dtmNextThreeYearAnniversary FROM tblCompany WHERE lngPKCompany = @p0", llngPKCompany)))
         End Using
     End Sub
 
