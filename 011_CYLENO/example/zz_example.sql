@@ -38,3 +38,14 @@ INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, ln
 INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (2, 1, 1, 1, 1, 3, '20160428', 1500, 1250)
 INSERT INTO [dbo].[tblPay] (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngTaxWM, lngPayWM, lngPayStatus, dtmPayDate, dblGrossPay, dblNetPay) VALUES (3, 2, 2, 1, 1, 3, '20160408', 400, 360)
 GO
+
+-- The companies' pay calendars for 2016-17: Acme's months (paid on the 28th), Brook Farm's weeks
+-- (paid on Fridays); the AE re-enrolment calendar projects their last period past the year end.
+DECLARE @p int = 1
+WHILE @p <= 53
+BEGIN
+  IF @p <= 12 INSERT INTO [dbo].[tblCompanyMonth] (lngFKCompany, lngMonthNumber, dtmMonthStartDate, dtmMonthEndDate, dtmPayDate) VALUES (1, @p, DATEADD(month, @p - 1, '20160406'), DATEADD(day, -1, DATEADD(month, @p, '20160406')), DATEADD(month, @p - 1, '20160428'))
+  INSERT INTO [dbo].[tblCompanyWeek] (lngFKCompany, lngWeekNumber, dtmWeekStartDate, dtmWeekEndDate, dtmPayDate) VALUES (2, @p, DATEADD(day, 7 * (@p - 1), '20160406'), DATEADD(day, 7 * @p - 1, '20160406'), DATEADD(day, 7 * (@p - 1), '20160408'))
+  SET @p = @p + 1
+END
+GO
