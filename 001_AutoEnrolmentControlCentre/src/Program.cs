@@ -14,7 +14,7 @@ namespace AutoEnrolmentControlCentre
     /// <summary>
     /// Start of the Auto Enrolment Control Centre: lists the auto-enrolment letters due for a
     /// selection and, when an action is named, runs the letter report of each one for review, print
-    /// or export.
+    /// or export, and marks the letters sent.
     /// AutoEnrolmentControlCentre.exe all | section N | companies 1,2 | history 5,9 [review | print | export]
     /// </summary>
     static class Program
@@ -89,7 +89,8 @@ namespace AutoEnrolmentControlCentre
 
                 if (enmAction != ReportAction.None)
                 {
-                    // One report, and one PDF, per employee, holding that employee's letters and inserts.
+                    // One report, and one PDF, per employee, holding that employee's letters and inserts;
+                    // then those letters are marked sent (Archive, with the sent time).
                     foreach (IGrouping<int, dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersRow> objEmployeeLetters in dtLetters.GroupBy(r => r.lngFKEmployee))
                     {
                         dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable dtLetter = (dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable)dtLetters.Clone();
@@ -101,6 +102,7 @@ namespace AutoEnrolmentControlCentre
                         }
                         objReport.SetEmployeePDFPath(objEmployeeLetters.Key, mintAE_LETTER_REPORT_ID.ToString(), ref strPath, ref strFilename);
                         objReport.RunReport(dtLetter, dtLetter.GetType(), (ReportID)mintAE_LETTER_REPORT_ID, enmAction, strPath, strFilename, ref lsBLLMessage, lsParameters);
+                        objReport.SetLetterToSuccessfullyProcess(dtLetter, enmAction, ref lsBLLMessage);
                         Console.WriteLine(enmAction + ": " + string.Join(", ", objEmployeeLetters.Select(r => r.strDocument + " " + r.lngPKAutoEnrolHistory))
                             + (enmAction == ReportAction.Export ? " to " + strPath + strFilename : ""));
                     }

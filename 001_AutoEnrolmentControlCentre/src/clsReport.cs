@@ -765,7 +765,7 @@ namespace AutoEnrolmentControlCentre
         /// overload; a missing record stops the loop with an exception, leaving earlier rows
         /// already saved.
         /// </summary>
-        private Boolean SetLetterToSuccessfullyProcess(dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable vdtAELetters, ReportAction venmReportAction, ref List<clsBLLMessage> rlsBLLMessage)
+        public Boolean SetLetterToSuccessfullyProcess(dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable vdtAELetters, ReportAction venmReportAction, ref List<clsBLLMessage> rlsBLLMessage)
         {
             Boolean blnReturn = true;
             clsAutoEnrolHistory objAutoEnrolHistory = new clsAutoEnrolHistory();

@@ -17,8 +17,8 @@ namespace AutoEnrolmentControlCentre.Tests
 {
     /// <summary>
     /// The control centre's letter jobs through clsReport, as its start runs them: the letters due
-    /// for a selection, the export of a chosen letter, and an empty selection. Every test makes its
-    /// own companies, so no test reaches another's rows.
+    /// for a selection, the export of a chosen letter, the start's export marking the letters sent,
+    /// and an empty selection. Every test makes its own companies, so no test reaches another's rows.
     /// </summary>
     [Collection("stand-in")]
     public class LetterTests
@@ -113,6 +113,27 @@ namespace AutoEnrolmentControlCentre.Tests
             Assert.StartsWith("%PDF", strPdf);
             Assert.Contains("Export Letter Ltd", strPdf);
             Assert.Contains("lngTriggerMonthly: 0", strPdf);
+        }
+
+        [Fact]
+        public void Exporting_two_employees_letters_from_the_start_archives_their_history_rows_and_none_is_due_again()
+        {
+            var objCompany = Company("Archived Letters Ltd", 66, 0, 0);
+            DateTime dtmStart = DateTime.Now.AddSeconds(-1);
+
+            Assert.Equal(0, typeof(clsReport).Assembly.EntryPoint.Invoke(null, new object[] { new[] { "companies", objCompany.intCompany.ToString(), "export" } }));
+            // The start's empty Datafiles folder (for print pages) goes: beside it Mono writes the
+            // fixture's datafiles\payroll.ini of the next run into it, not where it is read.
+            Directory.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Datafiles"));
+
+            foreach (int intHistory in objCompany.intHistories)
+            {
+                dstAutoEnrolHistory.tblAutoEnrolHistoryDataTable dtHistory = new dstAutoEnrolHistory.tblAutoEnrolHistoryDataTable();
+                Assert.True(new clsAutoEnrolHistory().GetAutoEnrolHistoryRow(intHistory, ref dtHistory));
+                Assert.Equal((int)LetterStatus.Archive, dtHistory[0].lngenmLetterStatus);
+                Assert.InRange(dtHistory[0].dtmLetterSent, dtmStart, DateTime.Now);
+            }
+            Assert.Empty(Due(new clsSelectionGlobalAutoEnrolmentReport { enmGlobalSelectionType = GlobalSelectionType.SelectedCompanies, intCompanyPKs = new[] { objCompany.intCompany } }));
         }
 
         [Fact]
