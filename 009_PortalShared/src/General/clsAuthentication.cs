@@ -173,6 +173,10 @@ namespace PortalShared.General
                             blnReturn = false; // Set to error if there was a problem
                         }
                     }
+                    else
+                    {
+                        blnReturn = false; // Set to error if there was a problem
+                    }
                 }
             }
             catch (System.Net.WebException webEx)
