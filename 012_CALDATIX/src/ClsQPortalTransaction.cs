@@ -366,14 +366,17 @@ namespace CALDATIX
 
 			Boolean bolSuccess = true;
 			clsDALQPortalTransaction clsMyDALQPortalTransaction = new clsDALQPortalTransaction();
-			// This validator is created but never called, so SaveRow writes the row without the
-			// checks that UpdateRow and InsertRow apply.
+			// This validator applies the same checks as UpdateRow and InsertRow before any write.
 			clsQPortalTransactionValidate clsMyclsQPortalTransactionValidate = new clsQPortalTransactionValidate();
 			try
 			{
 				// A key of zero or below means a new row; for example 0 leads to an insert and 42
 				// to an update of row 42.
-				if (vdrQPortalTransaction.lngPKQPortalTransaction > 0) 
+				if (!clsMyclsQPortalTransactionValidate.ValidateQPortalTransaction(vdrQPortalTransaction, ref rlsBLLMessage))
+				{
+					bolSuccess = false;
+				}
+				else if (vdrQPortalTransaction.lngPKQPortalTransaction > 0) 
 				{
 					bolSuccess = clsMyDALQPortalTransaction.UpdateRow(vdrQPortalTransaction);
 				}
@@ -423,7 +426,11 @@ namespace CALDATIX
 			{
 				// The same key rule as the plain SaveRow applies: a value above zero updates and
 				// anything else inserts.
-				if (vdrQPortalTransaction.lngPKQPortalTransaction > 0) 
+				if (!clsMyclsQPortalTransactionValidate.ValidateQPortalTransaction(vdrQPortalTransaction, ref rlsBLLMessage))
+				{
+					bolSuccess = false;
+				}
+				else if (vdrQPortalTransaction.lngPKQPortalTransaction > 0) 
 				{
 					// Both branches pass the caller's connection and transaction, so an update and
 					// an insert can share one unit of work.
