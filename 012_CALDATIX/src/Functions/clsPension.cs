@@ -94,13 +94,13 @@ namespace CALDATIX.Functions
                             rdtmEndPRP = dtbRes.Rows[0].Field<DateTime>("dtmPayDate");
                             intMonthDates = DateTime.DaysInMonth(dtbRes.Rows[0].Field<DateTime>("dtmPayDate").Year, dtbRes.Rows[0].Field<DateTime>("dtmPayDate").Month);
                             // A pay date on the last day of the month gives a start on the 1st of
-                            // that same month, e.g. 30 Apr gives 1 Apr, and the frequency's month
-                            // count is ignored.
+                            // the first month covered by the frequency's month count, e.g. with one
+                            // month 30 Apr gives 1 Apr, and with three months 30 Jun gives 1 Apr.
                             if (intMonthDates == dtbRes.Rows[0].Field<DateTime>("dtmPayDate").Day)
                             {
-                                intMonth = intMonthDates - 1;
-                                intMonth = intMonth * -1;
-                                rdtmStartPRP = dtbRes.Rows[0].Field<DateTime>("dtmPayDate").AddDays(intMonth);
+                                intMonthDates = intMonthDates - 1;
+                                intMonth = (intMonth - 1) * -1;
+                                rdtmStartPRP = dtbRes.Rows[0].Field<DateTime>("dtmPayDate").AddDays(intMonthDates * -1).AddMonths(intMonth);
                             }
                             else
                             {
@@ -124,7 +124,8 @@ namespace CALDATIX.Functions
                             vintTaxPeriod = vintTaxPeriod + 4;
                             rdtmEndPRP = Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strYear1);
                             vintTaxPeriod = vintTaxPeriod - intMonth;
-                            rdtmStartPRP = Convert.ToDateTime("06/" + vintTaxPeriod + "/" + strYear1);
+                            // A start month before month 1 falls in the year before.
+                            rdtmStartPRP = Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + strYear1).AddYears(vintTaxPeriod < 1 ? -1 : 0);
                         }
                         else if (vintTaxPeriod == 9)
                         {
@@ -145,12 +146,12 @@ namespace CALDATIX.Functions
                             else
                             {
                                 // Tax months 10 to 12 map to February to April of the second year,
-                                // e.g. period 10 ends 5 Feb. A start month at or below zero would
-                                // not form a valid date here.
+                                // e.g. period 10 ends 5 Feb. A start month at or below zero is
+                                // taken in the first year, e.g. quarterly period 10 starts 6 Nov.
                                 vintTaxPeriod = vintTaxPeriod - 8;
                                 rdtmEndPRP = Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strYear2);
                                 vintTaxPeriod = vintTaxPeriod - intMonth;
-                                rdtmStartPRP = Convert.ToDateTime("06/" + vintTaxPeriod + "/" + strYear2);
+                                rdtmStartPRP = Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + (vintTaxPeriod < 1 ? strYear1 : strYear2));
 
                             }
                         }
