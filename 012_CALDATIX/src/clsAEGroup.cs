@@ -324,11 +324,17 @@ namespace CALDATIX
         {
             bool blnSuccessful = true;
             clsDALAEGroup oDALAEGroup = new clsDALAEGroup();
+            clsAEGroupValidate oAEGroupValidate = new clsAEGroupValidate();
 
             try
             {
                 //if the datarow has a value > 0 in the PK column, then call a function that updates the database
-                if (vdrAEGroup.lngPKAEGroup > 0)
+                if (!oAEGroupValidate.ValidateAEGroup(vdrAEGroup, ref rlsBLLMessage))
+                {
+                    //no call to dal when errors occur
+                    blnSuccessful = false;
+                }
+                else if (vdrAEGroup.lngPKAEGroup > 0)
                 {
                     //this is an update (PK value already exists) so call DAL update function
                     blnSuccessful = oDALAEGroup.UpdateRow(vdrAEGroup);
@@ -361,11 +367,17 @@ namespace CALDATIX
         {
             bool blnSuccessful = true;
             clsDALAEGroup oDALAEGroup = new clsDALAEGroup();
+            clsAEGroupValidate oAEGroupValidate = new clsAEGroupValidate();
 
             try
             {
                 //if the datarow has a value > 0 in the PK column, then call a function that updates the database
-                if (vdrAEGroup.lngPKAEGroup > 0)
+                if (!oAEGroupValidate.ValidateAEGroup(vdrAEGroup, ref rlsBLLMessage))
+                {
+                    //no call to dal when errors occur
+                    blnSuccessful = false;
+                }
+                else if (vdrAEGroup.lngPKAEGroup > 0)
                 {
                     //this is an update (PK value already exists) so call DAL update function
                     blnSuccessful = oDALAEGroup.UpdateRow(vdrAEGroup, ref rcnn, ref rtrn);
