@@ -413,6 +413,8 @@ namespace CALDATIX
 
             tblAccountCompanyRow drowAccountCompany;
 
+            SqlConnection ocnn = null;
+
             int intPKCredential = 0;
             int intPKAccount = 0;
             int intPKAccountCompany = 0;
@@ -424,8 +426,8 @@ namespace CALDATIX
 
                 //Save the credential
                 oclsConnection.GetConnectionString(ref strConnection);
-                // The connection is never closed or disposed in this method.
-                SqlConnection ocnn = new SqlConnection(strConnection);
+                // The connection is disposed in the finally block.
+                ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
                 // Credential and Account are saved inside this transaction; an insert failure
@@ -493,8 +495,8 @@ namespace CALDATIX
                 }
                 else
                 {
-                    // When the credential save fails the transaction is neither committed nor
-                    // rolled back; it stays open on the connection.
+                    // When the credential save fails the transaction is rolled back.
+                    otrn.Rollback();
                     blnRetVal = false;
                 }
             }
@@ -507,6 +509,13 @@ namespace CALDATIX
                     otrn.Rollback();
                 }
                 throw (Ex);
+            }
+            finally
+            {
+                if (ocnn != null)
+                {
+                    ocnn.Dispose();
+                }
             }
 
             return blnRetVal;
@@ -535,6 +544,8 @@ namespace CALDATIX
 
             tblAccountBureauRow drowAccountBureau;
 
+            SqlConnection ocnn = null;
+
             int intPKCredential = 0;
             int intPKAccount = 0;
             int intPKAccountBureau = 0;
@@ -546,7 +557,7 @@ namespace CALDATIX
 
                 //Save the credential
                 oclsConnection.GetConnectionString(ref strConnection);
-                SqlConnection ocnn = new SqlConnection(strConnection);
+                ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
                 // Credential and Account writes share this transaction; the AccountBureau save
@@ -607,7 +618,8 @@ namespace CALDATIX
                 }
                 else
                 {
-                    // The transaction opened above is not ended on this path.
+                    // The transaction opened above is rolled back on this path.
+                    otrn.Rollback();
                     blnRetVal = false;
                 }
             }
@@ -618,6 +630,14 @@ namespace CALDATIX
                     otrn.Rollback();
                 }
                 throw (Ex);
+            }
+
+            finally
+            {
+                if (ocnn != null)
+                {
+                    ocnn.Dispose();
+                }
             }
 
             return blnRetVal;
@@ -646,6 +666,8 @@ namespace CALDATIX
 
             tblAccountDBRow drowAccountDB;
 
+            SqlConnection ocnn = null;
+
             int intPKCredential = 0;
             int intPKAccount = 0;
             int intPKAccountDB = 0;
@@ -657,7 +679,7 @@ namespace CALDATIX
 
                 //Save the credential
                 oclsConnection.GetConnectionString(ref strConnection);
-                SqlConnection ocnn = new SqlConnection(strConnection);
+                ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
                 // Credential and Account share this transaction; the AccountDB save below runs
@@ -715,7 +737,8 @@ namespace CALDATIX
                 }
                 else
                 {
-                    // The transaction opened above is left open when the credential save fails.
+                    // The transaction opened above is rolled back when the credential save fails.
+                    otrn.Rollback();
                     blnRetVal = false;
                 }
             }
@@ -726,6 +749,14 @@ namespace CALDATIX
                     otrn.Rollback();
                 }
                 throw (Ex);
+            }
+
+            finally
+            {
+                if (ocnn != null)
+                {
+                    ocnn.Dispose();
+                }
             }
 
             return blnRetVal;
