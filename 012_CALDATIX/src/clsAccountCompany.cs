@@ -256,18 +256,23 @@ namespace CALDATIX
         }
         /// <summary>
         /// Upsert decided by the key. A key above zero updates and a key of zero or below inserts.
-        /// No validator runs here and rlsBLLMessage is left unused, unlike InsertRow and UpdateRow.
+        /// Validation gates the save as it does in InsertRow and UpdateRow, with reasons left in rlsBLLMessage.
         /// </summary>
         public bool SaveRow(dstAccountCompany.tblAccountCompanyRow vdrAccountCompany, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool mblnSuccess = true;
             clsDALAccountCompany mclsDALAccountCompany = new clsDALAccountCompany();
+            clsAccountCompanyValidate mclsAccountCompanyValidate = new clsAccountCompanyValidate();
 
             try
             {
                 // A new row must carry a non-positive key, so it is inserted rather than updated.
                 // For example, key 0 inserts and key 15 updates row 15.
-                if (vdrAccountCompany.lngPKAccountCompany > 0)
+                if (mclsAccountCompanyValidate.ValidateAccountCompany(vdrAccountCompany, ref rlsBLLMessage) == false)
+                {
+                    mblnSuccess = false;
+                }
+                else if (vdrAccountCompany.lngPKAccountCompany > 0)
                 {
                     mblnSuccess = mclsDALAccountCompany.UpdateRow(vdrAccountCompany);
                 }
@@ -290,17 +295,22 @@ namespace CALDATIX
             return mblnSuccess;
         }
         /// <summary>
-        /// Transactional form of SaveRow, using the same key test and also skipping validation.
+        /// Transactional form of SaveRow, using the same key test and the same validation.
         /// rintPKRowJustInserted is set only on the insert path.
         /// </summary>
         public bool SaveRow(dstAccountCompany.tblAccountCompanyRow vdrAccountCompany, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             bool mblnSuccess = true;
             clsDALAccountCompany mclsDALAccountCompany = new clsDALAccountCompany();
+            clsAccountCompanyValidate mclsAccountCompanyValidate = new clsAccountCompanyValidate();
 
             try
             {
-                if (vdrAccountCompany.lngPKAccountCompany > 0)
+                if (mclsAccountCompanyValidate.ValidateAccountCompany(vdrAccountCompany, ref rlsBLLMessage) == false)
+                {
+                    mblnSuccess = false;
+                }
+                else if (vdrAccountCompany.lngPKAccountCompany > 0)
                 {
                     mblnSuccess = mclsDALAccountCompany.UpdateRow(vdrAccountCompany, ref rcnn, ref rtrn);
                 }
