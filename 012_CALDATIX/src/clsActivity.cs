@@ -1640,14 +1640,13 @@ namespace CALDATIX
                 }
                 else if (vdtActivity[0].lngenmRecurringType == 3)
                 {
-                    // lngDayInMonth must be a valid day for the current due date's month. A 31
-                    // against a 30-day month makes the DateTime constructor throw
-                    // ArgumentOutOfRangeException before any adjustment is applied.
-                    DateTime dtmDueDate = new DateTime(vdtActivity[0].dtmDueDate.Year, vdtActivity[0].dtmDueDate.Month, vdtActivity[0].lngDayInMonth);
+                    // lngDayInMonth is capped at the length of the current due date's month, so a
+                    // 31 against a 30-day month gives the 30th.
+                    DateTime dtmDueDate = new DateTime(vdtActivity[0].dtmDueDate.Year, vdtActivity[0].dtmDueDate.Month, Math.Min(vdtActivity[0].lngDayInMonth, DateTime.DaysInMonth(vdtActivity[0].dtmDueDate.Year, vdtActivity[0].dtmDueDate.Month)));
                     // The stored day number is passed again so that a month shortened by AddMonths
                     // (31 January to 28 February) can be pushed back to the requested day where
                     // the target month allows it.
-                    vdtActivity[0].dtmDueDate = objDate.GetDateOfSpecifiedDayInMonth(dtmDueDate.AddMonths(intPeriod), dtmDueDate.Day);
+                    vdtActivity[0].dtmDueDate = objDate.GetDateOfSpecifiedDayInMonth(dtmDueDate.AddMonths(intPeriod), vdtActivity[0].lngDayInMonth);
                     
                     blnRetVal = SetPayslipDateBasedOnDueDate(ref vdtActivity, intPeriod, vintPKCompany);
                     vdtActivity[0].lngPayWM = IncrementPayWM(vdtActivity, strPayFrequency, intPeriod);
