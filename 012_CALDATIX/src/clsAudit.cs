@@ -333,15 +333,15 @@ namespace CALDATIX
                 // key sends it to insert.
                 if (vdrAudit.lngPKAudit > 0)
                 {
-                    // This path calls the DAL directly without the validation step used by
-                    // UpdateRow, and adds nothing to rlsBLLMessage.
-                    blnSucess = objDALAudit.UpdateRow(vdrAudit);
+                    // This path goes through UpdateRow, so validation runs and any messages are
+                    // added to rlsBLLMessage.
+                    blnSucess = UpdateRow(vdrAudit, ref rlsBLLMessage);
                 }
                 else
                 {
                     // Only the insert path passes rintPKRowJustInserted on; after an update it
                     // keeps the value the caller passed in.
-                    blnSucess = objDALAudit.InsertRow(vdrAudit, ref rintPKRowJustInserted);
+                    blnSucess = InsertRow(vdrAudit, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (SqlException ex)
@@ -379,15 +379,15 @@ namespace CALDATIX
                 // SaveRow.
                 if (vdrAudit.lngPKAudit > 0)
                 {
-                    // No validation runs here, and the caller's connection and transaction are
+                    // Validation runs through UpdateRow, and the caller's connection and transaction are
                     // only passed through.
-                    blnSucess = objDALAudit.UpdateRow(vdrAudit, ref rcnn, ref rtrn);
+                    blnSucess = UpdateRow(vdrAudit, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
                     // The new key comes back through rintPKRowJustInserted; the caller still has
                     // to commit.
-                    blnSucess = objDALAudit.InsertRow(vdrAudit, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnSucess = InsertRow(vdrAudit, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException ex)
