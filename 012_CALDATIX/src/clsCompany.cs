@@ -221,9 +221,8 @@ namespace CALDATIX
             ref SqlTransaction rtrnCompany)
         {
             #region Declarations
-            // Each InsertNoneRow result overwrites blnSuccess, so only the General Ledger result
-            // is returned. A failure in an earlier step shows only through rlsBLLMessage or an
-            // exception.
+            // Each InsertNoneRow result is combined into blnSuccess, so a failure in any step
+            // makes the method return false.
             bool blnSuccess = true;
 
             // intPKRow is shared by all six inserts and ends up holding only the PK of the last
@@ -268,31 +267,31 @@ namespace CALDATIX
                 #endregion
                 #region Payment Source
 
-                blnSuccess = clsPaymentSource.InsertNoneRow(
+                blnSuccess &= clsPaymentSource.InsertNoneRow(
                     vintPKCompany, ref intPKRow,
                     ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                 #endregion
                 #region Department
 
-                blnSuccess = clsDepartment.InsertNoneRow(
+                blnSuccess &= clsDepartment.InsertNoneRow(
                     vintPKCompany, ref intPKRow,
                     ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                 #endregion
                 #region Division
 
-                blnSuccess = clsDivision.InsertNoneRow(
+                blnSuccess &= clsDivision.InsertNoneRow(
                     vintPKCompany, ref intPKRow,
                     ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                 #endregion
                 #region Location
 
-                blnSuccess = clsLocation.InsertNoneRow(
+                blnSuccess &= clsLocation.InsertNoneRow(
                     vintPKCompany, ref intPKRow,
                     ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                 #endregion
                 #region General Ledger
 
-                blnSuccess = clsGeneralLedger.InsertNoneRow(
+                blnSuccess &= clsGeneralLedger.InsertNoneRow(
                         vintPKCompany, ref intPKRow,
                         ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                 #endregion
@@ -343,8 +342,8 @@ namespace CALDATIX
              ref SqlTransaction rtrnCompany)
         {
             #region Declarations
-            // blnSuccess is overwritten by each step in turn, so the returned value reflects only
-            // the last step that ran, not the whole sequence.
+            // From the weekly generation on, each step's result is combined into blnSuccess, so
+            // a failure in any of those steps makes the method return false.
             bool blnSuccess = true;
             string strTaxYear = ""; // string to store the current tax year
             int intPKTaxYear = 0;  // int to store the primary key values
@@ -412,17 +411,17 @@ namespace CALDATIX
                     DateTime dtmLastDay = drowDefaultCompany.dtmFirstWeeklyPayPeriodEndDate;
 
                     // generate 52 rows
-                    blnSuccess = clsCompanyWeek.GenerateTaxWeeks(
+                    blnSuccess &= clsCompanyWeek.GenerateTaxWeeks(
                         dtmFirstDay, dtmLastDay, ref dtblCompanyWeek,
                         vintPKCompany);
 
                     // save the rows
                     foreach (dstCompanyWeek.tblCompanyWeekRow drow in dtblCompanyWeek.Rows)
                     {
-                        // The result of each SaveRow is not checked, so one failed row does not
-                        // stop the rest being saved. intPKRow ends up holding the PK of the last
+                        // One failed row does not stop the rest being saved, but it makes the
+                        // method return false. intPKRow ends up holding the PK of the last
                         // row saved.
-                        clsCompanyWeek.SaveRow(
+                        blnSuccess &= clsCompanyWeek.SaveRow(
                         drow, ref intPKRow, ref rlsBLLMessage,
                         ref rcnn, ref rtrnCompany);
                     }
@@ -437,14 +436,14 @@ namespace CALDATIX
 
 
                     // generate 26 rows
-                    blnSuccess = clsCompanyTwoWeek.GenerateTaxTwoWeeks(
+                    blnSuccess &= clsCompanyTwoWeek.GenerateTaxTwoWeeks(
                         dtmFirstDay, dtmLastDay, ref dtblCompanyTwoWeek,
                         vintPKCompany);
 
                     // save the rows
                     foreach (dstCompanyTwoWeek.tblCompanyTwoWeekRow drow in dtblCompanyTwoWeek.Rows)
                     {
-                        clsCompanyTwoWeek.SaveRow(
+                        blnSuccess &= clsCompanyTwoWeek.SaveRow(
                         drow, ref intPKRow, ref rlsBLLMessage,
                         ref rcnn, ref rtrnCompany);
                     }
@@ -455,14 +454,14 @@ namespace CALDATIX
                     dtmLastDay = drowDefaultCompany.dtmFirstFourWeeklyPayPeriodEndDate;
 
                     // generate 13 rows
-                    blnSuccess = clsCompanyFourWeek.GenerateTaxFourWeeks(
+                    blnSuccess &= clsCompanyFourWeek.GenerateTaxFourWeeks(
                         dtmFirstDay, dtmLastDay, ref dtblCompanyFourWeek,
                         vintPKCompany);
 
                     // save the rows
                     foreach (dstCompanyFourWeek.tblCompanyFourWeekRow drow in dtblCompanyFourWeek.Rows)
                     {
-                        clsCompanyFourWeek.SaveRow(
+                        blnSuccess &= clsCompanyFourWeek.SaveRow(
                         drow, ref intPKRow, ref rlsBLLMessage,
                         ref rcnn, ref rtrnCompany);
                     }
@@ -474,7 +473,7 @@ namespace CALDATIX
 
                     // Create a row in the tax calendar for each period in the period calendar
 
-                    blnSuccess = clsCompanyMonth.CreateDefaultTaxMonthsFromPeriodMonths(
+                    blnSuccess &= clsCompanyMonth.CreateDefaultTaxMonthsFromPeriodMonths(
                         intPKTaxYear, vintPKCompany,
                         ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                     #endregion
@@ -593,8 +592,8 @@ namespace CALDATIX
             try
             {
                 #region Company Defaults
-                // If the default company read fails, every default FK below stays 0 and is still
-                // written to the company row.
+                // If the default company read fails, the method returns false before any row is
+                // created, so the company is not saved with default FKs of 0.
                 blnSuccess =
                     clsDefaultCompany.GetDefaultCompanyRows(ref dtblDefaultCompany);
                 if (blnSuccess == true)
@@ -615,14 +614,18 @@ namespace CALDATIX
                     intLUPaymentMethod = drowDefaultCompany.lngFKLUPaymentMethod;
                     intLUNICode = drowDefaultCompany.lngFKLUNICode;
                 }
+                else
+                {
+                    return blnSuccess;
+                }
                 #endregion
 
                 #region Create (None) LUBank Row
 
                 // intPKRow becomes the PK of the "(None)" bank. Both new bank accounts below point
-                // at it, so each starts with no real bank until the user sets one.
-                blnSuccess =
-                    clsLUBank.GetPKFromBankName(ref dtblLUBank, "(None)", ref intPKRow);
+                // at it, so each starts with no real bank until the user sets one. Without a
+                // "(None)" bank intPKRow stays 0, which also means no bank, so that is no failure.
+                clsLUBank.GetPKFromBankName(ref dtblLUBank, "(None)", ref intPKRow);
                 #endregion
                 #region Create default Company Bank Account Row
 
@@ -636,7 +639,7 @@ namespace CALDATIX
 
                 // These saves use their own calls, not a caller transaction, so the bank account
                 // and contact rows stay in the database even if the company insert later fails.
-                clsBankAccount.SaveRow(
+                blnSuccess &= clsBankAccount.SaveRow(
                 drowBankAccount, ref intPKBankAccount, ref lsBLLMessage);
 
                 intBankAccount = intPKBankAccount;
@@ -653,7 +656,7 @@ namespace CALDATIX
                 drowBankAccount2.lngFKLUBank = intPKRow;
                 drowBankAccount2.strBankAccountName = rdrCompany.strCompanyName;
 
-                clsBankAccount.SaveRow(
+                blnSuccess &= clsBankAccount.SaveRow(
                 drowBankAccount2, ref intPKBankAccountHMRC, ref lsBLLMessage);
                 
 
@@ -664,7 +667,7 @@ namespace CALDATIX
 
                 // intPKTitle stays 0 if no "Mr" title is found, and the contact is saved with that
                 // value.
-                blnSuccess = clsLUTitle.GetPKFromTitleName(ref dtblLUTitle, "Mr", ref intPKTitle);
+                blnSuccess &= clsLUTitle.GetPKFromTitleName(ref dtblLUTitle, "Mr", ref intPKTitle);
                 #endregion
                 #region Create default Contact Bank Account Row for HMRC Bank Remittance
 
@@ -675,7 +678,7 @@ namespace CALDATIX
 
                 drowContact.lngFKLUTitle = intPKTitle;
 
-                clsContact.SaveRow(
+                blnSuccess &= clsContact.SaveRow(
                 drowContact, ref intPKContact, ref lsBLLMessage);
 
                 // This new contact PK, not the default company's contact, becomes the company's
