@@ -137,13 +137,21 @@ namespace CALDATIX
                         // schedule row's week number, e.g. week 9 becomes 12 and week 12 stays 12.
                         if (intTaxWeek % 4 > 0)
                             intTaxWeek = (intTaxWeek / 4) * 4 + 4;
-                        // FirstOrDefault returns null when no row matches, and reading dtmPayDate
-                        // from it then throws.
-                        dtmPayslipDate = dtCompanyFourWeek.AsEnumerable().FirstOrDefault(r => r.lngWeekNumber == intTaxWeek && r.lngFKCompany == vintPKCompany).dtmPayDate;
-                        // Only the hour and minute are added, so this relies on the stored pay
-                        // date having a midnight time.
-                        dtmPayslipDate = dtmPayslipDate.AddHours(dtmDateInPeriod.Hour);
-                        dtmPayslipDate = dtmPayslipDate.AddMinutes(dtmDateInPeriod.Minute);
+                        // When no cached row matches, dtmPayslipDate is left as passed in and the
+                        // result is false.
+                        BELNETIX.dstCompanyFourWeek.tblCompanyFourWeekRow drFound = dtCompanyFourWeek.AsEnumerable().FirstOrDefault(r => r.lngWeekNumber == intTaxWeek && r.lngFKCompany == vintPKCompany);
+                        if (drFound != null)
+                        {
+                            dtmPayslipDate = drFound.dtmPayDate;
+                            // Only the hour and minute are added, so this relies on the stored pay
+                            // date having a midnight time.
+                            dtmPayslipDate = dtmPayslipDate.AddHours(dtmDateInPeriod.Hour);
+                            dtmPayslipDate = dtmPayslipDate.AddMinutes(dtmDateInPeriod.Minute);
+                        }
+                        else
+                        {
+                            blnRtn = false;
+                        }
                     }
                 }
             }
