@@ -158,9 +158,18 @@ namespace CALDATIX
                             intTaxWeek = intTaxWeek + 1;
                         }
 
-                        dtmPayslipDate = ((dstCompanyTwoWeek.tblCompanyTwoWeekRow)dtCompanyTwoWeek.AsEnumerable().
+                        dstCompanyTwoWeek.tblCompanyTwoWeekRow flDRFound = dtCompanyTwoWeek.AsEnumerable().
                             Where(flvarRecord => flvarRecord.lngWeekNumber == intTaxWeek && flvarRecord.lngFKCompany == vintPKCompany).
-                            FirstOrDefault()).dtmPayDate;
+                            FirstOrDefault();
+
+                        // No row for the fortnight leaves dtmPayslipDate as the caller passed it
+                        // and returns false.
+                        if (flDRFound == null){
+                            flblnreturn = false;
+                            return flblnreturn;
+                        }
+
+                        dtmPayslipDate = flDRFound.dtmPayDate;
 
                         // The hour and minute of the input are added onto the stored pay date.
                         // Seconds and smaller units are not carried over.
@@ -238,7 +247,7 @@ namespace CALDATIX
                BELNETIX.dstCompanyTwoWeek.tblCompanyTwoWeekRow flDRNextPayRow;
                DraleRix.Payroll.EnumConversion.clsEnumConversion fldecConverter = new DraleRix.Payroll.EnumConversion.clsEnumConversion();
             int intMonths=0;
-            int intPreviousPayPeriod = vintPayPeriod - 1;
+            int intPreviousPayPeriod = vintPayPeriod - 2 + (vintPayPeriod % 2);
                     
 
                 // Monthly frequency marks the result false but does not stop the method, so the
@@ -276,8 +285,8 @@ namespace CALDATIX
 
                     
 
-                    // For later periods, the pay date of the row numbered one below is read
-                    // directly.
+                    // For later periods, the pay date of the previous stored fortnight row is
+                    // read directly.
                     if (flCompanyTWoWeek.GetCompanyTwoWeekByCompanyWeekNumber(ref flDTCompanyTwoWeek,vlngPKCompany, intPreviousPayPeriod)){
                         flDRNextPayRow=(dstCompanyTwoWeek.tblCompanyTwoWeekRow)flDTCompanyTwoWeek.Rows[0];
                         rdtmPayslipDate=flDRNextPayRow.dtmPayDate;
