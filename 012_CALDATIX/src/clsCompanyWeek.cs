@@ -481,9 +481,15 @@ namespace CALDATIX
                     if (booReturn)
                     {
                         intTaxWeek = objDate.GetTaxWeekNumberFromDate(dtmDateInPeriod);
-                        // If no row matches both week and company, FirstOrDefault yields null and
-                        // reading dtmPayDate throws.
-                        dtmPayslipDate = dtCompanyWeek.AsEnumerable().FirstOrDefault(d => d.lngWeekNumber == intTaxWeek && d.lngFKCompany == vintPKCompany).dtmPayDate;
+                        // If no row matches both week and company, dtmPayslipDate is left as
+                        // passed in and false is returned.
+                        dstCompanyWeek.tblCompanyWeekRow drFound = dtCompanyWeek.AsEnumerable().FirstOrDefault(d => d.lngWeekNumber == intTaxWeek && d.lngFKCompany == vintPKCompany);
+                        if (drFound == null)
+                        {
+                            booReturn = false;
+                            return booReturn;
+                        }
+                        dtmPayslipDate = drFound.dtmPayDate;
                         // Only hours and minutes are added to the stored pay date; seconds are not
                         // carried.
                         dtmPayslipDate = dtmPayslipDate.AddHours(dtmDateInPeriod.Hour);
@@ -557,7 +563,7 @@ namespace CALDATIX
                     return booReturn;
                 }
                 // Period 1 has no previous week in the table. Instead, week 1's pay date is moved
-                // back by the frequency's increment, counted in months.
+                // back by the frequency's increment, counted in weeks.
                 if (vintPayPeriod == 1)
                 {
                     if (objconversion.GetIncrementFromPayFrequencyEnum(venmPayFrequency, ref iPayFrequency))
@@ -568,10 +574,10 @@ namespace CALDATIX
                             // is used.
                             drCompanyWeek = (dstCompanyWeek.tblCompanyWeekRow)dtCompanyWeek.Rows[0];
                             rdtmPayslipDate = drCompanyWeek.dtmPayDate;
-                            // The increment is negated so that AddMonths goes back. An increment
-                            // of 1 gives one month before week 1.
+                            // The increment is negated so that AddDays goes back. An increment
+                            // of 1 gives seven days before week 1.
                             iPayFrequency = iPayFrequency * -1;
-                            rdtmPayslipDate = rdtmPayslipDate.AddMonths(iPayFrequency);
+                            rdtmPayslipDate = rdtmPayslipDate.AddDays(iPayFrequency * 7);
                         }
                         else
                         {
