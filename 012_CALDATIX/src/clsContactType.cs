@@ -258,20 +258,25 @@ namespace CALDATIX
             return blnRtn;
         }
         /// <summary>
-        /// This save does not call the validator, so rows saved here can bypass the checks that
-        /// InsertRow and UpdateRow apply.
+        /// This save calls the validator first, applying the same checks as InsertRow and
+        /// UpdateRow.
         /// </summary>
         public bool SaveRow(dstContactType.tblContactTypeRow vdrContactType, ref Int32 rintPKRowJustInserted,
             ref List<clsBLLMessage> rlsBLLError)
         {
             bool blnRtn = true;
             clsDALContactType ODALContactType = new clsDALContactType();
+            clsContactTypeValidate OContactTypeValidate = new clsContactTypeValidate();
 
             try
             {
                 // A key above zero selects update; zero or below selects insert and sets the new
                 // key.
-                if (vdrContactType.lngPKContactType > 0)
+                if (!OContactTypeValidate.ValidateContactType(vdrContactType, ref rlsBLLError))
+                {
+                    blnRtn = false;
+                }
+                else if (vdrContactType.lngPKContactType > 0)
                 {
                     blnRtn = ODALContactType.UpdateRow(vdrContactType);
                 }
@@ -295,17 +300,22 @@ namespace CALDATIX
             return blnRtn;
         }
         /// <summary>
-        /// Transactional save with the same key rule and no validation.
+        /// Transactional save with the same key rule and the same validation.
         /// </summary>
         public bool SaveRow(dstContactType.tblContactTypeRow vdrContactType, ref Int32 rintPKRowJustInserted,
             ref List<clsBLLMessage> rlsBLLError, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnRtn = true;
             clsDALContactType ODALContactType = new clsDALContactType();
+            clsContactTypeValidate OContactTypeValidate = new clsContactTypeValidate();
 
             try
             {
-                if (vdrContactType.lngPKContactType > 0)
+                if (!OContactTypeValidate.ValidateContactType(vdrContactType, ref rlsBLLError))
+                {
+                    blnRtn = false;
+                }
+                else if (vdrContactType.lngPKContactType > 0)
                 {
                     blnRtn = ODALContactType.UpdateRow(vdrContactType, ref rcnn, ref rtrn);
                 }
