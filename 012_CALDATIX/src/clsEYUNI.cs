@@ -321,17 +321,17 @@ namespace CALDATIX
             try
             {
                 // A PK of zero or below means a new row and goes to insert. Any positive PK goes
-                // to update. This path never calls clsEYUNIValidate, so messages already in
-                // rlsBLLMessage do not stop it.
+                // to update. Both branches run clsEYUNIValidate first, and its messages are
+                // returned in rlsBLLMessage.
                 if (vdrEYUNI.lngPKEYUNI > 0)
                 {
-                    bolSucceed = dalEYUNI.UpdateRow(vdrEYUNI);
+                    bolSucceed = UpdateRow(vdrEYUNI, ref rlsBLLMessage);
                 }
                 else
                 {
                     // rintPKRowJustInserted is set only on this insert branch. After an update it
                     // keeps whatever value the caller passed in.
-                    bolSucceed = dalEYUNI.InsertRow(vdrEYUNI, ref rintPKRowJustInserted);
+                    bolSucceed = InsertRow(vdrEYUNI, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (System.Data.SqlClient.SqlException ex)
@@ -369,17 +369,17 @@ namespace CALDATIX
             try
             {
                 // Same rule as the plain SaveRow: a positive lngPKEYUNI means update, otherwise
-                // insert. The validator is not called, and the caller's transaction is used for
+                // insert. The validator runs first, and the caller's transaction is used for
                 // either branch.
                 if (vdrEYUNI.lngPKEYUNI > 0)
                 {
-                    bolSucceed = dalEYUNI.UpdateRow(vdrEYUNI, ref rcnn, ref rtrn);
+                    bolSucceed = UpdateRow(vdrEYUNI, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
                     // The new PK comes back through rintPKRowJustInserted while the transaction is
                     // still open. It only lasts if the caller commits.
-                    bolSucceed = dalEYUNI.InsertRow(vdrEYUNI, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    bolSucceed = InsertRow(vdrEYUNI, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (System.Data.SqlClient.SqlException ex)
