@@ -367,11 +367,11 @@ namespace CALDATIX
                 // insert path.
                 if (vdrEmployeePensionFund.lngPKEmployeePensionFund > 0)
                 {
-                    vblnSucceeded = clsDALEmployeePensionFund.UpdateRow(vdrEmployeePensionFund);
+                    vblnSucceeded = UpdateRow(vdrEmployeePensionFund, ref rlsBLLMessage);
                 }
                 else
                 {
-                    vblnSucceeded = clsDALEmployeePensionFund.InsertRow(vdrEmployeePensionFund, ref rintPKRowJustInserted);
+                    vblnSucceeded = InsertRow(vdrEmployeePensionFund, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (System.Data.SqlClient.SqlException sqlEx)
@@ -404,11 +404,11 @@ namespace CALDATIX
                 // Zero or a negative key means insert, and only that path writes back the new key.
                 if (vdrEmployeePensionFund.lngPKEmployeePensionFund > 0)
                 {
-                    vblnSucceeded = clsDALEmployeePensionFund.UpdateRow(vdrEmployeePensionFund, ref rcnn, ref rtrn);
+                    vblnSucceeded = UpdateRow(vdrEmployeePensionFund, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    vblnSucceeded = clsDALEmployeePensionFund.InsertRow(vdrEmployeePensionFund, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    vblnSucceeded = InsertRow(vdrEmployeePensionFund, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (System.Data.SqlClient.SqlException sqlEx)
