@@ -315,10 +315,14 @@ namespace CALDATIX
             clsDALEmployeeSharedPL dalEmployeeSharedPL = new clsDALEmployeeSharedPL();
             try
             {
-                // A PK of zero or below means insert; any positive PK means update. This path
-                // never calls clsEmployeeSharedPLValidate, so messages already in rlsBLLMessage do
-                // not block the save.
-                if (vdrEmployeeSharedPL.lngPKEmployeeSharedPL > 0)
+                // A PK of zero or below means insert; any positive PK means update. The row must
+                // first pass clsEmployeeSharedPLValidate, as in InsertRow and UpdateRow.
+                clsEmployeeSharedPLValidate bllEmployeeSharedPLValidate = new clsEmployeeSharedPLValidate();
+                if (!bllEmployeeSharedPLValidate.ValidateEmployeeSharedPL(vdrEmployeeSharedPL, ref rlsBLLMessage))
+                {
+                    bolSucceed = false;
+                }
+                else if (vdrEmployeeSharedPL.lngPKEmployeeSharedPL > 0)
                 {
                     bolSucceed = dalEmployeeSharedPL.UpdateRow(vdrEmployeeSharedPL);
                 }
@@ -364,9 +368,14 @@ namespace CALDATIX
             try
             {
                 // Same rule as the plain SaveRow: a positive lngPKEmployeeSharedPL means update,
-                // otherwise insert. Validation is skipped, and both branches use the caller's
+                // otherwise insert. Validation runs first, and both branches use the caller's
                 // transaction.
-                if (vdrEmployeeSharedPL.lngPKEmployeeSharedPL > 0)
+                clsEmployeeSharedPLValidate bllEmployeeSharedPLValidate = new clsEmployeeSharedPLValidate();
+                if (!bllEmployeeSharedPLValidate.ValidateEmployeeSharedPL(vdrEmployeeSharedPL, ref rlsBLLMessage))
+                {
+                    bolSucceed = false;
+                }
+                else if (vdrEmployeeSharedPL.lngPKEmployeeSharedPL > 0)
                 {
                     bolSucceed = dalEmployeeSharedPL.UpdateRow(vdrEmployeeSharedPL, ref rcnn, ref rtrn);
                 }
