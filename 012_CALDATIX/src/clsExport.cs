@@ -83,10 +83,10 @@ namespace CALDATIX
                             foreach (DataGridViewCell cell in gvr.Cells)
                             {
                                 // A null cell adds nothing, not even quotes, so it gives an empty
-                                // field. Quotes and commas inside a value are not escaped.
+                                // field. Quotes inside a value are doubled.
                                 if (cell.Value != null)
                                 {
-                                    strRow = strRow + "\"" + cell.Value.ToString() + "\"";
+                                    strRow = strRow + "\"" + cell.Value.ToString().Replace("\"", "\"\"") + "\"";
                                 }
 
                                 if (cell.ColumnIndex != intColCount - 1)
@@ -181,7 +181,8 @@ namespace CALDATIX
                     foreach (DataColumn dtcCol in vdtRecords.Columns)
                     {
                         // Every header and every value is followed by a comma, so each line ends
-                        // in a trailing comma. Values are not quoted. For example, columns
+                        // in a trailing comma. Values are quoted only when they hold a comma,
+                        // quote or line break. For example, columns
                         // lngPKInvoice and strName with the row 5,"A" give "PKInvoice,Name," then
                         // "5,A,".
                         strRow = strRow + ParseColumnHeaders(dtcCol.ColumnName) + ",";
@@ -195,7 +196,7 @@ namespace CALDATIX
                         foreach (DataColumn dtcCol in vdtRecords.Columns)
                         {
                             // DBNull values turn into empty fields through ToString.
-                            strRow = strRow + dtr[dtcCol].ToString() + ",";
+                            strRow = strRow + QuoteCsvField(dtr[dtcCol].ToString()) + ",";
                         }
                         strRow = strRow + Environment.NewLine;
                         sb.Append(strRow);
@@ -234,6 +235,20 @@ namespace CALDATIX
 
 
         #region PRIVATE METHODS
+
+        /// <summary>
+        /// Wraps a value in quotes, doubling inner quotes, when it holds a comma, quote or line break.
+        /// </summary>
+        /// <param name="strValue"></param>
+        /// <returns></returns>
+        private string QuoteCsvField(string strValue)
+        {
+            if (strValue.IndexOfAny(new char[] { ',', '"', '\r', '\n' }) >= 0)
+            {
+                return ("\"" + strValue.Replace("\"", "\"\"") + "\"");
+            }
+            return (strValue);
+        }
 
         /// <summary>
         /// Parse directory name to ensure it ends with a "\".
