@@ -312,14 +312,19 @@ namespace CALDATIX
     {
       bool blnRes = true;
       clsDALIRRemittanceExcludeCT objDALIRRemittanceExcludeCT = new clsDALIRRemittanceExcludeCT();
+      clsIRRemittanceExcludeCTValidate objIRRemittanceExcludeCTValidate = new clsIRRemittanceExcludeCTValidate();
       try
       {
         // The PK column is lngPKReportIRRemittance. A positive value means update; 0 or less means
         // insert.
-        if (vdrIRRemittanceExcludeCT.lngPKReportIRRemittance > 0)
+        if (!objIRRemittanceExcludeCTValidate.ValidateIRRemittanceExcludeCT(vdrIRRemittanceExcludeCT, ref rlsBLLMessage))
         {
-          // Save skips ValidateIRRemittanceExcludeCT, so data that InsertRow or UpdateRow would
-          // reject can be written through here.
+          blnRes = false;
+        }
+        else if (vdrIRRemittanceExcludeCT.lngPKReportIRRemittance > 0)
+        {
+          // Reached only after ValidateIRRemittanceExcludeCT passes, as in InsertRow and
+          // UpdateRow.
           blnRes = objDALIRRemittanceExcludeCT.UpdateRow(vdrIRRemittanceExcludeCT);
         }
         else
@@ -355,11 +360,16 @@ namespace CALDATIX
     {
       bool blnRes = true;
       clsDALIRRemittanceExcludeCT objDALIRRemittanceExcludeCT = new clsDALIRRemittanceExcludeCT();
+      clsIRRemittanceExcludeCTValidate objIRRemittanceExcludeCTValidate = new clsIRRemittanceExcludeCTValidate();
       try
       {
         // Same split as the other SaveRow, on the caller's connection and transaction, and also
-        // without validation.
-        if (vdrIRRemittanceExcludeCT.lngPKReportIRRemittance > 0)
+        // after validation.
+        if (!objIRRemittanceExcludeCTValidate.ValidateIRRemittanceExcludeCT(vdrIRRemittanceExcludeCT, ref rlsBLLMessage))
+        {
+          blnRes = false;
+        }
+        else if (vdrIRRemittanceExcludeCT.lngPKReportIRRemittance > 0)
         {
           blnRes = objDALIRRemittanceExcludeCT.UpdateRow(vdrIRRemittanceExcludeCT, ref rcnn, ref rtrn);
         }
