@@ -380,16 +380,23 @@ namespace CALDATIX
             // declare output variable
             bool _blnReturn = true;
 
-            // Unlike InsertRow and UpdateRow, SaveRow never calls the validator, so rlsBLLMessage
-            // is neither read nor filled here.
+            // Like InsertRow and UpdateRow, SaveRow validates the row first, which reads and
+            // fills rlsBLLMessage.
             clsDALInvoiceDetail _clsDALInvoiceDetail = new clsDALInvoiceDetail();
+
+            clsInvoiceDetailValidate _clsInvoiceDetailValidate = new clsInvoiceDetailValidate();
 
             try
             {
                 // A key greater than zero means update. Zero or a negative key means insert, so a
                 // new row must carry a key of 0 or below. For example, key 17 updates and key 0
                 // inserts.
-                if (vdrInvoiceDetail.lngPKInvoiceDetail > 0)
+                if (_clsInvoiceDetailValidate.ValidateInvoiceDetail(vdrInvoiceDetail, ref rlsBLLMessage) == false)
+                {
+                    // Validation failed, so nothing is written.
+                    _blnReturn = false;
+                }
+                else if (vdrInvoiceDetail.lngPKInvoiceDetail > 0)
                 {
                     // ---------------------------
                     // Update row into database
@@ -422,7 +429,7 @@ namespace CALDATIX
             return _blnReturn;
         }
         /// <summary>
-        /// Transactional SaveRow. It skips validation and uses the same key rule to choose between
+        /// Transactional SaveRow. It validates first and uses the same key rule to choose between
         /// update and insert on the caller's transaction.
         /// </summary>
         public bool SaveRow(dstInvoiceDetail.tblInvoiceDetailRow vdrInvoiceDetail, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, 
@@ -431,14 +438,21 @@ namespace CALDATIX
             // declare output variable
             bool _blnReturn = true;
 
-            // No validator is created in either SaveRow overload.
+            // Each call gets a fresh data-access object and a fresh validator.
             clsDALInvoiceDetail _clsDALInvoiceDetail = new clsDALInvoiceDetail();
+
+            clsInvoiceDetailValidate _clsInvoiceDetailValidate = new clsInvoiceDetailValidate();
 
             try
             {
                 // Key greater than zero updates, otherwise inserts. rintPKRowJustInserted is only
                 // passed to the data layer on the insert path.
-                if (vdrInvoiceDetail.lngPKInvoiceDetail > 0)
+                if (_clsInvoiceDetailValidate.ValidateInvoiceDetail(vdrInvoiceDetail, ref rlsBLLMessage) == false)
+                {
+                    // Nothing is written, and the caller's transaction is left open.
+                    _blnReturn = false;
+                }
+                else if (vdrInvoiceDetail.lngPKInvoiceDetail > 0)
                 {
                     // ---------------------------
                     // Update row into database
