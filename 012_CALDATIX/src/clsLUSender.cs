@@ -372,15 +372,14 @@ namespace CALDATIX
         // update.
         if (vdrLUSender.lngPKLUSender > 0)
         {
-          // This path goes straight to the data layer without calling ValidateLUSender, unlike
-          // InsertRow and UpdateRow, so rlsBLLMessage is never filled here.
-          blnRes = objDALLUSender.UpdateRow(vdrLUSender);
+          // This path goes through UpdateRow, which calls ValidateLUSender and fills rlsBLLMessage.
+          blnRes = UpdateRow(vdrLUSender, ref rlsBLLMessage);
         }
         else
         {
           // rintPKRowJustInserted is set only on this branch. After an update it keeps the value
           // the caller passed in.
-          blnRes = objDALLUSender.InsertRow(vdrLUSender, ref rintPKRowJustInserted);
+          blnRes = InsertRow(vdrLUSender, ref rintPKRowJustInserted, ref rlsBLLMessage);
         }
       }
       catch (SqlException Sex)
@@ -411,17 +410,17 @@ namespace CALDATIX
       clsDALLUSender objDALLUSender = new clsDALLUSender();
       try
       {
-        // The same PK test as the other SaveRow: above 0 updates, otherwise inserts. It is also
-        // done without validation.
+        // The same PK test as the other SaveRow: above 0 updates, otherwise inserts. It also
+        // validates through UpdateRow and InsertRow.
         if (vdrLUSender.lngPKLUSender > 0)
         {
-          blnRes = objDALLUSender.UpdateRow(vdrLUSender, ref rcnn, ref rtrn);
+          blnRes = UpdateRow(vdrLUSender, ref rlsBLLMessage, ref rcnn, ref rtrn);
         }
         else
         {
           // Both branches use the caller's connection and transaction, so an insert and other work
           // by the caller can be committed together.
-          blnRes = objDALLUSender.InsertRow(vdrLUSender, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+          blnRes = InsertRow(vdrLUSender, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
         }
       }
       catch (SqlException Sex)
