@@ -261,15 +261,15 @@ namespace CALDATIX
                 // would send it down the update path instead.
                 if (vdrLastYearPay.lngPKLastYearPay > 0)
                 {
-                    // rlsBLLMessage is never written on this path, so the caller's list comes back
-                    // as it went in.
-                    blnRetValue = objclsDALLastYearPay.UpdateRow(vdrLastYearPay);
+                    // Validation messages, if any, are added to rlsBLLMessage on this path as on
+                    // the insert path.
+                    blnRetValue = UpdateRow(vdrLastYearPay, ref rlsBLLMessage);
                 }
                 else
                 {
                     // The new key comes back only on the insert path. After an update,
                     // rintPKRowJustInserted keeps whatever value the caller passed in.
-                    blnRetValue = objclsDALLastYearPay.InsertRow(vdrLastYearPay, ref rintPKRowJustInserted);
+                    blnRetValue = InsertRow(vdrLastYearPay, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (SqlException SQLError)
@@ -298,11 +298,11 @@ namespace CALDATIX
                 // row.
                 if (vdrLastYearPay.lngPKLastYearPay > 0)
                 {
-                    blnRetValue = objclsDALLastYearPay.UpdateRow(vdrLastYearPay, ref rcnn, ref rtrn);
+                    blnRetValue = UpdateRow(vdrLastYearPay, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnRetValue = objclsDALLastYearPay.InsertRow(vdrLastYearPay, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnRetValue = InsertRow(vdrLastYearPay, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException SQLError)
