@@ -269,12 +269,17 @@ namespace CALDATIX
       {
       	bool blnSaveSuccessful = true;
          clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
-         // Save does not run the validator, unlike InsertRow and UpdateRow, so rlsBLLMessage is
-         // left unchanged and invalid rows reach the data layer.
+         clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
+         // Save runs the validator like InsertRow and UpdateRow; messages go to rlsBLLMessage and
+         // invalid rows are not written.
          try
          {
             //Determine whether to do an update or an insert
-            if (vdrNestSubmissionPayLink.lngPKNestSubmissionPayLink > 0)
+            if (!objValidate.ValidateNestSubmissionPayLink(vdrNestSubmissionPayLink, ref rlsBLLMessage))
+            {
+               blnSaveSuccessful = false;
+            }
+            else if (vdrNestSubmissionPayLink.lngPKNestSubmissionPayLink > 0)
             {
                //Call the Method in the DAL
                blnSaveSuccessful = obj.UpdateRow(vdrNestSubmissionPayLink);
@@ -308,13 +313,18 @@ namespace CALDATIX
       {
       	bool blnSaveSuccessful = true;
          clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          // Same update-or-insert choice as the non-transaction overload, but both calls run on the
          // caller's connection and transaction, so committing or rolling back stays with the
          // caller.
          try
          {
             //Determine whether to do an update or an insert
-            if (vdrNestSubmissionPayLink.lngPKNestSubmissionPayLink > 0)
+            if (!objValidate.ValidateNestSubmissionPayLink(vdrNestSubmissionPayLink, ref rlsBLLMessage))
+            {
+               blnSaveSuccessful = false;
+            }
+            else if (vdrNestSubmissionPayLink.lngPKNestSubmissionPayLink > 0)
             {
                //Call the Method in the DAL
                blnSaveSuccessful = obj.UpdateRow(vdrNestSubmissionPayLink, ref rcnn, ref rtrn);
