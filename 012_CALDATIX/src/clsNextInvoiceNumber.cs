@@ -240,21 +240,24 @@ namespace CALDATIX
             return blnOperationSucceeded;
         }
         /// <summary>
-        /// Chooses update or insert from the row's key. Unlike InsertRow and UpdateRow, this path
-        /// runs no validation and never touches rlsBLLMessage, so a caller relying on messages gets
-        /// an empty or unchanged list.
+        /// Chooses update or insert from the row's key. Like InsertRow and UpdateRow, this path
+        /// validates first; on failure nothing is written, false is returned, and the reasons are
+        /// left in rlsBLLMessage.
         /// </summary>
         public bool SaveRow(dstNextInvoiceNumber.tblNextInvoiceNumberRow vdrNextInvoiceNumber, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnOperationSucceeded = true;
 
             clsDALNextInvoiceNumber objDALNextInvoiceNumber = new clsDALNextInvoiceNumber();
+            clsNextInvoiceNumberValidate objNextInvoiceNumberValidate = new clsNextInvoiceNumberValidate();
             try
             {
                 // A key above zero means the row already exists. Zero or a negative key, for
                 // example -1 as a temporary value on a new row, is inserted instead.
                 // rintPKRowJustInserted changes only on the insert branch.
-                if (vdrNextInvoiceNumber.lngPKNextInvoiceNumber > 0)
+                if (!objNextInvoiceNumberValidate.ValidateNextInvoiceNumber(vdrNextInvoiceNumber, ref rlsBLLMessage))
+                    blnOperationSucceeded = false;
+                else if (vdrNextInvoiceNumber.lngPKNextInvoiceNumber > 0)
                     blnOperationSucceeded = objDALNextInvoiceNumber.UpdateRow(vdrNextInvoiceNumber);
                 else
                     blnOperationSucceeded = objDALNextInvoiceNumber.InsertRow(vdrNextInvoiceNumber, ref rintPKRowJustInserted);
@@ -272,7 +275,7 @@ namespace CALDATIX
             return blnOperationSucceeded;
         }
         /// <summary>
-        /// Transactional form of SaveRow, with the same key rule and no validation. The commit or
+        /// Transactional form of SaveRow, with the same key rule and validation. The commit or
         /// rollback is done by whoever supplied rcnn and rtrn.
         /// </summary>
         public bool SaveRow(dstNextInvoiceNumber.tblNextInvoiceNumberRow vdrNextInvoiceNumber, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
@@ -280,11 +283,14 @@ namespace CALDATIX
             bool blnOperationSucceeded = true;
 
             clsDALNextInvoiceNumber objDALNextInvoiceNumber = new clsDALNextInvoiceNumber();
+            clsNextInvoiceNumberValidate objNextInvoiceNumberValidate = new clsNextInvoiceNumberValidate();
             try
             {
                 // The update branch never writes rintPKRowJustInserted. A caller reusing that
                 // variable across saves may see the key from an earlier insert.
-                if (vdrNextInvoiceNumber.lngPKNextInvoiceNumber > 0)
+                if (!objNextInvoiceNumberValidate.ValidateNextInvoiceNumber(vdrNextInvoiceNumber, ref rlsBLLMessage))
+                    blnOperationSucceeded = false;
+                else if (vdrNextInvoiceNumber.lngPKNextInvoiceNumber > 0)
                     blnOperationSucceeded = objDALNextInvoiceNumber.UpdateRow(vdrNextInvoiceNumber, ref rcnn, ref rtrn);
                 else
                     blnOperationSucceeded = objDALNextInvoiceNumber.InsertRow(vdrNextInvoiceNumber, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
