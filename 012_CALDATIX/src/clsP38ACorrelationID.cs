@@ -270,14 +270,20 @@ namespace CALDATIX
                                         ref int rintPKRowJustInserted,
                                         ref List<clsBLLMessage> rlsBLLMessage)
         {
-            // No validator is called on this path, so rlsBLLMessage is left untouched.
+            // The validator is called first on this path, and its messages are added to rlsBLLMessage.
             bool boolSuccess = true;
             clsDALP38ACorrelationID clsDALP38ACorrelationID = new clsDALP38ACorrelationID();
+            clsP38ACorrelationIDValidate clsP38ACorrelationIDValidate = new clsP38ACorrelationIDValidate();
 
             try
             {
+                if (!clsP38ACorrelationIDValidate.ValidateP38ACorrelationID(vdrP38ACorrelationID,
+                    ref rlsBLLMessage))
+                {
+                    boolSuccess = false;
+                }
                 // call insert or update based on key quantity
-                if (vdrP38ACorrelationID.lngPKP38ACorrelationID > 0)
+                else if (vdrP38ACorrelationID.lngPKP38ACorrelationID > 0)
                 {
                     boolSuccess = clsDALP38ACorrelationID.UpdateRow(vdrP38ACorrelationID);
                 }
@@ -312,11 +318,17 @@ namespace CALDATIX
             // transaction.
             bool boolSuccess = true;
             clsDALP38ACorrelationID clsDALP38ACorrelationID = new clsDALP38ACorrelationID();
+            clsP38ACorrelationIDValidate clsP38ACorrelationIDValidate = new clsP38ACorrelationIDValidate();
 
             try
             {
+                if (!clsP38ACorrelationIDValidate.ValidateP38ACorrelationID(vdrP38ACorrelationID,
+                    ref rlsBLLMessage))
+                {
+                    boolSuccess = false;
+                }
                 // call insert or update based on key quantity
-                if (vdrP38ACorrelationID.lngPKP38ACorrelationID > 0)
+                else if (vdrP38ACorrelationID.lngPKP38ACorrelationID > 0)
                 {
                     boolSuccess = clsDALP38ACorrelationID.UpdateRow(vdrP38ACorrelationID,
                         ref rcnn, ref rtrn);
