@@ -297,16 +297,21 @@ namespace CALDATIX
         // This function is for use when you are not using Transactions. You would use this 98% of the time.
         public bool SaveRow(dstPayNI.tblPayNIRow vdrPayNI, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            // Unlike InsertRow and UpdateRow, SaveRow does not call ValidatePayNI. rlsBLLMessage
-            // is taken but never read or filled here.
+            // Like InsertRow and UpdateRow, SaveRow calls ValidatePayNI first, which fills
+            // rlsBLLMessage with any rule messages.
             bool fblnResult = true;
             clsDALPayNI ldalPayNI = new clsDALPayNI();
+            clsPayNIValidate lclsPayNIValidate = new clsPayNIValidate();
             try
             {
             // A key above zero means the row already exists, so it is updated. Zero or a negative
             // key means a new row, which is inserted. For example, lngPKPayNI = 0 inserts and
             // lngPKPayNI = 42 updates row 42.
-            if (vdrPayNI.lngPKPayNI > 0)
+            if (lclsPayNIValidate.ValidatePayNI(vdrPayNI, ref rlsBLLMessage) == false)
+            {
+                fblnResult = false;
+            }
+            else if (vdrPayNI.lngPKPayNI > 0)
             {
                 // Update row in database.
                 fblnResult = ldalPayNI.UpdateRow(vdrPayNI);
@@ -338,14 +343,19 @@ namespace CALDATIX
         public bool SaveRow(dstPayNI.tblPayNIRow vdrPayNI, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             // Transactional form of SaveRow. It uses the same key test to choose update or insert,
-            // and also skips the validator.
+            // and also runs the validator first.
             bool fblnResult = true;
             clsDALPayNI ldalPayNI = new clsDALPayNI();
+            clsPayNIValidate lclsPayNIValidate = new clsPayNIValidate();
             try
             {
             // Rows with a key of zero or below are inserted inside rtrn, and the new key comes
             // back through rintPKRowJustInserted.
-            if (vdrPayNI.lngPKPayNI > 0)
+            if (lclsPayNIValidate.ValidatePayNI(vdrPayNI, ref rlsBLLMessage) == false)
+            {
+                fblnResult = false;
+            }
+            else if (vdrPayNI.lngPKPayNI > 0)
             {
                 // Update row in database.
                 fblnResult = ldalPayNI.UpdateRow(vdrPayNI, ref rcnn, ref rtrn);
