@@ -273,14 +273,20 @@ namespace CALDATIX
                                         ref int rintPKRowJustInserted,
                                         ref List<clsBLLMessage> rlsBLLMessage)
         {
-            // No validator is called here, so rlsBLLMessage is left exactly as passed in.
+            // Validation runs first, and any failures are added to rlsBLLMessage.
             bool boolSuccess = true;
             clsDALPaySAP clsDALPaySAP = new clsDALPaySAP();
+            clsPaySAPValidate clsPaySAPValidate = new clsPaySAPValidate();
 
             try
             {
+                if (!clsPaySAPValidate.ValidatePaySAP(vdrPaySAP,
+                    ref rlsBLLMessage))
+                {
+                    boolSuccess = false;
+                }
                 // call insert or update based on key quantity
-                if (vdrPaySAP.lngPKPaySAP > 0)
+                else if (vdrPaySAP.lngPKPaySAP > 0)
                 {
                     boolSuccess = clsDALPaySAP.UpdateRow(vdrPaySAP);
                 }
@@ -315,11 +321,17 @@ namespace CALDATIX
             // transaction.
             bool boolSuccess = true;
             clsDALPaySAP clsDALPaySAP = new clsDALPaySAP();
+            clsPaySAPValidate clsPaySAPValidate = new clsPaySAPValidate();
 
             try
             {
+                if (!clsPaySAPValidate.ValidatePaySAP(vdrPaySAP,
+                    ref rlsBLLMessage))
+                {
+                    boolSuccess = false;
+                }
                 // call insert or update based on key quantity
-                if (vdrPaySAP.lngPKPaySAP > 0)
+                else if (vdrPaySAP.lngPKPaySAP > 0)
                 {
                     boolSuccess = clsDALPaySAP.UpdateRow(vdrPaySAP,
                         ref rcnn, ref rtrn);
