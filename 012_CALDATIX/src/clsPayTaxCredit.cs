@@ -281,8 +281,8 @@ namespace CALDATIX
                                         ref int rintPKRowJustInserted,
                                         ref List<clsBLLMessage> rlsBLLMessage)
         {
-            // No validator is called on this path, so rlsBLLMessage is passed in but never written
-            // to.
+            // The row is validated before it is written, and any validation messages are added to
+            // rlsBLLMessage.
             bool boolSuccess = true;
             clsDALPayTaxCredit clsDALPayTaxCredit = new clsDALPayTaxCredit();
 
@@ -291,14 +291,14 @@ namespace CALDATIX
                 // call insert or update based on key quantity
                 if (vdrPayTaxCredit.lngPKPayTaxCredit > 0)
                 {
-                    boolSuccess = clsDALPayTaxCredit.UpdateRow(vdrPayTaxCredit);
+                    boolSuccess = UpdateRow(vdrPayTaxCredit, ref rlsBLLMessage);
                 }
                 else
                 {
                     // rintPKRowJustInserted is set only on this insert branch. After an update it
                     // keeps whatever value the caller passed.
-                    boolSuccess = clsDALPayTaxCredit.InsertRow(vdrPayTaxCredit,
-                        ref rintPKRowJustInserted);
+                    boolSuccess = InsertRow(vdrPayTaxCredit,
+                        ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (SqlException SQLex)
@@ -331,13 +331,13 @@ namespace CALDATIX
                 // call insert or update based on key quantity
                 if (vdrPayTaxCredit.lngPKPayTaxCredit > 0)
                 {
-                    boolSuccess = clsDALPayTaxCredit.UpdateRow(vdrPayTaxCredit,
+                    boolSuccess = UpdateRow(vdrPayTaxCredit, ref rlsBLLMessage,
                         ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    boolSuccess = clsDALPayTaxCredit.InsertRow(vdrPayTaxCredit,
-                        ref rintPKRowJustInserted,
+                    boolSuccess = InsertRow(vdrPayTaxCredit,
+                        ref rintPKRowJustInserted, ref rlsBLLMessage,
                         ref rcnn, ref rtrn);
                 }
             }
