@@ -366,11 +366,16 @@ namespace CALDATIX
             bool blnRetVal = true;
 
             BELNETIX.clsDALPeriodWeek objClsDALPeriodWeek = new BELNETIX.clsDALPeriodWeek();
+            clsPeriodWeekValidate objClsPeriodWeekValidate = new clsPeriodWeekValidate();
             try
             {
                 // A key greater than zero means update, and zero or a negative key means insert.
-                // No validation is run on either path, so rlsBLLMessage is not added to.
-                if (vdrPeriodWeek.lngPKPeriodWeek > 0)
+                // Validation runs first on both paths, and its messages are added to rlsBLLMessage.
+                if (!objClsPeriodWeekValidate.ValidatePeriodWeek(vdrPeriodWeek, ref rlsBLLMessage))
+                {
+                    blnRetVal = false;
+                }
+                else if (vdrPeriodWeek.lngPKPeriodWeek > 0)
                 {
                     //Update
                     blnRetVal = objClsDALPeriodWeek.UpdateRow(vdrPeriodWeek);
@@ -419,11 +424,16 @@ namespace CALDATIX
             bool blnRetVal = true;
 
             BELNETIX.clsDALPeriodWeek objClsDALPeriodWeek = new BELNETIX.clsDALPeriodWeek();
+            clsPeriodWeekValidate objClsPeriodWeekValidate = new clsPeriodWeekValidate();
             try
             {
                 // This uses the same key rule as the plain SaveRow. The write goes through the
                 // caller's connection and transaction.
-                if (vdrPeriodWeek.lngPKPeriodWeek > 0)
+                if (!objClsPeriodWeekValidate.ValidatePeriodWeek(vdrPeriodWeek, ref rlsBLLMessage))
+                {
+                    blnRetVal = false;
+                }
+                else if (vdrPeriodWeek.lngPKPeriodWeek > 0)
                 {
                     //Update
                     blnRetVal = objClsDALPeriodWeek.UpdateRow(vdrPeriodWeek, ref rcnn, ref rtrn);
