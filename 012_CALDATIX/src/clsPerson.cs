@@ -65,6 +65,8 @@ namespace CALDATIX
 
             //Temporary variable for transactions
             System.Data.SqlClient.SqlTransaction sqltrnMyTSQLTrans = null;
+            System.Data.SqlClient.SqlConnection sqlcnMyTSQLConnection = null;
+            System.Data.SqlClient.SqlCommand sqlcmdMyTSQLCommandSel = null;
 
             //Temporary variable for connections
             CALDATIX.clsConnection clsBLLConnection = new CALDATIX.clsConnection();
@@ -99,10 +101,10 @@ namespace CALDATIX
                 //Retrieve the connection.
                 clsBLLConnection.GetConnectionString(ref strConnectionString);
 
-                // The connection is not disposed or closed in this method.
-                System.Data.SqlClient.SqlConnection sqlcnMyTSQLConnection =
+                // The connection is disposed in the finally block of this method.
+                sqlcnMyTSQLConnection =
                     new System.Data.SqlClient.SqlConnection(strConnectionString);
-                System.Data.SqlClient.SqlCommand sqlcmdMyTSQLCommandSel =
+                sqlcmdMyTSQLCommandSel =
                     sqlcnMyTSQLConnection.CreateCommand();
 
                 //Open connection
@@ -168,6 +170,12 @@ namespace CALDATIX
                 // Rethrown without wrapping, so the caller sees the original exception type, such
                 // as SqlException.
                 throw exp;
+            }
+            finally
+            {
+                if (sqltrnMyTSQLTrans != null) sqltrnMyTSQLTrans.Dispose();
+                if (sqlcmdMyTSQLCommandSel != null) sqlcmdMyTSQLCommandSel.Dispose();
+                if (sqlcnMyTSQLConnection != null) sqlcnMyTSQLConnection.Dispose();
             }
 
             // Returns true only when both the person and the contact-type steps reported success
