@@ -260,10 +260,15 @@ namespace CALDATIX
             try
             {
                 clsDALPortalAccount dbPortalAccount = new clsDALPortalAccount();
+                clsPortalAccountValidate vlsPortalAccount = new clsPortalAccountValidate();
 
                 // A key above zero means the row already exists and is updated. Zero or a negative
                 // key, as on a new row, leads to an insert.
-                if (vdrPortalAccount.lngPKPortalAccount > 0)
+                if (!vlsPortalAccount.ValidatePortalAccount(vdrPortalAccount, ref rlsBLLMessage))
+                {
+                    blnReturn = false;
+                }
+                else if (vdrPortalAccount.lngPKPortalAccount > 0)
                 {
                     blnReturn = dbPortalAccount.UpdateRow(vdrPortalAccount);
                 }
@@ -286,7 +291,7 @@ namespace CALDATIX
             return blnReturn;
         }
         /// <summary>
-        /// Transactional save with the same key rule and the same absence of validation as the
+        /// Transactional save with the same key rule and the same validation as the
         /// other SaveRow.
         /// </summary>
         public Boolean SaveRow(dstPortalAccount.tblPortalAccountRow vdrPortalAccount, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
@@ -296,8 +301,13 @@ namespace CALDATIX
             try
             {
                 clsDALPortalAccount dbPortalAccount = new clsDALPortalAccount();
+                clsPortalAccountValidate vlsPortalAccount = new clsPortalAccountValidate();
 
-                if (vdrPortalAccount.lngPKPortalAccount > 0)
+                if (!vlsPortalAccount.ValidatePortalAccount(vdrPortalAccount, ref rlsBLLMessage))
+                {
+                    blnReturn = false;
+                }
+                else if (vdrPortalAccount.lngPKPortalAccount > 0)
                 {
                     blnReturn = dbPortalAccount.UpdateRow(vdrPortalAccount, ref rcnn, ref rtrn);
                 }
