@@ -544,19 +544,20 @@ namespace CALDATIX
             clsConnection objConnection = new clsConnection();
             dstCompany.tblCompanyDataTable tblCompany = new dstCompany.tblCompanyDataTable();
             // This placeholder row is only replaced when a company is found or a new row is made.
-            // If GetCompanyRow fails, the detached row is what gets saved.
+            // If GetCompanyRow fails, nothing is saved.
             dstCompany.tblCompanyRow dtrCompany = (BELNETIX.dstCompany.tblCompanyRow)tblCompany.NewRow();
             string strConnectionString = "";
             int intPK = 0;
             int intPortalCompanyPK = 0;
             bool NewCompany = false;
             System.Data.SqlClient.SqlTransaction trnCompany = null;
+            System.Data.SqlClient.SqlConnection cnnCompany = null;
 
             try
             {
                 //Get the Local Connection String                
                 objConnection.GetConnectionString(ref strConnectionString);
-                System.Data.SqlClient.SqlConnection cnnCompany =
+                cnnCompany =
                  new System.Data.SqlClient.SqlConnection(strConnectionString);
 
 
@@ -572,7 +573,7 @@ namespace CALDATIX
                 {
                     intPK = vdrPortalCompany.lngPKCompany;
                     // An existing key is only trusted if the row can be loaded. If loading fails,
-                    // blnReturn stays true and the save still goes ahead.
+                    // blnReturn becomes false and no save is made.
                     if (objCompany.GetCompanyRow(intPK, ref tblCompany))
                     {
                         dtrCompany = (dstCompany.tblCompanyRow)tblCompany.Rows[0];
@@ -590,6 +591,10 @@ namespace CALDATIX
                             //Set the Values
                             blnReturn = TransferPortalCompanyValuesToCompany(ref vdrPortalCompany, ref dtrCompany);
                         }
+                    }
+                    else
+                    {
+                        blnReturn = false;
                     }
                 }
                 else //Company does not exist
@@ -620,9 +625,8 @@ namespace CALDATIX
                         if (NewCompany == true)
                         {
                             intPortalCompanyPK = intPK;
-                            // The related rows use the new key and the same transaction. Their
-                            // result is then overwritten before commit, so a false return from
-                            // them still commits.
+                            // The related rows use the new key and the same transaction. A
+                            // false return from them rolls the whole save back.
                             blnReturn = SavePortalCompanyRelatedTables(intPortalCompanyPK,
                                                                  ref rlsBLLMessage,
                                                                  ref cnnCompany,
@@ -631,9 +635,16 @@ namespace CALDATIX
 
                         // Commit comes only after the company row and, for a new company, its
                         // default rows are written.
-                        trnCompany.Commit();
-                        //return a True
-                        blnReturn = true;
+                        if (blnReturn == true)
+                        {
+                            trnCompany.Commit();
+                            //return a True
+                            blnReturn = true;
+                        }
+                        else
+                        {
+                            trnCompany.Rollback();
+                        }
                     }
                     else
                     {
@@ -670,7 +681,10 @@ namespace CALDATIX
             }
             finally
             {
-
+                if (cnnCompany != null)
+                {
+                    cnnCompany.Dispose();
+                }
             }
             return blnReturn;
         }

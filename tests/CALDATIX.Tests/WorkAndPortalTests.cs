@@ -411,7 +411,8 @@ namespace CALDATIX.Tests
             }
         }
 
-        // The rows a payroll database holds before its first company: the company defaults and the title Mr.
+        // The rows a payroll database holds before its first company: the company and user defaults, the
+        // title Mr and the period months of the tax year that a new company's tax months copy.
         private static void DefaultCompany()
         {
             dstDefaultCompany.tblDefaultCompanyDataTable dtDefault = new dstDefaultCompany.tblDefaultCompanyDataTable();
@@ -421,6 +422,13 @@ namespace CALDATIX.Tests
                 Fill(drDefault, "lngPKDefaultCompany");
                 Insert(new clsDefaultCompany(), drDefault);
             }
+            dstDefaultUserManagement.tblDefaultUserManagementDataTable dtUserDefault = new dstDefaultUserManagement.tblDefaultUserManagementDataTable();
+            if (!new clsDefaultUserManagement().GetDefaultUserManagementRows(ref dtUserDefault))
+            {
+                dstDefaultUserManagement.tblDefaultUserManagementRow drUserDefault = dtUserDefault.NewtblDefaultUserManagementRow();
+                Fill(drUserDefault, "lngPKDefaultUserManagement");
+                Insert(new clsDefaultUserManagement(), drUserDefault);
+            }
             dstLUTitle.tblLUTitleDataTable dtTitle = new dstLUTitle.tblLUTitleDataTable();
             int intPK = 0;
             if (!new clsLUTitle().GetPKFromTitleName(ref dtTitle, "Mr", ref intPK))
@@ -428,6 +436,21 @@ namespace CALDATIX.Tests
                 dstLUTitle.tblLUTitleRow drTitle = dtTitle.NewtblLUTitleRow();
                 drTitle.strTitle = "Mr";
                 Insert(new clsLUTitle(), drTitle);
+            }
+            dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
+            if (!new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPK))
+            {
+                dstLUTaxYear.tblLUTaxYearRow drTaxYear = dtTaxYear.NewtblLUTaxYearRow();
+                drTaxYear.strTaxYear = "2015-2016";
+                intPK = Insert(new clsLUTaxYear(), drTaxYear);
+            }
+            dstPeriodMonth.tblPeriodMonthDataTable dtPeriodMonth = new dstPeriodMonth.tblPeriodMonthDataTable();
+            if (!new clsPeriodMonth().GetRowsByFKLUTaxYear(intPK, ref dtPeriodMonth))
+            {
+                dstPeriodMonth.tblPeriodMonthRow drPeriodMonth = dtPeriodMonth.NewtblPeriodMonthRow();
+                Fill(drPeriodMonth, "lngPKPeriodMonth");
+                drPeriodMonth.lngFKLUTaxYear = intPK;
+                Insert(new clsPeriodMonth(), drPeriodMonth);
             }
         }
 
