@@ -865,6 +865,7 @@ namespace CALDATIX
             string strCon = "";
 
             SqlTransaction rtrnEmployee = null;
+            SqlConnection rcnn = null;
 
             int lngPKEmployee = 0;
             bool blnNewEmployee = false;
@@ -876,7 +877,7 @@ namespace CALDATIX
                 // chosen, so both branches share them.
                 objconn.GetConnectionString(ref strCon);
 
-                SqlConnection rcnn = new SqlConnection(strCon);
+                rcnn = new SqlConnection(strCon);
                 SqlCommand rcmm = rcnn.CreateCommand();
                 rcnn.Open();
 
@@ -1032,7 +1033,10 @@ namespace CALDATIX
             }
             finally
             {
-
+                if (rcnn != null)
+                {
+                    rcnn.Dispose();
+                }
             }
 
             return retValue;
