@@ -104,6 +104,7 @@ namespace CALDATIX
             // Starts as null so the catch blocks can tell whether a transaction was ever begun
             // before they roll back.
             SqlTransaction sqlTransaction = null;
+            System.Data.SqlClient.SqlConnection conSqlConnection = null;
 
             // Message identifiers
             int intMessageNumber = 0;
@@ -116,7 +117,7 @@ namespace CALDATIX
                 clsConnection.GetConnectionString(ref strConnection);
                 // The connection is opened here and passed by ref to SaveRow, so the save is
                 // enlisted in this transaction.
-                System.Data.SqlClient.SqlConnection conSqlConnection = new System.Data.SqlClient.SqlConnection(strConnection);
+                conSqlConnection = new System.Data.SqlClient.SqlConnection(strConnection);
                 SqlCommand cmdSqlCommand = conSqlConnection.CreateCommand();
                 conSqlConnection.Open();
                 sqlTransaction = conSqlConnection.BeginTransaction();
@@ -161,8 +162,8 @@ namespace CALDATIX
                     }
                 }
 
-                // Reached only when nothing threw. On an exception the connection is not closed in
-                // this method.
+                // Reached only when nothing threw. On an exception the connection is disposed in
+                // the finally block.
                 conSqlConnection.Close();
             }
             catch (SqlException)
@@ -186,6 +187,13 @@ namespace CALDATIX
                 }
                 blnRtn = false;
                 throw;
+            }
+            finally
+            {
+                if (conSqlConnection != null)
+                {
+                    conSqlConnection.Dispose();
+                }
             }
 
             return blnRtn;
