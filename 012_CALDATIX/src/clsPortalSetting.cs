@@ -293,13 +293,18 @@ namespace CALDATIX
         {
             Boolean blnRetValue = true;
             BELNETIX.clsDALPortalSetting objDALPortalSetting = new BELNETIX.clsDALPortalSetting();
+            clsPortalSettingValidate objPortalSettingValidate = new clsPortalSettingValidate();
 
             try
             {
-                //if primary key is present do update
-                if (vdrPortalSetting.lngPKPortalSetting > 0)
+                if (!objPortalSettingValidate.ValidatePortalSetting(vdrPortalSetting, ref rlsBLLMessage))
                 {
-                    // SaveRow skips validation, so rlsBLLMessage is never filled by this method.
+                    blnRetValue = false;
+                }
+                //if primary key is present do update
+                else if (vdrPortalSetting.lngPKPortalSetting > 0)
+                {
+                    // SaveRow validates first, so rlsBLLMessage holds any validation messages.
                     blnRetValue = objDALPortalSetting.UpdateRow(vdrPortalSetting);
                 }
                 else
@@ -332,11 +337,16 @@ namespace CALDATIX
         {
             Boolean blnRetValue = true;
             BELNETIX.clsDALPortalSetting objDALPortalSetting = new BELNETIX.clsDALPortalSetting();
+            clsPortalSettingValidate objPortalSettingValidate = new clsPortalSettingValidate();
 
             try
             {
+                if (!objPortalSettingValidate.ValidatePortalSetting(vdrPortalSetting, ref rlsBLLMessage))
+                {
+                    blnRetValue = false;
+                }
                 //if primary key is present do update
-                if (vdrPortalSetting.lngPKPortalSetting > 0)
+                else if (vdrPortalSetting.lngPKPortalSetting > 0)
                 {
                     blnRetValue = objDALPortalSetting.UpdateRow(vdrPortalSetting, ref rcnn, ref rtrn);
                 }
