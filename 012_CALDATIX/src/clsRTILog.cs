@@ -301,10 +301,13 @@ namespace CALDATIX
 
 			try
 			{
-				// Positive lngPKRTILog means update; zero or a negative key means insert. Neither
-				// path calls clsRTILogValidate, so a log row saved here skips the checks that
-				// InsertRow and UpdateRow apply, and rlsBLLMessage is left untouched.
-				if (vdrRTILog.lngPKRTILog > 0)
+				// Positive lngPKRTILog means update; zero or a negative key means insert. Both
+				// paths run only after clsRTILogValidate passes, as InsertRow and UpdateRow do,
+				// and the reasons for a failure are left in rlsBLLMessage.
+				clsRTILogValidate RTILogValidator = new clsRTILogValidate();
+				if (!RTILogValidator.ValidateRTILog(vdrRTILog, ref rlsBLLMessage))
+				    blnSuccess = false;
+				else if (vdrRTILog.lngPKRTILog > 0)
 				    blnSuccess = DALRTILog.UpdateRow(vdrRTILog);
 			    else
 				    blnSuccess = DALRTILog.InsertRow(vdrRTILog, ref rintPKRowJustInserted);
@@ -340,10 +343,13 @@ namespace CALDATIX
 
 			try
 			{
-				// Same key rule as the single-connection SaveRow, without validation. Both
+				// Same key rule and validation as the single-connection SaveRow. Both
 				// branches run on the caller's connection and transaction, and the caller decides
 				// whether to commit.
-				if (vdrRTILog.lngPKRTILog > 0)
+				clsRTILogValidate RTILogValidator = new clsRTILogValidate();
+				if (!RTILogValidator.ValidateRTILog(vdrRTILog, ref rlsBLLMessage))
+				    blnSuccess = false;
+				else if (vdrRTILog.lngPKRTILog > 0)
 				    blnSuccess = DALRTILog.UpdateRow(vdrRTILog, ref rcnn, ref rtrn);
 
 			    else
