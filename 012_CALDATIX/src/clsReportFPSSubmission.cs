@@ -244,7 +244,11 @@ namespace CALDATIX
 				// A key above zero marks a row that already exists, so it is updated; zero or a
 				// negative key sends it to insert. A row that arrives with key 5 is updated in
 				// place, while one with key 0 is inserted and its new key is written back.
-				if(vdrReportFPSSubmission.lngPKReportFPSSubmission > 0)
+				if (!new clsReportFPSSubmissionValidate().ValidateReportFPSSubmission(vdrReportFPSSubmission,ref rlsBLLMessage))
+				{
+					blnRtn = false;
+				}
+				else if(vdrReportFPSSubmission.lngPKReportFPSSubmission > 0)
 				{
 					blnRtn = objDALReportFPSSubmission.UpdateRow(vdrReportFPSSubmission);
 				}
@@ -277,7 +281,11 @@ namespace CALDATIX
 			{
 				// The same key test as the single-connection save: key greater than zero updates,
 				// anything else inserts.
-				if(vdrReportFPSSubmission.lngPKReportFPSSubmission > 0)
+				if (!new clsReportFPSSubmissionValidate().ValidateReportFPSSubmission(vdrReportFPSSubmission,ref rlsBLLMessage))
+				{
+					blnRtn = false;
+				}
+				else if(vdrReportFPSSubmission.lngPKReportFPSSubmission > 0)
 				{
 					blnRtn = objDALReportFPSSubmission.UpdateRow(vdrReportFPSSubmission,ref rcnn,ref rtrn);
 				}
