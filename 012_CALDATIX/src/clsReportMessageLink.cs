@@ -305,20 +305,20 @@ namespace CALDATIX
 
             clsDALReportMessageLink clsDALReportMessageLink = new clsDALReportMessageLink();
 
-            // No validation runs in SaveRow, and rlsBLLMessage is never touched here. Only
-            // InsertRow and UpdateRow call ValidateReportMessageLink.
+            // SaveRow hands the row to InsertRow or UpdateRow, which call
+            // ValidateReportMessageLink and add any messages to rlsBLLMessage.
             try
             {
                 //Determine Saving Type
                 if (vdrReportMessageLink.lngPKReportMessageLink > 0)
                 {
                     //Perform Updating
-                    blnSaveOK = clsDALReportMessageLink.UpdateRow(vdrReportMessageLink);
+                    blnSaveOK = UpdateRow(vdrReportMessageLink, ref rlsBLLMessage);
                 }
                 else
                 {
                     //Perform Inserting
-                    blnSaveOK = clsDALReportMessageLink.InsertRow(vdrReportMessageLink, ref rintPKRowJustInserted);
+                    blnSaveOK = InsertRow(vdrReportMessageLink, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (SqlException SQLex)
@@ -356,12 +356,12 @@ namespace CALDATIX
                 if (vdrReportMessageLink.lngPKReportMessageLink > 0)
                 {
                     //Perform Updating
-                    blnSaveOK = clsDALReportMessageLink.UpdateRow(vdrReportMessageLink, ref rcnn, ref rtrn);
+                    blnSaveOK = UpdateRow(vdrReportMessageLink, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
                     //Perform Inserting
-                    blnSaveOK = clsDALReportMessageLink.InsertRow(vdrReportMessageLink, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnSaveOK = InsertRow(vdrReportMessageLink, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException SQLex)
