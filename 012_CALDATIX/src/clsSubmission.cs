@@ -6,8 +6,8 @@ using BELNETIX;
 namespace CALDATIX
 {
     /// <summary>
-    /// Business-layer wrapper over clsDALSubmission. Insert and update run ValidateSubmission
-    /// before writing, while get, delete, save and the company-key methods go straight to the DAL.
+    /// Business-layer wrapper over clsDALSubmission. Insert, update and save run ValidateSubmission
+    /// before writing, while get, delete and the company-key methods go straight to the DAL.
     /// Connection and transaction overloads only pass them on, so commit, rollback and closing stay
     /// with the caller.
     /// </summary>
@@ -355,8 +355,8 @@ namespace CALDATIX
 
         }
         /// <summary>
-        /// Updates when lngPKSubmission is positive, otherwise inserts. Unlike InsertRow and
-        /// UpdateRow, this path never calls ValidateSubmission.
+        /// Updates when lngPKSubmission is positive, otherwise inserts. Like InsertRow and
+        /// UpdateRow, this path calls ValidateSubmission first.
         /// </summary>
         public Boolean SaveRow(dstSubmission.tblSubmissionRow vdrSubmission, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
@@ -379,7 +379,11 @@ namespace CALDATIX
 
                 // Example: a key of 8 updates row 8. A key of 0 or -2 goes to InsertRow, which
                 // receives rintPKRowJustInserted by reference.
-                if (vdrSubmission.lngPKSubmission > 0) //existing row
+                if (!new clsSubmissionValidate().ValidateSubmission(vdrSubmission, ref rlsBLLMessage))
+                {
+                    booSuccessful = false;
+                }
+                else if (vdrSubmission.lngPKSubmission > 0) //existing row
                 {
                     booSuccessful = clsDALSubmission.UpdateRow(vdrSubmission);
                 }
@@ -402,7 +406,7 @@ namespace CALDATIX
             return booSuccessful;
         }
         /// <summary>
-        /// Transactional save with the same key rule and no validation. Commit and rollback stay
+        /// Transactional save with the same key rule, validated first. Commit and rollback stay
         /// with the caller.
         /// </summary>
         public Boolean SaveRow(dstSubmission.tblSubmissionRow vdrSubmission, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
@@ -424,7 +428,11 @@ namespace CALDATIX
             try
             {
 
-                if (vdrSubmission.lngPKSubmission > 0) //existing row
+                if (!new clsSubmissionValidate().ValidateSubmission(vdrSubmission, ref rlsBLLMessage))
+                {
+                    booSuccessful = false;
+                }
+                else if (vdrSubmission.lngPKSubmission > 0) //existing row
                 {
                     booSuccessful = clsDALSubmission.UpdateRow(vdrSubmission, ref rcnn, ref rtrn);
                 }
