@@ -361,14 +361,14 @@ namespace CALDATIX
                 // 17 updates row 17.
                 if (vdrTempBulkEmpAddDed.lngPKTempBulkEmpAddDed > 0)
                 {
-                    blnRetValue = clsDALTempBulkEmpAddDed.UpdateRow(vdrTempBulkEmpAddDed);
+                    blnRetValue = UpdateRow(vdrTempBulkEmpAddDed, ref rlsBLLMessage);
                 }
                 else
                 {
                     // rintPKRowJustInserted is set only on the insert path. After an update it
                     // keeps the caller's value.
-                    blnRetValue = clsDALTempBulkEmpAddDed.InsertRow(vdrTempBulkEmpAddDed,
-                        ref rintPKRowJustInserted);
+                    blnRetValue = InsertRow(vdrTempBulkEmpAddDed,
+                        ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (SqlException SQLexc)
@@ -408,14 +408,16 @@ namespace CALDATIX
                 // The same key rule applies: above zero updates, and anything else inserts.
                 if (vdrTempBulkEmpAddDed.lngPKTempBulkEmpAddDed > 0)
                 {
-                    blnRetValue = clsDALTempBulkEmpAddDed.UpdateRow(vdrTempBulkEmpAddDed,
+                    blnRetValue = UpdateRow(vdrTempBulkEmpAddDed,
+                        ref rlsBLLMessage,
                         ref rcnn,
                         ref rtrn);
                 }
                 else
                 {
-                    blnRetValue = clsDALTempBulkEmpAddDed.InsertRow(vdrTempBulkEmpAddDed,
+                    blnRetValue = InsertRow(vdrTempBulkEmpAddDed,
                         ref rintPKRowJustInserted,
+                        ref rlsBLLMessage,
                         ref rcnn,
                         ref rtrn);
                 }
