@@ -287,11 +287,11 @@ namespace CALDATIX
                 // is rintPKRowJustInserted set.
                 if (vdrTempBulkPayment.lngPKTempBulkPayment > 0)
                 {
-                    vblnSucceeded = clsDALTempBulkPayment.UpdateRow(vdrTempBulkPayment);
+                    vblnSucceeded = this.UpdateRow(vdrTempBulkPayment, ref rlsBLLMessage);
                 }
                 else
                 {
-                    vblnSucceeded = clsDALTempBulkPayment.InsertRow(vdrTempBulkPayment, ref rintPKRowJustInserted);
+                    vblnSucceeded = this.InsertRow(vdrTempBulkPayment, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (System.Data.SqlClient.SqlException sqlEx)
@@ -323,11 +323,11 @@ namespace CALDATIX
             {
                 if (vdrTempBulkPayment.lngPKTempBulkPayment > 0)
                 {
-                    vblnSucceeded = clsDALTempBulkPayment.UpdateRow(vdrTempBulkPayment, ref rcnn, ref rtrn);
+                    vblnSucceeded = this.UpdateRow(vdrTempBulkPayment, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    vblnSucceeded = clsDALTempBulkPayment.InsertRow(vdrTempBulkPayment, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    vblnSucceeded = this.InsertRow(vdrTempBulkPayment, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (System.Data.SqlClient.SqlException sqlEx)
