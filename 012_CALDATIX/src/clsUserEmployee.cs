@@ -275,8 +275,8 @@ namespace CALDATIX
         }
 
         /// <summary>
-        /// Inserts or updates depending on the key. Unlike InsertRow and UpdateRow, this never runs
-        /// the validator, so rlsBLLMessage is left as the caller passed it.
+        /// Inserts or updates depending on the key. Like InsertRow and UpdateRow, this runs the
+        /// validator first, so rlsBLLMessage holds its messages when the row is rejected.
         /// </summary>
         public bool SaveRow(BELNETIX.dstUserEmployee.tblUserEmployeeRow vdrUserEmployee, ref int rintPKRowJustInserted, 
                             ref List<clsBLLMessage> rlsBLLMessage)
@@ -291,11 +291,11 @@ namespace CALDATIX
                 // inserts.
                 if (vdrUserEmployee.lngPKUserEmployee > 0)
                 {
-                    blnResult = objDALUserEmployee.UpdateRow(vdrUserEmployee);
+                    blnResult = UpdateRow(vdrUserEmployee, ref rlsBLLMessage);
                 }
                 else
                 {
-                    blnResult = objDALUserEmployee.InsertRow(vdrUserEmployee, ref rintPKRowJustInserted);
+                    blnResult = InsertRow(vdrUserEmployee, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (SqlException objError)
@@ -313,8 +313,8 @@ namespace CALDATIX
         }
 
         /// <summary>
-        /// Transactional insert-or-update with the same key rule as the plain SaveRow and no
-        /// validation. The caller owns the connection and transaction.
+        /// Transactional insert-or-update with the same key rule and validation as the plain
+        /// SaveRow. The caller owns the connection and transaction.
         /// </summary>
         public bool SaveRow(BELNETIX.dstUserEmployee.tblUserEmployeeRow vdrUserEmployee, ref int rintPKRowJustInserted,
                             ref List<clsBLLMessage> rlsBLLMessage,
@@ -329,11 +329,11 @@ namespace CALDATIX
                 // in it.
                 if (vdrUserEmployee.lngPKUserEmployee > 0)
                 {
-                    blnResult = objDALUserEmployee.UpdateRow(vdrUserEmployee, ref rcnn, ref rtrn);
+                    blnResult = UpdateRow(vdrUserEmployee, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnResult = objDALUserEmployee.InsertRow(vdrUserEmployee, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnResult = InsertRow(vdrUserEmployee, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException objError)
