@@ -157,6 +157,10 @@ namespace CALDATIX
                 // With no HTTP response, such as a timeout or a name-resolution failure, the title
                 // falls back to the WebException status.
                 objMessage.MessageTitle = objErrorResponse != null ? objErrorResponse.StatusCode.ToString() : ex.Status.ToString();
+                if (objErrorResponse != null)
+                {
+                    objErrorResponse.Close();
+                }
                 objMessage.MessageType = clsEnum.enmMessageType.Urgent;
                 rlsBLLMessage.Add(objMessage);
                 booReturn = false;
