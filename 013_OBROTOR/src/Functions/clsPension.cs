@@ -84,14 +84,14 @@ namespace OBROTOR.Functions
                         {
                             rdtmEndPRP = dt.Rows[0].Field<DateTime>("dtmPayDate");
                             intDaysInMonth = DateTime.DaysInMonth(dt.Rows[0].Field<DateTime>("dtmPayDate").Year, dt.Rows[0].Field<DateTime>("dtmPayDate").Month);
-                            // When the pay date falls on the month's last day, the period is that
-                            // calendar month. For a 30-day month the offset is -(30-1) = -29,
-                            // which gives the 1st.
+                            // When the pay date falls on the month's last day, the period is the
+                            // whole calendar months of the frequency, ending with that month. For
+                            // a 30-day month the offset is -(30-1) = -29, which gives the 1st.
                             if (intDaysInMonth == dt.Rows[0].Field<DateTime>("dtmPayDate").Day)
                             {
                                 intDaysInMonth--;
                                 intDaysInMonth *= -1;
-                                rdtmStartPRP = dt.Rows[0].Field<DateTime>("dtmPayDate").AddDays(intDaysInMonth);
+                                rdtmStartPRP = dt.Rows[0].Field<DateTime>("dtmPayDate").AddDays(intDaysInMonth).AddMonths(1 - intNumberOfMonths);
                             }
                             else
                             {
@@ -116,7 +116,8 @@ namespace OBROTOR.Functions
                             rdtmEndPRP = System.Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strPRPYearFirst);
 
                             vintTaxPeriod = (vintTaxPeriod - intNumberOfMonths);
-                            rdtmStartPRP = System.Convert.ToDateTime("06/" + vintTaxPeriod + "/" + strPRPYearFirst);
+                            // A start month before month 1 falls in the year before.
+                            rdtmStartPRP = System.Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + strPRPYearFirst).AddYears(vintTaxPeriod < 1 ? -1 : 0);
                         }
                         else if (vintTaxPeriod == 9)
                         {
@@ -135,13 +136,13 @@ namespace OBROTOR.Functions
                         else
                         {
                             // Periods 10 and later map to months 2 and onward of the second year;
-                            // period 10 gives month 2. The start month, less N, is also taken in
-                            // the second year.
+                            // period 10 gives month 2. The start month, less N, is taken in the
+                            // second year, or in the first year when it falls before month 1.
                             vintTaxPeriod = (vintTaxPeriod - 8);
                             rdtmEndPRP = System.Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strPRPYearSecond);
 
                             vintTaxPeriod = (vintTaxPeriod - intNumberOfMonths);
-                            rdtmStartPRP = System.Convert.ToDateTime("06/" + vintTaxPeriod + "/" + strPRPYearSecond);
+                            rdtmStartPRP = System.Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + (vintTaxPeriod < 1 ? strPRPYearFirst : strPRPYearSecond));
                         }
                     }
                 }
