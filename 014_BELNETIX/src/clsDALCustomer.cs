@@ -7,7 +7,7 @@ namespace BELNETIX
 {
 	/// <summary>
 	/// Customer data access through stored procedures. Methods without connection arguments build
-	/// their own connection from clsConnection and close it before a normal return. The overloads
+	/// their own connection from clsConnection and close it on success and on error. The overloads
 	/// taking rcnn and rtrn run on the caller's connection and transaction and leave opening,
 	/// commit, rollback and closing to the caller.
 	/// </summary>
@@ -40,17 +40,22 @@ namespace BELNETIX
 								
 				//Open connection,fill dataset and close
 				vcnnConnection.Open();
-				// Load merges into rdtCustomer rather than replacing it, so rows already in the
-				// table count toward the empty check below. Pass an empty table to detect a
-				// missing key.
-				rdtCustomer.Load(cmdSelectRow.ExecuteReader());
+				try
+				{
+					// Load merges into rdtCustomer rather than replacing it, so rows already in the
+					// table count toward the empty check below. Pass an empty table to detect a
+					// missing key.
+					rdtCustomer.Load(cmdSelectRow.ExecuteReader());
 
-                if (rdtCustomer.Rows.Count == 0)
-                {
-                    vblnRetVal = false;
-                }
-
-				vcnnConnection.Close();
+	                if (rdtCustomer.Rows.Count == 0)
+	                {
+	                    vblnRetVal = false;
+	                }
+				}
+				finally
+				{
+					vcnnConnection.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -90,14 +95,19 @@ namespace BELNETIX
 								
 				//Open connection,fill dataset and close
 				vcnnConnection.Open();
-				rdtCustomer.Load(cmdSelectRows.ExecuteReader());
+				try
+				{
+					rdtCustomer.Load(cmdSelectRows.ExecuteReader());
 
-                if (rdtCustomer.Rows.Count == 0)
-                {
-                    vblnRetVal = false;
-                }
-
-				vcnnConnection.Close();
+	                if (rdtCustomer.Rows.Count == 0)
+	                {
+	                    vblnRetVal = false;
+	                }
+				}
+				finally
+				{
+					vcnnConnection.Close();
+				}
 			}
             catch (SqlException exc)
             {
@@ -140,16 +150,21 @@ namespace BELNETIX
 				
 				//Open connection, execute and close
 				vcnnConnection.Open();
-                // If the procedure runs with SET NOCOUNT ON, ExecuteNonQuery returns -1, and the
-                // zero check below treats that as success.
-                vintRowsAffect = cmdDeleteRow.ExecuteNonQuery();
+				try
+				{
+	                // If the procedure runs with SET NOCOUNT ON, ExecuteNonQuery returns -1, and the
+	                // zero check below treats that as success.
+	                vintRowsAffect = cmdDeleteRow.ExecuteNonQuery();
 
-                if (vintRowsAffect == 0)
-                {
-                    vblnRetVal = false;
-                }
-
-				vcnnConnection.Close();
+	                if (vintRowsAffect == 0)
+	                {
+	                    vblnRetVal = false;
+	                }
+				}
+				finally
+				{
+					vcnnConnection.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -192,14 +207,19 @@ namespace BELNETIX
 				
 				//Open connection, execute and close
 				vcnnConnection.Open();
-                vintRowsAffect = cmdDeleteRows.ExecuteNonQuery();
-				
-                if (vintRowsAffect == 0)
-                {
-                    vblnRetVal = false;
-                }
+				try
+				{
+	                vintRowsAffect = cmdDeleteRows.ExecuteNonQuery();
 
-                vcnnConnection.Close();
+	                if (vintRowsAffect == 0)
+	                {
+	                    vblnRetVal = false;
+	                }
+				}
+				finally
+				{
+	                vcnnConnection.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -247,13 +267,18 @@ namespace BELNETIX
 				
 				//Open connection, execute and close
 				vcnnConnection.Open();
-				// The first column of the first row returned must be an int. A null result makes
-				// the cast throw NullReferenceException. A decimal, such as a value from
-				// SCOPE_IDENTITY(), which is numeric(38,0), throws InvalidCastException. On any
-				// exception the caller's variable keeps its prior value.
-				rintPKRowJustInserted = (int) cmdInsertRow.ExecuteScalar();
-			
-				vcnnConnection.Close();
+				try
+				{
+					// The first column of the first row returned must be an int. A null result makes
+					// the cast throw NullReferenceException. A decimal, such as a value from
+					// SCOPE_IDENTITY(), which is numeric(38,0), throws InvalidCastException. On any
+					// exception the caller's variable keeps its prior value.
+					rintPKRowJustInserted = (int) cmdInsertRow.ExecuteScalar();
+				}
+				finally
+				{
+					vcnnConnection.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -343,15 +368,20 @@ namespace BELNETIX
 				
 				//Open connection, execute and close
 				vcnnConnection.Open();
-				// The same NOCOUNT rule applies here. A return of -1 passes the zero check.
-				vintRowsAffect=cmdUpdateRow.ExecuteNonQuery();
+				try
+				{
+					// The same NOCOUNT rule applies here. A return of -1 passes the zero check.
+					vintRowsAffect=cmdUpdateRow.ExecuteNonQuery();
 
-                if (vintRowsAffect == 0)
-                {
-                    vblnRetVal = false;
-                }
-			
-				vcnnConnection.Close();
+	                if (vintRowsAffect == 0)
+	                {
+	                    vblnRetVal = false;
+	                }
+				}
+				finally
+				{
+					vcnnConnection.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -443,14 +473,19 @@ namespace BELNETIX
 
                 //Open connection,fill dataset and close
                 vcnnConnection.Open();
-                rdtCustomer.Load(cmdSelectRows.ExecuteReader());
-
-                if (rdtCustomer.Rows.Count == 0)
+                try
                 {
-                    vblnRetVal = false;
-                }
+                    rdtCustomer.Load(cmdSelectRows.ExecuteReader());
 
-                vcnnConnection.Close();
+                    if (rdtCustomer.Rows.Count == 0)
+                    {
+                        vblnRetVal = false;
+                    }
+                }
+                finally
+                {
+                    vcnnConnection.Close();
+                }
             }
             catch (SqlException exc)
             {
@@ -494,14 +529,19 @@ namespace BELNETIX
 
                 //Open connection, execute and close
                 vcnnConnection.Open();
-                vintRowsAffect = cmdDeleteRow.ExecuteNonQuery();
-
-                if (vintRowsAffect == 0)
+                try
                 {
-                    vblnRetVal = false;
-                }
+                    vintRowsAffect = cmdDeleteRow.ExecuteNonQuery();
 
-                vcnnConnection.Close();
+                    if (vintRowsAffect == 0)
+                    {
+                        vblnRetVal = false;
+                    }
+                }
+                finally
+                {
+                    vcnnConnection.Close();
+                }
             }
             catch (SqlException exc)
             {
