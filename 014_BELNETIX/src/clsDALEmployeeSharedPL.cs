@@ -20,6 +20,7 @@ namespace BELNETIX
         public bool SelectRow(int vintPK, ref dstEmployeeSharedPL.tblEmployeeSharedPLDataTable rdtEmployeeSharedPL)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
 
@@ -27,7 +28,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spSelect1EmployeeSharedPL";
@@ -61,6 +62,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -72,6 +77,7 @@ namespace BELNETIX
         public bool SelectRows(ref dstEmployeeSharedPL.tblEmployeeSharedPLDataTable rdtEmployeeSharedPL)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
 
@@ -79,7 +85,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spSelectAllEmployeeSharedPL";
@@ -106,6 +112,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -116,6 +126,7 @@ namespace BELNETIX
         public bool DeleteRow(int vintPK)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             int intRowsEffected = 0;
@@ -124,7 +135,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spDelete1EmployeeSharedPL";
@@ -154,6 +165,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -164,6 +179,7 @@ namespace BELNETIX
         public bool DeleteRows()
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             int intRowsEffected = 0;
@@ -172,7 +188,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spDeleteAllEmployeeSharedPL";
@@ -199,6 +215,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -209,6 +229,7 @@ namespace BELNETIX
         public bool InsertRow(dstEmployeeSharedPL.tblEmployeeSharedPLRow vdrEmployeeSharedPL, ref int rintPKRowJustInserted)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             clsDALEmployeeSharedPLParameter clsDALEmployeeSharedPLParameter = new clsDALEmployeeSharedPLParameter();
@@ -217,7 +238,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spInsertEmployeeSharedPL";
@@ -246,6 +267,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -296,6 +321,7 @@ namespace BELNETIX
         public bool UpdateRow(dstEmployeeSharedPL.tblEmployeeSharedPLRow vdrEmployeeSharedPL)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             int intRowsEffected = 0;
@@ -305,7 +331,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spUpdateEmployeeSharedPL";
@@ -334,6 +360,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -392,6 +422,7 @@ namespace BELNETIX
         public bool SelectByFKEmployee(int vintFK, ref dstEmployeeSharedPL.tblEmployeeSharedPLDataTable rdtEmployeeSharedPL)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
 
@@ -399,7 +430,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spSelectByFKForEmployeeSharedPLByEmployee";
@@ -429,6 +460,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -440,6 +475,7 @@ namespace BELNETIX
         public bool SelectByFKPartnerDetails(int vintFK, ref dstEmployeeSharedPL.tblEmployeeSharedPLDataTable rdtEmployeeSharedPL)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
 
@@ -447,7 +483,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spSelectByFKForEmployeeSharedPLByPartnerDetails";
@@ -475,6 +511,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -485,6 +525,7 @@ namespace BELNETIX
         public bool SelectByFKRTILog(int vintFK, ref dstEmployeeSharedPL.tblEmployeeSharedPLDataTable rdtEmployeeSharedPL)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
 
@@ -492,7 +533,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spSelectByFKForEmployeeSharedPLByRTILog";
@@ -520,6 +561,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -530,6 +575,7 @@ namespace BELNETIX
         public bool DeleteByFKEmployee(int vintFK)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             int intRowsEffected = 0;
@@ -538,7 +584,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spDeleteByFKForEmployeeSharedPLByEmployee";
@@ -566,6 +612,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -577,6 +627,7 @@ namespace BELNETIX
         public bool DeleteByFKPartnerDetails(int vintFK)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             int intRowsEffected = 0;
@@ -585,7 +636,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spDeleteByFKForEmployeeSharedPLByPartnerDetails";
@@ -613,6 +664,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
@@ -623,6 +678,7 @@ namespace BELNETIX
         public bool DeleteByFKRTILog(int vintFK)
         {
             bool blnFunctionOK = true;
+            SqlConnection cnn = null;
             string strSQLName = "";
             string strConnection = "";
             int intRowsEffected = 0;
@@ -631,7 +687,7 @@ namespace BELNETIX
             {
                 clsConnection clsConnection = new clsConnection();
                 blnFunctionOK = clsConnection.GetConnectionString(ref strConnection);
-                SqlConnection cnn = new SqlConnection(strConnection);
+                cnn = new SqlConnection(strConnection);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
                 strSQLName = "spDeleteByFKForEmployeeSharedPLByRTILog";
@@ -659,6 +715,10 @@ namespace BELNETIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Close();
+                }
             }
 
             return blnFunctionOK;
