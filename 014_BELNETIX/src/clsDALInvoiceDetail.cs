@@ -38,14 +38,20 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngPK", System.Data.SqlDbType.Int).Value = vintPK;
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				// Load merges into any rows the table already holds, and the count below includes
-				// them. Pass an empty table if false must mean that the key was not found.
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					// Load merges into any rows the table already holds, and the count below includes
+					// them. Pass an empty table if false must mean that the key was not found.
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -83,12 +89,18 @@ namespace BELNETIX
 				vcmd.CommandText = strProcedure;				
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -126,15 +138,21 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngPK", System.Data.SqlDbType.Int).Value = vintPK;
 				vcmd.Connection = vcnn; 
 				vcnn.Open();				
-				// ExecuteNonQuery returns the number of rows affected, or -1 when the procedure
-				// suppresses row counts. Since -1 is not 0, that case counts as success here.
-				intCommandResult = vcmd.ExecuteNonQuery();
-				// Zero means no row had this key. That is reported as false, not thrown.
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					// ExecuteNonQuery returns the number of rows affected, or -1 when the procedure
+					// suppresses row counts. Since -1 is not 0, that case counts as success here.
+					intCommandResult = vcmd.ExecuteNonQuery();
+					// Zero means no row had this key. That is reported as false, not thrown.
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
@@ -172,12 +190,18 @@ namespace BELNETIX
 				vcmd.CommandText = strProcedure;
 				vcmd.Connection = vcnn;     
 				vcnn.Open();				
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
@@ -220,12 +244,18 @@ namespace BELNETIX
            
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				// The cast needs the first column of the first row to be an int. If there is no
-				// row, the null gives a NullReferenceException. A DBNull or decimal value gives an
-				// InvalidCastException. Either one goes on to the caller, and the key is then left
-				// unchanged.
-				rintPKRowJustInserted = (int) vcmd.ExecuteScalar();			
-				vcnn.Close();            
+				try
+				{
+					// The cast needs the first column of the first row to be an int. If there is no
+					// row, the null gives a NullReferenceException. A DBNull or decimal value gives an
+					// InvalidCastException. Either one goes on to the caller, and the key is then left
+					// unchanged.
+					rintPKRowJustInserted = (int) vcmd.ExecuteScalar();
+				}
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -311,12 +341,18 @@ namespace BELNETIX
            
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
            
           
 			}
@@ -411,12 +447,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -455,12 +497,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -499,12 +547,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -542,12 +596,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -586,12 +646,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
-				rdtInvoiceDetail.Load(vcmd.ExecuteReader());
-				if (rdtInvoiceDetail.Rows.Count == 0)
+				try
 				{
-					vblnSuccess = false;
+					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
+					if (rdtInvoiceDetail.Rows.Count == 0)
+					{
+						vblnSuccess = false;
+					}
 				}
-				vcnn.Close();				
+				finally
+				{
+					vcnn.Close();
+				}
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
@@ -630,14 +696,20 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn; 
 				vcnn.Open();				
-				// One call can remove many rows. The count covers all of them, so any non-zero
-				// value counts as success.
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					// One call can remove many rows. The count covers all of them, so any non-zero
+					// value counts as success.
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
@@ -675,12 +747,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn; 
 				vcnn.Open();				
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
@@ -718,12 +796,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn; 
 				vcnn.Open();				
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
@@ -761,12 +845,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn; 
 				vcnn.Open();				
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
@@ -804,12 +894,18 @@ namespace BELNETIX
 				vcmd.Parameters.Add("@lngFK", System.Data.SqlDbType.Int).Value = vintFK;
 				vcmd.Connection = vcnn; 
 				vcnn.Open();				
-				intCommandResult = vcmd.ExecuteNonQuery();
-				if (intCommandResult == 0)
+				try
 				{
-					vblnSuccess = false;    //"no rows deleted";
+					intCommandResult = vcmd.ExecuteNonQuery();
+					if (intCommandResult == 0)
+					{
+						vblnSuccess = false;    //"no rows deleted";
+					}
 				}
-				vcnn.Close();
+				finally
+				{
+					vcnn.Close();
+				}
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
