@@ -34,7 +34,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -68,6 +69,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -104,7 +106,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -129,6 +132,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -167,7 +171,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -198,6 +203,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -236,7 +242,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -261,6 +268,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -301,7 +309,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -328,6 +337,7 @@ namespace BELNETIX
                 rintPKRowJustInserted = (int)cmd.ExecuteScalar();
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -427,7 +437,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -459,6 +470,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -558,7 +570,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -587,6 +600,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -624,7 +638,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -653,6 +668,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -690,7 +706,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -719,6 +736,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -757,7 +775,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -786,6 +805,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -824,7 +844,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -853,6 +874,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -891,7 +913,8 @@ namespace BELNETIX
                 blnSuccess = clsConnection.GetConnectionString(ref strConnectionString);
 
                 //the connection
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                using (SqlConnection cnn = new SqlConnection(strConnectionString))
+                {
 
                 //the command object
                 SqlCommand cmd = new SqlCommand();
@@ -920,6 +943,7 @@ namespace BELNETIX
                 }
 
                 cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
