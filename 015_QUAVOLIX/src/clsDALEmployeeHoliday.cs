@@ -51,19 +51,23 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                //load the Employee Holiday Details into the datatable
-                rdtEmployeeHoliday.Load(cmd.ExecuteReader());
-
-                // The count includes rows the table held before Load, which merges by primary key
-                // where one exists. Pass an empty table so the result reflects this query alone.
-                if (rdtEmployeeHoliday.Rows.Count == 0)
+                try
                 {
-                    //failure to find row - A1.1.6
-                    blnSuccess = false;
-                }
+                    //load the Employee Holiday Details into the datatable
+                    rdtEmployeeHoliday.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    // The count includes rows the table held before Load, which merges by primary key
+                    // where one exists. Pass an empty table so the result reflects this query alone.
+                    if (rdtEmployeeHoliday.Rows.Count == 0)
+                    {
+                        //failure to find row - A1.1.6
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -114,17 +118,21 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                //load the Employee Holiday Details into the datatable
-                rdtEmployeeHoliday.Load(cmd.ExecuteReader());
-
-                if (rdtEmployeeHoliday.Rows.Count == 0)
+                try
                 {
-                    //failure to find row - A1.1.6
-                    blnSuccess = false;
-                }
+                    //load the Employee Holiday Details into the datatable
+                    rdtEmployeeHoliday.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtEmployeeHoliday.Rows.Count == 0)
+                    {
+                        //failure to find row - A1.1.6
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -180,19 +188,23 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                //run the delete against the database
-                intRowsAffected = cmd.ExecuteNonQuery();
-
-                // A procedure running with SET NOCOUNT ON reports -1, which this check treats as
-                // success.
-                if (intRowsAffected == 0)
+                try
                 {
-                    //failure to delete row - A1.1.7
-                    blnSuccess = false;
-                }
+                    //run the delete against the database
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    // A procedure running with SET NOCOUNT ON reports -1, which this check treats as
+                    // success.
+                    if (intRowsAffected == 0)
+                    {
+                        //failure to delete row - A1.1.7
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -245,17 +257,21 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                //run the delete against the database
-                intRowsAffected = cmd.ExecuteNonQuery();
-
-                if (intRowsAffected == 0)
+                try
                 {
-                    //failure to delete row - A1.1.7
-                    blnSuccess = false;
-                }
+                    //run the delete against the database
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (intRowsAffected == 0)
+                    {
+                        //failure to delete row - A1.1.7
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -316,13 +332,17 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                // The procedure must return the new key as an int in the first column of its first
-                // row. A null, or a value of another type such as decimal, makes the cast throw
-                // and leaves the key unchanged.
-                rintPKRowJustInserted = (int)cmd.ExecuteScalar();
-
-                cnn.Close();
+                try
+                {
+                    // The procedure must return the new key as an int in the first column of its first
+                    // row. A null, or a value of another type such as decimal, makes the cast throw
+                    // and leaves the key unchanged.
+                    rintPKRowJustInserted = (int)cmd.ExecuteScalar();
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -439,18 +459,22 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                intRowsAffected = cmd.ExecuteNonQuery();
-
-                // Zero means no row matched, while -1 from a procedure with SET NOCOUNT ON passes
-                // as success.
-                if (intRowsAffected == 0)
+                try
                 {
-                    //failure to udpate row - A1.1.8
-                    blnSuccess = false;
-                }
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    // Zero means no row matched, while -1 from a procedure with SET NOCOUNT ON passes
+                    // as success.
+                    if (intRowsAffected == 0)
+                    {
+                        //failure to udpate row - A1.1.8
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -567,17 +591,21 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                //load the Employee Holiday Details into the datatable
-                rdtEmployeeHoliday.Load(cmd.ExecuteReader());
-
-                if (rdtEmployeeHoliday.Rows.Count == 0)
+                try
                 {
-                    //failure to find row - A1.1.6
-                    blnSuccess = false;
-                }
+                    //load the Employee Holiday Details into the datatable
+                    rdtEmployeeHoliday.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtEmployeeHoliday.Rows.Count == 0)
+                    {
+                        //failure to find row - A1.1.6
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
@@ -634,17 +662,21 @@ namespace BELNETIX
                 cmd.Connection = cnn;
 
                 cnn.Open();
-
-                //run the delete against the database
-                intRowsAffected = cmd.ExecuteNonQuery();
-
-                if (intRowsAffected == 0)
+                try
                 {
-                    //failure to delete row - A1.1.7
-                    blnSuccess = false;
-                }
+                    //run the delete against the database
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (intRowsAffected == 0)
+                    {
+                        //failure to delete row - A1.1.7
+                        blnSuccess = false;
+                    }
+                }
+                finally
+                {
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException errSQL)
             {
