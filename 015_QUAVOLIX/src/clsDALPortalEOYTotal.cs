@@ -23,8 +23,9 @@ namespace BELNETIX
                 clsConnection clsConn = new clsConnection();
                 // blnReturn keeps this flag unless the table is empty after loading.
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
-                    new System.Data.SqlClient.SqlConnection(strConn);
+                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                    new System.Data.SqlClient.SqlConnection(strConn))
+                {
 
                 System.Data.SqlClient.SqlCommand cmd =
                     new System.Data.SqlClient.SqlCommand();
@@ -46,6 +47,7 @@ namespace BELNETIX
                     blnReturn = false; //no rows found
                 }
                 sqlConnection1.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException)
             {
@@ -78,8 +80,9 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
-                    new System.Data.SqlClient.SqlConnection(strConn);
+                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                    new System.Data.SqlClient.SqlConnection(strConn))
+                {
 
                 System.Data.SqlClient.SqlCommand cmd =
                     new System.Data.SqlClient.SqlCommand();
@@ -95,6 +98,7 @@ namespace BELNETIX
                     blnReturn = false; //no rows found
                 }
                 sqlConnection1.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException)
             {
@@ -130,8 +134,9 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
-                    new System.Data.SqlClient.SqlConnection(strConn);
+                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                    new System.Data.SqlClient.SqlConnection(strConn))
+                {
 
                 System.Data.SqlClient.SqlCommand cmd =
                     new System.Data.SqlClient.SqlCommand();
@@ -151,6 +156,7 @@ namespace BELNETIX
                     blnReturn = false; //no rows found
                 }
                 sqlConnection1.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException)
             {
@@ -181,8 +187,9 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
-                    new System.Data.SqlClient.SqlConnection(strConn);
+                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                    new System.Data.SqlClient.SqlConnection(strConn))
+                {
 
                 System.Data.SqlClient.SqlCommand cmd =
                     new System.Data.SqlClient.SqlCommand();
@@ -203,6 +210,7 @@ namespace BELNETIX
                     blnReturn = false; //no rows found
                 }
                 sqlConnection1.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException)
             {
