@@ -20,6 +20,7 @@ namespace PortalShared
                 objBLLMessage.MessageTitle = response.StatusCode.ToString();
                 objBLLMessage.MessageDescription = response.StatusDescription;
                 objBLLMessage.MessageType = Enums.MessageType.Error;
+                response.Close();
 
                 rlsBLLMessage.Add(objBLLMessage);
             }
