@@ -317,6 +317,34 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void ExportToCSV_quotes_a_value_holding_a_comma_or_a_quote()
+        {
+            DataTable dtRecords = new DataTable("tblEmployee");
+            dtRecords.Columns.Add("lngPKEmployee", typeof(int));
+            dtRecords.Columns.Add("strName", typeof(string));
+            dtRecords.Columns.Add("strAddress1", typeof(string));
+            dtRecords.Rows.Add(7, "Smith, Jane", "12 \"The Oaks\"");
+            System.Windows.Forms.DataGridView dgvRecords = new System.Windows.Forms.DataGridView { AllowUserToAddRows = false };
+            dgvRecords.Columns.Add("colName", "Name");
+            dgvRecords.Columns.Add("colTown", "Town");
+            dgvRecords.Rows.Add("Jo \"JJ\", Smith", "Leeds");
+            string strFile = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() + ".csv");
+            try
+            {
+                string nl = Environment.NewLine;
+                Assert.True(new clsExport().ExportToCSV(dtRecords, strFile, ref mlsMessages));
+                Assert.Equal("PKEmployee,Name,Address1," + nl + "7,\"Smith, Jane\",\"12 \"\"The Oaks\"\"\"," + nl, File.ReadAllText(strFile));
+
+                Assert.True(new clsExport().ExportToCSV(dgvRecords, strFile, ref mlsMessages));
+                Assert.Equal("\"colName\",\"colTown\"" + nl + "\"Jo \"\"JJ\"\", Smith\",\"Leeds\"" + nl, File.ReadAllText(strFile));
+            }
+            finally
+            {
+                File.Delete(strFile);
+            }
+        }
+
+        [Fact]
         public void Web_service_request_posts_its_content_and_returns_the_XML_or_JSON_answer()
         {
             TcpListener objPort = new TcpListener(IPAddress.Loopback, 0);
