@@ -117,13 +117,19 @@ namespace CALDATIX
                         // Only the first month whose start is strictly before the date and whose
                         // end is on or after it is used. A date equal to a month's start date
                         // therefore falls into the previous month. If no row matches,
-                        // FirstOrDefault returns null and reading dtmPayDate throws, which the
-                        // catch below rethrows.
-                        dtmPayslipDate = (from d in dtCompanyMonth.AsEnumerable()
+                        // dtmPayslipDate is left as the caller passed it and false is returned.
+                        BELNETIX.dstCompanyMonth.tblCompanyMonthRow drFound =
+                                         (from d in dtCompanyMonth.AsEnumerable()
                                           where d.lngFKCompany == vintPKCompany
                                                 && d.dtmMonthStartDate < dtmDateInPeriod
                                                 && d.dtmMonthEndDate >= dtmDateInPeriod
-                                          select d).FirstOrDefault().dtmPayDate;
+                                          select d).FirstOrDefault();
+                        if (drFound == null)
+                        {
+                            blnRes = false;
+                            return blnRes;
+                        }
+                        dtmPayslipDate = drFound.dtmPayDate;
                         // The hour and minute of the input date are carried onto the pay date, so
                         // 15:30 on the input gives the pay date at 15:30. Seconds are dropped.
                         dtmPayslipDate = dtmPayslipDate.AddHours(dtmDateInPeriod.Hour);
