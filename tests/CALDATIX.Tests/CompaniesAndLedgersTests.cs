@@ -264,6 +264,22 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void A_date_in_no_period_of_the_companys_calendars_is_not_found()
+        {
+            StoreCalendars(7313, 0);
+            // Company 7314 has no calendar rows, while the cached tables hold 7313's.
+            DateTime dtmDate = new DateTime(2016, 5, 4), dtmPayslip = DateTime.MinValue;
+            Assert.Equal(new[] { false, false, false, false }, new[]
+            {
+                new clsCompanyWeek().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314),
+                new clsCompanyTwoWeek().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314),
+                new clsCompanyFourWeek().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314),
+                new clsCompanyMonth().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314)
+            });
+            Assert.Equal(DateTime.MinValue, dtmPayslip);
+        }
+
+        [Fact]
         public void Pay_frequency_goes_between_enum_key_and_description()
         {
             clsLUPayFrequency objPayFrequency = new clsLUPayFrequency();

@@ -163,6 +163,19 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void Previous_payslip_date_of_the_first_week_and_of_a_fortnight()
+        {
+            int intCompany = Calendar();
+            DateTime dtm = DateTime.MinValue;
+            // Week 1 is paid 08/04/2016: the week before is paid seven days earlier.
+            Assert.True(mobjPay.GetPreviousPeriodPayslipDate(intCompany, Week, 1, ref dtm));
+            Assert.Equal(D("01/04/2016"), dtm);
+            // Fortnights are stored as weeks 2, 4 ...: the one before week 4 is week 2.
+            Assert.True(mobjPay.GetPreviousPeriodPayslipDate(intCompany, Fortnight, 4, ref dtm));
+            Assert.Equal(D("15/04/2016"), dtm);
+        }
+
+        [Fact]
         public void Periods_past_the_calendar_are_projected_into_the_next_tax_year()
         {
             int intCompany = Calendar();

@@ -175,6 +175,22 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void Next_activity_on_day_31_follows_one_due_in_a_30_day_month()
+        {
+            clsActivity objActivity = new clsActivity();
+            int intCompany = NewCompany(0, 0, 0);
+            dstActivity.tblActivityRow drMonthly = NewActivity(intCompany, ActivityType());
+            drMonthly.lngFKLUPayFrequency = PayFrequency("Monthly");
+            drMonthly.lngenmRecurringType = 3;
+            drMonthly.lngDayInMonth = 31;
+            drMonthly.dtmDueDate = drMonthly.dtmPayslipDate = new DateTime(2017, 4, 30);
+            Assert.True(objActivity.SaveActivity(drMonthly, Link(intCompany), ref mlsMessages));
+
+            dstActivity.tblActivityRow drNext = Assert.Single(objActivity.GetNextActivity(drMonthly.lngFKLUActivityType, intCompany));
+            Assert.Equal(new DateTime(2017, 5, 31), drNext.dtmDueDate);
+        }
+
+        [Fact]
         public void Report_is_looked_up_by_name_and_number()
         {
             clsReport objReport = new clsReport();
