@@ -205,6 +205,7 @@ namespace CALDATIX
             dstAEContact.tblAEContactDataTable dtAEContact = new dstAEContact.tblAEContactDataTable();
             dstAEContact.tblAEContactRow drAEContact;
             SqlTransaction trnDB = null;
+            SqlConnection cnnUpdate = null;
             int rintPKRowJustInserted = 0;
             int intPK = 0;
             bool blnInsert = false;
@@ -213,7 +214,7 @@ namespace CALDATIX
             try
             {
                 clsConn.GetConnectionString(ref strConn);
-                SqlConnection cnnUpdate = new SqlConnection(strConn);
+                cnnUpdate = new SqlConnection(strConn);
                 SqlCommand cmdUpdate = cnnUpdate.CreateCommand(); 
 
                 cnnUpdate.Open();
@@ -260,8 +261,8 @@ namespace CALDATIX
                     }
                 }
 
-                // Only the normal path closes the connection. The catch blocks roll back and
-                // rethrow without closing it.
+                // The normal path closes the connection here. On an exception the catch blocks
+                // roll back and rethrow, and the finally block disposes it.
                 cnnUpdate.Close();
 
             }
@@ -287,7 +288,10 @@ namespace CALDATIX
             }
             finally
             {
-                
+                if (cnnUpdate != null)
+                {
+                    cnnUpdate.Dispose();
+                }
             }
             return blnResult;
         }
