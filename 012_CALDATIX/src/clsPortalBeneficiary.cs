@@ -92,6 +92,7 @@ namespace CALDATIX
             dstBeneficiary.tblBeneficiaryRow drBeneficiary;
             String strConnectionString = "";
             SqlTransaction trn = null;
+            SqlConnection cnn = null;
             int intPKRow = 0;
             int intPKBeneficiary = 0;
             Boolean isInsert = false;
@@ -101,7 +102,7 @@ namespace CALDATIX
                 //Open connection
                 //Start transaction to wrap validate and update in
                 clsConnection.GetConnectionString(ref strConnectionString);
-                SqlConnection cnn = new SqlConnection(strConnectionString);
+                cnn = new SqlConnection(strConnectionString);
                 SqlCommand cmd = cnn.CreateCommand();
                 // The connection must be open before BeginTransaction, or that call throws.
                 cnn.Open();
@@ -165,6 +166,10 @@ namespace CALDATIX
             }
             finally
             {
+                if (cnn != null)
+                {
+                    cnn.Dispose();
+                }
             }
             return blnRtn;
         }
