@@ -59,15 +59,16 @@ namespace CALDATIX
             dstEOYTotal.tblEOYTotalRow rdrEOYTotal = null;
             string rstrConnectionString = "";
             SqlTransaction rtrn = null;
+            SqlConnection rcnn = null;
             int rintPKRowJustInserted = 0;
             int num2 = 0;
             bool flag2 = false;
             try
             {
                 connection.GetConnectionString(ref rstrConnectionString);
-                // The connection is not disposed on the exception path; only the success path
-                // reaches Close.
-                SqlConnection rcnn = new SqlConnection(rstrConnectionString);
+                // Only the success path reaches Close; on the exception path the connection is
+                // disposed in the finally block.
+                rcnn = new SqlConnection(rstrConnectionString);
                 SqlCommand command = rcnn.CreateCommand();
                 rcnn.Open();
                 // The transaction lets SaveRow's writes be committed or rolled back as one unit.
@@ -141,6 +142,13 @@ namespace CALDATIX
                 }
                 flag = false;
                 throw;
+            }
+            finally
+            {
+                if (rcnn != null)
+                {
+                    rcnn.Dispose();
+                }
             }
             return flag;
         }
