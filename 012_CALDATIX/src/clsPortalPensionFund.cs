@@ -367,6 +367,7 @@ namespace CALDATIX
             dstPensionFund.tblPensionFundDataTable dtPensionFund = new dstPensionFund.tblPensionFundDataTable();
             dstPensionFund.tblPensionFundRow drPensionFund;
             SqlTransaction trnDB = null;
+            SqlConnection cnnUpdate = null;
             int rintPKRowJustInserted = 0;
             int intPK = 0;
             bool blnInsert = false;
@@ -377,7 +378,7 @@ namespace CALDATIX
                 // The connection string comes from clsConnection. The update connection is
                 // separate from any connection the later lookup may use.
                 clsConn.GetConnectionString(ref strConn);
-                SqlConnection cnnUpdate = new SqlConnection(strConn);
+                cnnUpdate = new SqlConnection(strConn);
                 SqlCommand cmdUpdate = cnnUpdate.CreateCommand();
 
                 cnnUpdate.Open();
@@ -430,7 +431,7 @@ namespace CALDATIX
                 }
 
                 // Close is only reached on the success path. When an exception is thrown, the
-                // transaction is rolled back but the connection is not closed here.
+                // transaction is rolled back and the connection is disposed in the finally block.
                 cnnUpdate.Close(); 
 
             }
@@ -456,7 +457,10 @@ namespace CALDATIX
             }
             finally
             {
-                
+                if (cnnUpdate != null)
+                {
+                    cnnUpdate.Dispose();
+                }
             }
             return blnResult;
         }
