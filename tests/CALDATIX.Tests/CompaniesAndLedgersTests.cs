@@ -115,6 +115,19 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void A_new_company_gets_no_keys_and_no_bank_accounts_while_there_are_no_company_defaults()
+        {
+            SetDefaultCompany();
+            new clsDefaultCompany().DeleteDefaultCompanyRows();
+            string strBankAccounts = Query("SELECT COUNT(*) FROM tblBankAccount WHERE lngPKBankAccount > @lngPK", 0);
+            dstCompany.tblCompanyRow drCompany = new dstCompany.tblCompanyDataTable().NewtblCompanyRow();
+            drCompany.strCompanyName = "No Defaults Ltd";
+
+            Assert.False(new clsCompany().SetCompanyForeignKeys(ref drCompany));
+            Assert.Equal(strBankAccounts, Query("SELECT COUNT(*) FROM tblBankAccount WHERE lngPKBankAccount > @lngPK", 0));
+        }
+
+        [Fact]
         public void A_new_company_is_saved_with_its_calendars_none_rows_link_and_extension_in_one_transaction()
         {
             SetDefaultCompany();

@@ -274,6 +274,33 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void Portal_company_is_not_saved_when_its_payroll_company_is_gone_or_its_default_rows_cannot_be_made()
+        {
+            int intGone = NewCompany(7103, 1, 504);
+            clsPortalCompany objPortalCompany = new clsPortalCompany();
+            dstxPortalCompany.vwPortalCompanyDataTable dtPending = new dstxPortalCompany.vwPortalCompanyDataTable();
+            Assert.True(objPortalCompany.GetPortalCompanyRowsPendingUploadBySection(7103, ref dtPending));
+            dstxPortalCompany.vwPortalCompanyRow drPortal = Assert.Single(dtPending);
+            Assert.True(new clsCompany().DeleteCompanyRow(intGone));
+            dstxPortalCompany.vwPortalCompanyDataTable dtBefore = new dstxPortalCompany.vwPortalCompanyDataTable();
+            objPortalCompany.GetPortalCompanyRows(ref dtBefore);
+
+            Assert.False(objPortalCompany.SavePortalCompany(drPortal, ref mlsMessages));
+
+            // A new company whose tax months cannot be made from the period months is not kept half made.
+            DefaultCompany();
+            dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
+            int intPKTaxYear = 0;
+            Assert.True(new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPKTaxYear));
+            new clsPeriodMonth().DeleteRowsByFKLUTaxYear(intPKTaxYear);
+            drPortal.lngPKCompany = 0;
+            Assert.False(objPortalCompany.SavePortalCompany(drPortal, ref mlsMessages));
+            dstxPortalCompany.vwPortalCompanyDataTable dtAfter = new dstxPortalCompany.vwPortalCompanyDataTable();
+            objPortalCompany.GetPortalCompanyRows(ref dtAfter);
+            Assert.Equal(dtBefore.Count, dtAfter.Count);
+        }
+
+        [Fact]
         public void Portal_employee_waiting_for_upload_is_read_and_saved()
         {
             int intCompany = NewCompany(7201, 0, 0);
