@@ -115,6 +115,19 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void A_new_company_gets_no_keys_and_no_bank_accounts_while_there_are_no_company_defaults()
+        {
+            SetDefaultCompany();
+            new clsDefaultCompany().DeleteDefaultCompanyRows();
+            string strBankAccounts = Query("SELECT COUNT(*) FROM tblBankAccount WHERE lngPKBankAccount > @lngPK", 0);
+            dstCompany.tblCompanyRow drCompany = new dstCompany.tblCompanyDataTable().NewtblCompanyRow();
+            drCompany.strCompanyName = "No Defaults Ltd";
+
+            Assert.False(new clsCompany().SetCompanyForeignKeys(ref drCompany));
+            Assert.Equal(strBankAccounts, Query("SELECT COUNT(*) FROM tblBankAccount WHERE lngPKBankAccount > @lngPK", 0));
+        }
+
+        [Fact]
         public void A_new_company_is_saved_with_its_calendars_none_rows_link_and_extension_in_one_transaction()
         {
             SetDefaultCompany();
@@ -261,6 +274,22 @@ namespace CALDATIX.Tests
                 new[] { Assert.Single(dtNextWeek).dtmPayDate, Assert.Single(dtNextTwoWeek).dtmPayDate, Assert.Single(dtNextFourWeek).dtmPayDate, Assert.Single(dtNextMonth).dtmPayDate });
             Assert.Equal(new[] { new DateTime(2016, 4, 29), new DateTime(2016, 4, 29), new DateTime(2016, 4, 29), new DateTime(2016, 4, 28) },
                 new[] { Assert.Single(dtLastWeek).dtmPayDate, Assert.Single(dtLastTwoWeek).dtmPayDate, Assert.Single(dtLastFourWeek).dtmPayDate, Assert.Single(dtLastMonth).dtmPayDate });
+        }
+
+        [Fact]
+        public void A_date_in_no_period_of_the_companys_calendars_is_not_found()
+        {
+            StoreCalendars(7313, 0);
+            // Company 7314 has no calendar rows, while the cached tables hold 7313's.
+            DateTime dtmDate = new DateTime(2016, 5, 4), dtmPayslip = DateTime.MinValue;
+            Assert.Equal(new[] { false, false, false, false }, new[]
+            {
+                new clsCompanyWeek().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314),
+                new clsCompanyTwoWeek().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314),
+                new clsCompanyFourWeek().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314),
+                new clsCompanyMonth().GetPayslipDateFromDateWithinPeriod(dtmDate, ref dtmPayslip, 0, 7314)
+            });
+            Assert.Equal(DateTime.MinValue, dtmPayslip);
         }
 
         [Fact]

@@ -175,6 +175,22 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void Next_activity_on_day_31_follows_one_due_in_a_30_day_month()
+        {
+            clsActivity objActivity = new clsActivity();
+            int intCompany = NewCompany(0, 0, 0);
+            dstActivity.tblActivityRow drMonthly = NewActivity(intCompany, ActivityType());
+            drMonthly.lngFKLUPayFrequency = PayFrequency("Monthly");
+            drMonthly.lngenmRecurringType = 3;
+            drMonthly.lngDayInMonth = 31;
+            drMonthly.dtmDueDate = drMonthly.dtmPayslipDate = new DateTime(2017, 4, 30);
+            Assert.True(objActivity.SaveActivity(drMonthly, Link(intCompany), ref mlsMessages));
+
+            dstActivity.tblActivityRow drNext = Assert.Single(objActivity.GetNextActivity(drMonthly.lngFKLUActivityType, intCompany));
+            Assert.Equal(new DateTime(2017, 5, 31), drNext.dtmDueDate);
+        }
+
+        [Fact]
         public void Report_is_looked_up_by_name_and_number()
         {
             clsReport objReport = new clsReport();
@@ -255,6 +271,33 @@ namespace CALDATIX.Tests
             dstCompanyWeek.tblCompanyWeekDataTable dtWeeks = new dstCompanyWeek.tblCompanyWeekDataTable();
             Assert.True(new clsCompanyWeek().GetRowsByFKCompany(drNew.lngPKCompany, ref dtWeeks));
             Assert.Equal(53, dtWeeks.Count);
+        }
+
+        [Fact]
+        public void Portal_company_is_not_saved_when_its_payroll_company_is_gone_or_its_default_rows_cannot_be_made()
+        {
+            int intGone = NewCompany(7103, 1, 504);
+            clsPortalCompany objPortalCompany = new clsPortalCompany();
+            dstxPortalCompany.vwPortalCompanyDataTable dtPending = new dstxPortalCompany.vwPortalCompanyDataTable();
+            Assert.True(objPortalCompany.GetPortalCompanyRowsPendingUploadBySection(7103, ref dtPending));
+            dstxPortalCompany.vwPortalCompanyRow drPortal = Assert.Single(dtPending);
+            Assert.True(new clsCompany().DeleteCompanyRow(intGone));
+            dstxPortalCompany.vwPortalCompanyDataTable dtBefore = new dstxPortalCompany.vwPortalCompanyDataTable();
+            objPortalCompany.GetPortalCompanyRows(ref dtBefore);
+
+            Assert.False(objPortalCompany.SavePortalCompany(drPortal, ref mlsMessages));
+
+            // A new company whose tax months cannot be made from the period months is not kept half made.
+            DefaultCompany();
+            dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
+            int intPKTaxYear = 0;
+            Assert.True(new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPKTaxYear));
+            new clsPeriodMonth().DeleteRowsByFKLUTaxYear(intPKTaxYear);
+            drPortal.lngPKCompany = 0;
+            Assert.False(objPortalCompany.SavePortalCompany(drPortal, ref mlsMessages));
+            dstxPortalCompany.vwPortalCompanyDataTable dtAfter = new dstxPortalCompany.vwPortalCompanyDataTable();
+            objPortalCompany.GetPortalCompanyRows(ref dtAfter);
+            Assert.Equal(dtBefore.Count, dtAfter.Count);
         }
 
         [Fact]
@@ -411,7 +454,8 @@ namespace CALDATIX.Tests
             }
         }
 
-        // The rows a payroll database holds before its first company: the company defaults and the title Mr.
+        // The rows a payroll database holds before its first company: the company and user defaults, the
+        // title Mr and the period months of the tax year that a new company's tax months copy.
         private static void DefaultCompany()
         {
             dstDefaultCompany.tblDefaultCompanyDataTable dtDefault = new dstDefaultCompany.tblDefaultCompanyDataTable();
@@ -421,6 +465,13 @@ namespace CALDATIX.Tests
                 Fill(drDefault, "lngPKDefaultCompany");
                 Insert(new clsDefaultCompany(), drDefault);
             }
+            dstDefaultUserManagement.tblDefaultUserManagementDataTable dtUserDefault = new dstDefaultUserManagement.tblDefaultUserManagementDataTable();
+            if (!new clsDefaultUserManagement().GetDefaultUserManagementRows(ref dtUserDefault))
+            {
+                dstDefaultUserManagement.tblDefaultUserManagementRow drUserDefault = dtUserDefault.NewtblDefaultUserManagementRow();
+                Fill(drUserDefault, "lngPKDefaultUserManagement");
+                Insert(new clsDefaultUserManagement(), drUserDefault);
+            }
             dstLUTitle.tblLUTitleDataTable dtTitle = new dstLUTitle.tblLUTitleDataTable();
             int intPK = 0;
             if (!new clsLUTitle().GetPKFromTitleName(ref dtTitle, "Mr", ref intPK))
@@ -428,6 +479,21 @@ namespace CALDATIX.Tests
                 dstLUTitle.tblLUTitleRow drTitle = dtTitle.NewtblLUTitleRow();
                 drTitle.strTitle = "Mr";
                 Insert(new clsLUTitle(), drTitle);
+            }
+            dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
+            if (!new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPK))
+            {
+                dstLUTaxYear.tblLUTaxYearRow drTaxYear = dtTaxYear.NewtblLUTaxYearRow();
+                drTaxYear.strTaxYear = "2015-2016";
+                intPK = Insert(new clsLUTaxYear(), drTaxYear);
+            }
+            dstPeriodMonth.tblPeriodMonthDataTable dtPeriodMonth = new dstPeriodMonth.tblPeriodMonthDataTable();
+            if (!new clsPeriodMonth().GetRowsByFKLUTaxYear(intPK, ref dtPeriodMonth))
+            {
+                dstPeriodMonth.tblPeriodMonthRow drPeriodMonth = dtPeriodMonth.NewtblPeriodMonthRow();
+                Fill(drPeriodMonth, "lngPKPeriodMonth");
+                drPeriodMonth.lngFKLUTaxYear = intPK;
+                Insert(new clsPeriodMonth(), drPeriodMonth);
             }
         }
 
