@@ -27,7 +27,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployeePendingUpload";
 
@@ -47,6 +48,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
@@ -78,7 +80,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployeeByCompany";
 
@@ -97,6 +100,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
@@ -127,7 +131,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployeePendingUploadByCompany";
 
@@ -145,6 +150,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
@@ -174,7 +180,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployeePendingUploadBySection";
 
@@ -191,6 +198,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
@@ -221,7 +229,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployee";
 
@@ -238,6 +247,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
@@ -267,7 +277,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployeeAll";
 
@@ -283,6 +294,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
@@ -314,7 +326,8 @@ namespace BELNETIX
                 var objClsConnection = new clsConnection();
                 blnSuccess = objClsConnection.GetConnectionString(ref strConnection);
 
-                var oleSQLConnection = new SqlConnection(strConnection);
+                using (var oleSQLConnection = new SqlConnection(strConnection))
+                {
                 var oleSQLCommand = new SqlCommand { CommandType = System.Data.CommandType.StoredProcedure };
                 strErrorMessage = "spxSelectPortalEmployeePendingUploadByCompany";
 
@@ -331,6 +344,7 @@ namespace BELNETIX
                 }
 
                 oleSQLConnection.Close();
+                }
             }
             catch (SqlException)
             {
