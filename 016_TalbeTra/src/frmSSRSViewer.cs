@@ -74,6 +74,7 @@ namespace TalbeTra
         #region Declarations
 
         clsMessage mobjMessage = new clsMessage();
+        List<clsBLLMessage> mlsExportError = new List<clsBLLMessage>();
 
         #endregion
 
@@ -195,9 +196,10 @@ namespace TalbeTra
                     {
                         objclsBLLMessage.ConvertSharedMessageToBLLMessage(ls, ref lsBLLError);
                         mlsBLLError = lsBLLError;
+                        mlsExportError = lsBLLError;
                     }
-                    // Closing here runs FormClosed, which replaces mlsBLLError with the
-                    // post-processing messages, so a folder error set above may be overwritten.
+                    // Closing here runs FormClosed, which sets mlsBLLError to any folder error
+                    // kept above followed by the post-processing messages.
                     this.Close();
                 }
                 else
@@ -233,6 +235,7 @@ namespace TalbeTra
                 //Post report process (remove main report run object and its detail)
                 objclsReports.PostReportProcessing(mobjReportData.intReportID, mobjSelection, ref lsBLLError);
                 // The caller reads this list after the form closes to see post-processing errors.
+                lsBLLError.InsertRange(0, mlsExportError);
                 mlsBLLError = lsBLLError;
             }
             catch (Exception ex)
