@@ -15,8 +15,8 @@ namespace CyteFen
         /// Logs in with the stored portal credentials and records the attempt with
         /// CreateNewTransactionInTalmevik. Returns false if the credentials are missing, the
         /// response is not "SUCCESS", the record cannot be written, or validation fails. The
-        /// reasons are added to rlsMessage. If the submit itself returns false, this still returns
-        /// true, and any messages are whatever SubmitAuthenticateToPortal added.
+        /// reasons are added to rlsMessage. If the submit itself returns false, this also returns
+        /// false, and any messages are whatever SubmitAuthenticateToPortal added.
         /// </summary>
         public static bool AuthenticateOnPortal(
           int lngFKUser,
@@ -113,6 +113,10 @@ namespace CyteFen
                                 objAuthResult.objResult.strMessage, DraleRix.Generic.Enums.MessageType.Exception));
                             blnResult = false;
                         }
+                    }
+                    else
+                    {
+                        blnResult = false;
                     }
                 }
                 else
