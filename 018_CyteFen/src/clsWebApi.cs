@@ -20,9 +20,9 @@ namespace CyteFen
     class clsWebApi
     {
         /// <summary>
-        /// Sends vobj to the portal as JSON after signing in as vlngFKUser. Returns true when
-        /// sign-in fails, since blnSuccess starts true and is only replaced when the submit runs;
-        /// the caller must check rlsMessage to see a failed sign-in.
+        /// Sends vobj to the portal as JSON after signing in as vlngFKUser. Returns false when
+        /// sign-in fails, since blnSuccess starts false and is only replaced when the submit runs;
+        /// rlsMessage carries the reason for a failed sign-in.
         /// </summary>
         public static bool SubmitObjectToPortal(
             object vobj
@@ -33,7 +33,7 @@ namespace CyteFen
         {
             try
             {
-                bool blnSuccess = true;
+                bool blnSuccess = false;
                 string strUsername = "";
                 string strPassword = "";
                 string strSerialisedObject = "";
@@ -205,7 +205,7 @@ namespace CyteFen
         }
         #region "Utility"
         /// <summary>
-        /// Picks the base address from the HKLM value SOFTWARE\TALMEVIK\Environment. A non-numeric
+        /// Picks the base address from the value Environment of HKLM\SOFTWARE\TALMEVIK. A non-numeric
         /// value falls back to local. A number that matches no environment returns "".
         /// </summary>
         internal    static string GetAPIURI()
@@ -231,9 +231,9 @@ namespace CyteFen
 
             try
             {
-                // This reads the default value of the key under HKLM. If the value is absent, null
-                // is passed to IsNumber.
-                strHKLM = (string)Registry.LocalMachine.GetValue(@"SOFTWARE\TALMEVIK\Environment");
+                // This reads the value Environment of the key SOFTWARE\TALMEVIK under HKLM. If the
+                // value is absent, null is passed to IsNumber.
+                strHKLM = (string)Registry.GetValue(@"HKEY_LOCAL_MACHINE\SOFTWARE\TALMEVIK", "Environment", null);
 
                 if (clsMath.IsNumber(strHKLM))
                 {
