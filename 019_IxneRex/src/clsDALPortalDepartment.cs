@@ -41,28 +41,30 @@ namespace IxneRex
 				// Get connection string information.
 				blnRetrieved = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spSelect1PortalDepartment";
-				cmd.CommandText = strProcedureName;
-				// The key is bound as BigInt to match the long argument. The stored procedure must
-				// declare a parameter with exactly the name @lngWPK.
-				cmd.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-				cmd.Connection = cnn;
-				cnn.Open();
-				// Load adds the fetched rows to whatever the caller's table already holds. It does
-				// not replace them, so clear the table first if it should contain only this row.
-				rdtPortalDepartment.Load(cmd.ExecuteReader());
-
-				// The count covers the whole table, including rows present before this call. A
-				// non-empty table passed in therefore gives true even when no department matches
-				// the key.
-				if (rdtPortalDepartment.Rows.Count == 0) 
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnRetrieved = false;
-				} 
-				cnn.Close();
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spSelect1PortalDepartment";
+					cmd.CommandText = strProcedureName;
+					// The key is bound as BigInt to match the long argument. The stored procedure must
+					// declare a parameter with exactly the name @lngWPK.
+					cmd.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+					cmd.Connection = cnn;
+					cnn.Open();
+					// Load adds the fetched rows to whatever the caller's table already holds. It does
+					// not replace them, so clear the table first if it should contain only this row.
+					rdtPortalDepartment.Load(cmd.ExecuteReader());
+
+					// The count covers the whole table, including rows present before this call. A
+					// non-empty table passed in therefore gives true even when no department matches
+					// the key.
+					if (rdtPortalDepartment.Rows.Count == 0) 
+					{
+						blnRetrieved = false;
+					} 
+					cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -104,22 +106,24 @@ namespace IxneRex
 				// Get connection string information.
 				blnRetrieved = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spSelectAllPortalDepartment";
-				cmd.CommandText = strProcedureName;
-				cmd.Connection = cnn;
-				cnn.Open();
-				// Rows are appended to the caller's table, so any rows it already held are
-				// included in the count below.
-				rdtPortalDepartment.Load(cmd.ExecuteReader());
-
-				if (rdtPortalDepartment.Rows.Count == 0) 
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnRetrieved = false;
-				} 
-				cnn.Close();
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spSelectAllPortalDepartment";
+					cmd.CommandText = strProcedureName;
+					cmd.Connection = cnn;
+					cnn.Open();
+					// Rows are appended to the caller's table, so any rows it already held are
+					// included in the count below.
+					rdtPortalDepartment.Load(cmd.ExecuteReader());
+
+					if (rdtPortalDepartment.Rows.Count == 0) 
+					{
+						blnRetrieved = false;
+					} 
+					cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -160,22 +164,24 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spDelete1PortalDepartment";
-				cmd.CommandText = strProcedureName;
-				cmd.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-				cmd.Connection = cnn;
-				cnn.Open();
-				// Only a count of exactly zero means failure. ADO.NET reports -1 when the
-				// procedure turns off row counts, and that value is returned as true.
-				intRowsAffected = cmd.ExecuteNonQuery();
-				if (intRowsAffected == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnSuccessful = false;
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spDelete1PortalDepartment";
+					cmd.CommandText = strProcedureName;
+					cmd.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+					cmd.Connection = cnn;
+					cnn.Open();
+					// Only a count of exactly zero means failure. ADO.NET reports -1 when the
+					// procedure turns off row counts, and that value is returned as true.
+					intRowsAffected = cmd.ExecuteNonQuery();
+					if (intRowsAffected == 0)
+					{
+						blnSuccessful = false;
+					}
+					cnn.Close();
 				}
-				cnn.Close();
 			}
 			catch (SqlException exc)
 			{
@@ -210,19 +216,21 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spDeleteAllPortalDepartment";
-				cmd.CommandText = strProcedureName;
-				cmd.Connection = cnn;
-				cnn.Open();
-				intRowsAffected = cmd.ExecuteNonQuery();
-				if (intRowsAffected == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnSuccessful = false;
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spDeleteAllPortalDepartment";
+					cmd.CommandText = strProcedureName;
+					cmd.Connection = cnn;
+					cnn.Open();
+					intRowsAffected = cmd.ExecuteNonQuery();
+					if (intRowsAffected == 0)
+					{
+						blnSuccessful = false;
+					}
+					cnn.Close();
 				}
-				cnn.Close();
 			}
 			catch (SqlException exc)
 			{
@@ -270,19 +278,21 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spInsertPortalDepartment";
-				cmd.CommandText = strProcedureName;
-				objclsDALPortalDepartmentParameter.SetParameter(ref cmd, vdrPortalDepartment, clsEnum.enmSQLOperation.Insert);
-				cmd.Connection = cnn;
-				cnn.Open();
-				// The cast is an unboxing, so the procedure must return the new key as bigint in
-				// the first column of its first row. An int, a numeric such as SCOPE_IDENTITY()
-				// yields, or a NULL throws, and so does no result row at all.
-				rlngWPKRowJustInserted = (long) cmd.ExecuteScalar();
-				cnn.Close();
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spInsertPortalDepartment";
+					cmd.CommandText = strProcedureName;
+					objclsDALPortalDepartmentParameter.SetParameter(ref cmd, vdrPortalDepartment, clsEnum.enmSQLOperation.Insert);
+					cmd.Connection = cnn;
+					cnn.Open();
+					// The cast is an unboxing, so the procedure must return the new key as bigint in
+					// the first column of its first row. An int, a numeric such as SCOPE_IDENTITY()
+					// yields, or a NULL throws, and so does no result row at all.
+					rlngWPKRowJustInserted = (long) cmd.ExecuteScalar();
+					cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -388,24 +398,26 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spUpdatePortalDepartment";
-				cmd.CommandText = strProcedureName;
-				// The operation flag decides which parameter set SetParameter builds from the row
-				// for this procedure.
-				objclsDALPortalDepartmentParameter.SetParameter(ref cmd, vdrPortalDepartment, clsEnum.enmSQLOperation.Update);
-				cmd.Connection = cnn;
-				cnn.Open();
-				intRowsAffected = cmd.ExecuteNonQuery();
-				// No matching key gives false without an exception, so callers must check the
-				// return value.
-				if (intRowsAffected == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnSuccessful = false;
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spUpdatePortalDepartment";
+					cmd.CommandText = strProcedureName;
+					// The operation flag decides which parameter set SetParameter builds from the row
+					// for this procedure.
+					objclsDALPortalDepartmentParameter.SetParameter(ref cmd, vdrPortalDepartment, clsEnum.enmSQLOperation.Update);
+					cmd.Connection = cnn;
+					cnn.Open();
+					intRowsAffected = cmd.ExecuteNonQuery();
+					// No matching key gives false without an exception, so callers must check the
+					// return value.
+					if (intRowsAffected == 0)
+					{
+						blnSuccessful = false;
+					}
+					cnn.Close();
 				}
-				cnn.Close();
 			}
 			catch (SqlException exc)
 			{
@@ -510,21 +522,23 @@ namespace IxneRex
 				// Get connection string information.
 				blnRetrieved = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spSelectByWFKForPortalDepartmentByPortalCompany";
-				cmd.CommandText = strProcedureName;
-				cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmd.Connection = cnn;
-				cnn.Open();
-				rdtPortalDepartment.Load(cmd.ExecuteReader());
-
-				if (rdtPortalDepartment.Rows.Count == 0) 
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnRetrieved = false;
-				} 
-				cnn.Close();
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spSelectByWFKForPortalDepartmentByPortalCompany";
+					cmd.CommandText = strProcedureName;
+					cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmd.Connection = cnn;
+					cnn.Open();
+					rdtPortalDepartment.Load(cmd.ExecuteReader());
+
+					if (rdtPortalDepartment.Rows.Count == 0) 
+					{
+						blnRetrieved = false;
+					} 
+					cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -565,20 +579,22 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmd = new SqlCommand();
-				cmd.CommandType = CommandType.StoredProcedure;
-				strProcedureName = "spDeleteByWFKForPortalDepartmentByPortalCompany";
-				cmd.CommandText = strProcedureName;
-				cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmd.Connection = cnn;
-				cnn.Open();
-				intRowsAffected = cmd.ExecuteNonQuery();
-				if (intRowsAffected == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnSuccessful = false;
+					SqlCommand cmd = new SqlCommand();
+					cmd.CommandType = CommandType.StoredProcedure;
+					strProcedureName = "spDeleteByWFKForPortalDepartmentByPortalCompany";
+					cmd.CommandText = strProcedureName;
+					cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmd.Connection = cnn;
+					cnn.Open();
+					intRowsAffected = cmd.ExecuteNonQuery();
+					if (intRowsAffected == 0)
+					{
+						blnSuccessful = false;
+					}
+					cnn.Close();
 				}
-				cnn.Close();
 			}
 			catch (SqlException exc)
 			{
