@@ -40,7 +40,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnRetrieved = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spSelect1PortalLocation";
@@ -61,6 +62,7 @@ namespace IxneRex
 					blnRetrieved = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -102,7 +104,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnRetrieved = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spSelectAllPortalLocation";
@@ -118,6 +121,7 @@ namespace IxneRex
 					blnRetrieved = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -158,7 +162,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spDelete1PortalLocation";
@@ -174,6 +179,7 @@ namespace IxneRex
 					blnSuccessful = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -208,7 +214,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spDeleteAllPortalLocation";
@@ -221,6 +228,7 @@ namespace IxneRex
 					blnSuccessful = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -268,7 +276,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spInsertPortalLocation";
@@ -281,6 +290,7 @@ namespace IxneRex
 				// yields, or a NULL throws, and so does no result row at all.
 				rlngWPKRowJustInserted = (long) cmd.ExecuteScalar();
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -386,7 +396,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spUpdatePortalLocation";
@@ -404,6 +415,7 @@ namespace IxneRex
 					blnSuccessful = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -507,7 +519,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnRetrieved = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spSelectByWFKForPortalLocationByPortalCompany";
@@ -522,6 +535,7 @@ namespace IxneRex
 					blnRetrieved = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
@@ -562,7 +576,8 @@ namespace IxneRex
 				// Get connection string information.
 				blnSuccessful = objclsConnection.GetConnectionString(ref strConn);
 
-				SqlConnection cnn = new SqlConnection(strConn);
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
 				SqlCommand cmd = new SqlCommand();
 				cmd.CommandType = CommandType.StoredProcedure;
 				strProcedureName = "spDeleteByWFKForPortalLocationByPortalCompany";
@@ -576,6 +591,7 @@ namespace IxneRex
 					blnSuccessful = false;
 				}
 				cnn.Close();
+				}
 			}
 			catch (SqlException exc)
 			{
