@@ -38,17 +38,20 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                // Load adds to any rows already in the table, so the count below includes them.
-                // Pass an empty table if false must mean no row was found.
-                rdtPortalPayAEO.Load(cmd.ExecuteReader());
-
-                if (rdtPortalPayAEO.Rows.Count == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    // Load adds to any rows already in the table, so the count below includes them.
+                    // Pass an empty table if false must mean no row was found.
+                    rdtPortalPayAEO.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtPortalPayAEO.Rows.Count == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -88,15 +91,18 @@ namespace IxneRex
                 cmd.CommandText = strStoredProcedureName;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                rdtPortalPayAEO.Load(cmd.ExecuteReader());
-
-                if (rdtPortalPayAEO.Rows.Count == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    rdtPortalPayAEO.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtPortalPayAEO.Rows.Count == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -138,17 +144,20 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                aintralc = cmd.ExecuteNonQuery();
-
-                // Only 0 counts as failure. ExecuteNonQuery returns -1 when the procedure
-                // suppresses row counts with SET NOCOUNT ON, and that is treated as success here.
-                if (aintralc == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    aintralc = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    // Only 0 counts as failure. ExecuteNonQuery returns -1 when the procedure
+                    // suppresses row counts with SET NOCOUNT ON, and that is treated as success here.
+                    if (aintralc == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -189,15 +198,18 @@ namespace IxneRex
                 cmd.CommandText = strStoredProcedureName;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                aintralc = cmd.ExecuteNonQuery();
-
-                if (aintralc == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    aintralc = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (aintralc == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -240,12 +252,15 @@ namespace IxneRex
                 // Insert operation, so no @lngWPK is added. The key comes from the database.
                 objDALPortalPayAEOParameter.SetParameter(ref cmd, vdrPortalPayAEO, clsEnum.enmSQLOperation.Insert);
                 cmd.Connection = cnn;
-                cnn.Open();
-                // The procedure must return the new key as a bigint in the first column of its
-                // first row. Unboxing to long throws InvalidCastException for any other type or
-                // DBNull, and NullReferenceException when no row comes back.
-                rlngWPKRowJustInserted = (long)cmd.ExecuteScalar();
-                cnn.Close();
+                using (cnn)
+                {
+                    cnn.Open();
+                    // The procedure must return the new key as a bigint in the first column of its
+                    // first row. Unboxing to long throws InvalidCastException for any other type or
+                    // DBNull, and NullReferenceException when no row comes back.
+                    rlngWPKRowJustInserted = (long)cmd.ExecuteScalar();
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr)
             {
@@ -328,15 +343,18 @@ namespace IxneRex
                 cmd.CommandText = strStoredProcedureName;
                 objDALPortalPayAEOParameter.SetParameter(ref cmd, vdrPortalPayAEO, clsEnum.enmSQLOperation.Update);
                 cmd.Connection = cnn;
-                cnn.Open();
-                aintralc = cmd.ExecuteNonQuery();
-
-                if (aintralc == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    aintralc = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (aintralc == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -418,15 +436,18 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                rdtPortalPayAEO.Load(cmd.ExecuteReader());
-
-                if (rdtPortalPayAEO.Rows.Count == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    rdtPortalPayAEO.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtPortalPayAEO.Rows.Count == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -462,15 +483,18 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                rdtPortalPayAEO.Load(cmd.ExecuteReader());
-
-                if (rdtPortalPayAEO.Rows.Count == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    rdtPortalPayAEO.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtPortalPayAEO.Rows.Count == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -509,15 +533,18 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                rdtPortalPayAEO.Load(cmd.ExecuteReader());
-
-                if (rdtPortalPayAEO.Rows.Count == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    rdtPortalPayAEO.Load(cmd.ExecuteReader());
 
-                cnn.Close();
+                    if (rdtPortalPayAEO.Rows.Count == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -560,15 +587,18 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                aintralc = cmd.ExecuteNonQuery();
-
-                if (aintralc == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    aintralc = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (aintralc == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -609,15 +639,18 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                aintralc = cmd.ExecuteNonQuery();
-
-                if (aintralc == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    aintralc = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (aintralc == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
@@ -658,15 +691,18 @@ namespace IxneRex
                 cmd.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
 
                 cmd.Connection = cnn;
-                cnn.Open();
-                aintralc = cmd.ExecuteNonQuery();
-
-                if (aintralc == 0)
+                using (cnn)
                 {
-                    blnSuccess = false;
-                }
+                    cnn.Open();
+                    aintralc = cmd.ExecuteNonQuery();
 
-                cnn.Close();
+                    if (aintralc == 0)
+                    {
+                        blnSuccess = false;
+                    }
+
+                    cnn.Close();
+                }
             }
             catch (System.Data.SqlClient.SqlException sqlErr) // Error from calling stored procedure
             {
