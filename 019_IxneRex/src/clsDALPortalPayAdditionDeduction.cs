@@ -43,23 +43,27 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                // Load adds to the table the caller passed instead of replacing its contents.
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                // Rows.Count counts the whole table, including rows that were already in it before
-                // the call. For example, a table passed in with 3 rows stays at 3 when the
-                // procedure returns none, so the result remains true. For an empty table, no rows
-                // found gives false, not an exception.
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    // Load adds to the table the caller passed instead of replacing its contents.
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                // With pooling on, which is the ADO.NET default, Close hands the connection back
-                // to the pool. A new SqlConnection per call therefore does not open a new physical
-                // link each time.
-                sqlCnnPooling.Close();
+                    // Rows.Count counts the whole table, including rows that were already in it before
+                    // the call. For example, a table passed in with 3 rows stays at 3 when the
+                    // procedure returns none, so the result remains true. For an empty table, no rows
+                    // found gives false, not an exception.
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    // With pooling on, which is the ADO.NET default, Close hands the connection back
+                    // to the pool. A new SqlConnection per call therefore does not open a new physical
+                    // link each time.
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -100,15 +104,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                sqlCnnPooling.Close();
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -155,19 +163,23 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                // ExecuteNonQuery reports the rows the procedure's statements touched. Zero means
-                // no row had this key, and that is returned as false rather than thrown. If the
-                // procedure sets NOCOUNT ON the value comes back as -1, which this check counts as
-                // success.
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    // ExecuteNonQuery reports the rows the procedure's statements touched. Zero means
+                    // no row had this key, and that is returned as false rather than thrown. If the
+                    // procedure sets NOCOUNT ON the value comes back as -1, which this check counts as
+                    // success.
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -208,17 +220,21 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                // Zero rows affected means the table was already empty. This is the only case that
-                // returns false.
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    // Zero rows affected means the table was already empty. This is the only case that
+                    // returns false.
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -271,13 +287,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-                // ExecuteScalar returns the first column of the first row, and the unboxing cast
-                // accepts only a boxed long, so the procedure must return the new key as bigint. A
-                // boxed int or DBNull throws InvalidCastException, and no row at all yields null
-                // and a NullReferenceException. In each case rlngWPKRowJustInserted keeps its
-                // previous value and the error leaves through the second catch.
-                rlngWPKRowJustInserted = (long)sqlCmmPooling.ExecuteScalar();
-                sqlCnnPooling.Close();
+                try
+                {
+                    // ExecuteScalar returns the first column of the first row, and the unboxing cast
+                    // accepts only a boxed long, so the procedure must return the new key as bigint. A
+                    // boxed int or DBNull throws InvalidCastException, and no row at all yields null
+                    // and a NullReferenceException. In each case rlngWPKRowJustInserted keeps its
+                    // previous value and the error leaves through the second catch.
+                    rlngWPKRowJustInserted = (long)sqlCmmPooling.ExecuteScalar();
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
 
             }
             catch (SqlException sqlexcError)
@@ -381,17 +403,21 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                // A zero count is not an error here. The stored data stays as it was and the
-                // caller receives false.
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    // A zero count is not an error here. The stored data stays as it was and the
+                    // caller receives false.
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException degException)
             {
@@ -486,16 +512,20 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                // Rows already in the passed table count toward the check below, as in SelectRow.
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    // Rows already in the passed table count toward the check below, as in SelectRow.
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                sqlCnnPooling.Close();
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -541,15 +571,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                sqlCnnPooling.Close();
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -592,15 +626,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                sqlCnnPooling.Close();
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -643,15 +681,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                sqlCnnPooling.Close();
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -694,15 +736,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
-
-                if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    rdtPortalPayAdditionDeduction.Load(sqlCmmPooling.ExecuteReader());
 
-                sqlCnnPooling.Close();
+                    if (rdtPortalPayAdditionDeduction.Rows.Count == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -749,16 +795,20 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                // One call can remove many rows. Any positive count keeps the result true.
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    // One call can remove many rows. Any positive count keeps the result true.
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -801,15 +851,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -852,15 +906,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -903,15 +961,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
@@ -954,15 +1016,19 @@ namespace IxneRex
                 sqlCmmPooling.Connection = sqlCnnPooling;
 
                 sqlCnnPooling.Open();
-
-                intRowAffected = sqlCmmPooling.ExecuteNonQuery();
-
-                if (intRowAffected == 0)
+                try
                 {
-                    blnResult = false;
-                }
+                    intRowAffected = sqlCmmPooling.ExecuteNonQuery();
 
-                sqlCnnPooling.Close();
+                    if (intRowAffected == 0)
+                    {
+                        blnResult = false;
+                    }
+                }
+                finally
+                {
+                    sqlCnnPooling.Close();
+                }
             }
             catch (SqlException sqlexcError)
             {
