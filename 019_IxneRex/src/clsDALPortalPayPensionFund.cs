@@ -31,31 +31,33 @@ namespace IxneRex
 				// call still goes ahead. Only the row checks below can change it, and they only
 				// set it to false, never back to true.
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelect1PortalPayPensionFund";
-				cmmSelect.CommandText = strSQLCall;
-
-				////Parameters
-				cmmSelect.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				// Load merges into whatever the table already holds, matching rows on its primary
-				// key. Pass an empty table when only this result is wanted.
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				// Counts every row in the table, not just the rows just read. A table that already
-				// had rows never yields false here, even when the procedure returned nothing.
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelect1PortalPayPensionFund";
+					cmmSelect.CommandText = strSQLCall;
+
+					////Parameters
+					cmmSelect.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					// Load merges into whatever the table already holds, matching rows on its primary
+					// key. Pass an empty table when only this result is wanted.
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					// Counts every row in the table, not just the rows just read. A table that already
+					// had rows never yields false here, even when the procedure returned nothing.
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -86,27 +88,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-
-				strSQLCall = "spSelectAllPortalPayPensionFund";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Command collection
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+
+					strSQLCall = "spSelectAllPortalPayPensionFund";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Command collection
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -138,35 +142,37 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-
-				strSQLCall = "spDelete1PortalPayPensionFund";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-
-				//Command collection
-				cmmDelete.Connection = cnn;
-
-				//Open db connection
-				cnn.Open();
-
-				//Execute command
-				intRows = cmmDelete.ExecuteNonQuery();
-				// ExecuteNonQuery returns -1 when the procedure switches off row counts. That is
-				// not 0, so it reports true. Rows changed by triggers are also counted.
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+
+					strSQLCall = "spDelete1PortalPayPensionFund";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+
+					//Command collection
+					cmmDelete.Connection = cnn;
+
+					//Open db connection
+					cnn.Open();
+
+					//Execute command
+					intRows = cmmDelete.ExecuteNonQuery();
+					// ExecuteNonQuery returns -1 when the procedure switches off row counts. That is
+					// not 0, so it reports true. Rows changed by triggers are also counted.
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -197,30 +203,32 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-
-				strSQLCall = "spDeleteAllPortalPayPensionFund";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Command collection
-				cmmDelete.Connection = cnn;
-
-				//Open db connection
-				cnn.Open();
-
-				//Execute command
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+
+					strSQLCall = "spDeleteAllPortalPayPensionFund";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Command collection
+					cmmDelete.Connection = cnn;
+
+					//Open db connection
+					cnn.Open();
+
+					//Execute command
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -251,34 +259,36 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmInsert = new SqlCommand();
+				using (SqlConnection cnn = new SqlConnection(strConn))
+				{
+					SqlCommand cmmInsert = new SqlCommand();
 
-				//Create Insert command
-				cmmInsert.CommandType = CommandType.StoredProcedure;
+					//Create Insert command
+					cmmInsert.CommandType = CommandType.StoredProcedure;
 
-				strSQLCall = "spInsertPortalPayPensionFund";
-				cmmInsert.CommandText = strSQLCall;
+					strSQLCall = "spInsertPortalPayPensionFund";
+					cmmInsert.CommandText = strSQLCall;
 
-				// SetParameter fills the command's parameters from the row for an insert. The
-				// stored procedure's parameter list has to match what it adds.
-				lclsDALPortalPayPensionFundParameter.SetParameter(ref cmmInsert, vdrPortalPayPensionFund, clsEnum.enmSQLOperation.Insert);
-				// ExecuteScalar below takes the first column of the first result row, and the
-				// unboxing cast to long needs a bigint value. An int or decimal key, or DBNull,
-				// throws InvalidCastException. No result row at all gives null and a
-				// NullReferenceException. Example: a procedure ending in SELECT SCOPE_IDENTITY()
-				// returns a decimal and fails the cast, while CAST(SCOPE_IDENTITY() AS bigint)
-				// passes.
-				cmmInsert.Connection = cnn;
+					// SetParameter fills the command's parameters from the row for an insert. The
+					// stored procedure's parameter list has to match what it adds.
+					lclsDALPortalPayPensionFundParameter.SetParameter(ref cmmInsert, vdrPortalPayPensionFund, clsEnum.enmSQLOperation.Insert);
+					// ExecuteScalar below takes the first column of the first result row, and the
+					// unboxing cast to long needs a bigint value. An int or decimal key, or DBNull,
+					// throws InvalidCastException. No result row at all gives null and a
+					// NullReferenceException. Example: a procedure ending in SELECT SCOPE_IDENTITY()
+					// returns a decimal and fails the cast, while CAST(SCOPE_IDENTITY() AS bigint)
+					// passes.
+					cmmInsert.Connection = cnn;
 
-				//Open db connection
-				cnn.Open();
+					//Open db connection
+					cnn.Open();
 
-				//Execute command
-				rlngWPKRowJustInserted = (long)cmmInsert.ExecuteScalar();
+					//Execute command
+					rlngWPKRowJustInserted = (long)cmmInsert.ExecuteScalar();
 
-				//Close db connection
-				cnn.Close();
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -356,32 +366,34 @@ namespace IxneRex
 			{
 				clsConnection clsConnection = new clsConnection();
 				blnRtn = clsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmUpdate = new SqlCommand();
-
-				//Create command
-				cmmUpdate.CommandType = CommandType.StoredProcedure;
-
-				strSql = "spUpdatePortalPayPensionFund";
-				cmmUpdate.CommandText = strSql;
-				// The Update flag makes SetParameter build the update's parameter set from the
-				// row. The procedure's parameters must match it.
-				clsDALPortalPayPensionFundParameter.SetParameter(ref cmmUpdate, vdrPortalPayPensionFund, clsEnum.enmSQLOperation.Update);
-				cmmUpdate.Connection = cnn;
-
-				//Open db connection
-				cnn.Open();
-
-				//Execute command
-				intRows = cmmUpdate.ExecuteNonQuery();
-				// Same rule as DeleteRow: only an exact 0 counts as not found, and -1 from
-				// suppressed counts reports true.
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					blnRtn = false;
+					SqlCommand cmmUpdate = new SqlCommand();
+
+					//Create command
+					cmmUpdate.CommandType = CommandType.StoredProcedure;
+
+					strSql = "spUpdatePortalPayPensionFund";
+					cmmUpdate.CommandText = strSql;
+					// The Update flag makes SetParameter build the update's parameter set from the
+					// row. The procedure's parameters must match it.
+					clsDALPortalPayPensionFundParameter.SetParameter(ref cmmUpdate, vdrPortalPayPensionFund, clsEnum.enmSQLOperation.Update);
+					cmmUpdate.Connection = cnn;
+
+					//Open db connection
+					cnn.Open();
+
+					//Execute command
+					intRows = cmmUpdate.ExecuteNonQuery();
+					// Same rule as DeleteRow: only an exact 0 counts as not found, and -1 from
+					// suppressed counts reports true.
+					if (intRows == 0)
+					{
+						blnRtn = false;
+					}
+					//Close db connection
+					cnn.Close();
 				}
-				//Close db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -459,27 +471,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalPay";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Parameters
-				cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalPay";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Parameters
+					cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -506,27 +520,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelectByFKForPortalPayPensionFundByPay";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Parameters
-				cmmSelect.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelectByFKForPortalPayPensionFundByPay";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Parameters
+					cmmSelect.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -557,27 +573,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalPensionFund";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Parameters
-				cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalPensionFund";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Parameters
+					cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -608,27 +626,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalPaymentSource";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Parameters
-				cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalPaymentSource";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Parameters
+					cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -659,27 +679,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalAEGroup";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Parameters
-				cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalAEGroup";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Parameters
+					cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -710,27 +732,29 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmSelect = new SqlCommand();
-
-				//Create Select command
-				cmmSelect.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalRegistration";
-				cmmSelect.CommandText = strSQLCall;
-
-				//Parameters
-				cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-				cmmSelect.Connection = cnn;
-
-				//Open Db connection
-				cnn.Open();
-				rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
-				if (rdtPortalPayPensionFund.Rows.Count == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
+					SqlCommand cmmSelect = new SqlCommand();
+
+					//Create Select command
+					cmmSelect.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spSelectByWFKForPortalPayPensionFundByPortalRegistration";
+					cmmSelect.CommandText = strSQLCall;
+
+					//Parameters
+					cmmSelect.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+					cmmSelect.Connection = cnn;
+
+					//Open Db connection
+					cnn.Open();
+					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
+					if (rdtPortalPayPensionFund.Rows.Count == 0)
+					{
+						functionReturnValue = false;
+					}
+					//Close Db connection
+					cnn.Close();
 				}
-				//Close Db connection
-				cnn.Close();
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -762,31 +786,33 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalPay";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-				//Command collection 
-				cmmDelete.Connection = cnn;
-				//Open db connection
-				cnn.Open();
-
-				//Execute command 
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalPay";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+					//Command collection 
+					cmmDelete.Connection = cnn;
+					//Open db connection
+					cnn.Open();
+
+					//Execute command 
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -813,31 +839,33 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spDeleteByFKForPortalPayPensionFundByPay";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
-
-				//Command collection 
-				cmmDelete.Connection = cnn;
-				//Open db connection
-				cnn.Open();
-
-				//Execute command 
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spDeleteByFKForPortalPayPensionFundByPay";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+
+					//Command collection 
+					cmmDelete.Connection = cnn;
+					//Open db connection
+					cnn.Open();
+
+					//Execute command 
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -868,31 +896,33 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalPensionFund";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-				//Command collection 
-				cmmDelete.Connection = cnn;
-				//Open db connection
-				cnn.Open();
-
-				//Execute command 
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalPensionFund";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+					//Command collection 
+					cmmDelete.Connection = cnn;
+					//Open db connection
+					cnn.Open();
+
+					//Execute command 
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -923,31 +953,33 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalPaymentSource";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-				//Command collection 
-				cmmDelete.Connection = cnn;
-				//Open db connection
-				cnn.Open();
-
-				//Execute command 
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalPaymentSource";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+					//Command collection 
+					cmmDelete.Connection = cnn;
+					//Open db connection
+					cnn.Open();
+
+					//Execute command 
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -978,31 +1010,33 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalAEGroup";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-				//Command collection 
-				cmmDelete.Connection = cnn;
-				//Open db connection
-				cnn.Open();
-
-				//Execute command 
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalAEGroup";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+					//Command collection 
+					cmmDelete.Connection = cnn;
+					//Open db connection
+					cnn.Open();
+
+					//Execute command 
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
@@ -1033,31 +1067,33 @@ namespace IxneRex
 			{
 				clsConnection lclsConnection = new clsConnection();
 				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
-				SqlConnection cnn = new SqlConnection(strConn);
-				SqlCommand cmmDelete = new SqlCommand();
-
-				//Create Delete command
-				cmmDelete.CommandType = CommandType.StoredProcedure;
-				strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalRegistration";
-				cmmDelete.CommandText = strSQLCall;
-
-				//Parameters
-				cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-				//Command collection 
-				cmmDelete.Connection = cnn;
-				//Open db connection
-				cnn.Open();
-
-				//Execute command 
-				intRows = cmmDelete.ExecuteNonQuery();
-				if (intRows == 0)
+				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
-					functionReturnValue = false;
-				}
+					SqlCommand cmmDelete = new SqlCommand();
 
-				//Close db connection
-				cnn.Close();
+					//Create Delete command
+					cmmDelete.CommandType = CommandType.StoredProcedure;
+					strSQLCall = "spDeleteByWFKForPortalPayPensionFundByPortalRegistration";
+					cmmDelete.CommandText = strSQLCall;
+
+					//Parameters
+					cmmDelete.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+					//Command collection 
+					cmmDelete.Connection = cnn;
+					//Open db connection
+					cnn.Open();
+
+					//Execute command 
+					intRows = cmmDelete.ExecuteNonQuery();
+					if (intRows == 0)
+					{
+						functionReturnValue = false;
+					}
+
+					//Close db connection
+					cnn.Close();
+				}
 			} //try
 			catch (SqlException SQLex)
 			{
