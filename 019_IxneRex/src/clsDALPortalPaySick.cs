@@ -36,31 +36,33 @@ namespace IxneRex
                 // false here is returned even when the query itself succeeds.
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelect1PortalPaySick";
-
-                sQLCommand.CommandText = strSQL;
-
-                // With CommandType.StoredProcedure the parameter is bound by name, so the name
-                // must match the procedure's declaration exactly.
-                sQLCommand.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                // Load adds to whatever the table already holds, merging on the primary key when
-                // one is set. Pass an empty table if the count below is to mean rows found for
-                // this key.
-                rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
-
-                if (rdtPortalPaySick.Rows.Count == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
-                }
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelect1PortalPaySick";
 
-                sQLConnection.Close();
+                    sQLCommand.CommandText = strSQL;
+
+                    // With CommandType.StoredProcedure the parameter is bound by name, so the name
+                    // must match the procedure's declaration exactly.
+                    sQLCommand.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    // Load adds to whatever the table already holds, merging on the primary key when
+                    // one is set. Pass an empty table if the count below is to mean rows found for
+                    // this key.
+                    rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
+
+                    if (rdtPortalPaySick.Rows.Count == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -96,27 +98,29 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectAllPortalPaySick";
-
-                sQLCommand.CommandText = strSQL;
-
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                // As in SelectRow, the count below also includes rows the table held before the
-                // call.
-                rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
-
-                if (rdtPortalPaySick.Rows.Count == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
-                }
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectAllPortalPaySick";
 
-                sQLConnection.Close();
+                    sQLCommand.CommandText = strSQL;
+
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    // As in SelectRow, the count below also includes rows the table held before the
+                    // call.
+                    rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
+
+                    if (rdtPortalPaySick.Rows.Count == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -152,29 +156,31 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDelete1PortalPaySick";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                intRecordsAffected = sQLCommand.ExecuteNonQuery();
-
-                // ExecuteNonQuery returns -1 when the procedure reports no row count, for example
-                // under SET NOCOUNT ON. Only exactly 0 gives false, so -1 counts as success.
-                if (intRecordsAffected == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDelete1PortalPaySick";
+
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    intRecordsAffected = sQLCommand.ExecuteNonQuery();
+
+                    // ExecuteNonQuery returns -1 when the procedure reports no row count, for example
+                    // under SET NOCOUNT ON. Only exactly 0 gives false, so -1 counts as success.
+                    if (intRecordsAffected == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+
+                    sQLConnection.Close();
                 }
-
-
-                sQLConnection.Close();
             }
             catch (SqlException e)
             {
@@ -209,27 +215,29 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteAllPortalPaySick";
-
-                sQLCommand.CommandText = strSQL;
-
-
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                intRecordsAffected = sQLCommand.ExecuteNonQuery();
-
-                if (intRecordsAffected == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteAllPortalPaySick";
+
+                    sQLCommand.CommandText = strSQL;
+
+
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    intRecordsAffected = sQLCommand.ExecuteNonQuery();
+
+                    if (intRecordsAffected == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+
+                    sQLConnection.Close();
                 }
-
-
-                sQLConnection.Close();
             }
             catch (SqlException e)
             {
@@ -266,29 +274,31 @@ namespace IxneRex
                 // false in this overload.
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spInsertPortalPaySick";
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
+                {
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spInsertPortalPaySick";
 
-                sQLCommand.CommandText = strSQL;
-
-
-                // Adds the insert parameters from the row; it must run before the command
-                // executes, and only once per command.
-                clsDALPortalPaySickParameter.SetParameter(ref sQLCommand, vdrPortalPaySick, clsEnum.enmSQLOperation.Insert);
+                    sQLCommand.CommandText = strSQL;
 
 
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
+                    // Adds the insert parameters from the row; it must run before the command
+                    // executes, and only once per command.
+                    clsDALPortalPaySickParameter.SetParameter(ref sQLCommand, vdrPortalPaySick, clsEnum.enmSQLOperation.Insert);
 
 
-                // ExecuteScalar returns the first column of the first row, boxed. The unbox to
-                // long needs exactly a bigint: an int throws InvalidCastException, DBNull throws
-                // InvalidCastException, and no result set (null) throws NullReferenceException.
-                // When this throws, rlngWPKRowJustInserted keeps the value it had.
-                rlngWPKRowJustInserted = (long)sQLCommand.ExecuteScalar();
-                sQLConnection.Close();
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+
+                    // ExecuteScalar returns the first column of the first row, boxed. The unbox to
+                    // long needs exactly a bigint: an int throws InvalidCastException, DBNull throws
+                    // InvalidCastException, and no result set (null) throws NullReferenceException.
+                    // When this throws, rlngWPKRowJustInserted keeps the value it had.
+                    rlngWPKRowJustInserted = (long)sQLCommand.ExecuteScalar();
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -372,30 +382,32 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spUpdatePortalPaySick";
-
-                sQLCommand.CommandText = strSQL;
-
-
-                clsDALPortalPaySickParameter.SetParameter(ref sQLCommand, vdrPortalPaySick, clsEnum.enmSQLOperation.Update);
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-
-                pintRecordsAffected = sQLCommand.ExecuteNonQuery();
-
-                // As with the deletes, -1 from a procedure that suppresses row counts is treated
-                // as success.
-                if (pintRecordsAffected == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
-                }
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spUpdatePortalPaySick";
 
-                sQLConnection.Close();
+                    sQLCommand.CommandText = strSQL;
+
+
+                    clsDALPortalPaySickParameter.SetParameter(ref sQLCommand, vdrPortalPaySick, clsEnum.enmSQLOperation.Update);
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+
+                    pintRecordsAffected = sQLCommand.ExecuteNonQuery();
+
+                    // As with the deletes, -1 from a procedure that suppresses row counts is treated
+                    // as success.
+                    if (pintRecordsAffected == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -479,26 +491,28 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectByWFKForPortalPaySickByPortalPay";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
-
-                if (rdtPortalPaySick.Rows.Count == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
-                }
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectByWFKForPortalPaySickByPortalPay";
 
-                sQLConnection.Close();
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
+
+                    if (rdtPortalPaySick.Rows.Count == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -530,26 +544,28 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectByFKForPortalPaySickByPay";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
-
-                if (rdtPortalPaySick.Rows.Count == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
-                }
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectByFKForPortalPaySickByPay";
 
-                sQLConnection.Close();
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
+
+                    if (rdtPortalPaySick.Rows.Count == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -586,26 +602,28 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectByWFKForPortalPaySickByPortalRegistration";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
-
-                if (rdtPortalPaySick.Rows.Count == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
-                }
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectByWFKForPortalPaySickByPortalRegistration";
 
-                sQLConnection.Close();
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    rdtPortalPaySick.Load(sQLCommand.ExecuteReader());
+
+                    if (rdtPortalPaySick.Rows.Count == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+                    sQLConnection.Close();
+                }
             }
             catch (SqlException e)
             {
@@ -642,27 +660,29 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteByWFKForPortalPaySickByPortalPay";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                intRecordsAffected = sQLCommand.ExecuteNonQuery();
-
-                if (intRecordsAffected == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteByWFKForPortalPaySickByPortalPay";
+
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    intRecordsAffected = sQLCommand.ExecuteNonQuery();
+
+                    if (intRecordsAffected == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+
+                    sQLConnection.Close();
                 }
-
-
-                sQLConnection.Close();
             }
             catch (SqlException e)
             {
@@ -692,27 +712,29 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteByFKForPortalPaySickByPay";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                intRecordsAffected = sQLCommand.ExecuteNonQuery();
-
-                if (intRecordsAffected == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteByFKForPortalPaySickByPay";
+
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    intRecordsAffected = sQLCommand.ExecuteNonQuery();
+
+                    if (intRecordsAffected == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+
+                    sQLConnection.Close();
                 }
-
-
-                sQLConnection.Close();
             }
             catch (SqlException e)
             {
@@ -745,27 +767,29 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetValue = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection sQLConnection = new SqlConnection(strConnection);
-                SqlCommand sQLCommand = new SqlCommand();
-                sQLCommand.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteByWFKForPortalPaySickByPortalRegistration";
-
-                sQLCommand.CommandText = strSQL;
-
-                sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-
-                sQLCommand.Connection = sQLConnection;
-                sQLConnection.Open();
-
-                intRecordsAffected = sQLCommand.ExecuteNonQuery();
-
-                if (intRecordsAffected == 0)
+                using (SqlConnection sQLConnection = new SqlConnection(strConnection))
                 {
-                    blnRetValue = false;
+                    SqlCommand sQLCommand = new SqlCommand();
+                    sQLCommand.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteByWFKForPortalPaySickByPortalRegistration";
+
+                    sQLCommand.CommandText = strSQL;
+
+                    sQLCommand.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+
+                    sQLCommand.Connection = sQLConnection;
+                    sQLConnection.Open();
+
+                    intRecordsAffected = sQLCommand.ExecuteNonQuery();
+
+                    if (intRecordsAffected == 0)
+                    {
+                        blnRetValue = false;
+                    }
+
+
+                    sQLConnection.Close();
                 }
-
-
-                sQLConnection.Close();
             }
             catch (SqlException e)
             {
