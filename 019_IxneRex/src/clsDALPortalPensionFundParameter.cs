@@ -44,7 +44,7 @@ namespace IxneRex
 				if (vdrPortalPensionFund.IsNull("lngPKPortalPensionFund"))
 					rcmd.Parameters.Add("@lngPKPortalPensionFund", SqlDbType.Int).Value = 0;
 				else
-					rcmd.Parameters.Add("@lngPKPortalPensionFund", SqlDbType.Int).Value = vdrPortalPensionFund.lngWPKPortalPensionFund;
+					rcmd.Parameters.Add("@lngPKPortalPensionFund", SqlDbType.Int).Value = vdrPortalPensionFund.lngPKPortalPensionFund;
 				// A zero key here means no linked portal company. Any lookup or join on this key
 				// in the procedure has to treat 0 as absent.
 				if (vdrPortalPensionFund.IsNull("lngWFKPortalCompany"))
