@@ -439,7 +439,7 @@ namespace IxneRex
                 SqlConnection cnnData = new SqlConnection(strConnection);
                 SqlCommand cmmData = new SqlCommand();
                 cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectByFKForPortalReportByPortalEmployee";
+                strSQL = "spSelectByFKForPortalReportByPortalCompany";
                 cmmData.CommandText = strSQL;
                 cmmData.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
                 cmmData.Connection = cnnData;

@@ -120,7 +120,7 @@ SET lngWFKPortalCompany = @lngWFKPortalCompany,
 WHERE lngWPKPortalReport = @lngWPK
 GO
 
-CREATE PROCEDURE [dbo].[spSelectByFKEmployeeForPortalReportByPortalCompany]
+CREATE PROCEDURE [dbo].[spSelectByFKForPortalReportByPortalCompany]
     @lngFK [int]
 AS
 SELECT lngWPKPortalReport,
@@ -140,7 +140,7 @@ FROM [dbo].[tblPortalReport]
 WHERE lngWFKPortalCompany = @lngFK
 GO
 
-CREATE PROCEDURE [dbo].[spSelectByFKForPortalReportByPortalEmployee]
+CREATE PROCEDURE [dbo].[spSelectByFKEmployeeForPortalReportByPortalCompany]
     @lngFK [int]
 AS
 SELECT lngWPKPortalReport,
