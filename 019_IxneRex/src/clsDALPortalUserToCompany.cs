@@ -26,28 +26,30 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelect1PortalUserToCompany";
-                cmmData.CommandText = strSQL;
-                cmmData.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                // DataTable.Load adds to or merges with rows already in the table. Rows.Count
-                // below therefore also counts rows the caller's table held before the call. Pass
-                // an empty table if the result should reflect this query alone.
-                rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
-
-                // False here means no matching record, not a failure; failures arrive as
-                // exceptions instead.
-                if (rdtPortalUserToCompany.Rows.Count == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelect1PortalUserToCompany";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    // DataTable.Load adds to or merges with rows already in the table. Rows.Count
+                    // below therefore also counts rows the caller's table held before the call. Pass
+                    // an empty table if the result should reflect this query alone.
+                    rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
+
+                    // False here means no matching record, not a failure; failures arrive as
+                    // exceptions instead.
+                    if (rdtPortalUserToCompany.Rows.Count == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -78,22 +80,24 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectAllPortalUserToCompany";
-                cmmData.CommandText = strSQL;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
-
-                if (rdtPortalUserToCompany.Rows.Count == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectAllPortalUserToCompany";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
+
+                    if (rdtPortalUserToCompany.Rows.Count == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -125,25 +129,27 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDelete1PortalUserToCompany";
-                cmmData.CommandText = strSQL;
-                cmmData.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                // ExecuteNonQuery returns -1 when the procedure sets NOCOUNT on. Since -1 is not
-                // 0, that case still returns true, so true does not prove a row was removed.
-                intAffectedRows = cmmData.ExecuteNonQuery();
-
-                if (intAffectedRows == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDelete1PortalUserToCompany";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Parameters.Add("@lngWPK", SqlDbType.BigInt).Value = vlngWPK;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    // ExecuteNonQuery returns -1 when the procedure sets NOCOUNT on. Since -1 is not
+                    // 0, that case still returns true, so true does not prove a row was removed.
+                    intAffectedRows = cmmData.ExecuteNonQuery();
+
+                    if (intAffectedRows == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -175,22 +181,24 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteAllPortalUserToCompany";
-                cmmData.CommandText = strSQL;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                intAffectedRows = cmmData.ExecuteNonQuery();
-
-                if (intAffectedRows == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteAllPortalUserToCompany";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    intAffectedRows = cmmData.ExecuteNonQuery();
+
+                    if (intAffectedRows == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -222,24 +230,26 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spInsertPortalUserToCompany";
-                cmmData.CommandText = strSQL;
-                // Parameters come from the row according to the Insert operation. The procedure's
-                // parameter list must match what SetParameter adds, or SqlClient raises a
-                // SqlException.
-                clsParams.SetParameter(ref cmmData, vdrPortalUserToCompany, clsEnum.enmSQLOperation.Insert);
-                cmmData.Connection = cnnData;
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
+                {
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spInsertPortalUserToCompany";
+                    cmmData.CommandText = strSQL;
+                    // Parameters come from the row according to the Insert operation. The procedure's
+                    // parameter list must match what SetParameter adds, or SqlClient raises a
+                    // SqlException.
+                    clsParams.SetParameter(ref cmmData, vdrPortalUserToCompany, clsEnum.enmSQLOperation.Insert);
+                    cmmData.Connection = cnnData;
 
-                cnnData.Open();
-                // The procedure must return the new key as a bigint in the first column of its
-                // first row. An int or decimal there fails the unboxing cast with
-                // InvalidCastException, and no result set gives null, which also fails the cast.
-                rlngWPKRowJustInserted = (Int64)cmmData.ExecuteScalar();
+                    cnnData.Open();
+                    // The procedure must return the new key as a bigint in the first column of its
+                    // first row. An int or decimal there fails the unboxing cast with
+                    // InvalidCastException, and no result set gives null, which also fails the cast.
+                    rlngWPKRowJustInserted = (Int64)cmmData.ExecuteScalar();
 
-                cnnData.Close();
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -312,25 +322,27 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spUpdatePortalUserToCompany";
-                cmmData.CommandText = strSQL;
-                // Update mode of SetParameter; the key must be among the parameters for the
-                // procedure to find the record.
-                clsParams.SetParameter(ref cmmData, vdrPortalUserToCompany, clsEnum.enmSQLOperation.Update);
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                intAffectedRows = cmmData.ExecuteNonQuery();
-
-                if (intAffectedRows == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spUpdatePortalUserToCompany";
+                    cmmData.CommandText = strSQL;
+                    // Update mode of SetParameter; the key must be among the parameters for the
+                    // procedure to find the record.
+                    clsParams.SetParameter(ref cmmData, vdrPortalUserToCompany, clsEnum.enmSQLOperation.Update);
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    intAffectedRows = cmmData.ExecuteNonQuery();
+
+                    if (intAffectedRows == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -403,23 +415,25 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectByWFKForPortalUserToCompanyByPortalCompany";
-                cmmData.CommandText = strSQL;
-                cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
-
-                if (rdtPortalUserToCompany.Rows.Count == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectByWFKForPortalUserToCompanyByPortalCompany";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
+
+                    if (rdtPortalUserToCompany.Rows.Count == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -450,23 +464,25 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spSelectByWFKForPortalUserToCompanyByPortalUser";
-                cmmData.CommandText = strSQL;
-                cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
-
-                if (rdtPortalUserToCompany.Rows.Count == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spSelectByWFKForPortalUserToCompanyByPortalUser";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    rdtPortalUserToCompany.Load(cmmData.ExecuteReader());
+
+                    if (rdtPortalUserToCompany.Rows.Count == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -498,23 +514,25 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteByWFKForPortalUserToCompanyByPortalCompany";
-                cmmData.CommandText = strSQL;
-                cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                intAffectedRows = cmmData.ExecuteNonQuery();
-
-                if (intAffectedRows == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteByWFKForPortalUserToCompanyByPortalCompany";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    intAffectedRows = cmmData.ExecuteNonQuery();
+
+                    if (intAffectedRows == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
@@ -546,23 +564,25 @@ namespace IxneRex
                 clsConnection clsConnection = new clsConnection();
                 blnRetVal = clsConnection.GetConnectionString(ref strConnection);
 
-                SqlConnection cnnData = new SqlConnection(strConnection);
-                SqlCommand cmmData = new SqlCommand();
-                cmmData.CommandType = CommandType.StoredProcedure;
-                strSQL = "spDeleteByWFKForPortalUserToCompanyByPortalUser";
-                cmmData.CommandText = strSQL;
-                cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
-                cmmData.Connection = cnnData;
-
-                cnnData.Open();
-                intAffectedRows = cmmData.ExecuteNonQuery();
-
-                if (intAffectedRows == 0)
+                using (SqlConnection cnnData = new SqlConnection(strConnection))
                 {
-                    blnRetVal = false;
-                }
+                    SqlCommand cmmData = new SqlCommand();
+                    cmmData.CommandType = CommandType.StoredProcedure;
+                    strSQL = "spDeleteByWFKForPortalUserToCompanyByPortalUser";
+                    cmmData.CommandText = strSQL;
+                    cmmData.Parameters.Add("@lngWFK", SqlDbType.BigInt).Value = vlngWFK;
+                    cmmData.Connection = cnnData;
 
-                cnnData.Close();
+                    cnnData.Open();
+                    intAffectedRows = cmmData.ExecuteNonQuery();
+
+                    if (intAffectedRows == 0)
+                    {
+                        blnRetVal = false;
+                    }
+
+                    cnnData.Close();
+                }
             }
             catch (SqlException SqlEx)
             {
