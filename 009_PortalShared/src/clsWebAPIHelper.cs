@@ -375,7 +375,7 @@ namespace PortalShared
             string strForDI = "api/v0.2/";
             try
             {
-                strEnvironment = (string)Microsoft.Win32.Registry.LocalMachine.GetValue(@"SOFTWARE\TALMEVIK\Environment");
+                strEnvironment = (string)Microsoft.Win32.Registry.GetValue(@"HKEY_LOCAL_MACHINE\SOFTWARE\TALMEVIK", "Environment", null);
                 
                 if (DraleRix.Generic.clsMath.IsNumber(strEnvironment))
                 {
