@@ -1,9 +1,11 @@
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
+using System.Reflection;
 using CALDATIX;
 using CyteFen.Complex;
 using DraleRix.Generic;
+using Microsoft.Win32;
 using Newtonsoft.Json.Linq;
 using OBROTOR.Classes.WebAPI.Responses;
 using Xunit;
@@ -73,6 +75,32 @@ namespace CyteFen.Tests
             Assert.Equal(1500.0, (double)objEmployees[0]["Pays"].Single()["Pay"]["dblGrossPay"]);
             Assert.Equal(95.04, (double)objEmployees[0]["Pays"].Single()["PayNIs"].Single()["dblNIEE"]);
             Assert.Equal(820.0, (double)objEmployees[1]["Pays"].Single()["Pay"]["dblNetPay"]);
+        }
+
+        [Fact]
+        public void A_company_upload_whose_sign_in_fails_is_not_reported_as_uploaded()
+        {
+            int intCompany = mobjPortal.Execute("INSERT INTO tblCompany (strCompanyName, lngenmPortalRowStatus) VALUES (@p0, 1)", "Unsent Ltd");
+            Assert.False(new clsSync().SendComplexCompany(intCompany, false, 0, ref mlsMessages));
+            Assert.Equal("lngFKUser is not set.", mlsMessages.First().MessageDescription);
+        }
+
+        [Fact]
+        public void The_environment_registry_value_selects_the_portal_address()
+        {
+            MethodInfo objGetAPIURI = typeof(clsMain).Assembly.GetType("CyteFen.clsWebApi").GetMethod("GetAPIURI", BindingFlags.NonPublic | BindingFlags.Static);
+            try
+            {
+                using (RegistryKey objKey = Registry.LocalMachine.CreateSubKey(@"SOFTWARE\TALMEVIK"))
+                {
+                    objKey.SetValue("Environment", "3");
+                }
+                Assert.Equal("https://p1.portal.example/api/v0.2/", objGetAPIURI.Invoke(null, null));
+            }
+            finally
+            {
+                Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\TALMEVIK", false);
+            }
         }
     }
 }
