@@ -111,6 +111,33 @@ namespace TalbeTra.Tests
         }
 
         [Fact]
+        public void An_export_whose_pdf_folder_cannot_be_made_reports_the_folder_error()
+        {
+            int intCompany = PayrollFixture.Execute("INSERT INTO tblCompany (strCompanyName) VALUES (@p0)", "Folder Remittance Ltd");
+            string strFolder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "PDF");
+            Run(intCompany, 505, 1);
+            frmSSRSViewer frmViewer = Viewer(intCompany, 505, 1, 1, ReportAction.Export);
+
+            // A file where the PDF folder should be: the folder cannot be made.
+            if (Directory.Exists(strFolder))
+            {
+                Directory.Delete(strFolder, true);
+            }
+            File.WriteAllText(strFolder, "");
+            try
+            {
+                frmViewer.Show();
+            }
+            finally
+            {
+                File.Delete(strFolder);
+            }
+
+            Assert.Contains(frmViewer.mlsBLLError, m => m.MessageTitle == "Create Folder" && m.MessageLocation == strFolder);
+            Assert.Equal(0, Runs(505));
+        }
+
+        [Fact]
         public void A_report_number_that_is_not_registered_is_refused()
         {
             LocalReport rptLocal = new LocalReport();
