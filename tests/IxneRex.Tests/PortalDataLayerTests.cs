@@ -105,6 +105,29 @@ namespace IxneRex.Tests
             objDAL.DeleteByFKPay(502);
         }
 
+        [Fact]
+        public void Reports_selected_by_company_or_by_employee_are_theirs_and_not_another_ones()
+        {
+            clsDALPortalReport objDAL = new clsDALPortalReport();
+            long lngWPK = 0;
+            foreach (int[] aintKeys in new[] { new[] { 701, 702 }, new[] { 702, 701 } })
+            {
+                dstPortalReport.tblPortalReportRow drReport = new dstPortalReport.tblPortalReportDataTable().NewtblPortalReportRow();
+                drReport.lngWFKPortalCompany = aintKeys[0];
+                drReport.lngWFKPortalEmployee = aintKeys[1];
+                Assert.True(objDAL.InsertRow(drReport, ref lngWPK));
+            }
+
+            var dtReport = new dstPortalReport.tblPortalReportDataTable();
+            Assert.True(objDAL.SelectByFKCompany(701, ref dtReport));
+            Assert.Equal(new long[] { 701 }, dtReport.Select(r => r.lngWFKPortalCompany));
+            dtReport = new dstPortalReport.tblPortalReportDataTable();
+            Assert.True(objDAL.SelectByFKEmployee(701, ref dtReport));
+            Assert.Equal(new long[] { 701 }, dtReport.Select(r => r.lngWFKPortalEmployee));
+            objDAL.DeleteByFKCompany(701);
+            objDAL.DeleteByFKCompany(702);
+        }
+
         private static DataTable Read(object vobjDAL, Type vtypTable, long vlngWPK)
         {
             object[] args = { vlngWPK, Activator.CreateInstance(vtypTable) };
