@@ -43,19 +43,22 @@ namespace BELNETIX
                 cmdSQL.Parameters.Add("@lngWFKPortalCompany", SqlDbType.BigInt).Value = vlngWFKPortalCompany;
 
                 cmdSQL.Connection = cnMain;
-                // The connection must be open before ExecuteReader runs.
-                cnMain.Open();
-                // Load merges into the caller's table, so rows already in it count toward the
-                // empty check below. Pass an empty table if false must mean nothing was found.
-                rdtPortalDepartment.Load(cmdSQL.ExecuteReader());
-
-                if (rdtPortalDepartment.Rows.Count == 0)
+                using (cnMain)
                 {
-                    //no records
-                    blnRetValue = false;
-                }
+                    // The connection must be open before ExecuteReader runs.
+                    cnMain.Open();
+                    // Load merges into the caller's table, so rows already in it count toward the
+                    // empty check below. Pass an empty table if false must mean nothing was found.
+                    rdtPortalDepartment.Load(cmdSQL.ExecuteReader());
 
-                cnMain.Close();
+                    if (rdtPortalDepartment.Rows.Count == 0)
+                    {
+                        //no records
+                        blnRetValue = false;
+                    }
+
+                    cnMain.Close();
+                }
 
             }
             catch (SqlException sqlExp)
@@ -98,16 +101,19 @@ namespace BELNETIX
                 cmdSQL.Parameters.Add("@lngFKCompany", SqlDbType.Int).Value = vlngFKCompany;
 
                 cmdSQL.Connection = cnMain;
-                cnMain.Open();
-                rdtPortalDepartment.Load(cmdSQL.ExecuteReader());
-
-                if (rdtPortalDepartment.Rows.Count == 0)
+                using (cnMain)
                 {
-                    //no records
-                    blnRetValue = false;
-                }
+                    cnMain.Open();
+                    rdtPortalDepartment.Load(cmdSQL.ExecuteReader());
 
-                cnMain.Close();
+                    if (rdtPortalDepartment.Rows.Count == 0)
+                    {
+                        //no records
+                        blnRetValue = false;
+                    }
+
+                    cnMain.Close();
+                }
 
             }
             catch (SqlException sqlExp)
