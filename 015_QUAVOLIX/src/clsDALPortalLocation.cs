@@ -41,17 +41,20 @@ namespace BELNETIX
                     vintPK;
 
                 cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
-                // Load adds to whatever rows the table already holds, so the count below includes
-                // rows from before the call.
-                rdtPortalEOYTotal.Load(cmd.ExecuteReader());
-                // False therefore means the table is still empty after loading, not only that this
-                // procedure returned nothing.
-                if (rdtPortalEOYTotal.Rows.Count == 0)
+                using (sqlConnection1)
                 {
-                    blnReturn = false; //no rows found
+                    sqlConnection1.Open();
+                    // Load adds to whatever rows the table already holds, so the count below includes
+                    // rows from before the call.
+                    rdtPortalEOYTotal.Load(cmd.ExecuteReader());
+                    // False therefore means the table is still empty after loading, not only that this
+                    // procedure returned nothing.
+                    if (rdtPortalEOYTotal.Rows.Count == 0)
+                    {
+                        blnReturn = false; //no rows found
+                    }
+                    sqlConnection1.Close();
                 }
-                sqlConnection1.Close();
             }
             catch (System.Data.SqlClient.SqlException)
             {
@@ -95,13 +98,16 @@ namespace BELNETIX
 
                 cmd.CommandText = strSQL;
                 cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
-                rdtPortalEOYTotal.Load(cmd.ExecuteReader());
-                if (rdtPortalEOYTotal.Rows.Count == 0)
+                using (sqlConnection1)
                 {
-                    blnReturn = false; //no rows found
+                    sqlConnection1.Open();
+                    rdtPortalEOYTotal.Load(cmd.ExecuteReader());
+                    if (rdtPortalEOYTotal.Rows.Count == 0)
+                    {
+                        blnReturn = false; //no rows found
+                    }
+                    sqlConnection1.Close();
                 }
-                sqlConnection1.Close();
             }
             catch (System.Data.SqlClient.SqlException)
             {
@@ -151,13 +157,16 @@ namespace BELNETIX
                     vlngFKCompany;
 
                 cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
-                rdtPortalLocation.Load(cmd.ExecuteReader());
-                if (rdtPortalLocation.Rows.Count == 0)
+                using (sqlConnection1)
                 {
-                    blnReturn = false; //no rows found
+                    sqlConnection1.Open();
+                    rdtPortalLocation.Load(cmd.ExecuteReader());
+                    if (rdtPortalLocation.Rows.Count == 0)
+                    {
+                        blnReturn = false; //no rows found
+                    }
+                    sqlConnection1.Close();
                 }
-                sqlConnection1.Close();
             }
             catch (System.Data.SqlClient.SqlException)
             {
@@ -208,13 +217,16 @@ namespace BELNETIX
                     vlngWFKPortalCompany;
 
                 cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
-                rdtPortalLocation.Load(cmd.ExecuteReader());
-                if (rdtPortalLocation.Rows.Count == 0)
+                using (sqlConnection1)
                 {
-                    blnReturn = false; //no rows found
+                    sqlConnection1.Open();
+                    rdtPortalLocation.Load(cmd.ExecuteReader());
+                    if (rdtPortalLocation.Rows.Count == 0)
+                    {
+                        blnReturn = false; //no rows found
+                    }
+                    sqlConnection1.Close();
                 }
-                sqlConnection1.Close();
             }
             catch (System.Data.SqlClient.SqlException)
             {
