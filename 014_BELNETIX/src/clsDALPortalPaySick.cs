@@ -28,13 +28,16 @@ namespace BELNETIX
                 cmd.CommandText = strObjectName;
                 cmd.Parameters.Add("@lngFKPay", SqlDbType.Int).Value = vintFK;
                 cmd.Connection = conn;
-                conn.Open();
-                rdtPortalPaySick.Load(cmd.ExecuteReader());
-                if (rdtPortalPaySick.Rows.Count == 0)
+                using (conn)
                 {
-                    blnRowFound = false;
+                    conn.Open();
+                    rdtPortalPaySick.Load(cmd.ExecuteReader());
+                    if (rdtPortalPaySick.Rows.Count == 0)
+                    {
+                        blnRowFound = false;
+                    }
+                    conn.Close();
                 }
-                conn.Close();
             }
             catch (SqlException)
             {
