@@ -36,17 +36,18 @@ namespace BELNETIX
                 cmd.CommandText = strObjectName;
                 cmd.Parameters.Add("@lngPK", SqlDbType.Int).Value = vintPK;
                 cmd.Connection = conn;
-                conn.Open();
-                // Load merges into whatever rows the table already holds. A table reused across
-                // calls can therefore report rows found even when this call returned none.
-                rdtPortalPayPensionFund.Load(cmd.ExecuteReader());
-                if (rdtPortalPayPensionFund.Rows.Count == 0)
+                using (conn)
                 {
-                    blnRowFound = false;
+                    conn.Open();
+                    // Load merges into whatever rows the table already holds. A table reused across
+                    // calls can therefore report rows found even when this call returned none.
+                    rdtPortalPayPensionFund.Load(cmd.ExecuteReader());
+                    if (rdtPortalPayPensionFund.Rows.Count == 0)
+                    {
+                        blnRowFound = false;
+                    }
+                    conn.Close();
                 }
-                // The close is skipped when an exception is thrown above, so the connection is
-                // left for the garbage collector to release.
-                conn.Close();
             }
             catch (SqlException)
             {
@@ -82,13 +83,16 @@ namespace BELNETIX
                 cmd.CommandText = strObjectName;
                 cmd.Parameters.Add("@lngFKPay", SqlDbType.Int).Value = vintFK;
                 cmd.Connection = conn;
-                conn.Open();
-                rdtPortalPayPensionFund.Load(cmd.ExecuteReader());
-                if (rdtPortalPayPensionFund.Rows.Count == 0)
+                using (conn)
                 {
-                    blnRowFound = false;
+                    conn.Open();
+                    rdtPortalPayPensionFund.Load(cmd.ExecuteReader());
+                    if (rdtPortalPayPensionFund.Rows.Count == 0)
+                    {
+                        blnRowFound = false;
+                    }
+                    conn.Close();
                 }
-                conn.Close();
             }
             catch (SqlException)
             {
@@ -123,13 +127,16 @@ namespace BELNETIX
                 strObjectName = "spxSelectPortalPayPensionFundAll";
                 cmd.CommandText = strObjectName;
                 cmd.Connection = conn;
-                conn.Open();
-                rdtPortalPayPensionFund.Load(cmd.ExecuteReader());
-                if (rdtPortalPayPensionFund.Rows.Count == 0)
+                using (conn)
                 {
-                    blnRowFound = false;
+                    conn.Open();
+                    rdtPortalPayPensionFund.Load(cmd.ExecuteReader());
+                    if (rdtPortalPayPensionFund.Rows.Count == 0)
+                    {
+                        blnRowFound = false;
+                    }
+                    conn.Close();
                 }
-                conn.Close();
             }
             catch (SqlException)
             {
