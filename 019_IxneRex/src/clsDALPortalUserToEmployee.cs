@@ -45,16 +45,19 @@ namespace IxneRex
 
           // Open connection execute command
           cmds.Connection = conn;
-          conn.Open();
-          // Load adds to whatever the table already holds, so the count below includes rows the
-          // caller passed in. A table that was not empty never yields false here.
-          rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
-          // return false if no rows found
-          if (rdtPortalUserToEmployee.Rows.Count == 0)
+          using (conn)
           {
-            blnSuccess = false;
+            conn.Open();
+            // Load adds to whatever the table already holds, so the count below includes rows the
+            // caller passed in. A table that was not empty never yields false here.
+            rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
+            // return false if no rows found
+            if (rdtPortalUserToEmployee.Rows.Count == 0)
+            {
+              blnSuccess = false;
+            }
+            conn.Close();
           }
-          conn.Close();
         }
         catch(SqlException errSQL)
         {
@@ -94,14 +97,17 @@ namespace IxneRex
 
           // Open connection execute command
           cmds.Connection = conn;
-          conn.Open();
-          rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
-          // return false if no rows found
-          if (rdtPortalUserToEmployee.Rows.Count == 0)
+          using (conn)
           {
-            blnSuccess = false;
+            conn.Open();
+            rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
+            // return false if no rows found
+            if (rdtPortalUserToEmployee.Rows.Count == 0)
+            {
+              blnSuccess = false;
+            }
+            conn.Close();
           }
-          conn.Close();
         }
 
         catch(SqlException errSQL)
@@ -145,16 +151,19 @@ namespace IxneRex
 
         // Open connection execute command
         cmds.Connection = conn;
-        conn.Open();
-        // If the procedure sets NOCOUNT on, ExecuteNonQuery returns -1, which is not zero, so a
-        // delete that matched nothing would still report true.
-        intRowsAffected = cmds.ExecuteNonQuery();
-        // Check number of rows affected didn't return zero
-        if( intRowsAffected == 0)
+        using (conn)
         {
-          blnSuccess = false;
+          conn.Open();
+          // If the procedure sets NOCOUNT on, ExecuteNonQuery returns -1, which is not zero, so a
+          // delete that matched nothing would still report true.
+          intRowsAffected = cmds.ExecuteNonQuery();
+          // Check number of rows affected didn't return zero
+          if( intRowsAffected == 0)
+          {
+            blnSuccess = false;
+          }
+          conn.Close();
         }
-        conn.Close();
       }
       catch(SqlException errSQL)
       {
@@ -195,15 +204,18 @@ namespace IxneRex
 
         // Open connection execute command
         cmds.Connection = conn;
-        conn.Open();
-        intRowsAffected = cmds.ExecuteNonQuery();
-
-        // Check number of rows affected didn't return zero
-        if( intRowsAffected == 0)
+        using (conn)
         {
-          blnSuccess = false;
+          conn.Open();
+          intRowsAffected = cmds.ExecuteNonQuery();
+
+          // Check number of rows affected didn't return zero
+          if( intRowsAffected == 0)
+          {
+            blnSuccess = false;
+          }
+          conn.Close();
         }
-        conn.Close();
       }
       catch(SqlException errSQL)
       {
@@ -246,13 +258,16 @@ namespace IxneRex
         clsDALParameter.SetParameter(ref cmds, vdrPortalUserToEmployee, clsEnum.enmSQLOperation.Insert);
         // Open connection execute command
         cmds.Connection = conn;
-        conn.Open();
-        // ExecuteScalar gives the first column of the first row the procedure returns. The
-        // unboxing cast needs that value to be a bigint: an int or DBNull raises
-        // InvalidCastException, and no row at all raises NullReferenceException. Insert has no row
-        // check, so success only needs the key to come back.
-        rlngWPKRowJustInserted = (long)cmds.ExecuteScalar();
-        conn.Close();
+        using (conn)
+        {
+          conn.Open();
+          // ExecuteScalar gives the first column of the first row the procedure returns. The
+          // unboxing cast needs that value to be a bigint: an int or DBNull raises
+          // InvalidCastException, and no row at all raises NullReferenceException. Insert has no row
+          // check, so success only needs the key to come back.
+          rlngWPKRowJustInserted = (long)cmds.ExecuteScalar();
+          conn.Close();
+        }
       }
       catch(SqlException errSQL)
       {
@@ -336,16 +351,19 @@ namespace IxneRex
           clsDALParameter.SetParameter(ref cmds, vdrPortalUserToEmployee, clsEnum.enmSQLOperation.Update);
           // Open connection execute command
           cmds.Connection = conn;
-          conn.Open();
-          // Zero rows means the update matched nothing, and the method returns false without
-          // raising an error.
-          intRowsAffected = cmds.ExecuteNonQuery();
-          // Check number of rows affected didn't return zero
-          if( intRowsAffected == 0)
+          using (conn)
           {
-            blnSuccess = false;
+            conn.Open();
+            // Zero rows means the update matched nothing, and the method returns false without
+            // raising an error.
+            intRowsAffected = cmds.ExecuteNonQuery();
+            // Check number of rows affected didn't return zero
+            if( intRowsAffected == 0)
+            {
+              blnSuccess = false;
+            }
+            conn.Close();
           }
-          conn.Close();
          }
          catch(SqlException errSQL)
          {
@@ -437,14 +455,17 @@ namespace IxneRex
 
           // Open connection execute command
           cmds.Connection = conn;
-          conn.Open();
-          rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
-          // return false if no rows found
-          if (rdtPortalUserToEmployee.Rows.Count == 0)
+          using (conn)
           {
-            blnSuccess = false;
+            conn.Open();
+            rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
+            // return false if no rows found
+            if (rdtPortalUserToEmployee.Rows.Count == 0)
+            {
+              blnSuccess = false;
+            }
+            conn.Close();
           }
-          conn.Close();
         }
         catch(SqlException errSQL)
         {
@@ -487,14 +508,17 @@ namespace IxneRex
 
           // Open connection execute command
           cmds.Connection = conn;
-          conn.Open();
-          rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
-          // return false if no rows found
-          if (rdtPortalUserToEmployee.Rows.Count == 0)
+          using (conn)
           {
-            blnSuccess = false;
+            conn.Open();
+            rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
+            // return false if no rows found
+            if (rdtPortalUserToEmployee.Rows.Count == 0)
+            {
+              blnSuccess = false;
+            }
+            conn.Close();
           }
-          conn.Close();
         }
         catch(SqlException errSQL)
         {
@@ -538,14 +562,17 @@ namespace IxneRex
 
           // Open connection execute command
           cmds.Connection = conn;
-          conn.Open();
-          rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
-          // return false if no rows found
-          if (rdtPortalUserToEmployee.Rows.Count == 0)
+          using (conn)
           {
-            blnSuccess = false;
+            conn.Open();
+            rdtPortalUserToEmployee.Load(cmds.ExecuteReader());
+            // return false if no rows found
+            if (rdtPortalUserToEmployee.Rows.Count == 0)
+            {
+              blnSuccess = false;
+            }
+            conn.Close();
           }
-          conn.Close();
         }
         catch(SqlException errSQL)
         {
@@ -587,14 +614,17 @@ namespace IxneRex
 
         // Open connection execute command
         cmds.Connection = conn;
-        conn.Open();
-        intRowsAffected = cmds.ExecuteNonQuery();
-        // Check number of rows affected didn't return zero
-        if( intRowsAffected == 0)
+        using (conn)
         {
-          blnSuccess = false;
+          conn.Open();
+          intRowsAffected = cmds.ExecuteNonQuery();
+          // Check number of rows affected didn't return zero
+          if( intRowsAffected == 0)
+          {
+            blnSuccess = false;
+          }
+          conn.Close();
         }
-        conn.Close();
       }
       catch(SqlException errSQL)
       {
@@ -636,14 +666,17 @@ namespace IxneRex
 
         // Open connection execute command
         cmds.Connection = conn;
-        conn.Open();
-        intRowsAffected = cmds.ExecuteNonQuery();
-        // Check number of rows affected didn't return zero
-        if( intRowsAffected == 0)
+        using (conn)
         {
-          blnSuccess = false;
+          conn.Open();
+          intRowsAffected = cmds.ExecuteNonQuery();
+          // Check number of rows affected didn't return zero
+          if( intRowsAffected == 0)
+          {
+            blnSuccess = false;
+          }
+          conn.Close();
         }
-        conn.Close();
       }
       catch(SqlException errSQL)
       {
