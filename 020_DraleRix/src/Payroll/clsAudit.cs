@@ -237,11 +237,7 @@ namespace DraleRix.Payroll
                             {
                                 enmSubmissionStatus = SubmissionStatus.Response;
                             }
-                            else
-                            {
-                                // otherwise flag as successful
-                                enmSubmissionStatus = SubmissionStatus.Successful;
-                            }
+                            // otherwise keep the status converted from the NEST submission status
 
                             // store the actual submission
 
@@ -303,6 +299,10 @@ namespace DraleRix.Payroll
 
             try
             {
+                // Slashes are turned into spaces to match the names used by StoreSubmission.
+                vstrCompanyName = vstrCompanyName.Replace(@"\", @" ").Replace(@"/", @" ");
+                vstrEmployeeName = vstrEmployeeName.Replace(@"\", @" ").Replace(@"/", @" ");
+
                 // Get the path for the XML.
                 if (BuildSubmissionFolderPath(vstrCompanyName, venmSubCategory, venmCategory, vstrSubmissionMessageName, ref strFolderPath))
                 {
