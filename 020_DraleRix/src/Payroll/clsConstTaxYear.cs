@@ -19,11 +19,11 @@ namespace DraleRix.Payroll
         public const string strCurrentTaxYear = "1617";
         public const string strNextTaxYear = "1718";
         /// <summary>
-        /// Convert.ToDateTime uses the current culture, so with US settings these strings are read
-        /// as month/day. The string constants below do not go through this parsing.
+        /// These dates are built from year, month and day, so they do not depend on the current
+        /// culture. The string constants below are day/month/year and are not parsed here.
         /// </summary>
-        public readonly static DateTime dtmTaxYearStart = Convert.ToDateTime("06/04/2016");
-        public readonly static DateTime dtmTaxYearEnd = Convert.ToDateTime("05/04/2017");
+        public readonly static DateTime dtmTaxYearStart = new DateTime(2016, 4, 6);
+        public readonly static DateTime dtmTaxYearEnd = new DateTime(2017, 4, 5);
         public const string strTaxYearStart = "06/04/2016";
         public const string strTaxYearEnd = "05/04/2017";
         #endregion
