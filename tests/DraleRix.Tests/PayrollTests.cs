@@ -1,4 +1,6 @@
 using System;
+using System.Globalization;
+using System.Threading;
 using System.Windows.Forms;
 using DraleRix.Payroll;
 using DraleRix.Payroll.Enums;
@@ -59,6 +61,25 @@ namespace DraleRix.Tests
             Assert.True(new clsPension().GetContributionRates(DateTime.ParseExact(strDate, "dd/MM/yyyy", null), blnReliefAtSource, ref dblActualEE, ref dblActualER));
             Assert.Equal(dblEE, dblActualEE, 6);
             Assert.Equal(dblER, dblActualER, 6);
+        }
+
+        [Fact]
+        public void TaxYearDatesDoNotDependOnAMonthFirstCulture()
+        {
+            CultureInfo objCulture = Thread.CurrentThread.CurrentCulture;
+            try
+            {
+                // The dates are made when the class is first used, so make them again under US settings.
+                Thread.CurrentThread.CurrentCulture = new CultureInfo("en-US");
+                typeof(clsConstTaxYear).TypeInitializer.Invoke(null, null);
+                Assert.Equal(new DateTime(2016, 4, 6), typeof(clsConstTaxYear).GetField("dtmTaxYearStart").GetValue(null));
+                Assert.Equal(new DateTime(2017, 4, 5), typeof(clsConstTaxYear).GetField("dtmTaxYearEnd").GetValue(null));
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = objCulture;
+                typeof(clsConstTaxYear).TypeInitializer.Invoke(null, null);
+            }
         }
     }
 }
