@@ -3,6 +3,7 @@ using System.Collections.Generic;
 using System.Linq;
 using System.Data;
 using System.Data.SqlClient;
+using System.Globalization;
 using System.Windows.Forms;
 
 using BELNETIX;
@@ -1994,12 +1995,10 @@ namespace CALDATIX
 
             try
             {
-                // Every date string in this class goes through Convert.ToDateTime with the current
-                // culture, so they read as day/month/year only under a day-first culture such as
-                // en-GB.
+                // The table's date strings are read as day/month/year whatever the current culture.
                 if (vblnFemale == true)
                 {
-                    if (vdtmDOB < Convert.ToDateTime("06/04/1950"))
+                    if (vdtmDOB < new DateTime(1950, 4, 6))
                     {
                         intRetVal = 60;
                     }
@@ -2010,7 +2009,7 @@ namespace CALDATIX
                         if (intRow >= 0)
                         {
                             intRetVal = GetYearsBetweenDates(vdtmDOB,
-                                Convert.ToDateTime(astrFEMALE_PENSION_AGE_DATES[intRow, 2]));
+                                DateTime.ParseExact(astrFEMALE_PENSION_AGE_DATES[intRow, 2], "dd/MM/yyyy", CultureInfo.InvariantCulture));
                         }
                         else
                         {
@@ -2023,19 +2022,19 @@ namespace CALDATIX
                     DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
                     // Men born from 05/04/1968 onward skip the table and get 68.
-                    if (vdtmDOB < Convert.ToDateTime("06/12/1953"))
+                    if (vdtmDOB < new DateTime(1953, 12, 6))
                     {
                         intRetVal = 60;
                     }
-                    else if (vdtmDOB >= Convert.ToDateTime("06/12/1953") &&
-                        vdtmDOB < Convert.ToDateTime("05/04/1968"))
+                    else if (vdtmDOB >= new DateTime(1953, 12, 6) &&
+                        vdtmDOB < new DateTime(1968, 4, 5))
                     {
                         intRow = GetPensionAgeDateRow(astrMALE_PENSION_AGE_DATES, vdtmDOB);
 
                         if (intRow >= 0)
                         {
                             intRetVal = GetYearsBetweenDates(vdtmDOB,
-                                Convert.ToDateTime(astrMALE_PENSION_AGE_DATES[intRow, 2]));
+                                DateTime.ParseExact(astrMALE_PENSION_AGE_DATES[intRow, 2], "dd/MM/yyyy", CultureInfo.InvariantCulture));
                         }
                         else
                         {
@@ -2065,8 +2064,8 @@ namespace CALDATIX
         {
             for (int intRow = 0; intRow < vastrPensionAgeDates.GetLength(0); intRow++)
             {
-                if (vdtmDOB >= Convert.ToDateTime(vastrPensionAgeDates[intRow, 0]) &&
-                    vdtmDOB <= Convert.ToDateTime(vastrPensionAgeDates[intRow, 1]))
+                if (vdtmDOB >= DateTime.ParseExact(vastrPensionAgeDates[intRow, 0], "dd/MM/yyyy", CultureInfo.InvariantCulture) &&
+                    vdtmDOB <= DateTime.ParseExact(vastrPensionAgeDates[intRow, 1], "dd/MM/yyyy", CultureInfo.InvariantCulture))
                 {
                     return intRow;
                 }
@@ -2147,7 +2146,7 @@ namespace CALDATIX
             {
                 if (vblnFemale == true)
                 {
-                    if (vdtmDOB < Convert.ToDateTime("06/04/1950"))
+                    if (vdtmDOB < new DateTime(1950, 4, 6))
                     {
                         blnRetired = true;
                     }
@@ -2156,7 +2155,7 @@ namespace CALDATIX
                         intRow = GetPensionAgeDateRow(astrFEMALE_PENSION_AGE_DATES, vdtmDOB);
 
                         if (intRow >= 0 &&
-                            vdtmPayDate >= Convert.ToDateTime(astrFEMALE_PENSION_AGE_DATES[intRow, 2]))
+                            vdtmPayDate >= DateTime.ParseExact(astrFEMALE_PENSION_AGE_DATES[intRow, 2], "dd/MM/yyyy", CultureInfo.InvariantCulture))
                         {
                             blnRetired = true;
                         }
@@ -2170,7 +2169,7 @@ namespace CALDATIX
                 {
                     DraleRix.Generic.clsDate objDate = new DraleRix.Generic.clsDate();
 
-                    if (vdtmDOB < Convert.ToDateTime("06/12/1953"))
+                    if (vdtmDOB < new DateTime(1953, 12, 6))
                     {
                         // A 29 February birth moves to 1 March before the 65 years are added. A
                         // pay date on the 65th birthday itself still counts as not retired.
@@ -2188,13 +2187,13 @@ namespace CALDATIX
                             blnRetired = true;
                         }
                     }
-                    else if (vdtmDOB >= Convert.ToDateTime("06/12/1953") &&
-                        vdtmDOB < Convert.ToDateTime("05/04/1968"))
+                    else if (vdtmDOB >= new DateTime(1953, 12, 6) &&
+                        vdtmDOB < new DateTime(1968, 4, 5))
                     {
                         intRow = GetPensionAgeDateRow(astrMALE_PENSION_AGE_DATES, vdtmDOB);
 
                         if (intRow >= 0 &&
-                            vdtmPayDate >= Convert.ToDateTime(astrMALE_PENSION_AGE_DATES[intRow, 2]))
+                            vdtmPayDate >= DateTime.ParseExact(astrMALE_PENSION_AGE_DATES[intRow, 2], "dd/MM/yyyy", CultureInfo.InvariantCulture))
                         {
                             blnRetired = true;
                         }
