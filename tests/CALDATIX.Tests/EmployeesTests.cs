@@ -2,8 +2,10 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.Data.SqlClient;
+using System.Globalization;
 using System.Linq;
 using System.Reflection;
+using System.Threading;
 using BELNETIX;
 using DraleRix.AutoEnrolment.Enums;
 using DraleRix.Generic;
@@ -200,6 +202,21 @@ namespace CALDATIX.Tests
         public void State_pension_age_follows_the_tables_for_women_from_1950_and_men_from_December_1953(string vstrDOB, bool vblnFemale, int vintAge)
         {
             Assert.Equal(vintAge, mobjEmployee.GetRetirementAge(DateTime.Parse(vstrDOB), vblnFemale));
+        }
+
+        [Fact]
+        public void State_pension_age_is_read_from_the_tables_day_first_under_a_US_culture()
+        {
+            CultureInfo objCulture = Thread.CurrentThread.CurrentCulture;
+            try
+            {
+                Thread.CurrentThread.CurrentCulture = new CultureInfo("en-US");
+                Assert.Equal(66, mobjEmployee.GetRetirementAge(D(1954, 9, 15), true));
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = objCulture;
+            }
         }
 
         [Theory]
