@@ -4443,11 +4443,10 @@ namespace CALDATIX
                     venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.Fortnight ||
                     venmPayFrequency == DraleRix.Payroll.Enums.PayFrequency.FourWeek)
                 {
-                    // Convert.ToDateTime reads "06/04/2015" using the current culture. Under a
-                    // day-first culture such as en-GB it is 6 April; under a month-first culture
-                    // it would be 4 June and every period would shift.
+                    // 6 April 2015 is built from numbers, so the count does not depend on the
+                    // current culture.
                     rlngTaxPeriod = (int)Math.Truncate((vdtmDateToCheck -
-                                    Convert.ToDateTime("06/04/2015")).TotalDays / 7) + 1;
+                                    new DateTime(2015, 4, 6)).TotalDays / 7) + 1;
 
                     // A fortnightly period is rounded up to the even week number that ends its
                     // fortnight. Example: week 5 becomes 6.
@@ -4530,10 +4529,9 @@ namespace CALDATIX
                              rlngTaxPeriod % 6 != 0)
                     {
                         // Half-yearly is decided by the date alone: before 6 October of the 2015
-                        // year the period is 6, otherwise it is 12. The date string is again
-                        // parsed under the current culture.
-                        if (vdtmDateToCheck < Convert.ToDateTime("06/10/" +
-                            Convert.ToDateTime("06/04/2015").Year))
+                        // year the period is 6, otherwise it is 12.
+                        if (vdtmDateToCheck < new DateTime(
+                            new DateTime(2015, 4, 6).Year, 10, 6))
                         {
                             rlngTaxPeriod = 6;
                         }
@@ -4646,7 +4644,7 @@ namespace CALDATIX
                     {
                         // The half-yearly split point is 6 October in the calendar year of the
                         // supplied tax-year start.
-                        if (vdtmDateToCheck < Convert.ToDateTime("06/10/" + dtmTaxYearStartNextYear.Year))
+                        if (vdtmDateToCheck < new DateTime(dtmTaxYearStartNextYear.Year, 10, 6))
                         {
                             rlngTaxPeriod = 6;
                         }
