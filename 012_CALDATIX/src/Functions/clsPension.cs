@@ -66,11 +66,11 @@ namespace CALDATIX.Functions
                         // Unaligned weeks count from the tax-year start. Example: period 4 at two
                         // weeks gives start 6/4 + (28-14) days and end 6/4 + 27 days.
                         intDays = (vintTaxPeriod * 7) - (intNumber * 7);
-                        // Convert.ToDateTime uses the current culture, so "06/04/2015" reads as 6
-                        // April only under a day/month culture such as en-GB.
-                        rdtmStartPRP = Convert.ToDateTime("06/04/2015").AddDays(intDays);
+                        // 6 April 2015 is built from numbers, so it does not depend on the current
+                        // culture.
+                        rdtmStartPRP = new DateTime(2015, 4, 6).AddDays(intDays);
                         intDays = (vintTaxPeriod * 7) - 1;
-                        rdtmEndPRP = Convert.ToDateTime("06/04/2015").AddDays(intDays);
+                        rdtmEndPRP = new DateTime(2015, 4, 6).AddDays(intDays);
 
                     }
 
@@ -122,26 +122,26 @@ namespace CALDATIX.Functions
                         if (vintTaxPeriod < 9)
                         {
                             vintTaxPeriod = vintTaxPeriod + 4;
-                            rdtmEndPRP = Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strYear1);
+                            rdtmEndPRP = new DateTime(Convert.ToInt32(strYear1), vintTaxPeriod, 5);
                             vintTaxPeriod = vintTaxPeriod - intMonth;
                             // A start month before month 1 falls in the year before.
-                            rdtmStartPRP = Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + strYear1).AddYears(vintTaxPeriod < 1 ? -1 : 0);
+                            rdtmStartPRP = new DateTime(Convert.ToInt32(strYear1), vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod, 6).AddYears(vintTaxPeriod < 1 ? -1 : 0);
                         }
                         else if (vintTaxPeriod == 9)
                         {
                             // Tax month 9 ends on 5 January, which falls in the second calendar
                             // year.
-                            rdtmEndPRP = Convert.ToDateTime("05/01/" + strYear2);
+                            rdtmEndPRP = new DateTime(Convert.ToInt32(strYear2), 1, 5);
                             vintTaxPeriod = vintTaxPeriod + 4 - intMonth;
-                            rdtmStartPRP = Convert.ToDateTime("06/" + vintTaxPeriod + "/" + strYear1);
+                            rdtmStartPRP = new DateTime(Convert.ToInt32(strYear1), vintTaxPeriod, 6);
                         }
                         else
                         {
                             // Annual pay covers the whole tax year, from 6 April to 5 April.
                             if (intMonth == 12)
                             {
-                                rdtmStartPRP = Convert.ToDateTime("06/04/" + strYear1);
-                                rdtmEndPRP = Convert.ToDateTime("05/04/" + strYear2);
+                                rdtmStartPRP = new DateTime(Convert.ToInt32(strYear1), 4, 6);
+                                rdtmEndPRP = new DateTime(Convert.ToInt32(strYear2), 4, 5);
                             }
                             else
                             {
@@ -149,9 +149,9 @@ namespace CALDATIX.Functions
                                 // e.g. period 10 ends 5 Feb. A start month at or below zero is
                                 // taken in the first year, e.g. quarterly period 10 starts 6 Nov.
                                 vintTaxPeriod = vintTaxPeriod - 8;
-                                rdtmEndPRP = Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strYear2);
+                                rdtmEndPRP = new DateTime(Convert.ToInt32(strYear2), vintTaxPeriod, 5);
                                 vintTaxPeriod = vintTaxPeriod - intMonth;
-                                rdtmStartPRP = Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + (vintTaxPeriod < 1 ? strYear1 : strYear2));
+                                rdtmStartPRP = new DateTime(Convert.ToInt32(vintTaxPeriod < 1 ? strYear1 : strYear2), vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod, 6);
 
                             }
                         }
