@@ -3,6 +3,7 @@ using System.Linq;
 using System.Data;
 using System.Data.SqlClient;
 using System.Collections.Generic;
+using System.Globalization;
 using BELNETIX;
 using DraleRix.Payroll;
 using DraleRix.Payroll.EnumConversion;
@@ -414,14 +415,13 @@ namespace CALDATIX
                     dtmPayDate = dtmPayDate.AddDays(-6);
                     dr.dtmWeekStartDate = dtmPayDate;
                     // The cap is "05/04/" plus the year taken from the last four characters of the
-                    // week-53 pay date. It is parsed with Convert.ToDateTime under the current
-                    // culture.
+                    // week-53 pay date. It is parsed as dd/MM/yyyy whatever the current culture.
                     if (intCount == 53)
                     {
                         strDay = dr.dtmPayDate.ToString("dd/MM/yyyy");
                         strDay = strDay.Substring(strDay.Length - 4);
                         strDateString = "05/04/" + strDay;
-                        dtmMaximum = System.Convert.ToDateTime(strDateString);
+                        dtmMaximum = DateTime.ParseExact(strDateString, "dd/MM/yyyy", CultureInfo.InvariantCulture);
                         // The pay date is only ever moved earlier, never later.
                         if (dr.dtmPayDate > dtmMaximum)
                         {
