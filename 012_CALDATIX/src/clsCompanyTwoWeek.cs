@@ -1,5 +1,6 @@
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.Linq;
 using System.Windows.Forms;
 using CALDATIX;
@@ -83,7 +84,7 @@ namespace CALDATIX
                         flstrTempYear = flstrTempYear.Substring(flstrTempYear.Length - 4);
                         string flstrTemp = "05/04/" + flstrTempYear;
 
-                        DateTime flLastDayOfTaxYear = Convert.ToDateTime(flstrTemp);
+                        DateTime flLastDayOfTaxYear = DateTime.ParseExact(flstrTemp, "dd/MM/yyyy", CultureInfo.InvariantCulture);
 
                         // For example, week 2 paid 10/04/2015 puts week 54 on 08/04/2016, which is
                         // after 05/04/2016, so its pay date is pulled back to 05/04/2016. The
