@@ -1,5 +1,6 @@
 using System;
 using System.Linq;
+using System.Globalization;
 using BELNETIX;
 
 namespace CALDATIX
@@ -71,9 +72,9 @@ namespace CALDATIX
                         string yr = drCompanyFourWeek.dtmPayDate.ToString("dd/MM/yyyy");
                         yr = yr.Substring(yr.Length - 4);
                         string dateStr = "05/04/" + yr;//since this is a 4 week period and our start dates are not constant we need to make sure we finish on the 5th April
-                        // Convert.ToDateTime parses with the current culture, so "05/04/yyyy" is
-                        // read as 5 April only under a day-first culture.
-                        DateTime dtmEnd = Convert.ToDateTime(dateStr);
+                        // "05/04/yyyy" is parsed as dd/MM/yyyy, so it is 5 April whatever the
+                        // current culture.
+                        DateTime dtmEnd = DateTime.ParseExact(dateStr, "dd/MM/yyyy", CultureInfo.InvariantCulture);
                         if (drCompanyFourWeek.dtmPayDate > dtmEnd)
                             drCompanyFourWeek.dtmPayDate = dtmEnd;
                     }
