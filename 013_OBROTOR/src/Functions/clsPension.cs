@@ -65,10 +65,10 @@ namespace OBROTOR.Functions
                         // Counted from the base date. Weekly, period 3: the start is base+14 days
                         // and the end is base+20, a 7-day span ending on the last day of week 3.
                         intReferenceDays = ((vintTaxPeriod * 7) - (intNumberOfWeeks * 7));
-                        rdtmStartPRP = Convert.ToDateTime("06/04/2016").AddDays(intReferenceDays);
+                        rdtmStartPRP = new DateTime(2016, 4, 6).AddDays(intReferenceDays);
 
                         intReferenceDays = ((vintTaxPeriod * 7) - 1);
-                        rdtmEndPRP = Convert.ToDateTime("06/04/2016").AddDays(intReferenceDays);
+                        rdtmEndPRP = new DateTime(2016, 4, 6).AddDays(intReferenceDays);
                     }
                 }
                 else
@@ -113,25 +113,25 @@ namespace OBROTOR.Functions
                         if (vintTaxPeriod < 9)
                         {
                             vintTaxPeriod = (vintTaxPeriod + 4);
-                            rdtmEndPRP = System.Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strPRPYearFirst);
+                            rdtmEndPRP = new DateTime(System.Convert.ToInt32(strPRPYearFirst), vintTaxPeriod, 5);
 
                             vintTaxPeriod = (vintTaxPeriod - intNumberOfMonths);
                             // A start month before month 1 falls in the year before.
-                            rdtmStartPRP = System.Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + strPRPYearFirst).AddYears(vintTaxPeriod < 1 ? -1 : 0);
+                            rdtmStartPRP = new DateTime(System.Convert.ToInt32(strPRPYearFirst), vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod, 6).AddYears(vintTaxPeriod < 1 ? -1 : 0);
                         }
                         else if (vintTaxPeriod == 9)
                         {
                             // Period 9 ends in month 1 of the second year. The start month is
                             // 9+4-N, and it stays in the first year; monthly gives 12.
-                            rdtmEndPRP = System.Convert.ToDateTime("05/01/" + strPRPYearSecond);
+                            rdtmEndPRP = new DateTime(System.Convert.ToInt32(strPRPYearSecond), 1, 5);
 
                             vintTaxPeriod = (vintTaxPeriod + 4 - intNumberOfMonths);
-                            rdtmStartPRP = System.Convert.ToDateTime("06/" + vintTaxPeriod + "/" + strPRPYearFirst);
+                            rdtmStartPRP = new DateTime(System.Convert.ToInt32(strPRPYearFirst), vintTaxPeriod, 6);
                         }
                         else if (intNumberOfMonths == 12)
                         {
-                            rdtmStartPRP = System.Convert.ToDateTime("06/04/" + strPRPYearFirst);
-                            rdtmEndPRP = System.Convert.ToDateTime("05/04/" + strPRPYearSecond);
+                            rdtmStartPRP = new DateTime(System.Convert.ToInt32(strPRPYearFirst), 4, 6);
+                            rdtmEndPRP = new DateTime(System.Convert.ToInt32(strPRPYearSecond), 4, 5);
                         }
                         else
                         {
@@ -139,10 +139,10 @@ namespace OBROTOR.Functions
                             // period 10 gives month 2. The start month, less N, is taken in the
                             // second year, or in the first year when it falls before month 1.
                             vintTaxPeriod = (vintTaxPeriod - 8);
-                            rdtmEndPRP = System.Convert.ToDateTime("05/" + vintTaxPeriod + "/" + strPRPYearSecond);
+                            rdtmEndPRP = new DateTime(System.Convert.ToInt32(strPRPYearSecond), vintTaxPeriod, 5);
 
                             vintTaxPeriod = (vintTaxPeriod - intNumberOfMonths);
-                            rdtmStartPRP = System.Convert.ToDateTime("06/" + (vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod) + "/" + (vintTaxPeriod < 1 ? strPRPYearFirst : strPRPYearSecond));
+                            rdtmStartPRP = new DateTime(System.Convert.ToInt32(vintTaxPeriod < 1 ? strPRPYearFirst : strPRPYearSecond), vintTaxPeriod < 1 ? vintTaxPeriod + 12 : vintTaxPeriod, 6);
                         }
                     }
                 }
