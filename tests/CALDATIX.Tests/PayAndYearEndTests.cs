@@ -2,7 +2,9 @@ using System;
 using System.Collections.Generic;
 using System.Data;
 using System.Data.SqlClient;
+using System.Globalization;
 using System.Linq;
+using System.Threading;
 using BELNETIX;
 using DraleRix.Payroll;
 using DraleRix.Payroll.Enums;
@@ -72,6 +74,23 @@ namespace CALDATIX.Tests
             int intNextYear = 0;
             Assert.True(mobjPay.GetTaxWMForNextYearFromPayslipDate(D("20/04/2017"), D("06/04/2017"), Fortnight, ref intNextYear));
             Assert.Equal(4, intNextYear);
+        }
+
+        [Fact]
+        public void Tax_week_of_a_payslip_date_counts_from_6_April_under_a_month_first_culture()
+        {
+            CultureInfo objCulture = Thread.CurrentThread.CurrentCulture;
+            Thread.CurrentThread.CurrentCulture = new CultureInfo("en-US");
+            try
+            {
+                int intWM = 0;
+                Assert.True(mobjPay.GetTaxWMFromPayslipDate(D("20/04/2015"), Week, ref intWM));
+                Assert.Equal(3, intWM);
+            }
+            finally
+            {
+                Thread.CurrentThread.CurrentCulture = objCulture;
+            }
         }
 
         [Fact]
