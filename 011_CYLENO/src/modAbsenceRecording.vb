@@ -129,14 +129,13 @@ PROC_ERR:
     End If
 
     If frmPayAdditionDeductions.mecStartDate.Text = DateEmpty() Then
-      ' The date is rebuilt from text in dd/MM/yyyy form before being stored as the sickness
-      ' start.
-      objPaySick.SickStartDate = CDate(FormatString(CStr(datPeriodStart), "dd/MM/yyyy"))
+      ' Only the date part is stored as the sickness start.
+      objPaySick.SickStartDate = datPeriodStart.Date
     Else
       objPaySick.SickStartDate = CDate(frmPayAdditionDeductions.mecStartDate.Text)
     End If
     If frmPayAdditionDeductions.mecEndDate.Text = DateEmpty() Then
-      objPaySick.SickEndDate = CDate(FormatString(CStr(datPeriodEnd), "dd/MM/yyyy"))
+      objPaySick.SickEndDate = datPeriodEnd.Date
     Else
       objPaySick.SickEndDate = CDate(frmPayAdditionDeductions.mecEndDate.Text)
     End If
@@ -1121,7 +1120,7 @@ PROC_ERR:
             'the form must check that no payments have been made since renewal date plus 3.  At this point the employee becomes
             'eligible for ssp from phase 1.  In other words, at the end of last year all previous months get wiped when no SSP has
             'been paid for 16 weeks and three days.  From opening day of current year you are eligible again, as if you have a 0 PIW
-            If (CDate2Julian(CDate(FormatString(CStr(vobjPaySick.SickStartDate), "dd/MM/yyyy"))) >= CDate2Julian(CDate(FormatString("01/10/2006", "dd/MM/yyyy"))) And CDate2Julian(CDate(FormatString(CStr(tmpEndPIW), "dd/MM/yyyy"))) < CDate2Julian(CDate(FormatString("01/10/2006", "dd/MM/yyyy")))) Then
+            If (CDate2Julian(vobjPaySick.SickStartDate) >= CDate2Julian(#10/1/2006#) And CDate2Julian(tmpEndPIW) < CDate2Julian(#10/1/2006#)) Then
               ' This runs only for a sickness starting on or after the fixed cut-over date whose
               ' linked record originally ended before it. tmpEndPIW was captured before the
               ' extension above. A retirement reason then clears the carried weeks, waiting days
@@ -1474,7 +1473,7 @@ PROC_ERR:
     If datFinalSMPDay <> #1/1/1800# Then
       ' The window is 162 days when the latest expected date is before the fixed cut-over, and 273
       ' days otherwise.
-      If datEndSMP < CDate("01/04/2007") Then
+      If datEndSMP < #4/1/2007# Then
         If vdtmSickStartDate < DateAdd(Microsoft.VisualBasic.DateInterval.Day, 162, datFinalSMPDay) And vdtmSickStartDate >= datFinalSMPDay Then
           WithinSMP26Weeks = True
         End If
