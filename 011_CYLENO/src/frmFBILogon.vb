@@ -333,12 +333,11 @@ PROC_ERR:
                 End If
 
                 ' Takes the year after the dash, e.g. "2016-2017" gives "2017", so the cut-off is
-                ' 20/04/2017. This assumes TaxYear is "yyyy-yyyy". CDate reads "20/04/yyyy" using
-                ' the current culture, so it is day/month only under a day-first culture.
+                ' 20/04/2017. This assumes TaxYear is "yyyy-yyyy".
                 pstrTaxYear = gobjGlobalData.TaxYear.Substring(5)
                 If gobjGlobalData.CurrentConfiguration.RTIEnabled Then
                     ' Unchecking FPS here can leave no RTI option checked.
-                    If Today > CDate("20/04/" & pstrTaxYear) Then
+                    If Today > New Date(CInt(pstrTaxYear), 4, 20) Then
                         optRTIFPS.Enabled = False
                         optRTIFPS.Checked = False
                     End If
@@ -372,7 +371,7 @@ PROC_ERR:
             ' companies.
             pstrTaxYear = gobjGlobalData.TaxYear.Substring(5)
             If gobjGlobalData.CurrentConfiguration.RTIEnabled Then
-                If Today > CDate("20/04/" & pstrTaxYear) Then
+                If Today > New Date(CInt(pstrTaxYear), 4, 20) Then
                     optRTIFPS.Enabled = False
                     optRTIFPS.Checked = False
                 End If
