@@ -1,3 +1,5 @@
+Imports System.Globalization
+Imports System.Threading
 Imports CYLENO
 
 ''' <summary>
@@ -86,6 +88,23 @@ Public Class AbsenceTests
 
         Assert.False(CalculatePIW(ldtmStartPIW, ldtmEndPIW, lobjSickness, lcolPaySicks, False, 0, 0))
         Assert.Equal(#7/4/2016#, ldtmStartPIW)
+    End Sub
+
+    <Fact>
+    Public Sub ASicknessAfterThe162DaysOfAnSMPExpectedBeforeApril2007IsNotWithinItUnderUSSettings()
+        Dim llngPKEmployee = UseEmployee("SMP Co")
+        Dim lobjCulture = Thread.CurrentThread.CurrentCulture
+
+        mobjDb.Exec("INSERT INTO tblEmployeeSMP (lngFKEmployee, dtmActualDate, dtmExpectedDate, dtmNotifiedLeaveStart, dtmPRIstart) VALUES (@p0, '18000101', '20070211', '20070121', '18000101')", llngPKEmployee)
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+        Try
+            ' Expected on 11 February 2007, before 1 April 2007: the window is 162 days from
+            ' Sunday 21 January 2007, so it ends on 1 July.
+            Assert.True(WithinSMP26Weeks(llngPKEmployee, #7/1/2007#))
+            Assert.False(WithinSMP26Weeks(llngPKEmployee, #7/2/2007#))
+        Finally
+            Thread.CurrentThread.CurrentCulture = lobjCulture
+        End Try
     End Sub
 
 End Class
