@@ -319,9 +319,8 @@ Partial Module modUpdateTables
       rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
-      ' The cut-off compares against the local machine clock. CDate reads the day-first literal
-      ' using the current culture's date settings.
-      If Now < CDate("30/04/2016") Then
+      ' The cut-off compares against the local machine clock.
+      If Now < #4/30/2016# Then
         ' Runs when at least one tblConfiguration row has an older version, unlike the exactly-one
         ' checks used elsewhere. For example, "16.42.0" gives "42" < "43".
         strQuery = "if (select count(*) from tblConfiguration where substring(strVersion,6,1)  = '.' and substring(strVersion,4,2) < '43') > 0 UPDATE tblCompany SET dblBFEmpAllowance = 0"
