@@ -131,4 +131,17 @@ Public Class UpgradeTests
         Assert.Empty(Values("SELECT TABLE_NAME FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_NAME = 'tblPastelMigratedCompany'"))
     End Sub
 
+    <Fact>
+    Public Sub TheUpgradeFinishesUnderAMonthFirstCulture()
+        Dim lstMessages As List(Of String) = Nothing
+        Dim objCulture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            Assert.Equal(0, Start(lstMessages))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = objCulture
+        End Try
+        Assert.Equal({"The database payroll has been upgraded to 2016/17."}, lstMessages)
+    End Sub
+
 End Class
