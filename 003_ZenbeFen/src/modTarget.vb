@@ -988,11 +988,11 @@ ErrLabel:
         ' above it is 15 Apr 2016.
         datNextPayDate = Date.FromOADate(vobjSourceCompanyTwoWeekForWeek52.PayDate.ToOADate + 14)
 
-        ' CDate parses this string in the current culture; in a day-first culture it is 6 April
+        ' The cut-off below is 6 April
         ' 2016. If the first candidate still falls before that date, one more period is added, and
         ' only once. A source pay date of 18 Mar 2016 gives 1 Apr and then 15 Apr 2016, but a
         ' source pay date earlier than 9 Mar 2016 still leaves week 2 before 6 April.
-        If datNextPayDate < CDate("06/04/" & 2016) Then
+        If datNextPayDate < #4/6/2016# Then
             datNextPayDate = Date.FromOADate(datNextPayDate.ToOADate + 14)
         End If
 
@@ -1045,14 +1045,14 @@ ErrLabel:
             ' The last four characters of a dd/MM/yyyy string are the year of the pay date,
             ' whatever the variable name suggests.
             Dim strDay As String = Microsoft.VisualBasic.Right(VB6.Format(.PayDate, "dd/MM/yyyy"), 4)
-            ' The string is built as day, separator, month, separator, year, so CDate reads it as
-            ' 5 April of the pay date's year only in a day-first culture.
+            ' The string is built as day, separator, month, separator, year, and is parsed in that
+            ' order as 5 April of the pay date's year.
             Dim strLastPayDate As String = "05" & DateSeparator() & "04" & DateSeparator() & strDay
 
             ' The final period pays no later than 5 April. In the example, week 54 would fall on
             ' 14 Apr 2017 and is moved back to 5 Apr 2017.
-            If .PayDate > CDate(strLastPayDate) Then
-                .PayDate = CDate(strLastPayDate)
+            If .PayDate > Date.ParseExact(strLastPayDate, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture) Then
+                .PayDate = Date.ParseExact(strLastPayDate, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
             End If
 
             ' Start and end come from datNextPayDate, not from the clamped PayDate, so they keep
@@ -1130,7 +1130,7 @@ ErrLabel:
 
         ' As in the two-weekly calendar, at most one extra period is added. A source pay date
         ' earlier than 10 Feb 2016 still leaves week 4 before 6 April.
-        If datNextPayDate < CDate("06/04/" & 2016) Then
+        If datNextPayDate < #4/6/2016# Then
             datNextPayDate = Date.FromOADate(datNextPayDate.ToOADate + 28)
         End If
 
@@ -1182,8 +1182,8 @@ ErrLabel:
 
             ' In the example, week 56 would fall on 21 Apr 2017 and PayDate is pulled back to 5
             ' Apr 2017. Start and end below still follow the 21 Apr date.
-            If .PayDate > CDate(strLastPayDate) Then
-                .PayDate = CDate(strLastPayDate)
+            If .PayDate > Date.ParseExact(strLastPayDate, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture) Then
+                .PayDate = Date.ParseExact(strLastPayDate, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
             End If
 
             .WeekStartDate = Date.FromOADate(datNextPayDate.ToOADate - intWeekStartDayDifference)
@@ -3263,7 +3263,7 @@ ErrLabel:
         objCompanyExtension.FKCompany = vlngPKCompany
         '20140106 Txn491.1 Report Launch Station
         'Zero out CIS next due because of date change on 2014-04-06.
-        If CDate2Julian(Date.FromOADate(objCompanyExtension.NextCISDue)) < CDate2Julian(CDate("06/04/" & 2016)) Then
+        If CDate2Julian(Date.FromOADate(objCompanyExtension.NextCISDue)) < CDate2Julian(#4/6/2016#) Then
             objCompanyExtension.NextCISDue = 0
         End If
         'End of 20140106 Txn491.1 Report Launch Station
