@@ -249,7 +249,7 @@ ProcessCompanyMonths_Error:
                     End If
 
                     'dont alter for the first week if the pay date is before the 2016 boundary
-                    If ldteNewPayDate < CDate("06/04/" & 2016) Then
+                    If ldteNewPayDate < #4/6/2016# Then
                         If lblnFirstWeek = True Then
                             ldteNewPayDate = System.Date.FromOADate(ldteNewPayDate.ToOADate + 7)
                             lblnFirstWeek = False
@@ -275,8 +275,8 @@ ProcessCompanyMonths_Error:
 
                         lstrDateCheck = "05" & modGeneric.DateSeparator & "04" & modGeneric.DateSeparator & strPayDateWeek53
 
-                        If .PayDate > CDate(lstrDateCheck) Then
-                            .PayDate = CDate(lstrDateCheck)
+                        If .PayDate > Date.ParseExact(lstrDateCheck, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture) Then
+                            .PayDate = Date.ParseExact(lstrDateCheck, "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture)
                         End If
                     End If
 
