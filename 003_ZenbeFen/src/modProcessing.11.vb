@@ -403,7 +403,7 @@ ErrHandler:
                 ' AEPension. AE pensions are therefore always copied, and other funds only when
                 ' the end date equals one of the two fixed dates or falls on or after the
                 ' year-start date built from 2016.
-                If ((objSourceEmployeePensionFund.PensionEndDate = #1/1/1800# Or objSourceEmployeePensionFund.PensionEndDate = CDate("30/12/1899")) Or (CDate2Julian(objSourceEmployeePensionFund.PensionEndDate) >= CDate2Julian("06/04/" & 2016))) And Not objSourceEmployeePensionFund.AEPension Or objSourceEmployeePensionFund.AEPension Then
+                If ((objSourceEmployeePensionFund.PensionEndDate = #1/1/1800# Or objSourceEmployeePensionFund.PensionEndDate = #12/30/1899#) Or (CDate2Julian(objSourceEmployeePensionFund.PensionEndDate) >= CDate2Julian(#4/6/2016#))) And Not objSourceEmployeePensionFund.AEPension Or objSourceEmployeePensionFund.AEPension Then
 
                     'Transfer the data from the current source record to the 'shell' target record
                     Call CopySourceToTargetEmployeePensionFund(objSourceEmployeePensionFund, objTargetEmployeePensionFund)
