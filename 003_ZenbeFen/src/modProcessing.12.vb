@@ -60,7 +60,7 @@ Partial Module modProcessing
                     'Now perform the check against the pension information. The check is that the currently held information is for the AutoEnrolType specified by pay date,
                     'it has to be effective for the current tax year. If so then set the value of the overarching variable to show that ir will be needed to process the
                     'pension information further on in the method
-                    If (CDate2Julian(DateAdd(DateInterval.Month, 3, objCustomAutoEnrolHistory.TypeDate)) >= CDate2Julian(CDate("06/04/" & 2016))) Then
+                    If (CDate2Julian(DateAdd(DateInterval.Month, 3, objCustomAutoEnrolHistory.TypeDate)) >= CDate2Julian(#4/6/2016#)) Then
 
                         blnAutoEnrolment = True
                         ' One qualifying entry is enough, so the remaining history rows are not
