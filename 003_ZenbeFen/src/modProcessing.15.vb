@@ -315,7 +315,7 @@ Partial Module modProcessing
 			End Select
 
 			'Remove Student Loan Redundant start Date
-			If .SLoanStopDate < CDate("06/04" & "/" & 2016) And .SLoanStopDate <> CDate("01/01/1800") Then
+			If .SLoanStopDate < #4/6/2016# And .SLoanStopDate <> CDate("01/01/1800") Then
 				.StudentLoan = False
 				.StudentLoanStartDate = #1/1/1800#
 				.SLoanStopDate = #1/1/1800#
@@ -360,9 +360,7 @@ Partial Module modProcessing
 
 			'JoinDate
 			If .JoinDate = #1/1/1800# Then
-				' Parsing "30/03/2013" needs a day-first culture; a month-first culture cannot
-				' read it as a date.
-				.JoinDate = CDate("30/03/2013")
+				.JoinDate = #3/30/2013#
 			End If
 
 			'FPS Submitted
@@ -380,7 +378,7 @@ Partial Module modProcessing
 
 			' 30/12/1899 is the zero value of an OLE Automation date. It is normalised to this
 			' module's 1/1/1800 "no date" value.
-			If (.TUPE = CDate("30/12/1899")) Then
+			If (.TUPE = #12/30/1899#) Then
 				.TUPE = #1/1/1800#
 			End If
 
