@@ -1,4 +1,6 @@
+Imports System.Globalization
 Imports System.IO
+Imports System.Threading
 Imports System.Windows.Forms
 Imports Xunit
 
@@ -241,6 +243,46 @@ Public Class RepeatedRunTests
         For Each strTable In {"tblCompany", "tblEmployee", "tblPensionFund", "tblEmployeePensionFund", "tblAutoEnrolHistory", "tblUser"}
             Assert.Equal(2, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT COUNT(*) FROM " & strTable)))
         Next
+    End Sub
+
+End Class
+
+''' <summary>Migrates as MigrateCompanies does, with the thread's culture month-first (en-US).</summary>
+<Serializable>
+Public Class MigrateCompaniesInAMonthFirstCulture
+    Inherits MigrateCompanies
+
+    Public Sub New(ByVal vstrPayFrequency As String, ByVal ParamArray vstrCompanies() As String)
+        MyBase.New(vstrPayFrequency, False, vstrCompanies)
+    End Sub
+
+    Public Overrides Sub Act(ByVal vfrmMain As Form)
+        Dim objCulture As CultureInfo = Thread.CurrentThread.CurrentCulture
+        Try
+            Thread.CurrentThread.CurrentCulture = New CultureInfo("en-US")
+            MyBase.Act(vfrmMain)
+        Finally
+            Thread.CurrentThread.CurrentCulture = objCulture
+        End Try
+    End Sub
+End Class
+
+<Collection("migration")>
+Public Class CultureTests
+    Implements IClassFixture(Of MigrationFixture)
+
+    Private ReadOnly mobjDatabases As MigrationFixture
+
+    Public Sub New(ByVal vobjDatabases As MigrationFixture)
+        mobjDatabases = vobjDatabases
+    End Sub
+
+    <Fact>
+    Public Sub BothCompaniesEmployeesReachTheTargetUnderAMonthFirstCulture()
+        Dim objRun = mobjDatabases.Run(New MigrateCompaniesInAMonthFirstCulture("ALL", "Alpha", "Beta"))
+
+        Assert.All(objRun.Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
+        Assert.Equal(2, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT COUNT(*) FROM tblEmployee")))
     End Sub
 
 End Class
