@@ -407,7 +407,7 @@ namespace CALLENEX
 					}
 					// For monthly pay, PensWks of 3 or 6 replaces the monthly result with the
 					// quarterly or half-yearly thresholds.
-					if ((double)this.PensWks == Conversions.ToDouble("3"))
+					if ((double)this.PensWks == 3.0)
 					{
 						result = 0.0;
 						if (vdblPensionablePay >= this.WorkplacePensionQualEarnLETQuarterly)
@@ -422,7 +422,7 @@ namespace CALLENEX
 							}
 						}
 					}
-					if ((double)this.PensWks == Conversions.ToDouble("6"))
+					if ((double)this.PensWks == 6.0)
 					{
 						result = 0.0;
 						if (vdblPensionablePay >= this.WorkplacePensionQualEarnLETBiannually)
