@@ -72,11 +72,11 @@ namespace CALLENEX
 				// Half a penny, added before truncating to pence, so amounts round half up. For
 				// example, 1234.56 × 5 / 100 = 61.728, plus 0.005 gives 61.733, which truncates to
 				// 61.73.
-				decimal num = 0.005m;
+				decimal decHalfPenny = 0.005m;
 				vstrSchemeTypeLetter = Strings.UCase(vstrSchemeTypeLetter);
 				this.PAYErr = 0;
-				string text = vstrSchemeTypeLetter;
-				if (Operators.CompareString(text, "A", false) == 0)
+				string strSchemeTypeLetter = vstrSchemeTypeLetter;
+				if (Operators.CompareString(strSchemeTypeLetter, "A", false) == 0)
 				{
 					// A zero PercFlag means the contribution is a percentage of pensionable pay.
 					// Otherwise it is a fixed amount per week, multiplied by PensWks with the
@@ -84,7 +84,7 @@ namespace CALLENEX
 					if (this.Pens1EePerc == 0m)
 					{
 						this.EePens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1EeCont), 100m);
-						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, num), 100m)), 100m);
+						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -93,19 +93,19 @@ namespace CALLENEX
 					if (this.Pens1ErPerc == 0m)
 					{
 						this.ErPens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1ErCont), 100m);
-						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, num), 100m)), 100m);
+						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
 						this.ErPens1 = decimal.Multiply(this.Pens1ErCont, (decimal)((int)this.PensWks));
 					}
 				}
-				else if (Operators.CompareString(text, "B", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "B", false) == 0)
 				{
 					if (this.Pens1EePerc == 0m)
 					{
 						this.EePens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1EeCont), 100m);
-						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, num), 100m)), 100m);
+						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -114,18 +114,18 @@ namespace CALLENEX
 					if (this.Pens1ErPerc == 0m)
 					{
 						this.ErPens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1ErCont), 100m);
-						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, num), 100m)), 100m);
+						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
 						this.ErPens1 = decimal.Multiply(this.Pens1ErCont, (decimal)((int)this.PensWks));
 					}
 				}
-				else if (Operators.CompareString(text, "C", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "C", false) == 0)
 				{
 					this.COMP();
 				}
-				else if (Operators.CompareString(text, "D", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "D", false) == 0)
 				{
 					this.COMP();
 					// Keep the COMP results as rebates, then add them on top of the scheme's own
@@ -135,7 +135,7 @@ namespace CALLENEX
 					if (this.Pens1EePerc == 0m)
 					{
 						this.EePens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1EeCont), 100m);
-						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, num), 100m)), 100m);
+						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -145,7 +145,7 @@ namespace CALLENEX
 					if (this.Pens1ErPerc == 0m)
 					{
 						this.ErPens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1ErCont), 100m);
-						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, num), 100m)), 100m);
+						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -160,7 +160,7 @@ namespace CALLENEX
 						this.ErPens1 = decimal.Add(this.ErPens1, this.EeRebate);
 					}
 				}
-				else if (Operators.CompareString(text, "E", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "E", false) == 0)
 				{
 					this.COMP();
 					this.EeRebate = this.EePens1;
@@ -168,7 +168,7 @@ namespace CALLENEX
 					if (this.Pens1EePerc == 0m)
 					{
 						this.EePens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1EeCont), 100m);
-						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, num), 100m)), 100m);
+						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -183,7 +183,7 @@ namespace CALLENEX
 					if (this.Pens1ErPerc == 0m)
 					{
 						this.ErPens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1ErCont), 100m);
-						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, num), 100m)), 100m);
+						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -198,12 +198,12 @@ namespace CALLENEX
 						this.ErPens1 = decimal.Add(this.ErPens1, this.EeRebate);
 					}
 				}
-				else if (Operators.CompareString(text, "H", false) == 0 || Operators.CompareString(text, "I", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "H", false) == 0 || Operators.CompareString(strSchemeTypeLetter, "I", false) == 0)
 				{
 					if (this.Pens1EePerc == 0m)
 					{
 						this.EePens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1EeCont), 100m);
-						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, num), 100m)), 100m);
+						this.EePens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -212,19 +212,19 @@ namespace CALLENEX
 					if (this.Pens1ErPerc == 0m)
 					{
 						this.ErPens1 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens1ErCont), 100m);
-						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, num), 100m)), 100m);
+						this.ErPens1 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens1, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
 						this.ErPens1 = decimal.Multiply(this.Pens1ErCont, (decimal)((int)this.PensWks));
 					}
 				}
-				else if (Operators.CompareString(text, "F", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "F", false) == 0)
 				{
 					if (this.Pens2EePerc == 0m)
 					{
 						this.EePens2 = decimal.Divide(decimal.Multiply(this.PensPay2, this.Pens2EeCont), 100m);
-						this.EePens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens2, num), 100m)), 100m);
+						this.EePens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens2, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -233,19 +233,19 @@ namespace CALLENEX
 					if (this.Pens2ErPerc == 0m)
 					{
 						this.ErPens2 = decimal.Divide(decimal.Multiply(this.PensPay2, this.Pens2ErCont), 100m);
-						this.ErPens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens2, num), 100m)), 100m);
+						this.ErPens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens2, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
 						this.ErPens2 = decimal.Multiply(this.Pens2ErCont, (decimal)((int)this.PensWks));
 					}
 				}
-				else if (Operators.CompareString(text, "G", false) == 0)
+				else if (Operators.CompareString(strSchemeTypeLetter, "G", false) == 0)
 				{
 					if (this.Pens2EePerc == 0m)
 					{
 						this.EePens2 = decimal.Divide(decimal.Multiply(this.PensPay2, this.Pens2EeCont), 100m);
-						this.EePens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens2, num), 100m)), 100m);
+						this.EePens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens2, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -254,7 +254,7 @@ namespace CALLENEX
 					if (this.Pens2ErPerc == 0m)
 					{
 						this.ErPens2 = decimal.Divide(decimal.Multiply(this.PensPay2, this.Pens2ErCont), 100m);
-						this.ErPens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens2, num), 100m)), 100m);
+						this.ErPens2 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens2, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -269,7 +269,7 @@ namespace CALLENEX
 					if (this.Pens3EePerc == 0m)
 					{
 						this.EePens3 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens3EeCont), 100m);
-						this.EePens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens3, num), 100m)), 100m);
+						this.EePens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens3, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -278,7 +278,7 @@ namespace CALLENEX
 					if (this.Pens4EePerc == 0m)
 					{
 						this.EePens4 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens4EeCont), 100m);
-						this.EePens4 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens4, num), 100m)), 100m);
+						this.EePens4 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens4, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -287,7 +287,7 @@ namespace CALLENEX
 					if (this.Pens3ErPerc == 0m)
 					{
 						this.ErPens3 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens3ErCont), 100m);
-						this.ErPens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens3, num), 100m)), 100m);
+						this.ErPens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens3, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -299,7 +299,7 @@ namespace CALLENEX
 					if (this.Pens3EePerc == 0m)
 					{
 						this.EePens3 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens3EeCont), 100m);
-						this.EePens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens3, num), 100m)), 100m);
+						this.EePens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens3, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -308,7 +308,7 @@ namespace CALLENEX
 					if (this.Pens4EePerc == 0m)
 					{
 						this.EePens4 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens4EeCont), 100m);
-						this.EePens4 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens4, num), 100m)), 100m);
+						this.EePens4 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.EePens4, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -317,7 +317,7 @@ namespace CALLENEX
 					if (this.Pens3ErPerc == 0m)
 					{
 						this.ErPens3 = decimal.Divide(decimal.Multiply(this.PensPay, this.Pens3ErCont), 100m);
-						this.ErPens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens3, num), 100m)), 100m);
+						this.ErPens3 = decimal.Divide(Conversion.Fix(decimal.Multiply(decimal.Add(this.ErPens3, decHalfPenny), 100m)), 100m);
 					}
 					else
 					{
@@ -477,13 +477,13 @@ namespace CALLENEX
 			{
 				this.PAYErr = 32767;
 				this.Tax();
-				double num = 0.0;
+				double dblPayLessBasicRateTax = 0.0;
 				if (this.PAYErr == 0)
 				{
 					double taxRate = this.get_TaxRate(1);
-					num = vdblPensionablePay - vdblPensionablePay * (taxRate / 100.0);
+					dblPayLessBasicRateTax = vdblPensionablePay - vdblPensionablePay * (taxRate / 100.0);
 				}
-				result = num;
+				result = dblPayLessBasicRateTax;
 			}
 			catch (Exception projectError)
 			{
@@ -497,9 +497,9 @@ namespace CALLENEX
 
 		public void NET2GROSS(bool vblnNICalcWeekly = false, string vstrPayFrequency = "", int vintenmNetToGrossPensionOperation = 0)
 		{
-			// flag is true until one extra pass has recalculated pensions on the grossed-up pay.
+			// blnBeforeFirstMatch is true until one extra pass has recalculated pensions on the grossed-up pay.
 			// After that, the next match ends the loop.
-			bool flag = true;
+			bool blnBeforeFirstMatch = true;
 			// Keep the pensionable pay from before the loop. When AdjPens is set, each pass
 			// rebuilds PensPay from this base plus the current adjustment rather than adding to
 			// the previous pass's value.
@@ -533,7 +533,7 @@ namespace CALLENEX
 						// In operation 2, pensions are skipped on the first pass and only
 						// recalculated after the first match. Operations 0 and 1 recalculate
 						// pensions on every pass. Other values never recalculate here.
-						if (!flag && vintenmNetToGrossPensionOperation == 2)
+						if (!blnBeforeFirstMatch && vintenmNetToGrossPensionOperation == 2)
 						{
 							this.SetPenionablePay(false);
 							this.Pension();
@@ -596,7 +596,7 @@ namespace CALLENEX
 						{
 							break;
 						}
-						if (!flag)
+						if (!blnBeforeFirstMatch)
 						{
 							break;
 						}
@@ -612,7 +612,7 @@ namespace CALLENEX
 							this.SetPenionablePay(true);
 							this.Pension();
 							this.TargetNetPay = decimal.Subtract(decimal.Subtract(decimal.Subtract(decimal.Subtract(this.TargetNetPay, this.EePens1), this.EePens2), this.EePens3), this.EePens4);
-							flag = false;
+							blnBeforeFirstMatch = false;
 						}
 						else
 						{
@@ -627,7 +627,7 @@ namespace CALLENEX
 							this.ERPensionablePayAdjustedByQEThresholds = false;
 							this.SetPenionablePay(true);
 							this.Pension();
-							flag = false;
+							blnBeforeFirstMatch = false;
 						}
 					}
 				}
