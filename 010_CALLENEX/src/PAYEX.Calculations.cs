@@ -503,7 +503,7 @@ namespace CALLENEX
 			// Keep the pensionable pay from before the loop. When AdjPens is set, each pass
 			// rebuilds PensPay from this base plus the current adjustment rather than adding to
 			// the previous pass's value.
-			decimal payAdjust = this.PensPay;
+			decimal decBasePensPay = this.PensPay;
 			this.N2GPayAdj = 0m;
 			ProjectData.ClearProjectError();
 			try
@@ -519,7 +519,7 @@ namespace CALLENEX
 				{
 					if (this.AdjPens != 0)
 					{
-						this.PensPay = decimal.Add(payAdjust, this.N2GPayAdj);
+						this.PensPay = decimal.Add(decBasePensPay, this.N2GPayAdj);
 					}
 					// When NI is worked weekly, tax runs under the caller's pay frequency and NIC
 					// runs under "W". PayFreq is reset at the top of every pass and is left as "W"
