@@ -472,7 +472,6 @@ namespace CALLENEX
 		{
 			double result = 0.0;
 			ProjectData.ClearProjectError();
-			double result2;
 			try
 			{
 				this.PAYErr = 32767;
@@ -491,8 +490,7 @@ namespace CALLENEX
 				this.PAYErr = 99;
 				ProjectData.ClearProjectError();
 			}
-			result2 = result;
-			return result2;
+			return result;
 		}
 
 		public void NET2GROSS(bool vblnNICalcWeekly = false, string vstrPayFrequency = "", int vintenmNetToGrossPensionOperation = 0)
