@@ -58,7 +58,6 @@ namespace LORVAFEN
             dgvControl.Columns["colView"].HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleCenter;
         }
 
-        // #1805
         private void SetManageRegularChargesDataGridWidth(DataGridView dgvControl, dstLURegularCharge.tblLURegularChargeDataTable dtRegularCharge)
         {
             dgvControl.Columns[dtRegularCharge.strNameColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(50.0f, dgvControl.Width);
@@ -74,7 +73,6 @@ namespace LORVAFEN
             dgvControl.Columns[vdtPriceListBand.dblValueColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(20.0f, dgvControl.Width);
         }
 
-        // #1806, #1807
         private void SetCompanyRegularChargesDataGridWidth(DataGridView dgvControl, dstxCompanyRegularChargesByCompany.spxSelectCompanyRegularChargesByCompanyDataTable dtCompanyRegularCharge)
         {
             dgvControl.Columns[dtCompanyRegularCharge.strNameColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(50.0f, dgvControl.Width);
@@ -88,7 +86,6 @@ namespace LORVAFEN
             dgvControl.Columns[dtCompanyRegularCharge.dblAmountColumn.ColumnName].DisplayIndex = 3;
         }
 
-        //#2058
         private void SetCompanyInvoiceStatusDataGridWidth(DataGridView dgvControl, dstxCompanyInvoiceStatus.vwCompanyInvoiceStatusDataTable dtCompanyInvoiceStatus)
         {
             dgvControl.Columns["colSelect"].Width = intConvertColumnWidthFromPercentToPixels(5, dgvControl.Width);
@@ -104,7 +101,6 @@ namespace LORVAFEN
             dgvControl.Columns[dtCompanyInvoiceStatus.strLastInvoiceDateColumn.ColumnName].DisplayIndex = 3;
         }
 
-        // #2044
         private void SetInvoiceDashboardDataGridWidth(DataGridView dgvControl, dstxInvoiceDashboard.vwInvoiceDashboardDataTable dtInvoiceDashboard)
         {
             // These percentages add up to 90.
@@ -122,7 +118,6 @@ namespace LORVAFEN
             dgvControl.Columns["colSelect"].DisplayIndex = 0;
         }
 
-        // #2047
         private void SetInvoiceDistributionDataGridWidth(DataGridView dgvControl, dstxInvoiceDistribution.vwInvoiceDistributionDataTable dtInvoiceDistribution)
         {
             dgvControl.Columns["colSelect"].Width = intConvertColumnWidthFromPercentToPixels(4, dgvControl.Width);
@@ -134,7 +129,6 @@ namespace LORVAFEN
             dgvControl.Columns["colSelect"].DisplayIndex = 0;
         }
 
-        // #2045
         private void SetInvoiceItemsDataGridWidth(DataGridView dgvControl, dstInvoiceItem.tblInvoiceItemDataTable dtInvoice)
         {
             dgvControl.Columns[dtInvoice.strNameColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(45, dgvControl.Width);
@@ -142,7 +136,6 @@ namespace LORVAFEN
 
         private void SetBLLErrorDataGridWidth(DataGridView dgvControl)
         {
-            // #895
             string strMessageDescription = "";
             string strMessageType = "";
             string strMessageTitle = "";
@@ -172,8 +165,6 @@ namespace LORVAFEN
             dgvControl.Columns[strLink].DisplayIndex = 4;
         }
 
-        // #1285: New Client.
-
         private void SetCompaniesWithoutPasswordDataGridWidth(DataGridView dgvControl, dstxCompaniesWithoutPassword.spxSelectCompaniesWithoutPasswordDataTable dtCompaniesWithoutPassword)
         {
             // colSelect is moved to the first position before the widths are applied.
@@ -184,7 +175,6 @@ namespace LORVAFEN
             dgvControl.Columns[dtCompaniesWithoutPassword.strSectionColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(12, dgvControl.Width);
         }
 
-        // #1311
         private void SetCompanyKeyFieldsDataGridWidth(DataGridView dgvControl, dstCompanyKeyFields.vwCompanyKeyFieldsDataTable dtCompany)
         {
             dgvControl.Columns["colSelect"].DisplayIndex = 0;
@@ -202,7 +192,6 @@ namespace LORVAFEN
             dgvControl.Columns[dtEmployeesWithoutPassword.strSectionColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(12, dgvControl.Width);
         }
 
-        //#1832
         private void SetEmployeesForEmailP60ByCompanyDataGridWidth(DataGridView dgvControl, dstxEmployeesForEmailP60ByCompany.spxSelectEmployeesForEmailP60ByCompanyDataTable dtEmployeesForP60)
         {
             dgvControl.Columns[dtEmployeesForP60.strForenamesColumn.ColumnName].Width = intConvertColumnWidthFromPercentToPixels(25, dgvControl.Width);
@@ -212,7 +201,6 @@ namespace LORVAFEN
             dgvControl.Columns["Status"].Width = intConvertColumnWidthFromPercentToPixels(20, dgvControl.Width);
         }
 
-        // #1396:
         private void SetCompanyAutoEnrolmentStatusPostStagingWarningDataGridRowColor(DataGridView dgvControl)
         {
             // This empty table is used only to read column names. Its rows are never touched.
@@ -263,7 +251,6 @@ namespace LORVAFEN
             }
         }
 
-        // #1424:
         private void SetWarningDataGridRowColor(DataGridView dgvControl, bool blnSetSuccessColor)
         {
             foreach (DataGridViewRow row in dgvControl.Rows)
@@ -499,7 +486,7 @@ namespace LORVAFEN
         }
         #endregion Filter Data Grids
 
-        //#1919. Filter the pension provider API submissions grid with filters
+        // Filter the pension provider API submissions grid with filters
         public bool FilterPensionProviderAPISubmissions(clsDataGridView vobjDataGridView, clsDALCompanyFilters vobjCompanyFilters, dstxPensionProviderAPISubmission.vwPensionProviderAPISubmissionDataTable vdtPensionProviderAPISubmission, ref dstxPensionProviderAPISubmission.vwPensionProviderAPISubmissionDataTable rdtPensionProviderAPISubmissionFiltered)
         {
             bool blnSuccess = true;
