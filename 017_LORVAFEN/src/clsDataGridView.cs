@@ -142,13 +142,13 @@ namespace LORVAFEN
             string strMessageLocation = "";
             string strLink = "";
             
-            clsString vobjClsString = new clsString();
+            clsString objString = new clsString();
             // Column names are read from the property expressions, so renaming a clsBLLMessage
             // property keeps these lookups in step.
-            strMessageDescription = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageDescription);
-            strMessageType = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, CALDATIX.clsEnum.enmMessageType>(c => c.MessageType);
-            strMessageTitle = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageTitle);
-            strMessageLocation = vobjClsString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageLocation);
+            strMessageDescription = objString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageDescription);
+            strMessageType = objString.GetPropertyNameFromObject<clsBLLMessage, CALDATIX.clsEnum.enmMessageType>(c => c.MessageType);
+            strMessageTitle = objString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageTitle);
+            strMessageLocation = objString.GetPropertyNameFromObject<clsBLLMessage, string>(c => c.MessageLocation);
             // The link column has no matching property, so its name is given as text.
             strLink = "Link";
             

@@ -85,20 +85,20 @@ namespace LORVAFEN
             }
             else if (strChecker == "RadioButton")
             {
-                RadioButton objText = (RadioButton)vctrl;
-                objText.CheckedChanged += new EventHandler(Dirty);
+                RadioButton objRadioButton = (RadioButton)vctrl;
+                objRadioButton.CheckedChanged += new EventHandler(Dirty);
             }
             else if (strChecker == "CheckBox")
             {
-                CheckBox objText = (CheckBox)vctrl;
-                objText.CheckedChanged += new EventHandler(Dirty);
+                CheckBox objCheckBox = (CheckBox)vctrl;
+                objCheckBox.CheckedChanged += new EventHandler(Dirty);
             }
             else if (strChecker == "ComboBox")
             {
                 // Only a change of selection counts. Text typed into an editable ComboBox does not
                 // mark the form dirty.
-                ComboBox objText = (ComboBox)vctrl;
-                objText.SelectedIndexChanged += new EventHandler(Dirty);
+                ComboBox objComboBox = (ComboBox)vctrl;
+                objComboBox.SelectedIndexChanged += new EventHandler(Dirty);
             }
             return blnReturnValue;            
         }
