@@ -150,10 +150,9 @@ namespace AutoEnrolmentControlCentre
                         PrintReport(vrptLocal);
                         break;
                     case ReportAction.Review:
-                        frmReportViewer formReportViewer_Temp = new frmReportViewer(vrptLocal, vReportParamaters);
                         // ShowDialog blocks until the viewer closes, so Dispose in the caller does
                         // not run until then.
-                        formReportViewer_Temp.ShowDialog();
+                        new frmReportViewer(vrptLocal, vReportParamaters).ShowDialog();
                         break;
                     case ReportAction.Unknown:
                         break;

@@ -37,9 +37,7 @@ namespace PortalShared
 
                 rstrDataSent = strData;
 
-                string strResult = objWebClient.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strData);
-
-                rstrDataReceived = strResult;
+                rstrDataReceived = objWebClient.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strData);
 
                 CheckStatusAndRefreshToken(objWebClient, ref rstrStatus);
 
@@ -82,9 +80,7 @@ namespace PortalShared
 
                 rstrDataSent = strData;
 
-                string strResult = objWebClient.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strData);
-
-                rstrDataReceived = strResult;
+                rstrDataReceived = objWebClient.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strData);
 
                 CheckStatusAndRefreshToken(objWebClient, ref rstrStatus, objUserSession);
             }

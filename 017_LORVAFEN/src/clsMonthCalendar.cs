@@ -164,8 +164,7 @@ namespace LORVAFEN
 
                 // For 15 Mar this gives 1 Mar, so the calendar cannot scroll back into an earlier
                 // month.
-                DateTime dtmMinDate = new DateTime(vdtmDate.Year, vdtmDate.Month, 1);
-                rCalControl.MinDate = dtmMinDate;
+                rCalControl.MinDate = new DateTime(vdtmDate.Year, vdtmDate.Month, 1);
             }
             catch (Exception ex)
             {

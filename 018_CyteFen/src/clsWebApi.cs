@@ -131,9 +131,7 @@ namespace CyteFen
                     );
 
                 // upload
-                string DataReceived = client.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strJSON);
-
-                rstrDataReceived = DataReceived;
+                rstrDataReceived = client.UploadString(GetAPIURI() + strURI, vstrHttpMethod, strJSON);
 
                 return blnSuccess;
             }
@@ -177,10 +175,9 @@ namespace CyteFen
                 client.Encoding = Encoding.UTF8;
 
                 // download
-                string DataReceived = client.DownloadString(GetAPIURI() + strURI);
                 // The raw response string is returned as an object; callers must deserialise it
                 // themselves.
-                robjResponse = DataReceived; // what we've received from the web service
+                robjResponse = client.DownloadString(GetAPIURI() + strURI); // what we've received from the web service
 
                 // check what we've received
                 if (client.ResponseHeaders["X-API-STATUS"] != null)

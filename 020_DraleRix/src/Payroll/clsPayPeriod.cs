@@ -13,9 +13,7 @@ namespace DraleRix.Payroll
         public bool GetMostPopularPayPeriod()
         {
             // Always returns false and does nothing else.
-            bool blnReturn = false;
-
-            return blnReturn;
+            return false;
         }
     }
 }
