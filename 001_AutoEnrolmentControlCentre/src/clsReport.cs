@@ -204,11 +204,11 @@ namespace AutoEnrolmentControlCentre
                 // The data source name must match the dataset name "dsReport" used inside every
                 // report definition. Convert.ChangeType needs the table to be of, or convertible
                 // to, vDataType, or it throws InvalidCastException.
-                ReportDataSource reportDataSource_Temp = new ReportDataSource("dsReport", Convert.ChangeType(vdtReport, vDataType));
+                ReportDataSource objReportDataSource = new ReportDataSource("dsReport", Convert.ChangeType(vdtReport, vDataType));
                 // Sources are cleared first so a reused LocalReport never binds to an older
                 // dataset.
                 rrptLocal.DataSources.Clear();
-                rrptLocal.DataSources.Add(reportDataSource_Temp);
+                rrptLocal.DataSources.Add(objReportDataSource);
             }
             catch (Exception ex)
             {
@@ -224,7 +224,7 @@ namespace AutoEnrolmentControlCentre
             if (ilsStreams == null || ilsStreams.Count == 0)
                 throw new Exception("No stream to print.");
 
-            PrintDocument printDoc_Temp = new PrintDocument();
+            PrintDocument objPrintDocument = new PrintDocument();
             // With no printers installed the method returns quietly and nothing is printed or
             // reported.
             if (PrinterSettings.InstalledPrinters.Count > 0)
@@ -240,18 +240,18 @@ namespace AutoEnrolmentControlCentre
                     ps = objPrinterSettings;
                 }
 
-                printDoc_Temp.PrinterSettings = ps;
+                objPrintDocument.PrinterSettings = ps;
                 // IsValid is false when the chosen printer name does not match an installed
                 // printer.
-                if (!printDoc_Temp.PrinterSettings.IsValid)
+                if (!objPrintDocument.PrinterSettings.IsValid)
                 {
                     throw new Exception("Cannot find the default printer.");
                 }
                 else
                 {
-                    printDoc_Temp.PrintPage += new PrintPageEventHandler(printDoc_PrintPage);
+                    objPrintDocument.PrintPage += new PrintPageEventHandler(printDoc_PrintPage);
                     intCurrentPageIndex = 0;
-                    printDoc_Temp.Print();
+                    objPrintDocument.Print();
                 }
             }
         }
@@ -259,7 +259,7 @@ namespace AutoEnrolmentControlCentre
         {
             // Each stream in ilsStreams holds one rendered page, in page order, and
             // intCurrentPageIndex must point at the next one to draw.
-            Metafile Metafile_Temp = new Metafile(ilsStreams[intCurrentPageIndex]);
+            Metafile objMetafile = new Metafile(ilsStreams[intCurrentPageIndex]);
             // The rectangle is shifted up and left by the printer's hard margins because Graphics
             // origin starts inside the unprintable area; drawing at PageBounds without this offset
             // would push each page image right and down by that margin.
@@ -267,7 +267,7 @@ namespace AutoEnrolmentControlCentre
             // The page is filled white before the image is drawn so transparent areas of the
             // metafile print on a clean background.
             e.Graphics.FillRectangle(Brushes.White, ObjRectangle);
-            e.Graphics.DrawImage(Metafile_Temp, ObjRectangle);
+            e.Graphics.DrawImage(objMetafile, ObjRectangle);
             intCurrentPageIndex++;
             // The PrintPage handler is called once per page, so stopping when the index reaches
             // the stream count prints exactly one page per rendered EMF stream.
