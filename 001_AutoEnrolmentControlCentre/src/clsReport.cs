@@ -586,7 +586,7 @@ namespace AutoEnrolmentControlCentre
                             }
                             else
                             {
-                                blnReturn = objPensionFund.GetAutoEnrolmentLetterByAutoEnrolHistory(Convert.ToInt32(vobjSelectionGlobalReport.intAutoEnrolHistoryPKs[0]), ref rdtAELetters);
+                                blnReturn = objPensionFund.GetAutoEnrolmentLetterByAutoEnrolHistory(vobjSelectionGlobalReport.intAutoEnrolHistoryPKs[0], ref rdtAELetters);
                             }
                             break;
                     }
