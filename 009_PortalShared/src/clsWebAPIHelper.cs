@@ -375,21 +375,21 @@ namespace PortalShared
                 
                 if (DraleRix.Generic.clsMath.IsNumber(strEnvironment))
                 {
-                    if (Convert.ToInt32(strEnvironment) == 3)          // For ME
+                    if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Prod)          // For ME
                     {
                         strReturn = strForME + strForMI;
                     }
-                    else if (Convert.ToInt32(strEnvironment) == 2)     // For PE
+                    else if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Stage)     // For PE
                     {
                         strReturn = strForPE + strForPI;
                     }
-                    else if (Convert.ToInt32(strEnvironment) == 1)     // For SE
+                    else if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Test)     // For SE
                     {
                         strReturn = strForSE + strForSI;
                     }
                     else                                               // For DE
                     {
-                        if (Convert.ToInt32(strEnvironment) == 0)     
+                        if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Local)     
                         {
                           strReturn = strForDE+ strForDI;
                         }                      
