@@ -361,44 +361,44 @@ namespace PortalShared
 
             //Local
             string strEnvironment = "";
-            string strForME = "http://p1.portal.example/"; // PUBLIC
-            string strForMI = "api/v0.2/";
-            string strForPE = "http://s1.portal.example/"; // STAGING
-            string strForPI = "api/v0.2/";
-            string strForSE = "http://t1.portal.example/"; // TEST
-            string strForSI = "api/v0.2/";
-            string strForDE = "http://localhost:55038/"; // LOCAL
-            string strForDI = "api/v0.2/";
+            string strProdURI = "http://p1.portal.example/"; // PUBLIC
+            string strProdAPI = "api/v0.2/";
+            string strStageURI = "http://s1.portal.example/"; // STAGING
+            string strStageAPI = "api/v0.2/";
+            string strTestURI = "http://t1.portal.example/"; // TEST
+            string strTestAPI = "api/v0.2/";
+            string strLocalURI = "http://localhost:55038/"; // LOCAL
+            string strLocalAPI = "api/v0.2/";
             try
             {
                 strEnvironment = (string)Microsoft.Win32.Registry.GetValue(@"HKEY_LOCAL_MACHINE\SOFTWARE\TALMEVIK", "Environment", null);
                 
                 if (DraleRix.Generic.clsMath.IsNumber(strEnvironment))
                 {
-                    if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Prod)          // For ME
+                    if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Prod)
                     {
-                        strReturn = strForME + strForMI;
+                        strReturn = strProdURI + strProdAPI;
                     }
-                    else if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Stage)     // For PE
+                    else if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Stage)
                     {
-                        strReturn = strForPE + strForPI;
+                        strReturn = strStageURI + strStageAPI;
                     }
-                    else if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Test)     // For SE
+                    else if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Test)
                     {
-                        strReturn = strForSE + strForSI;
+                        strReturn = strTestURI + strTestAPI;
                     }
-                    else                                               // For DE
+                    else
                     {
                         if (Convert.ToInt32(strEnvironment) == (int)DraleRix.clsEnums.Environment.Local)     
                         {
-                          strReturn = strForDE+ strForDI;
+                          strReturn = strLocalURI+ strLocalAPI;
                         }                      
                     }
                 }
                 else
                 {
                     // For Dev - No registry value or non-numeric value
-                    strReturn = "http://localhost:55038/" + strForDI; // For Dev
+                    strReturn = "http://localhost:55038/" + strLocalAPI; // For Dev
                 }
             }
             catch (Exception e)
