@@ -29,9 +29,9 @@ namespace CyteFen
             string strResponseBody = "";
 
             bool blnResult = true;
-            clsTransaction robjPortalTransaction = new clsTransaction();
+            clsTransaction objPortalTransaction = new clsTransaction();
 
-            object strResponseTmp = new object();
+            object objResponse = new object();
 
             clsAuthenticateResponse objAuthResult = new clsAuthenticateResponse();
 
@@ -54,10 +54,10 @@ namespace CyteFen
                         MissingMemberHandling = MissingMemberHandling.Ignore
                     };
 
-                    if (clsWebApi.SubmitAuthenticateToPortal(URL, strPortalUsername, strPortalPassword, ref strResponseTmp, ref strResponseBody, ref rlsMessage))
+                    if (clsWebApi.SubmitAuthenticateToPortal(URL, strPortalUsername, strPortalPassword, ref objResponse, ref strResponseBody, ref rlsMessage))
                     {
-                        strResponse = (string)strResponseTmp;
-                        objAuthResult = JsonConvert.DeserializeObject<clsAuthenticateResponse>((string)strResponseTmp, settings);
+                        strResponse = (string)objResponse;
+                        objAuthResult = JsonConvert.DeserializeObject<clsAuthenticateResponse>((string)objResponse, settings);
 
                         // Success is judged from strResponseBody, which is separate from the
                         // objResult.strStatus checked below. Both must be "SUCCESS" for a true
@@ -70,7 +70,7 @@ namespace CyteFen
 
                             // On success a failed transaction insert sets false without adding a
                             // message of its own.
-                            if (!robjPortalTransaction.CreateNewTransactionInTalmevik(
+                            if (!objPortalTransaction.CreateNewTransactionInTalmevik(
                                 robjUserSession.strSessionToken,
                                 URL,
                                 strResponse,
@@ -94,7 +94,7 @@ namespace CyteFen
                         {
                             // On failure there is no session token, so the attempt is logged under
                             // the literal "No Session".
-                            if (!robjPortalTransaction.CreateNewTransactionInTalmevik(
+                            if (!objPortalTransaction.CreateNewTransactionInTalmevik(
                                 "No Session",
                                 URL,
                                 strResponse,
@@ -121,12 +121,12 @@ namespace CyteFen
                 }
                 else
                 {
-                    clsMessage robjMessage = new clsMessage();
+                    clsMessage objMessage = new clsMessage();
 
-                    robjMessage.MessageTitle = "Authentication Error";
-                    robjMessage.MessageDescription = "Portal credentials not found. Please ensure that they have been provided.";
-                    robjMessage.MessageType = DraleRix.Generic.Enums.MessageType.Exception;
-                    rlsMessage.Add(robjMessage);
+                    objMessage.MessageTitle = "Authentication Error";
+                    objMessage.MessageDescription = "Portal credentials not found. Please ensure that they have been provided.";
+                    objMessage.MessageType = DraleRix.Generic.Enums.MessageType.Exception;
+                    rlsMessage.Add(objMessage);
                     blnResult = false;
                 }
             }

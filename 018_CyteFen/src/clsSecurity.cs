@@ -121,18 +121,18 @@ namespace CyteFen
         /// </summary>
         public static clsUserSession GetUserSessionObject()
         {
-            clsUserSession robjUserSession = new clsUserSession();
+            clsUserSession objUserSession = new clsUserSession();
 
             try
             {
-                robjUserSession = (clsUserSession)HttpContext.Current.Session["USER_SESSION"];
+                objUserSession = (clsUserSession)HttpContext.Current.Session["USER_SESSION"];
             }
             catch (Exception)
             {
                 return null;
             }
 
-            return robjUserSession;
+            return objUserSession;
         }
     }
 }

@@ -15,7 +15,7 @@ namespace CyteFen
         public static bool ValidateResponse(string strResult, string strMessage, ref List<clsMessage> rlsBLLError)
         {
             bool blnResult;
-            clsMessage robjMessage = new clsMessage();
+            clsMessage objMessage = new clsMessage();
 
             try
             {
@@ -28,12 +28,12 @@ namespace CyteFen
                 else if (strResult == "BAD TOKEN")
                 {
                     blnResult = false;
-                    robjMessage.MessageTitle = "Bad Token";
-                    robjMessage.MessageDescription = strMessage;
-                    robjMessage.MessageLocation = "Validate Response";
-                    robjMessage.MessageType = DraleRix.Generic.Enums.MessageType.Exception;
+                    objMessage.MessageTitle = "Bad Token";
+                    objMessage.MessageDescription = strMessage;
+                    objMessage.MessageLocation = "Validate Response";
+                    objMessage.MessageType = DraleRix.Generic.Enums.MessageType.Exception;
 
-                    rlsBLLError.Add(robjMessage);
+                    rlsBLLError.Add(objMessage);
                 }
                 else
                 {
