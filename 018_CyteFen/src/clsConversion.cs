@@ -23,15 +23,15 @@ namespace CyteFen.Complex
             {
                 PropertyInfo[] propInfos;
 
-                Type generic = typeof(List<>); // Type
-                Type btargetType = generic.MakeGenericType(typ); // Type
-                IList returnValueType = (IList)Activator.CreateInstance(btargetType); // List(Of objectType)
+                Type typGenericList = typeof(List<>); // Type
+                Type typListType = typGenericList.MakeGenericType(typ); // Type
+                IList lstItems = (IList)Activator.CreateInstance(typListType); // List(Of typ)
 
                 propInfos = typ.GetProperties();
 
                 foreach (DataRow dr in dt.Rows)
                 {
-                    object objectType = Activator.CreateInstance(typ);
+                    object objItem = Activator.CreateInstance(typ);
 
                     foreach (PropertyInfo propInfo in propInfos)
                     {
@@ -39,14 +39,14 @@ namespace CyteFen.Complex
                         // name.
                         if (GetExcludePropertyState(propInfo.Name, vblnInsert))
                         {
-                            objectType.GetType().GetProperty(propInfo.Name).SetValue(objectType, dr[propInfo.Name], null);
+                            objItem.GetType().GetProperty(propInfo.Name).SetValue(objItem, dr[propInfo.Name], null);
                         }
                     }
 
-                    returnValueType.Add(objectType);
+                    lstItems.Add(objItem);
                 }
 
-                return returnValueType;
+                return lstItems;
             }
             catch (Exception ex)
             {
@@ -66,7 +66,7 @@ namespace CyteFen.Complex
             {
                 PropertyInfo[] propInfos;
 
-                object objectType = Activator.CreateInstance(typ);
+                object objItem = Activator.CreateInstance(typ);
 
                 propInfos = typ.GetProperties();
 
@@ -74,11 +74,11 @@ namespace CyteFen.Complex
                 {
                     if (GetExcludePropertyState(propInfo.Name, vblnInsert))
                     {
-                        objectType.GetType().GetProperty(propInfo.Name).SetValue(objectType, dr[propInfo.Name], null);
+                        objItem.GetType().GetProperty(propInfo.Name).SetValue(objItem, dr[propInfo.Name], null);
                     }
                 }
 
-                return objectType;
+                return objItem;
             }
             catch (Exception ex)
             {
@@ -98,7 +98,7 @@ namespace CyteFen.Complex
             {
                 PropertyInfo[] propInfos;
 
-                object objectType = Activator.CreateInstance(typ);
+                object objItem = Activator.CreateInstance(typ);
 
                 propInfos = typ.GetProperties();
 
@@ -106,11 +106,11 @@ namespace CyteFen.Complex
                 {
                     if (GetExcludePropertyState(propInfo.Name, vblnInsert))
                     {
-                        objectType.GetType().GetProperty(propInfo.Name).SetValue(objectType, dt.Rows[0][propInfo.Name], null);
+                        objItem.GetType().GetProperty(propInfo.Name).SetValue(objItem, dt.Rows[0][propInfo.Name], null);
                     }
                 }
 
-                return objectType;
+                return objItem;
             }
             catch (Exception ex)
             {
