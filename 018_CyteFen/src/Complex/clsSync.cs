@@ -151,11 +151,11 @@ namespace CyteFen.Complex
                     //get additioninal deduction
                     if (lclsPortalAdditionDeduction.GetPortalAdditionDeductionRowsPendingUploadByCompany(vlngFKCompany, ref ldstPortalAdditionDeduction))
                     {
-                        // The result is cast through object because the conversion's declared
-                        // return type is not the typed list. If the runtime list type differs from
+                        // The result is cast because the conversion's declared return type is
+                        // IList, not the typed list. If the runtime list type differs from
                         // List<clsAdditionDeduction>, this cast throws. The same pattern is used
                         // for every list below.
-                        llstAdditionDeductions = (List<clsAdditionDeduction>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalAdditionDeduction.CopyToDataTable(), lclsAdditionDeduction.GetType(), true);
+                        llstAdditionDeductions = (List<clsAdditionDeduction>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalAdditionDeduction.CopyToDataTable(), lclsAdditionDeduction.GetType(), true);
                         // This message is added while the records are being collected, before the
                         // package is submitted.
                         rlsMessages.Add(new DraleRix.Generic.clsMessage("Addition Deduction", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
@@ -170,7 +170,7 @@ namespace CyteFen.Complex
                     //get division
                     if (lclsPortalDivision.GetPortalDivisionRowsPendingUploadByCompany(vlngFKCompany, ref ldstPortalDivision))
                     {
-                        llstDivisions = (List<clsDivision>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalDivision.CopyToDataTable(), lclsDivision.GetType(), true);
+                        llstDivisions = (List<clsDivision>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalDivision.CopyToDataTable(), lclsDivision.GetType(), true);
                         rlsMessages.Add(new DraleRix.Generic.clsMessage("Division", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
                     }
                     else
@@ -181,7 +181,7 @@ namespace CyteFen.Complex
                     //get department
                     if (lclsPortalDepartment.GetPortalDepartmentRowsPendingUploadByCompany(vlngFKCompany, ref ldstPortalDepartment))
                     {
-                        llstDepartments = (List<clsDepartment>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalDepartment.CopyToDataTable(), lclsDepartment.GetType(), true);
+                        llstDepartments = (List<clsDepartment>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalDepartment.CopyToDataTable(), lclsDepartment.GetType(), true);
                         rlsMessages.Add(new DraleRix.Generic.clsMessage("Department", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
                     }
                     else
@@ -192,7 +192,7 @@ namespace CyteFen.Complex
                     //get location
                     if (lclsPortalLocation.GetPortalLocationRowsPendingUploadByCompany(vlngFKCompany, ref ldstPortalLocation))
                     {
-                        llstLocations = (List<clsLocation>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalLocation.CopyToDataTable(), lclsLocation.GetType(), true);
+                        llstLocations = (List<clsLocation>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalLocation.CopyToDataTable(), lclsLocation.GetType(), true);
                         rlsMessages.Add(new DraleRix.Generic.clsMessage("Location", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
                     }
                     else
@@ -203,7 +203,7 @@ namespace CyteFen.Complex
                     //get EOY Total
                     if (lclsPortalEOYTotal.GetPortalEOYTotalRowsPendingUploadByCompany(vlngFKCompany, ref ldstEOYTotal))
                     {
-                        llstEOYTotals = (List<clsEOYTotal>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstEOYTotal.CopyToDataTable(), lclsEOYTotal.GetType(), true);
+                        llstEOYTotals = (List<clsEOYTotal>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstEOYTotal.CopyToDataTable(), lclsEOYTotal.GetType(), true);
                         rlsMessages.Add(new DraleRix.Generic.clsMessage("EOY Total", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
                     }
                     else
@@ -214,7 +214,7 @@ namespace CyteFen.Complex
                     //get pension fund
                     if (lclsPortalPensionFund.GetPortalPensionFundRowsPendingUploadByCompany(vlngFKCompany, ref ldstPortalPensionFund))
                     {
-                        llstPensionFunds = (List<clsPensionFund>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPensionFund.CopyToDataTable(), lclsPensionFund.GetType(), true);
+                        llstPensionFunds = (List<clsPensionFund>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPensionFund.CopyToDataTable(), lclsPensionFund.GetType(), true);
                         rlsMessages.Add(new DraleRix.Generic.clsMessage("Pension Fund", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
                     }
                     else
@@ -320,7 +320,7 @@ namespace CyteFen.Complex
                         {
                             // The conversion runs only when rows were found, because
                             // CopyToDataTable throws when it is given no rows.
-                            llstSrcEmployeePensionFund = (List<clsEmployeePensionFund>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalEmployeePensionFund.CopyToDataTable(), lclsEmployeePensionFund.GetType(), true);
+                            llstSrcEmployeePensionFund = (List<clsEmployeePensionFund>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalEmployeePensionFund.CopyToDataTable(), lclsEmployeePensionFund.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Employee Pension Fund", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             //assign to complex
@@ -445,7 +445,7 @@ namespace CyteFen.Complex
                         {
                             // The conversion stays inside the branch that found rows because
                             // CopyToDataTable throws when it is given no rows.
-                            llstPayAdditionDeductions = (List<clsPayAdditionDeduction>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayAdditionDeduction.CopyToDataTable(), lclsPayAdditionDeduction.GetType(), true);
+                            llstPayAdditionDeductions = (List<clsPayAdditionDeduction>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayAdditionDeduction.CopyToDataTable(), lclsPayAdditionDeduction.GetType(), true);
                             // One message is added for each pay and category found, so the message
                             // list grows with the number of pays times the number of categories
                             // that have records.
@@ -457,7 +457,7 @@ namespace CyteFen.Complex
                         //get pay aeo
                         if (lclsPortalPayAEO.GetPortalPayAEORowByPay(lrowPay.lngPKPay, ref ldstPortalPayAEO))
                         {
-                            llstPayAEO = (List<clsPayAEO>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayAEO.CopyToDataTable(), lclsPayAEO.GetType(), true);
+                            llstPayAEO = (List<clsPayAEO>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayAEO.CopyToDataTable(), lclsPayAEO.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("AEO", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PayAEOs = llstPayAEO;
@@ -466,7 +466,7 @@ namespace CyteFen.Complex
                         //get pay holiday
                         if (lclsPortalPayHoliday.GetPortalPayHolidayRowByPay(lrowPay.lngPKPay, ref ldstPortalPayHoliday))
                         {
-                            llstPayHoliday = (List<clsPayHoliday>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayHoliday.CopyToDataTable(), lclsPayHoliday.GetType(), true);
+                            llstPayHoliday = (List<clsPayHoliday>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayHoliday.CopyToDataTable(), lclsPayHoliday.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay Holiday", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PayHolidays = llstPayHoliday;
@@ -475,7 +475,7 @@ namespace CyteFen.Complex
                         //get pay ni
                         if (lclsPortalPayNI.GetPortalPayNIRowByPay(lrowPay.lngPKPay, ref ldstPortalPayNI))
                         {
-                            llstPayNI = (List<clsPayNI>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayNI.CopyToDataTable(), lclsPayNI.GetType(), true);
+                            llstPayNI = (List<clsPayNI>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayNI.CopyToDataTable(), lclsPayNI.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay NI", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PayNIs = llstPayNI;
@@ -484,7 +484,7 @@ namespace CyteFen.Complex
                         //get pay pension fund
                         if (lclsPortalPayPensionFund.GetPortalPayPensionFundRowByPay(lrowPay.lngPKPay, ref ldstPortalPayPensionFund))
                         {
-                            llstPayPensionFund = (List<clsPayPensionFund>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayPensionFund.CopyToDataTable(), lclsPayPensionFund.GetType(), true);
+                            llstPayPensionFund = (List<clsPayPensionFund>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPayPensionFund.CopyToDataTable(), lclsPayPensionFund.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay Pension Fund", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PayPensionFunds = llstPayPensionFund;
@@ -493,7 +493,7 @@ namespace CyteFen.Complex
                         //get pay sap
                         if (lclsPortalPaySAP.GetPortalPaySAPRowByPay(lrowPay.lngPKPay, ref ldstPortalPaySAP))
                         {
-                            llstPaySAP = (List<clsPaySAP>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySAP.CopyToDataTable(), lclsPaySAP.GetType(), true);
+                            llstPaySAP = (List<clsPaySAP>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySAP.CopyToDataTable(), lclsPaySAP.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay SAP", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PaySAPs = llstPaySAP;
@@ -502,7 +502,7 @@ namespace CyteFen.Complex
                         //get pay shared pl
                         if (lclsPortalPaySharedPL.GetPortalPaySharedPLByPay(lrowPay.lngPKPay, ref ldstPortalPaySharedPL))
                         {
-                            llstPaySharedPL = (List<clsPaySharedPL>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySharedPL.CopyToDataTable(), lclsPaySharedPL.GetType(), true);
+                            llstPaySharedPL = (List<clsPaySharedPL>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySharedPL.CopyToDataTable(), lclsPaySharedPL.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay SAP", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PaySharedPLs = llstPaySharedPL;
@@ -511,7 +511,7 @@ namespace CyteFen.Complex
                         //get pay sick
                         if (lclsPortalPaySick.GetPortalPaySickRowByPay(lrowPay.lngPKPay, ref ldstPortalPaySick))
                         {
-                            llstPaySick = (List<clsPaySick>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySick.CopyToDataTable(), lclsPaySick.GetType(), true);
+                            llstPaySick = (List<clsPaySick>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySick.CopyToDataTable(), lclsPaySick.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay Sick", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PaySicks = llstPaySick;
@@ -520,7 +520,7 @@ namespace CyteFen.Complex
                         //get pay smp
                         if (lclsPortalPaySMP.GetPortalPaySMPRowByPay(lrowPay.lngPKPay, ref ldstPortalPaySMP))
                         {
-                            llstPaySMP = (List<clsPaySMP>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySMP.CopyToDataTable(), lclsPaySMP.GetType(), true);
+                            llstPaySMP = (List<clsPaySMP>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySMP.CopyToDataTable(), lclsPaySMP.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay SMP", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PaySMPs = llstPaySMP;
@@ -529,7 +529,7 @@ namespace CyteFen.Complex
                         //get pay spp
                         if (lclsPortalPaySPP.GetPortalPaySPPRowByPay(lrowPay.lngPKPay, ref ldstPortalPaySPP))
                         {
-                            llstPaySPP = (List<clsPaySPP>)(object)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySPP.CopyToDataTable(), lclsPaySPP.GetType(), true);
+                            llstPaySPP = (List<clsPaySPP>)Complex.clsConversion.PopulateObjectListFromDataTable(ldstPortalPaySPP.CopyToDataTable(), lclsPaySPP.GetType(), true);
                             rlsMessages.Add(new DraleRix.Generic.clsMessage("Pay SPP", lstrMessageHeading, "Records synchronised", DraleRix.Generic.Enums.MessageType.Success));
 
                             lclsPayComplex.PaySPPs = llstPaySPP;
