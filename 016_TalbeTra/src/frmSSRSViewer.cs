@@ -119,10 +119,10 @@ namespace TalbeTra
             LocalReport objLocalReport = new LocalReport();
             clsReportPrinting objclsReportPrinting = new clsReportPrinting();
             clsDALCompany objclsDALCompany = new clsDALCompany();
-            BELNETIX.dstCompany.tblCompanyDataTable dtbl = new BELNETIX.dstCompany.tblCompanyDataTable();
+            BELNETIX.dstCompany.tblCompanyDataTable dtCompany = new BELNETIX.dstCompany.tblCompanyDataTable();
             List<clsBLLMessage> lsBLLError = new List<clsBLLMessage>();
             clsBLLMessage objclsBLLMessage = new clsBLLMessage();
-            List<DraleRix.Generic.clsMessage> ls = new List<DraleRix.Generic.clsMessage>();
+            List<DraleRix.Generic.clsMessage> lsSharedMessage = new List<DraleRix.Generic.clsMessage>();
 
             try
             {
@@ -162,12 +162,12 @@ namespace TalbeTra
                     string strExportFileName = "";
 
                     // Get Company Name
-                    dtbl = new BELNETIX.dstCompany.tblCompanyDataTable();
+                    dtCompany = new BELNETIX.dstCompany.tblCompanyDataTable();
                     // If the company row is not found the name stays empty and the file name
                     // begins with a space.
-                    if (objclsDALCompany.SelectRow(mobjSelection.intFKCompany, ref dtbl))
+                    if (objclsDALCompany.SelectRow(mobjSelection.intFKCompany, ref dtCompany))
                     {
-                        strCompany = dtbl[0].strCompanyName;
+                        strCompany = dtCompany[0].strCompanyName;
                     }
 
                     // A single period gives "... Month 3"; a range gives "... Month 3 to 5".
@@ -186,7 +186,7 @@ namespace TalbeTra
                     // Export happens only when the PDF folder exists or can be created; otherwise
                     // the shared messages are converted and handed back through mlsBLLError and
                     // nothing is written.
-                    if (DraleRix.Generic.clsIO.CheckAndCreateDirectory(strPath, ref ls))
+                    if (DraleRix.Generic.clsIO.CheckAndCreateDirectory(strPath, ref lsSharedMessage))
                     {
                         // A file of the same name in this folder is targeted again for the same
                         // company and periods.
@@ -194,7 +194,7 @@ namespace TalbeTra
                     }
                     else
                     {
-                        objclsBLLMessage.ConvertSharedMessageToBLLMessage(ls, ref lsBLLError);
+                        objclsBLLMessage.ConvertSharedMessageToBLLMessage(lsSharedMessage, ref lsBLLError);
                         mlsBLLError = lsBLLError;
                         mlsExportError = lsBLLError;
                     }
