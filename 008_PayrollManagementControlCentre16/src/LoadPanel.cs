@@ -293,7 +293,7 @@ namespace PayrollManagementControlCentre1617
         {
             int intNoErrors = m_ErrorList.Where(a => a.MessageType == clsEnum.enmMessageType.Error).Count(); 
             int intNoWarnings = m_ErrorList.Where(a => a.MessageType == clsEnum.enmMessageType.Warning).Count();
-            int intNoInfomrations = m_ErrorList.Where(a => a.MessageType == clsEnum.enmMessageType.Information).Count();
+            int intNoInformations = m_ErrorList.Where(a => a.MessageType == clsEnum.enmMessageType.Information).Count();
             int intNoSystemErrors = m_ErrorList.Where(a => a.MessageType == clsEnum.enmMessageType.SystemError).Count();
 
             if (intNoErrors > 0)
@@ -308,7 +308,7 @@ namespace PayrollManagementControlCentre1617
             {
                 DisplayWarningPanel(strMessageTitle);
             }
-            else if (intNoInfomrations > 0)
+            else if (intNoInformations > 0)
             {
                 DisplayInformationPanel(strMessageTitle);
             }
