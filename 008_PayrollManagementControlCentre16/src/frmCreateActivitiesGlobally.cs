@@ -127,26 +127,25 @@ namespace PayrollManagementControlCentre1617
 
         private void populateAssignedToComboBox()
         {
-            // In this form blnErrors == true means the call succeeded, and false means it failed.
-            bool blnErrors = true;
+            bool blnSuccess = true;
             clsComboBox objComboBox = new clsComboBox();
 
             try
             {
                 objComboBox.cboControl = cboAssignedTo;
-                blnErrors =
+                blnSuccess =
                     objComboBox.PopulateUsers(
                         objComboBox, BELNETIX.clsEnum.enmUserKeyFieldsOrder.enmLastnameFirstnameUsername);
             }
             catch (System.Data.SqlClient.SqlException objSQLEx)
             {
-                blnErrors = false;
+                blnSuccess = false;
                 objMessage = new clsMessage();
                 objMessage.DisplayExceptionError(objSQLEx);
             }
             catch (Exception ex)
             {
-                blnErrors = false;
+                blnSuccess = false;
                 objMessage = new clsMessage();
                 objMessage.DisplayExceptionError(ex);
             }
@@ -154,25 +153,25 @@ namespace PayrollManagementControlCentre1617
 
         private void populateOwnerComboBox()
         {
-            bool blnErrors = true;
+            bool blnSuccess = true;
             clsComboBox objComboBox = new clsComboBox();
 
             try
             {
                 objComboBox.cboControl = cboOwner;
-                blnErrors =
+                blnSuccess =
                     objComboBox.PopulateUsers(
                         objComboBox, BELNETIX.clsEnum.enmUserKeyFieldsOrder.enmLastnameFirstnameUsername);
             }
             catch (System.Data.SqlClient.SqlException objSQLEx)
             {
-                blnErrors = false;
+                blnSuccess = false;
                 objMessage = new clsMessage();
                 objMessage.DisplayExceptionError(objSQLEx);
             }
             catch (Exception ex)
             {
-                blnErrors = false;
+                blnSuccess = false;
                 objMessage = new clsMessage();
                 objMessage.DisplayExceptionError(ex);
             }
@@ -216,7 +215,7 @@ namespace PayrollManagementControlCentre1617
         /// </summary>
         private void bgWorker_DoWork(object sender, DoWorkEventArgs e)
         {
-            bool blnErrors = true;
+            bool blnSuccess = true;
             clsBLLMessage objMsg;
 
             int intEnumRescheduleAction_CreateNextEntryFromThis = 3;
@@ -268,9 +267,9 @@ namespace PayrollManagementControlCentre1617
                 }
                 else
                 {
-                    blnErrors = objCompany.GetCompanyRows(ref tblAllCompanies);
+                    blnSuccess = objCompany.GetCompanyRows(ref tblAllCompanies);
 
-                    if (blnErrors)
+                    if (blnSuccess)
                     {
                         if (objLUActivityType.GetLUActivityTypeRows(ref tblActivityTypeCreateNext))
                         {
@@ -288,10 +287,10 @@ namespace PayrollManagementControlCentre1617
                         }
                         else
                         {
-                            blnErrors = false;
+                            blnSuccess = false;
                         }
 
-                        if (blnErrors)
+                        if (blnSuccess)
                         {
                             intCurrentCompany = 1;
                             intTotalCompanies = tblAllCompanies.Rows.Count;
@@ -306,7 +305,7 @@ namespace PayrollManagementControlCentre1617
 
                                 // The row count, not this return value, decides whether the
                                 // company is handled.
-                                blnErrors =
+                                blnSuccess =
                                     objCompanyActivity.GetRowsByFKCompany(
                                         tblRowCompany.lngPKCompany, ref tblCompanyActivity);
 
@@ -317,7 +316,7 @@ namespace PayrollManagementControlCentre1617
                                 // nothing but is still reported as "Activities Created".
                                 if (tblCompanyActivity.Rows.Count == 0)
                                 {
-                                    blnErrors =
+                                    blnSuccess =
                                         objLUPayFrequency.GetLUPayFrequencyInOperationForCompany(
                                             tblRowCompany.lngPKCompany, ref tblLUPayFrequency);
 
@@ -409,12 +408,12 @@ namespace PayrollManagementControlCentre1617
 
                                                 // A null section-activity row means the activity is
                                                 // linked to the company and to no section.
-                                                blnErrors =
+                                                blnSuccess =
                                                     objActivity.SaveActivityRecord(
                                                         objPeriodSelection, DateTime.Now, tblActivityRow,
                                                         true, tblCompanyActivityRow, tblSectionActivityRow);
 
-                                                if (!blnErrors)
+                                                if (!blnSuccess)
                                                 {
                                                     // Throwing stops the loops for all remaining
                                                     // companies. The exception reaches
@@ -434,9 +433,9 @@ namespace PayrollManagementControlCentre1617
                                     intCurrentCompany++;
                                     bgWorker.ReportProgress(1);
 
-                                    // blnErrors holds the result of the last call that set it,
+                                    // blnSuccess holds the result of the last call that set it,
                                     // either the pay-frequency lookup or the final save.
-                                    if (blnErrors)
+                                    if (blnSuccess)
                                     {
                                         objMsg = new clsBLLMessage();
                                         objMsg.MessageTitle = "Activities Created";
@@ -480,7 +479,7 @@ namespace PayrollManagementControlCentre1617
             }
             catch (Exception ex)
             {
-                blnErrors = false;
+                blnSuccess = false;
                 // The rethrown exception ends DoWork, and BackgroundWorker hands it to
                 // RunWorkerCompleted in e.Error.
                 throw ex;
