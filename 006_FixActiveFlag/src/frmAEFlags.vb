@@ -43,8 +43,8 @@ Public Class frmAEFlags
                 prgEmployees.Maximum = lstAEEmployees.SelectedItems.Count
                 For i = 0 To lstAEEmployees.SelectedItems.Count - 1
                     lstrFullEmp = lstAEEmployees.SelectedItems(i)
-                    ' List entries are built at 458 as "PK - Company Surname , Forenames Staff No:
-                    ' ...". The key is read from the text before the first hyphen.
+                    ' PopulateList builds list entries as "PK - Company Surname , Forenames Staff
+                    ' No: ...". The key is read from the text before the first hyphen.
                     lngHyphenOneBased = lstrFullEmp.IndexOf("-")
                     ' For "123 - Acme Ltd ...", IndexOf gives 4 and Substring(0, 3) gives "123".
                     ' This relies on the " - " separator written by PopulateList.
@@ -144,7 +144,7 @@ Public Class frmAEFlags
                     ' Label2, and it allows the select-all loops.
                     lstAEEmployees.SelectionMode = SelectionMode.MultiExtended
                     Dim lstrEmployee As String
-                    ' Pairs with EndUpdate at 468. That call sits outside the nested Ifs, so a
+                    ' Pairs with the EndUpdate below. That call sits outside the nested Ifs, so a
                     ' failed connection or an empty result still ends the update.
                     lstAEEmployees.BeginUpdate()
                     If gobjDRADANIX.QGoldSelectRecordset(strTemp, lrecsEmployee, 1) Then
@@ -187,7 +187,7 @@ Public Class frmAEFlags
                                                 Else
                                                     If lrecsHistorical.Fields("lngAutoEnrolType").Value = 6 Then
                                                         ' Records the date as a marker so that later
-                                                        ' enrolment rows are ignored at 425.
+                                                        ' enrolment rows are ignored.
                                                         dtmFinalPensionDate = lrecsHistorical.Fields("dtmTypeDate").Value
                                                         blnChangeActiveFlag = False
                                                     Else
@@ -350,7 +350,7 @@ Public Class frmAEFlags
         AEHistoryFix()
     End Sub
     ''' <summary>
-    ''' Processes every history record dated 2016-04-01 that passes the filter at 648. It deletes
+    ''' Processes every history record dated 2016-04-01 that passes its query's filter. It deletes
     ''' and recreates records and sets flags as needed. Each change is logged to a timestamped text
     ''' file, which is opened at the end.
     ''' </summary>
@@ -510,7 +510,7 @@ Public Class frmAEFlags
 
                                     End If
                                     ' Type 8 rows therefore never reach the flag and recreate
-                                    ' block at 753.
+                                    ' block below.
                                     blnChangeDate = False
                                 Else
                                     If recsAutoEnrolHistory.Fields("lngAutoEnrolType").Value = 9 Then
@@ -584,8 +584,8 @@ Public Class frmAEFlags
                                                 For Each lclsAutoEnrolHistory In lclsAutoEnrolHistorys.CollectionObj
 
                                                     ' blnJanThirteen means the employee still has a type
-                                                    ' 0, 1 or 2 record, so no new type 0 is created at
-                                                    ' 797.
+                                                    ' 0, 1 or 2 record, so no new type 0 is created
+                                                    ' below.
                                                     If lclsAutoEnrolHistory.AutoEnrolType = 0 Or lclsAutoEnrolHistory.AutoEnrolType = 1 Or lclsAutoEnrolHistory.AutoEnrolType = 2 Then
                                                         blnJanThirteen = True
                                                     End If
