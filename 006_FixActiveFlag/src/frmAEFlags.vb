@@ -33,7 +33,7 @@ Public Class frmAEFlags
     Public Function FixAEFlags() As Boolean
         Try
             Dim lclsActiveFlagChangeEmps As clsEmployees
-            Dim i, lngEmployee, lngHyphenOneBased, lngUpdatedCount As Long
+            Dim i, lngEmployee, lngHyphenIndex, lngUpdatedCount As Long
             Dim lstrFullEmp As String
             If lstAEEmployees.SelectedItems.Count > 0 Then
                 prgEmployees.Visible = True
@@ -45,10 +45,10 @@ Public Class frmAEFlags
                     lstrFullEmp = lstAEEmployees.SelectedItems(i)
                     ' PopulateList builds list entries as "PK - Company Surname , Forenames Staff
                     ' No: ...". The key is read from the text before the first hyphen.
-                    lngHyphenOneBased = lstrFullEmp.IndexOf("-")
+                    lngHyphenIndex = lstrFullEmp.IndexOf("-")
                     ' For "123 - Acme Ltd ...", IndexOf gives 4 and Substring(0, 3) gives "123".
                     ' This relies on the " - " separator written by PopulateList.
-                    lngEmployee = CLng(Trim(lstrFullEmp.Substring(0, lngHyphenOneBased - 1)))
+                    lngEmployee = CLng(Trim(lstrFullEmp.Substring(0, lngHyphenIndex - 1)))
                     If IsNumeric(lngEmployee) Then
                         lclsActiveFlagChangeEmps = New clsEmployees
                         If gobjDRADANIX.QGoldSelectEntity("Employee", lngEmployee, lclsActiveFlagChangeEmps) Then
@@ -96,7 +96,7 @@ Public Class frmAEFlags
             Dim strSQLHistorical As String = ""
             Dim strSQLChangeFlag As String
             Dim strPension As String = ""
-            Dim strTemp As String = ""
+            Dim strSQLEmployees As String = ""
             Dim gstrIniFileMissing As String
             Dim blnChangeActiveFlag As Boolean = False
             ' 01/01/1800 is the "no date found" marker. Day and month are equal, so CDate gives
@@ -139,7 +139,7 @@ Public Class frmAEFlags
                     ' Their active flag must be off, they must not be excluded, and
                     ' dtmBFAlreadyPayingIntoAEScheme must not be later than 1901. Ordering by
                     ' company, surname and forenames groups the list by company.
-                    strTemp = "SELECT   tblEmployee.blnQualTransferToAE ,    tblEmployee.lngPKEmployee, tblEmployee.strSurname, tblEmployee.strForenames, tblEmployee.strStaffNo , tblCompany.strCompanyName, tblEmployee.blnActiveAEPension, tblEmployee.blnQualTransferToAE,   tblEmployee.blnAlreadyInQualifyingScheme, tblCompany.dtmDutyStart   FROM            tblEmployee INNER JOIN        tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany " & vbTab & vbTab & " where lngPKEmployee IN (select lngFKEmployee from tblAutoEnrolHistory where lngAutoEnrolType = 0  " & vbTab & vbTab & vbTab & " or  lngAutoEnrolType = 1 or lngAutoEnrolType = 2  or lngAutoEnrolType = 3 or  lngAutoEnrolType = 10 or  lngAutoEnrolType = 11) and  blnActiveAEPension = 0 and dtmBFAlreadyPayingIntoAEScheme <= '01/01/1901' and blnExludedFromAE = 0  order by strcompanyname, strsurname, strforenames"
+                    strSQLEmployees = "SELECT   tblEmployee.blnQualTransferToAE ,    tblEmployee.lngPKEmployee, tblEmployee.strSurname, tblEmployee.strForenames, tblEmployee.strStaffNo , tblCompany.strCompanyName, tblEmployee.blnActiveAEPension, tblEmployee.blnQualTransferToAE,   tblEmployee.blnAlreadyInQualifyingScheme, tblCompany.dtmDutyStart   FROM            tblEmployee INNER JOIN        tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany " & vbTab & vbTab & " where lngPKEmployee IN (select lngFKEmployee from tblAutoEnrolHistory where lngAutoEnrolType = 0  " & vbTab & vbTab & vbTab & " or  lngAutoEnrolType = 1 or lngAutoEnrolType = 2  or lngAutoEnrolType = 3 or  lngAutoEnrolType = 10 or  lngAutoEnrolType = 11) and  blnActiveAEPension = 0 and dtmBFAlreadyPayingIntoAEScheme <= '01/01/1901' and blnExludedFromAE = 0  order by strcompanyname, strsurname, strforenames"
                     ' MultiExtended allows the Ctrl-click and Shift-click selection described in
                     ' Label2, and it allows the select-all loops.
                     lstAEEmployees.SelectionMode = SelectionMode.MultiExtended
@@ -147,7 +147,7 @@ Public Class frmAEFlags
                     ' Pairs with the EndUpdate below. That call sits outside the nested Ifs, so a
                     ' failed connection or an empty result still ends the update.
                     lstAEEmployees.BeginUpdate()
-                    If gobjDRADANIX.QGoldSelectRecordset(strTemp, lrecsEmployee, 1) Then
+                    If gobjDRADANIX.QGoldSelectRecordset(strSQLEmployees, lrecsEmployee, 1) Then
                         'Check whether the recordset is empty.
                         If Not (lrecsEmployee.BOF And lrecsEmployee.EOF) Then
                             'MoveFirst to sets the current record
@@ -346,7 +346,7 @@ Public Class frmAEFlags
         Next
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmdAEHistoryFix.Click
+    Private Sub cmdAEHistoryFix_Click(sender As Object, e As EventArgs) Handles cmdAEHistoryFix.Click
         AEHistoryFix()
     End Sub
     ''' <summary>
@@ -358,7 +358,7 @@ Public Class frmAEFlags
 
 
         Try
-            Dim blnJanThirteen As Boolean
+            Dim blnEnrolmentRecordRemains As Boolean
             Dim strCreateMessage As String = ""
 
 
@@ -386,7 +386,7 @@ Public Class frmAEFlags
             Dim strFirstNames As String = ""
             Dim strPensionEndDate As String = ""
             Dim recsPensionEndDate As ADODB.Recordset
-            Dim strTemp As String = ""
+            Dim strSQLAutoEnrolHistory As String = ""
             Dim gstrIniFileMissing As String
             Dim blnBackToWork As Boolean
 
@@ -440,9 +440,9 @@ Public Class frmAEFlags
                     ' must have lngTaxWM = 12. Because of that last condition in the WHERE clause,
                     ' employees without a tblLastYearPay row are dropped despite the LEFT OUTER
                     ' JOIN.
-                    strTemp = "SELECT tblEmployee.dtmContractualEnrolment , tblEmployee.blnQualTransferToAE , tblAutoEnrolHistory.lngPKAutoEnrolHistory ,  tblEmployee.strSurname, tblEmployee.strForenames,  tblCompany.strCompanyName,  tblCompany.strClientNumber,  tblEmployee.dtmOptInEnrolment , tblLastYearPay.dblGrossPay,tblAutoEnrolHistory.dtmTypeDate, tblAutoEnrolHistory.lngFKEmployee, tblAutoEnrolHistory.lngAutoEnrolType,  tblEmployee.lngAECategory, tblEmployee.blnActiveAEPension,tblCompany.dtmDutyStart ,tblEmployee.dtmJoinDate ,tblEmployee.dtmWorkerPostponeDate ,  tblEmployee.dtmEJPostponementDate  , tblEmployee.blnExludedFromAE,tblEmployee.dtmJobholderOptOut , tblEmployee.dtmContractualEnrolment ,tblEmployee.dtmDOB ,   tblLastYearPay.lngTaxWM,tblEmployee.dtmOptInEnrolment   , blnPostponeAssessonStaging, lngMonthlyPostponement,tblLUPayFrequency.strPayFrequency, blnPostponeNewEmployees, lngMonthlyPostponementNewEmp ,lngMonthlyPostponementEJ , blnEnableEJPostponement     FROM            tblEmployee INNER JOIN   tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany INNER JOIN  tblAutoEnrolHistory ON tblEmployee.lngPKEmployee = tblAutoEnrolHistory.lngFKEmployee INNER JOIN  tblLUPayFrequency ON tblEmployee.lngFKLUPayFrequency = tblLUPayFrequency.lngPKLUPayFrequency LEFT OUTER JOIN  tblLastYearPay ON tblEmployee.lngPKEmployee = tblLastYearPay.lngFKEmployee WHERE       (tblAutoEnrolHistory.dtmTypeDate = '2016-04-01') AND (tblEmployee.dtmJoinDate <> '2016-04-01') AND (tblEmployee.dtmWorkerPostponeDate < '2016-03-31') AND    (tblEmployee.dtmEJPostponementDate < '2016-03-31') AND (tblEmployee.dtmJobholderOptOut = '01/01/1800') AND    (tblLastYearPay.lngTaxWM = 12)   ORDER BY strCompanyName, strsurname DESC"
+                    strSQLAutoEnrolHistory = "SELECT tblEmployee.dtmContractualEnrolment , tblEmployee.blnQualTransferToAE , tblAutoEnrolHistory.lngPKAutoEnrolHistory ,  tblEmployee.strSurname, tblEmployee.strForenames,  tblCompany.strCompanyName,  tblCompany.strClientNumber,  tblEmployee.dtmOptInEnrolment , tblLastYearPay.dblGrossPay,tblAutoEnrolHistory.dtmTypeDate, tblAutoEnrolHistory.lngFKEmployee, tblAutoEnrolHistory.lngAutoEnrolType,  tblEmployee.lngAECategory, tblEmployee.blnActiveAEPension,tblCompany.dtmDutyStart ,tblEmployee.dtmJoinDate ,tblEmployee.dtmWorkerPostponeDate ,  tblEmployee.dtmEJPostponementDate  , tblEmployee.blnExludedFromAE,tblEmployee.dtmJobholderOptOut , tblEmployee.dtmContractualEnrolment ,tblEmployee.dtmDOB ,   tblLastYearPay.lngTaxWM,tblEmployee.dtmOptInEnrolment   , blnPostponeAssessonStaging, lngMonthlyPostponement,tblLUPayFrequency.strPayFrequency, blnPostponeNewEmployees, lngMonthlyPostponementNewEmp ,lngMonthlyPostponementEJ , blnEnableEJPostponement     FROM            tblEmployee INNER JOIN   tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany INNER JOIN  tblAutoEnrolHistory ON tblEmployee.lngPKEmployee = tblAutoEnrolHistory.lngFKEmployee INNER JOIN  tblLUPayFrequency ON tblEmployee.lngFKLUPayFrequency = tblLUPayFrequency.lngPKLUPayFrequency LEFT OUTER JOIN  tblLastYearPay ON tblEmployee.lngPKEmployee = tblLastYearPay.lngFKEmployee WHERE       (tblAutoEnrolHistory.dtmTypeDate = '2016-04-01') AND (tblEmployee.dtmJoinDate <> '2016-04-01') AND (tblEmployee.dtmWorkerPostponeDate < '2016-03-31') AND    (tblEmployee.dtmEJPostponementDate < '2016-03-31') AND (tblEmployee.dtmJobholderOptOut = '01/01/1800') AND    (tblLastYearPay.lngTaxWM = 12)   ORDER BY strCompanyName, strsurname DESC"
 
-                    If gobjDRADANIX.QGoldSelectRecordset(strTemp, recsAutoEnrolHistory, 1) Then
+                    If gobjDRADANIX.QGoldSelectRecordset(strSQLAutoEnrolHistory, recsAutoEnrolHistory, 1) Then
                         If Not (recsAutoEnrolHistory.BOF And recsAutoEnrolHistory.EOF) Then
 
                             prgEmployees.Visible = True
@@ -460,12 +460,12 @@ Public Class frmAEFlags
                                 System.Windows.Forms.Application.DoEvents()
 
                                 ' Per-record state. blnChangeDate, blnBackToWork and
-                                ' blnJanThirteen must not carry over from the previous history
-                                ' row.
+                                ' blnEnrolmentRecordRemains must not carry over from the previous
+                                ' history row.
                                 lngCount = 0
                                 blnChangeDate = False
                                 blnBackToWork = False
-                                blnJanThirteen = False
+                                blnEnrolmentRecordRemains = False
                                 If recsAutoEnrolHistory.Fields("lngFKEmployee").Value = 1676 Then
                                     System.Windows.Forms.Application.DoEvents()
                                 End If
@@ -583,11 +583,11 @@ Public Class frmAEFlags
                                                                                 "") Then
                                                 For Each lclsAutoEnrolHistory In lclsAutoEnrolHistorys.CollectionObj
 
-                                                    ' blnJanThirteen means the employee still has a type
-                                                    ' 0, 1 or 2 record, so no new type 0 is created
-                                                    ' below.
+                                                    ' blnEnrolmentRecordRemains means the employee still has
+                                                    ' a type 0, 1 or 2 record, so no new type 0 is
+                                                    ' created below.
                                                     If lclsAutoEnrolHistory.AutoEnrolType = 0 Or lclsAutoEnrolHistory.AutoEnrolType = 1 Or lclsAutoEnrolHistory.AutoEnrolType = 2 Then
-                                                        blnJanThirteen = True
+                                                        blnEnrolmentRecordRemains = True
                                                     End If
                                                 Next
                                             End If
@@ -630,7 +630,7 @@ Public Class frmAEFlags
                                                 ' A type 0 record is created only when no 0, 1 or 2
                                                 ' record remains and no contractual enrolment date
                                                 ' has been set.
-                                                If Not blnJanThirteen And recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value <= clsDefaultColumnValues.dtm_DEFAULT_VALUE Then
+                                                If Not blnEnrolmentRecordRemains And recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value <= clsDefaultColumnValues.dtm_DEFAULT_VALUE Then
                                                     If CreateAutoEnrolHistory(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 0, dtmTypeDate) = True Then
                                                         strCreateMessage = strCreateMessage & recsAutoEnrolHistory.Fields("strcompanyname").Value & " - " & recsAutoEnrolHistory.Fields("strclientnumber").Value & " - " & recsAutoEnrolHistory.Fields("strsurname").Value & " , " & recsAutoEnrolHistory.Fields("strforenames").Value & " delete month 1 Employee Auto Enrolled Record in AutoEnrol History and create historic record." & vbNewLine
                                                     End If
@@ -720,20 +720,20 @@ Public Class frmAEFlags
     Public Function SetActiveFlagToTrue(vlngPKEmployee As Long,
                                         ByRef rstrMessage As String,
                                         vstrTextforMessage As String) As Boolean
-        Dim lclsEmployee As New clsEmployees
+        Dim lclsEmployees As New clsEmployees
         SetActiveFlagToTrue = False
         ' Errors are re-raised with the same number, source and description. A failure therefore
         ' ends the calling loop through its Catch block.
         On Error GoTo ErrHand
 
-        lclsEmployee = New clsEmployees
+        lclsEmployees = New clsEmployees
 
 
-        If gobjDRADANIX.QGoldSelectEntity(clsQTACBL.gcollEntityConstants("Employee").Name, vlngPKEmployee, lclsEmployee) Then
+        If gobjDRADANIX.QGoldSelectEntity(clsQTACBL.gcollEntityConstants("Employee").Name, vlngPKEmployee, lclsEmployees) Then
 
 
-            lclsEmployee(1).ActiveAEPension = True
-            If gobjDRADANIX.QGoldUpdateEntity(clsQTACBL.gcollEntityConstants("Employee").Name, lclsEmployee(1)) Then
+            lclsEmployees(1).ActiveAEPension = True
+            If gobjDRADANIX.QGoldUpdateEntity(clsQTACBL.gcollEntityConstants("Employee").Name, lclsEmployees(1)) Then
                 rstrMessage = rstrMessage & vstrTextforMessage
             End If
 
@@ -744,7 +744,7 @@ Public Class frmAEFlags
         Exit Function
 
 ErrHand:
-        lclsEmployee = Nothing
+        lclsEmployees = Nothing
         With Err
             .Raise(Err.Number, .Source, Err.Description)
         End With
