@@ -97,7 +97,6 @@ Public Class frmAEFlags
             Dim strSQLChangeFlag As String
             Dim strPension As String = ""
             Dim strSQLEmployees As String = ""
-            Dim gstrIniFileMissing As String
             Dim blnChangeActiveFlag As Boolean = False
             ' 01/01/1800 is the "no date found" marker. Day and month are equal, so CDate gives
             ' the same value under either day/month order.
@@ -108,8 +107,7 @@ Public Class frmAEFlags
             'Checking if PayRoll.ini file exists (if so, then acts accordingly)
             If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & "datafiles\" & gstr_INI_FILE_NAME) Then
                 ' End stops the whole application at once, without closing the form normally.
-                gstrIniFileMissing = My.Application.Info.DirectoryPath & "\Payroll.ini is missing"
-                MsgBox(gstrIniFileMissing)
+                MsgBox(My.Application.Info.DirectoryPath & "\Payroll.ini is missing")
                 End
             End If
             '
@@ -387,7 +385,6 @@ Public Class frmAEFlags
             Dim strPensionEndDate As String = ""
             Dim recsPensionEndDate As ADODB.Recordset
             Dim strSQLAutoEnrolHistory As String = ""
-            Dim gstrIniFileMissing As String
             Dim blnBackToWork As Boolean
 
             Dim lngTotalNumberOfEmployees As Long = 0
@@ -414,8 +411,7 @@ Public Class frmAEFlags
 
             'Checking if PayRoll.ini file exists (if so, then acts accordingly)
             If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & "datafiles\" & gstr_INI_FILE_NAME) Then
-                gstrIniFileMissing = My.Application.Info.DirectoryPath & "\Payroll.ini is missing"
-                MsgBox(gstrIniFileMissing)
+                MsgBox(My.Application.Info.DirectoryPath & "\Payroll.ini is missing")
                 End
             End If
             '
