@@ -44,8 +44,8 @@ Module modMain
 
         Dim fsoStream As StreamReader = New StreamReader(App_Path() & "\datafiles\Payroll.ini")
 
-        Dim strPayroll As String
-        Dim strUseArea As String = ""
+        Dim strINILine As String
+        Dim strDataSource As String = ""
         Dim strConnection As String
         Dim strUserID As String = "sa"
         Dim strAuthentication As String = ""
@@ -66,7 +66,7 @@ Module modMain
             rcnnSQL = Nothing
 
             'read the connection settings from the ini file
-            strPayroll = fsoStream.ReadLine
+            strINILine = fsoStream.ReadLine
 
             ' An empty ini file makes the first line Nothing, which throws here and ends in the
             ' Catch with False.
@@ -74,23 +74,23 @@ Module modMain
 
                 ' The length check keeps Substring(7) inside the line. For each key, a later line
                 ' overrides an earlier one.
-                If strPayroll.Length > 7 Then
-                    If UCase(strPayroll.Substring(0, 6)) = "USERID" Then
-                        strUserID = strPayroll.Substring(7)
+                If strINILine.Length > 7 Then
+                    If UCase(strINILine.Substring(0, 6)) = "USERID" Then
+                        strUserID = strINILine.Substring(7)
                     End If
                 End If
 
-                If strPayroll.Length > 10 Then
+                If strINILine.Length > 10 Then
                     ' Only nine letters are compared, but Substring(11) skips eleven characters,
                     ' the length of "DataSource=".
-                    If UCase(strPayroll.Substring(0, 9)) = "DATASOURC" Then
-                        strUseArea = strPayroll.Substring(11)
+                    If UCase(strINILine.Substring(0, 9)) = "DATASOURC" Then
+                        strDataSource = strINILine.Substring(11)
                     End If
                 End If
 
-                If strPayroll.Length > 14 Then
-                    If UCase(strPayroll.Substring(0, 14)) = "AUTHENTICATION" Then
-                        strAuthentication = strPayroll.Substring(13)
+                If strINILine.Length > 14 Then
+                    If UCase(strINILine.Substring(0, 14)) = "AUTHENTICATION" Then
+                        strAuthentication = strINILine.Substring(13)
                         ' Any value containing WINDOWS, in any case, switches on integrated
                         ' security.
                         If strAuthentication.ToUpper().Contains("WINDOWS") Then
@@ -99,14 +99,14 @@ Module modMain
                     End If
                 End If
 
-                strPayroll = fsoStream.ReadLine
+                strINILine = fsoStream.ReadLine
 
-            Loop Until strPayroll Is Nothing
+            Loop Until strINILine Is Nothing
 
             fsoStream.Close()
 
             'establish connection
-            strConnection = "Data Source=" & strUseArea & ";Database=" & mstrVariant & vstrTaxYear & ";Uid=" & strUserID & ";Pwd=<password>"
+            strConnection = "Data Source=" & strDataSource & ";Database=" & mstrVariant & vstrTaxYear & ";Uid=" & strUserID & ";Pwd=<password>"
             ' With SSPI, SqlClient connects as the Windows account and ignores Uid and Pwd.
             If bIsWindowsSecurityUsed Then
                 strConnection = strConnection & ";Integrated Security=SSPI"

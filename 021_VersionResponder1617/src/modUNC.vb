@@ -45,43 +45,43 @@ Module modUNC
 
         Dim NetResources(1023) As NETRESOURCE
         Dim Res As Integer
-        Dim A As Integer
-        Dim Count As Integer
-        Dim Buffer As Integer
-        Dim tempLetter As String
+        Dim EntryCount As Integer
+        Dim EnumHandle As Integer
+        Dim EntryIndex As Integer
+        Dim LocalName As String
         Dim Pointer As IntPtr
-        Dim TempString As String
+        Dim RemoteName As String
         Dim UNCPath As String
 
-        ' Count receives the enumeration handle, not a count. It is passed as hEnum below and to
+        ' EnumHandle receives the enumeration handle. It is passed as hEnum below and to
         ' WNetCloseEnum.
-        Res = WNetOpenEnum(RESOURCE_CONNECTED, RESOURCETYPE_ANY, 0, NetResources(0), Count)
+        Res = WNetOpenEnum(RESOURCE_CONNECTED, RESOURCETYPE_ANY, 0, NetResources(0), EnumHandle)
         ' Callers get this text, not an empty string, when no mapping matches.
         UNCPath = "Drive Letter Not Found"
 
-        If Res = 0 And Count <> 0 Then
+        If Res = 0 And EnumHandle <> 0 Then
 
-            ' A asks for up to 1024 entries and comes back holding how many were filled. The
-            ' buffer is 32 bytes times 1024, which is 32768 bytes.
-            A = 1024
-            Res = WNetEnumResource(Count, A, NetResources(0), Len(NetResources(0)) * 1024)
+            ' EntryCount asks for up to 1024 entries and comes back holding how many were filled.
+            ' The buffer is 32 bytes times 1024, which is 32768 bytes.
+            EntryCount = 1024
+            Res = WNetEnumResource(EnumHandle, EntryCount, NetResources(0), Len(NetResources(0)) * 1024)
 
             If Res = 0 Then
-                For Buffer = 0 To A - 1
-                    tempLetter = ""
-                    If NetResources(Buffer).lpLocalName <> 0 Then
-                        Pointer = New IntPtr(NetResources(Buffer).lpLocalName)
-                        tempLetter = Marshal.PtrToStringAnsi(Pointer)
+                For EntryIndex = 0 To EntryCount - 1
+                    LocalName = ""
+                    If NetResources(EntryIndex).lpLocalName <> 0 Then
+                        Pointer = New IntPtr(NetResources(EntryIndex).lpLocalName)
+                        LocalName = Marshal.PtrToStringAnsi(Pointer)
                     End If
                     ' The match ignores case, but DriveLetter must have the local name's form, so
                     ' "z:" matches "Z:" while "Z" does not.
-                    If UCase$(tempLetter) = UCase$(DriveLetter) Then
-                        TempString = ""
-                        If NetResources(Buffer).lpRemoteName <> 0 Then
-                            Pointer = New IntPtr(NetResources(Buffer).lpRemoteName)
-                            TempString = Marshal.PtrToStringAnsi(Pointer)
+                    If UCase$(LocalName) = UCase$(DriveLetter) Then
+                        RemoteName = ""
+                        If NetResources(EntryIndex).lpRemoteName <> 0 Then
+                            Pointer = New IntPtr(NetResources(EntryIndex).lpRemoteName)
+                            RemoteName = Marshal.PtrToStringAnsi(Pointer)
                         End If
-                        UNCPath = TempString
+                        UNCPath = RemoteName
                         Exit For
                     End If
                 Next
@@ -89,7 +89,7 @@ Module modUNC
 
         End If
 
-        Res = WNetCloseEnum(Count)
+        Res = WNetCloseEnum(EnumHandle)
         LetterToUNC = UNCPath
 
     End Function
