@@ -247,7 +247,7 @@ PROC_ERR:
         gobjGlobalData.EASUniquePartID = ""
         ' A result of 0 is shown as one part. The unique part ID is filled only when there is more
         ' than one part.
-        pintNoOfParts = SetNumberOfParts(CInt(gobjGlobalData.CurrentCompany.FKTaxDistrict), gobjGlobalData.CurrentCompany.TaxRef, pobjrsPayrollNo)
+        pintNoOfParts = SetNumberOfParts(gobjGlobalData.CurrentCompany.FKTaxDistrict, gobjGlobalData.CurrentCompany.TaxRef, pobjrsPayrollNo)
         If pintNoOfParts = 0 Then
             pstrNoOfParts = "1"
         Else
@@ -321,7 +321,7 @@ PROC_ERR:
                 optRTIEAS.Enabled = True
                 optRTIEYU.Enabled = True
                 pobjrsEmployees = New ADODB.Recordset
-                If gobjDRADANIX.TALMEVIKSelectEmployeesForCompanyRst(CInt(gobjGlobalData.CurrentCompany.PKCompany), True, pobjrsEmployees, qgEmployeesForCompanySelectOptions.qgSelectAll) Then
+                If gobjDRADANIX.TALMEVIKSelectEmployeesForCompanyRst(gobjGlobalData.CurrentCompany.PKCompany, True, pobjrsEmployees, qgEmployeesForCompanySelectOptions.qgSelectAll) Then
                     ' With 250 or more employees, only EAS is offered before onboarding, and FPS
                     ' and EPS are disabled.
                     If pobjrsEmployees.RecordCount >= 250 Then
@@ -401,7 +401,7 @@ PROC_ERR:
         End If
 
         'Full and Complete
-        If IsTaxOfficePAYEUnique(CInt(gobjGlobalData.CurrentCompany.FKTaxDistrict), gobjGlobalData.CurrentCompany.TaxRef) Then
+        If IsTaxOfficePAYEUnique(gobjGlobalData.CurrentCompany.FKTaxDistrict, gobjGlobalData.CurrentCompany.TaxRef) Then
             OptFBIType(4).Enabled = True
             OptFBIType(4).Checked = True
         Else
@@ -422,7 +422,7 @@ PROC_ERR:
         pobjCompanyExtensions = New DRADANIX.clsCompanyExtensions
         ' CIS is blocked if a company extension is found with a contractor UTR of 0. If no
         ' extension is found, only the COTAXUTR check below applies.
-        If gobjDRADANIX.QGoldSelectEntityByFK("CompanyExtension", "Company", CInt(gobjGlobalData.CurrentCompany.PKCompany), pobjCompanyExtensions, "") Then
+        If gobjDRADANIX.QGoldSelectEntityByFK("CompanyExtension", "Company", gobjGlobalData.CurrentCompany.PKCompany, pobjCompanyExtensions, "") Then
             If pobjCompanyExtensions(1).ContractorUTR = 0 Then
                 pblnContinue = False
             End If
@@ -651,7 +651,7 @@ PROC_ERR:
                     ElseIf gobjGlobalData.FBIType = qgFBIType.qgFBIP14Part And gobjGlobalData.CurrentCompany.RTIEnabled = False Then
                         ' The P14 part goes through the end-of-year validation report and then to
                         ' frmFBIP35. The P35 part only checks the PAYE reference.
-                        pblnOK = EOYValidationReport(CInt(gobjGlobalData.CurrentCompany.PKCompany), True, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, 0, False)
+                        pblnOK = EOYValidationReport(gobjGlobalData.CurrentCompany.PKCompany, True, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, 0, False)
                         If pblnOK Then
                             pfrmFBIP35 = New frmFBIP35
                             pfrmFBIP35.ValidationPassed = True
@@ -659,7 +659,7 @@ PROC_ERR:
                             pfrmFBIP35 = Nothing
                         End If
                     ElseIf gobjGlobalData.FBIType = qgFBIType.qgFBIP35Part And gobjGlobalData.CurrentCompany.RTIEnabled = False Then
-                        If ValidatePayeRef(CInt(gobjGlobalData.CurrentCompany.PKCompany)) Then
+                        If ValidatePayeRef(gobjGlobalData.CurrentCompany.PKCompany) Then
                             pfrmFBIP35 = New frmFBIP35
                             pfrmFBIP35.ValidationPassed = True
                             pfrmFBIP35.ShowDialog(frmMDI)
@@ -671,7 +671,7 @@ PROC_ERR:
                         pfrmFBIP451.ShowDialog(frmMDI)
                         pfrmFBIP451 = Nothing
                     ElseIf gobjGlobalData.FBIType = qgFBIType.qgFBIP453 And gobjGlobalData.CurrentCompany.RTIEnabled = False Then
-                        pblnOK = EOYValidationReport(CInt(gobjGlobalData.CurrentCompany.PKCompany), True, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, 0, False)
+                        pblnOK = EOYValidationReport(gobjGlobalData.CurrentCompany.PKCompany, True, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, 0, False)
                         If pblnOK Then
                             pfrmFBIP451 = New frmFBIP451
                             pfrmFBIP451.P45Type = qgFBIType.qgFBIP453
@@ -687,13 +687,13 @@ PROC_ERR:
                         pfrmP46Pension.ShowDialog(frmMDI)
                         pfrmP46Pension = Nothing
                     ElseIf gobjGlobalData.FBIType = qgFBIType.qgFBIWNU And gobjGlobalData.CurrentCompany.RTIEnabled = False Then
-                        If PrepareXML(CInt(gobjGlobalData.CurrentCompany.PKCompany), 1) = False Then
+                        If PrepareXML(gobjGlobalData.CurrentCompany.PKCompany, 1) = False Then
                             Me.Close()
                         Else
-                            BuildWNUXML(CInt(gobjGlobalData.CurrentCompany.PKCompany), CInt(gobjGlobalData.CurrentEmployee.PKEmployee))
+                            BuildWNUXML(gobjGlobalData.CurrentCompany.PKCompany, gobjGlobalData.CurrentEmployee.PKEmployee)
                         End If
                     ElseIf gobjGlobalData.FBIType = qgFBIType.qgFBICISMonthly Then
-                        If PrepareXML(CInt(gobjGlobalData.CurrentCompany.PKCompany), 1) = False Then
+                        If PrepareXML(gobjGlobalData.CurrentCompany.PKCompany, 1) = False Then
                             Me.Close()
                         Else
                             pfrmCISMonthlyReturn = New frmCISMonthlyReturn
@@ -701,7 +701,7 @@ PROC_ERR:
                             pfrmCISMonthlyReturn = Nothing
                         End If
                     ElseIf gobjGlobalData.FBIType = qgFBIType.qgFBICISVerification Then
-                        If PrepareXML(CInt(gobjGlobalData.CurrentCompany.PKCompany), 1) = False Then
+                        If PrepareXML(gobjGlobalData.CurrentCompany.PKCompany, 1) = False Then
                             Me.Close()
                         Else
                             pfrmCISVerify = New frmCISVerify
@@ -712,7 +712,7 @@ PROC_ERR:
                         ' Any other type on a company that is not RTI enabled is treated as a full
                         ' end-of-year return.
                         If gobjGlobalData.CurrentCompany.RTIEnabled = False Then
-                            pblnOK = EOYValidationReport(CInt(gobjGlobalData.CurrentCompany.PKCompany), True, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, 0, False)
+                            pblnOK = EOYValidationReport(gobjGlobalData.CurrentCompany.PKCompany, True, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, qgDisplayLevelsEnum.qgDisplayLevelNone, 0, 0, False)
                             If pblnOK Then
                                 pfrmFBIP35 = New frmFBIP35
                                 pfrmFBIP35.ValidationPassed = True
