@@ -125,7 +125,7 @@ PROC_ERR:
 
       ' The pay period bounds are needed only when a form date is blank, since a blank date falls
       ' back to them.
-      Call ReturnPayPeriodStartAndEnd(vlngTaxWm, vlngPKEmployee, datPeriodStart, datPeriodEnd, 0, CType(1, DraleRix.AutoEnrolment.Enums.PayPeriodPRPType))
+      Call ReturnPayPeriodStartAndEnd(vlngTaxWm, vlngPKEmployee, datPeriodStart, datPeriodEnd, 0, DraleRix.AutoEnrolment.Enums.PayPeriodPRPType.UsePayPeriodEndDate)
     End If
 
     If frmPayAdditionDeductions.mecStartDate.Text = DateEmpty() Then
