@@ -1,6 +1,6 @@
 ''' Code-behind of the statutory rates view, whose designer is cut into fifteen pieces
-''' (frmTaxRates.Designer.vb and .2 to .15): the fields its designer fills, its construction and
-''' disposal, and its Close button.
+''' (frmTaxRates.Designer.vb and fourteen named by the tab pages they lay out): the fields its
+''' designer fills, its construction and disposal, and its Close button.
 Partial Class frmTaxRates
 	Inherits System.Windows.Forms.Form
 
