@@ -280,7 +280,7 @@ PROC_ERR:
     End Function
 
     Private Sub EnableControls()
-        Dim pblnHasPriorYearP11s As Boolean
+        Dim pblnHasPendingEAS As Boolean
         Dim pblnContinue As Boolean = True
         Dim pobjCompanyExtensions As DRADANIX.clsCompanyExtensions
         Dim pobjrsQueueItems As ADODB.Recordset
@@ -348,11 +348,11 @@ PROC_ERR:
                 pstrSQL = "Select * from tblRTILog where lngFKCompany = " & CStr(gobjGlobalData.CurrentCompany.PKCompany) & " AND strRTIMessageType = 'EAS' AND strStatus = 'P'"
                 If gobjDRADANIX.QGoldSelectRecordset(pstrSQL, pobjrsQueueItems, 1) Then
                     If Not (pobjrsQueueItems.BOF And pobjrsQueueItems.EOF) Then
-                        pblnHasPriorYearP11s = True
+                        pblnHasPendingEAS = True
                     End If
                 End If
                 pobjrsQueueItems = Nothing
-                If pblnHasPriorYearP11s Then
+                If pblnHasPendingEAS Then
                     optRTIEAS.Enabled = False
                     cmdQueryEASSubmissionStatus.Visible = True
                 End If
@@ -514,7 +514,7 @@ PROC_ERR:
     Public Sub FBILogon()
         Dim plngRTILogPKID As Long
         Dim pblnOK As Boolean
-        Dim pobjEmployee As DRADANIX.clsEmployees
+        Dim pobjEmployees As DRADANIX.clsEmployees
         Dim pcolEmployees As New Collection
         Dim pfrmMain As frmMain
         Dim pintFBITypeIndex As Integer
@@ -534,7 +534,7 @@ PROC_ERR:
         On Error GoTo PROC_ERR
 
         If Directory.Exists("TALMEVIK DEV MSG") Then DisplayInformationMessage("Start of FBILogon")
-        pobjEmployee = New DRADANIX.clsEmployees
+        pobjEmployees = New DRADANIX.clsEmployees
 
         ' Index order must match the qgFBIType values for the legacy types. If several options
         ' were checked, the highest index wins. If none is checked, FBIType keeps whatever value
@@ -594,7 +594,7 @@ PROC_ERR:
                         If optRTIEAS.Enabled Then
                             ' EAS is sent as period 1 to 1, using the part count and part ID
                             ' stored by cmdOK or cmdVSIPS.
-                            SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEAS, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 1, 1, False, False, pobjEmployee, plngRTILogPKID, True, False, False, False, -1)
+                            SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEAS, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 1, 1, False, False, pobjEmployees, plngRTILogPKID, True, False, False, False, -1)
                         Else
                             DisplayInformationMessage("The EAS has already been submitted for " & gobjGlobalData.CurrentCompany.CompanyName)
                         End If
@@ -626,14 +626,14 @@ PROC_ERR:
                             If gobjGlobalData.CurrentCompany.RTIOnboarded Then
                                 pstrMessage = "An EYU will be created for every employee with the change values set to the last week/month figures - OK?"
                                 If MsgBox(pstrMessage, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                    SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEYU, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 12, 12, False, False, pobjEmployee, plngRTILogPKID, True, False, False, False, -1)
+                                    SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEYU, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 12, 12, False, False, pobjEmployees, plngRTILogPKID, True, False, False, False, -1)
                                 End If
                             Else
                                 pstrMessage = "An EYU will be created for each employee containing their YTD figures - OK?"
                                 If MsgBox(pstrMessage, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                                     ' Evaluates to "2015-2016".
                                     gobjGlobalData.EYUTaxYear = "2015-" & (Val("2015") + 1).ToString
-                                    If SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEYU, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 12, 12, False, False, pobjEmployee, plngRTILogPKID, True, False, False, True, -1) Then
+                                    If SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEYU, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 12, 12, False, False, pobjEmployees, plngRTILogPKID, True, False, False, True, -1) Then
                                         pstrMessage = "An EPS will now be created for each employee with EOY declarations."
                                         DisplayInformationMessage(pstrMessage)
                                         gobjGlobalData.GlobalEPSYearEndDeclarations = True
