@@ -105,11 +105,11 @@ PROC_ERR:
     Dim lngPKEmployee As Integer
     Dim objPay As clsPay
     Dim objPayNI As clsPayNI
-    Dim lngMonths As Double
+    Dim dblMonths As Double
     Dim strPayFrequency As String
     Dim strPeriod As String = ""
     Dim datPeriodEnd As Date
-    Dim lngNumberOfSickWeeks As Double
+    Dim dblNumberOfSickWeeks As Double
     Dim lngWaitingDays As Integer
     Dim objPaySick As New clsPaySick
     Dim objPaySicks As clsPaySicks
@@ -145,7 +145,7 @@ PROC_ERR:
     objPaySicks = New clsPaySicks
     ' A linked average is used only for SSP and only when it is above 0. Otherwise the calculation
     ' from pays below runs.
-    If FindLinkedPIW(objPaySick, objPaySicks, blnSSPNotDue, datPrevPeriodStart, lngNumberOfSickWeeks, strPeriod, lngWaitingDays, False, dblAverageWeeklyEarnings, blnLastYearPay) And vblnSSP Then
+    If FindLinkedPIW(objPaySick, objPaySicks, blnSSPNotDue, datPrevPeriodStart, dblNumberOfSickWeeks, strPeriod, lngWaitingDays, False, dblAverageWeeklyEarnings, blnLastYearPay) And vblnSSP Then
       'get use the average weekly earning from the last pay run for any subsequent pay runs.
       If dblAverageWeeklyEarnings > 0 Then
         rdblAverageWeeklyEarnings = dblAverageWeeklyEarnings
@@ -218,7 +218,7 @@ PROC_ERR:
             datFinalStartDate = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -56, datFinalEndDate)
 
             ' Last year's gross within the window is added to the same running total.
-            Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
+            Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
 
             If Not blnVariablePayFrequency Then
               'Added Gold version of entity class to enable the valuelist functionality
@@ -261,7 +261,7 @@ PROC_ERR:
                   If (.PayDate <= datFinalEndDate) And (.PayStatus <> 4) Then
                     CalculateAverageWeeklyEarnings = True
                     dblGrosspay = 0
-                    lngMonths = lngMonths + 1
+                    dblMonths = dblMonths + 1
                     objPayNIs = New clsPayNIs
                     'Changed the filter field from "PayID" to "PayNI"
                     If gobjDRADANIX.QGoldSelectEntityByFK("PayNI", "Pay", objPay.PKPay, objPayNIs, "") Then
@@ -283,10 +283,10 @@ PROC_ERR:
               Next objPay
               datFinalStartDate = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -56, datFinalEndDate)
 
-              Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
+              Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
 
               If Not blnVariablePayFrequency Then
-                Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, lngMonths, dblTotalGrosspay)
+                Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, dblMonths, dblTotalGrosspay)
               End If
             End If
           End If
@@ -296,18 +296,18 @@ PROC_ERR:
         ' are used.
         datFinalStartDate = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -56, datFinalEndDate)
 
-        CalculateAverageWeeklyEarnings = CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
-        If Not blnVariablePayFrequency And lngMonths > 0 Then
+        CalculateAverageWeeklyEarnings = CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
+        If Not blnVariablePayFrequency And dblMonths > 0 Then
           Select Case enumPayFrequency
             Case qgPayFrequencyEnum.qgPayFrequencyWeekly
               ' The divisor is the payment count, doubled for weekly and multiplied by 4 for
               ' four-weekly. For example, 2 four-weekly payments totalling 800 give a divisor of 8
               ' and an average of 100.
-              lngMonths = lngMonths * 2
+              dblMonths = dblMonths * 2
             Case qgPayFrequencyEnum.qgPayFrequencyFourWeekly
-              lngMonths = lngMonths * 4
+              dblMonths = dblMonths * 4
           End Select
-          Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, lngMonths, dblTotalGrosspay)
+          Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, dblMonths, dblTotalGrosspay)
         End If
 
       End If
@@ -456,7 +456,7 @@ PROC_ERR:
     Dim lngPKEmployee As Integer
     Dim objPay As clsPay
     Dim objPayNI As clsPayNI
-    Dim lngMonths As Double
+    Dim dblMonths As Double
     Dim strPayFrequency As String
     Dim strPeriod As String = ""
 
@@ -505,7 +505,7 @@ PROC_ERR:
               Next objPay
               datFinalStartDate = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -56, datFinalEndDate)
 
-              Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
+              Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
 
               If Not blnVariablePayFrequency Then
                 'Replace Num with 1 here as enumPayFrequency might have to be set to Monthly if irregularly paid.
@@ -542,9 +542,9 @@ PROC_ERR:
 
           ' With no current pays, the result is True whenever any of last year's pays falls in the
           ' window. This holds even if the average is not set because the frequency varied.
-          SharedPLCalculateAverageWeeklyEarnings = CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
-          If Not blnVariablePayFrequency And lngMonths > 0 Then
-            Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, lngMonths, dblTotalGrosspay)
+          SharedPLCalculateAverageWeeklyEarnings = CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
+          If Not blnVariablePayFrequency And dblMonths > 0 Then
+            Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, dblMonths, dblTotalGrosspay)
 
           End If
         End If
@@ -584,7 +584,7 @@ PROC_ERR:
     Dim lngPKEmployee As Integer
     Dim objPay As clsPay
     Dim objPayNI As clsPayNI
-    Dim lngMonths As Double
+    Dim dblMonths As Double
     Dim strPayFrequency As String
     Dim strPeriod As String = ""
 
@@ -632,7 +632,7 @@ PROC_ERR:
               Next objPay
               datFinalStartDate = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -56, datFinalEndDate)
 
-              Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
+              Call CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
 
               If Not blnVariablePayFrequency Then
                 'Replace Num with 1 here as enumPayFrequency might have to be set to Monthly if irregularly paid.
@@ -663,9 +663,9 @@ PROC_ERR:
         Else
           datFinalStartDate = DateAdd(Microsoft.VisualBasic.DateInterval.Day, -56, datFinalEndDate)
 
-          ASPPCalculateAverageWeeklyEarnings = CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, lngMonths)
-          If Not blnVariablePayFrequency And lngMonths > 0 Then
-            Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, lngMonths, dblTotalGrosspay)
+          ASPPCalculateAverageWeeklyEarnings = CalcLastYearPayAvgWeeklyEarning(lngPKEmployee, datFinalStartDate, datFinalEndDate, dblTotalGrosspay, blnVariablePayFrequency, enumPayFrequency, dblMonths)
+          If Not blnVariablePayFrequency And dblMonths > 0 Then
+            Call CalculateAvgEarningsOverPeriod(enumPayFrequency, rdblAverageWeeklyEarnings, dblMonths, dblTotalGrosspay)
 
           End If
         End If
@@ -750,7 +750,7 @@ PROC_ERR:
     Dim lngWaitingDays1 As Integer
     Dim blnFindPreviousPeriod As Boolean
     Dim dblTotalNumberOfWeeks As Double
-    Dim intAverageWeeklyEarnings As Double
+    Dim dblAverageWeeklyEarnings As Double
     Dim varLoop As Object
     Dim varStop As Object
 
@@ -807,7 +807,7 @@ PROC_ERR:
                   vobjPaySick.SSPNotDueReason = "Employee Sick before " & CStr(vobjPaySick.SickStartDate)
                 End If
               End If
-              intAverageWeeklyEarnings = objPaySick.AverageWeeklyEarnings
+              dblAverageWeeklyEarnings = objPaySick.AverageWeeklyEarnings
               dblTotalNumberOfWeeks = objPaySick.TotalNumberOfWeeks
 
               Call ReturnPreviousPeriodWaitingDays(vcolPaySicks, vobjPaySick.SickStartDate, rlngWaitingDays)
@@ -832,7 +832,7 @@ PROC_ERR:
 
     ' A match in last year's pays takes precedence. The start becomes the earliest last-year PIW
     ' and the end goes back to the value passed in.
-    If FindLastYearPayPIW(gobjGlobalData.CurrentEmployee.PKEmployee, datStartPIW, datEarliestPIW, dblTotalNumberOfWeeks, lngWaitingDays1, intAverageWeeklyEarnings) Then
+    If FindLastYearPayPIW(gobjGlobalData.CurrentEmployee.PKEmployee, datStartPIW, datEarliestPIW, dblTotalNumberOfWeeks, lngWaitingDays1, dblAverageWeeklyEarnings) Then
       ' dtpStartDate1 just represents a date in which the employee returns to work or until the earliest date taken from last year pay
       datWorkingStartPIW1 = datEarliestPIW
       datWorkingEndPIW1 = rdtmEndPIW
@@ -1014,8 +1014,8 @@ PROC_ERR:
     ' days, not-due state and average are returned through the ByRef arguments.
     Dim blnLoaded As Boolean
     Dim lngAbsenceDays As Integer
-    Dim lngTotalIterator As Double
-    Dim tmpEndPIW As Date
+    Dim dblLinkedSickWeeks As Double
+    Dim dtmStoredEndPIW As Date
     ' dbl added as we need this variable to be passed back
     Dim dblLastYearLinkedSSPCalcAverage As Double
     Dim objPaySick As clsPaySick
@@ -1030,7 +1030,7 @@ PROC_ERR:
     blnLoaded = gobjDRADANIX.QGoldSelectPaySickForEmployee(gobjGlobalData.CurrentEmployee.PKEmployee, objPaySicks)
     blnLoaded = False
     rblnLinkedSSPNotDue = False
-    lngTotalIterator = 0
+    dblLinkedSickWeeks = 0
 
     FindLinkedPIW = False
     ' The count is inclusive of both ends, so a start and end on the same day count as 1 day and
@@ -1040,7 +1040,7 @@ PROC_ERR:
     If objPaySicks.Count > 0 And vblnFirstRecord = False Then
       For Each objPaySick In objPaySicks.CollectionObj
         With objPaySick
-          tmpEndPIW = .EndPIW
+          dtmStoredEndPIW = .EndPIW
           ' A stored record links only when its EndPIW is before this sickness starts and the gap
           ' to this StartPIW is 57 days or less. Wrapping both sides in Date.FromOADate turns this
           ' into a plain day-count comparison. The inner branch also needs the stored PIW to span
@@ -1074,7 +1074,7 @@ PROC_ERR:
               End If
               'don't want to lose ssp weeks that aren't due in the period if PIW is used.  SP 13/06/06
               'can't get a linked later unless the people were sick more than 3 weeks ago
-              lngTotalIterator = .TotalNumberOfWeeks
+              dblLinkedSickWeeks = .TotalNumberOfWeeks
 
               ' TotalNumberOfWeeks is assigned, not added, so the last linking record in
               ' collection order sets the carried weeks.
@@ -1096,7 +1096,7 @@ PROC_ERR:
                 rblnLinkedSSPNotDue = False
               End If
               'can't get a linked later unless the people were sick more than 3 weeks ago
-              lngTotalIterator = .TotalNumberOfWeeks
+              dblLinkedSickWeeks = .TotalNumberOfWeeks
               blnLoaded = True
             Else
               'last year check for periods of sickness at the end of the financial year
@@ -1110,7 +1110,7 @@ PROC_ERR:
               If Date.FromOADate(.StartPIW.ToOADate - objEmployee.LastPIWDate.ToOADate) <= Date.FromOADate(57) Then
                 blnLoaded = True
                 rdtmLinkedDate = Date.FromOADate(objEmployee.LastPayStatus)
-                lngTotalIterator = objEmployee.NoWeeksSSP
+                dblLinkedSickWeeks = objEmployee.NoWeeksSSP
                 rlngWaitingDays = 3
               End If
             End If
@@ -1120,9 +1120,9 @@ PROC_ERR:
             'the form must check that no payments have been made since renewal date plus 3.  At this point the employee becomes
             'eligible for ssp from phase 1.  In other words, at the end of last year all previous months get wiped when no SSP has
             'been paid for 16 weeks and three days.  From opening day of current year you are eligible again, as if you have a 0 PIW
-            If (CDate2Julian(vobjPaySick.SickStartDate) >= CDate2Julian(#10/1/2006#) And CDate2Julian(tmpEndPIW) < CDate2Julian(#10/1/2006#)) Then
+            If (CDate2Julian(vobjPaySick.SickStartDate) >= CDate2Julian(#10/1/2006#) And CDate2Julian(dtmStoredEndPIW) < CDate2Julian(#10/1/2006#)) Then
               ' This runs only for a sickness starting on or after the fixed cut-over date whose
-              ' linked record originally ended before it. tmpEndPIW was captured before the
+              ' linked record originally ended before it. dtmStoredEndPIW was captured before the
               ' extension above. A retirement reason then clears the carried weeks, waiting days
               ' and not-due flag.
               If InStr(.SSPNotDueReason, "Cannot take Sick Leave after retirement") > 0 Then
@@ -1131,7 +1131,7 @@ PROC_ERR:
                 .SSPNotDueReason = ""
                 .SSPNotDue = False
                 rlngWaitingDays = 0
-                lngTotalIterator = 0
+                dblLinkedSickWeeks = 0
                 rblnLinkedSSPNotDue = False
               End If
             End If
@@ -1144,11 +1144,11 @@ PROC_ERR:
       ' If no current-year record set a linked date, it is still the unset sentinel, so last
       ' year's pays are searched.
       If rdtmLinkedDate = CDate("01/01/1800") Then
-        blnLoaded = FindLastYearPayPIW(gobjGlobalData.CurrentEmployee.PKEmployee, vobjPaySick.SickStartDate, rdtmLinkedDate, lngTotalIterator, rlngWaitingDays, dblLastYearLinkedSSPCalcAverage)
+        blnLoaded = FindLastYearPayPIW(gobjGlobalData.CurrentEmployee.PKEmployee, vobjPaySick.SickStartDate, rdtmLinkedDate, dblLinkedSickWeeks, rlngWaitingDays, dblLastYearLinkedSSPCalcAverage)
       End If
 
       'Tidying Up waiting days if ssp is being restarted.  Restart waiting days.
-      If lngTotalIterator > 0 Then
+      If dblLinkedSickWeeks > 0 Then
         ' Carrying any sick weeks forward always resets the waiting days to 3. This overrides
         ' whatever the record loop added up.
         rlngWaitingDays = 3
@@ -1156,7 +1156,7 @@ PROC_ERR:
     Else
       ' This path is taken for the first record, or when the employee has no stored sick records.
       ' Last year's pays are checked first, then the brought-forward fields on the employee.
-      blnLoaded = FindLastYearPayPIW(gobjGlobalData.CurrentEmployee.PKEmployee, vobjPaySick.SickStartDate, rdtmLinkedDate, lngTotalIterator, rlngWaitingDays, dblLastYearLinkedSSPCalcAverage)
+      blnLoaded = FindLastYearPayPIW(gobjGlobalData.CurrentEmployee.PKEmployee, vobjPaySick.SickStartDate, rdtmLinkedDate, dblLinkedSickWeeks, rlngWaitingDays, dblLastYearLinkedSSPCalcAverage)
 
       'This is the first PIW record so there is no linked PIW
       If blnLoaded Then
@@ -1175,7 +1175,7 @@ PROC_ERR:
           If .LastPIWDate <> DateNotDefined() And Date.FromOADate(vobjPaySick.SickStartDate.ToOADate - .LastPIWDate.ToOADate) <= Date.FromOADate(57) Then
             blnLoaded = True
             rdtmLinkedDate = Date.FromOADate(.LastPayStatus)
-            lngTotalIterator = .NoWeeksSSP
+            dblLinkedSickWeeks = .NoWeeksSSP
             rlngWaitingDays = 3
             blnLoaded = True
           End If
@@ -1186,7 +1186,7 @@ PROC_ERR:
 
     ' Sick weeks are added to the caller's incoming value. The average is replaced outright and
     ' stays 0 when nothing linked.
-    rdblNumberOfSickWeeks = rdblNumberOfSickWeeks + lngTotalIterator
+    rdblNumberOfSickWeeks = rdblNumberOfSickWeeks + dblLinkedSickWeeks
     rdblAverageWeeklyEarnings = dblLastYearLinkedSSPCalcAverage
 
     FindLinkedPIW = blnLoaded
@@ -1211,7 +1211,7 @@ PROC_ERR:
     ' record before scanning. It has no adjacent-short-PIW case and does not report
     ' rblnLastYearPay.
     Dim blnLoaded As Boolean
-    Dim lngTotalIterator As Double
+    Dim dblLinkedSickWeeks As Double
     ' dbl added as we need this variable to be passed back
     Dim dblLastYearLinkedSSPCalcAverage As Double
     Dim objPaySick As clsPaySick
@@ -1252,7 +1252,7 @@ PROC_ERR:
 
     blnLoaded = False
     rblnLinkedSSPNotDue = False
-    lngTotalIterator = 0
+    dblLinkedSickWeeks = 0
 
     If objPaySicks.Count > 1 And vblnFirstRecord = False Then
       'That means that when i am checking the linked PIW I have to check if i am editing the last record or not
@@ -1276,7 +1276,7 @@ PROC_ERR:
                 rblnLinkedSSPNotDue = False
               End If
               'can't get a linked later unless the people were sick more than 3 weeks ago
-              lngTotalIterator = .TotalNumberOfWeeks
+              dblLinkedSickWeeks = .TotalNumberOfWeeks
               blnLoaded = True
             Else
               'no previous linked pays exist, so we check the last year pay table
@@ -1288,7 +1288,7 @@ PROC_ERR:
               If Date.FromOADate(.StartPIW.ToOADate - objEmployee.LastPIWDate.ToOADate) <= Date.FromOADate(57) Then
                 blnLoaded = True
                 rdtmLinkedDate = Date.FromOADate(objEmployee.LastPayStatus)
-                lngTotalIterator = objEmployee.NoWeeksSSP
+                dblLinkedSickWeeks = objEmployee.NoWeeksSSP
                 rlngWaitingDays = 3
               End If
             End If
@@ -1307,13 +1307,13 @@ PROC_ERR:
         If Date.FromOADate(vobjPaySick.SickStartDate.ToOADate - .LastPIWDate.ToOADate) <= Date.FromOADate(57) Then
           blnLoaded = True
           rdtmLinkedDate = Date.FromOADate(.LastPayStatus)
-          lngTotalIterator = .NoWeeksSSP
+          dblLinkedSickWeeks = .NoWeeksSSP
           rlngWaitingDays = 3
         End If
       End With
     End If
 
-    rdblNumberOfSickWeeks = rdblNumberOfSickWeeks + lngTotalIterator
+    rdblNumberOfSickWeeks = rdblNumberOfSickWeeks + dblLinkedSickWeeks
     rdblAverageWeeklyEarnings = dblLastYearLinkedSSPCalcAverage
 
     GetAvWklyEarnFromLinkedPIW = blnLoaded
@@ -1696,17 +1696,17 @@ PROC_ERR:
   Public Function CalculateAvgEarningsOverPeriod(ByVal vlngPayFrequency As Integer, ByRef rdblAverageWeeklyEarnings As Double, ByVal vdblDivisorNewEE As Double, ByVal vdblEarningsRP As Double) As Boolean
     '--------------------------------------------------------------------------------------------------------------'
     Dim objPayFrequency As clsLUPayFrequencys
-    ' vdblDivisorNewEE must be above zero. Some callers check lngMonths > 0 before calling and
+    ' vdblDivisorNewEE must be above zero. Some callers check dblMonths > 0 before calling and
     ' some do not.
-    Dim varPayFrequency As String
+    Dim strPayFrequency As String
 
     On Error GoTo PROC_ERR
 
     objPayFrequency = New clsLUPayFrequencys
     vlngPayFrequency = gobjDRADANIX.QGoldSelectEntity("LUPayFrequency", vlngPayFrequency, objPayFrequency)
-    varPayFrequency = objPayFrequency.Item(1).PayFrequency
+    strPayFrequency = objPayFrequency.Item(1).PayFrequency
 
-    Select Case varPayFrequency
+    Select Case strPayFrequency
       Case "Weekly", "2-weekly", "4-weekly"
         ' Weekly-type pay is the total divided by the number of payments, held to 4 decimals.
         rdblAverageWeeklyEarnings = FormatString(CStr((vdblEarningsRP / vdblDivisorNewEE) - 0.000005), "0.0000")
