@@ -16,7 +16,7 @@ Public Class frmAEFlags
     ''' only uses it. The designer starts btnMainAction disabled, and only PopulateList enables it,
     ''' so the connection exists before FixAEFlags can run.
     ''' </summary>
-    Private gobjDRADANIX As clsQTACBL
+    Private mobjDRADANIX As clsQTACBL
 
     Private Sub btnMainAction_Click(sender As Object, e As EventArgs) Handles btnMainAction.Click
         FixAEFlags()
@@ -51,11 +51,11 @@ Public Class frmAEFlags
                     lngEmployee = CLng(Trim(lstrFullEmp.Substring(0, lngHyphenIndex - 1)))
                     If IsNumeric(lngEmployee) Then
                         lclsActiveFlagChangeEmps = New clsEmployees
-                        If gobjDRADANIX.QGoldSelectEntity("Employee", lngEmployee, lclsActiveFlagChangeEmps) Then
+                        If mobjDRADANIX.QGoldSelectEntity("Employee", lngEmployee, lclsActiveFlagChangeEmps) Then
                             ' The entity collection is indexed from 1, and a select by primary key
                             ' leaves the one employee at Item(1).
                             lclsActiveFlagChangeEmps.Item(1).ActiveAEPension = True
-                            If gobjDRADANIX.QGoldUpdateEntity("Employee", lclsActiveFlagChangeEmps.Item(1)) Then
+                            If mobjDRADANIX.QGoldUpdateEntity("Employee", lclsActiveFlagChangeEmps.Item(1)) Then
 
                                 lngUpdatedCount += 1
                                 prgEmployees.Value = lngUpdatedCount
@@ -112,14 +112,14 @@ Public Class frmAEFlags
             End If
             '
             If GetDataSource(lstringDataSource) Then
-                gobjDRADANIX = New clsQTACBL()
-                gobjDRADANIX.QGoldDatabaseType = 1
+                mobjDRADANIX = New clsQTACBL()
+                mobjDRADANIX.QGoldDatabaseType = 1
                 'Get database backend name
                 GetDatabaseName(strDataBaseFrontEndName)
                 ' GetDatabaseName has just replaced strDataBaseFrontEndName with the DatabaseName=
                 ' value, or with an empty string if that line is absent. The same value is passed
                 ' as both of the first two arguments.
-                If gobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
+                If mobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
                                         strDataBaseFrontEndName,
                                        strPassword,
                                        "",
@@ -145,7 +145,7 @@ Public Class frmAEFlags
                     ' Pairs with the EndUpdate below. That call sits outside the nested Ifs, so a
                     ' failed connection or an empty result still ends the update.
                     lstAEEmployees.BeginUpdate()
-                    If gobjDRADANIX.QGoldSelectRecordset(strSQLEmployees, lrecsEmployee, 1) Then
+                    If mobjDRADANIX.QGoldSelectRecordset(strSQLEmployees, lrecsEmployee, 1) Then
                         'Check whether the recordset is empty.
                         If Not (lrecsEmployee.BOF And lrecsEmployee.EOF) Then
                             'MoveFirst to sets the current record
@@ -161,7 +161,7 @@ Public Class frmAEFlags
                                 ' outcome.
                                 strSQLChangeFlag = "Select * from tblAutoEnrolHistory where lngfkemployee = " & lrecsEmployee.Fields("lngPKEmployee").Value & " order by dtmTypeDate"
                                 lrecsHistorical = New ADODB.Recordset
-                                If gobjDRADANIX.QGoldSelectRecordset(strSQLChangeFlag, lrecsHistorical, 1) Then
+                                If mobjDRADANIX.QGoldSelectRecordset(strSQLChangeFlag, lrecsHistorical, 1) Then
                                     Do Until lrecsHistorical.EOF
                                         ' A type 3 record turns the flag on only when
                                         ' blnQualTransferToAE is set. Without it, the type 3
@@ -203,7 +203,7 @@ Public Class frmAEFlags
                                 'check for pension between dates if found then do not change Active Flag
                                 strPensionEndDate = "Select dtmPensionEndDate from tblemployeepensionfund where blnAEPension = 1 and lngFKEmployee = " & lrecsEmployee.Fields("lngPKEmployee").Value
                                 lrecsPensionEndDate = New ADODB.Recordset
-                                If gobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, lrecsPensionEndDate, 1) Then
+                                If mobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, lrecsPensionEndDate, 1) Then
                                     If lrecsPensionEndDate.RecordCount > 0 Then
                                         lrecsPensionEndDate.MoveFirst()
                                         ' dtmFinalPensionDate is reused here for the first AE
@@ -416,11 +416,11 @@ Public Class frmAEFlags
             End If
             '
             If GetDataSource(lstrDataSource) Then
-                gobjDRADANIX = New clsQTACBL()
-                gobjDRADANIX.QGoldDatabaseType = 1
+                mobjDRADANIX = New clsQTACBL()
+                mobjDRADANIX.QGoldDatabaseType = 1
                 'Get database backend name
                 GetDatabaseName(strDataBaseFrontEndName)
-                If gobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
+                If mobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
                                         strDataBaseFrontEndName,
                                        str_DatabasePassword,
                                        "",
@@ -438,7 +438,7 @@ Public Class frmAEFlags
                     ' JOIN.
                     strSQLAutoEnrolHistory = "SELECT tblEmployee.dtmContractualEnrolment , tblEmployee.blnQualTransferToAE , tblAutoEnrolHistory.lngPKAutoEnrolHistory ,  tblEmployee.strSurname, tblEmployee.strForenames,  tblCompany.strCompanyName,  tblCompany.strClientNumber,  tblEmployee.dtmOptInEnrolment , tblLastYearPay.dblGrossPay,tblAutoEnrolHistory.dtmTypeDate, tblAutoEnrolHistory.lngFKEmployee, tblAutoEnrolHistory.lngAutoEnrolType,  tblEmployee.lngAECategory, tblEmployee.blnActiveAEPension,tblCompany.dtmDutyStart ,tblEmployee.dtmJoinDate ,tblEmployee.dtmWorkerPostponeDate ,  tblEmployee.dtmEJPostponementDate  , tblEmployee.blnExludedFromAE,tblEmployee.dtmJobholderOptOut , tblEmployee.dtmContractualEnrolment ,tblEmployee.dtmDOB ,   tblLastYearPay.lngTaxWM,tblEmployee.dtmOptInEnrolment   , blnPostponeAssessonStaging, lngMonthlyPostponement,tblLUPayFrequency.strPayFrequency, blnPostponeNewEmployees, lngMonthlyPostponementNewEmp ,lngMonthlyPostponementEJ , blnEnableEJPostponement     FROM            tblEmployee INNER JOIN   tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany INNER JOIN  tblAutoEnrolHistory ON tblEmployee.lngPKEmployee = tblAutoEnrolHistory.lngFKEmployee INNER JOIN  tblLUPayFrequency ON tblEmployee.lngFKLUPayFrequency = tblLUPayFrequency.lngPKLUPayFrequency LEFT OUTER JOIN  tblLastYearPay ON tblEmployee.lngPKEmployee = tblLastYearPay.lngFKEmployee WHERE       (tblAutoEnrolHistory.dtmTypeDate = '2016-04-01') AND (tblEmployee.dtmJoinDate <> '2016-04-01') AND (tblEmployee.dtmWorkerPostponeDate < '2016-03-31') AND    (tblEmployee.dtmEJPostponementDate < '2016-03-31') AND (tblEmployee.dtmJobholderOptOut = '01/01/1800') AND    (tblLastYearPay.lngTaxWM = 12)   ORDER BY strCompanyName, strsurname DESC"
 
-                    If gobjDRADANIX.QGoldSelectRecordset(strSQLAutoEnrolHistory, recsAutoEnrolHistory, 1) Then
+                    If mobjDRADANIX.QGoldSelectRecordset(strSQLAutoEnrolHistory, recsAutoEnrolHistory, 1) Then
                         If Not (recsAutoEnrolHistory.BOF And recsAutoEnrolHistory.EOF) Then
 
                             prgEmployees.Visible = True
@@ -483,9 +483,9 @@ Public Class frmAEFlags
 
                                         lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
                                         'delete the record
-                                        If gobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
+                                        If mobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
 
-                                            If gobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
+                                            If mobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
 
 
                                                 ' This check runs after the delete, so it sees only
@@ -511,8 +511,8 @@ Public Class frmAEFlags
                                 Else
                                     If recsAutoEnrolHistory.Fields("lngAutoEnrolType").Value = 9 Then
                                         lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
-                                        If gobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
-                                            If gobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
+                                        If mobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
+                                            If mobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
                                                 If AutoEnrolHistoryTypeExistForEmployee(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 9) = False Then
 
                                                     If CreateAutoEnrolHistory(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 9, recsAutoEnrolHistory.Fields("dtmDutyStart").Value) = True Then
@@ -549,7 +549,7 @@ Public Class frmAEFlags
                                 'check for pension between dates if found then do not change Active Flag
                                 strPensionEndDate = "Select dtmPensionEndDate from tblemployeepensionfund where blnAEPension = 1 and lngFKEmployee = " & recsAutoEnrolHistory.Fields("lngFKEmployee").Value
                                 recsPensionEndDate = New ADODB.Recordset
-                                If gobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, recsPensionEndDate, 1) Then
+                                If mobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, recsPensionEndDate, 1) Then
                                     If recsPensionEndDate.RecordCount > 0 Then
                                         recsPensionEndDate.MoveFirst()
                                         dtmPensionEndDate = recsPensionEndDate.Fields("dtmPensionEndDate").Value
@@ -563,16 +563,16 @@ Public Class frmAEFlags
                                 End If
                                 If blnChangeDate Then
                                     lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
-                                    If gobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
+                                    If mobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
 
 
                                         ' The 2016-04-01 row is deleted before the remaining
                                         ' history is re-read, so it is not counted when looking
                                         ' for types 0, 1 and 2.
-                                        If gobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
+                                        If mobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
 
                                             lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
-                                            If gobjDRADANIX.QGoldSelectEntityByFK("AutoEnrolHistory",
+                                            If mobjDRADANIX.QGoldSelectEntityByFK("AutoEnrolHistory",
                                                                                 "Employee",
                                                                                 recsAutoEnrolHistory.Fields("lngFKEmployee").Value,
                                                                                 lclsAutoEnrolHistorys,
@@ -725,11 +725,11 @@ Public Class frmAEFlags
         lclsEmployees = New clsEmployees
 
 
-        If gobjDRADANIX.QGoldSelectEntity(clsQTACBL.gcollEntityConstants("Employee").Name, vlngPKEmployee, lclsEmployees) Then
+        If mobjDRADANIX.QGoldSelectEntity(clsQTACBL.gcollEntityConstants("Employee").Name, vlngPKEmployee, lclsEmployees) Then
 
 
             lclsEmployees(1).ActiveAEPension = True
-            If gobjDRADANIX.QGoldUpdateEntity(clsQTACBL.gcollEntityConstants("Employee").Name, lclsEmployees(1)) Then
+            If mobjDRADANIX.QGoldUpdateEntity(clsQTACBL.gcollEntityConstants("Employee").Name, lclsEmployees(1)) Then
                 rstrMessage = rstrMessage & vstrTextforMessage
             End If
 
@@ -758,7 +758,7 @@ ErrHand:
 
         Dim lclsAutoEnrolHistorys As New clsAutoEnrolHistorys
 
-        If gobjDRADANIX.QGoldSelectEntityByFK(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name,
+        If mobjDRADANIX.QGoldSelectEntityByFK(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name,
                                                       clsQTACBL.gcollEntityConstants("Employee").Name,
                                                       vlngPKEmployee,
                                                       lclsAutoEnrolHistorys) Then
@@ -808,7 +808,7 @@ ErrHand:
 
         End With
 
-        If gobjDRADANIX.QGoldInsertEntity(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name, lclsAutoEnrolHistory) Then
+        If mobjDRADANIX.QGoldInsertEntity(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name, lclsAutoEnrolHistory) Then
 
 
             CreateAutoEnrolHistory = True
