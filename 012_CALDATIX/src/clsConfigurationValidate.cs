@@ -14,27 +14,27 @@ namespace CALDATIX
 	{
         public bool ValidateConfiguration(dstConfiguration.tblConfigurationRow vdrConfiguration, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
 
             try
             {
                 // Any message already present, from any earlier check, makes this return false. A
                 // null list throws and the exception is rethrown.
                 if (rlsBLLMessage.Count > 0)
-                    flag = false;
+                    blnReturn = false;
             }
             catch (SqlException ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
 
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -16,29 +16,29 @@ namespace CALDATIX
         /// </summary>
         public bool GetDepartmentCostingRow(int vintPK, ref dstDepartmentCosting.tblDepartmentCostingDataTable rdtDepartmentCosting)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                // Any failure surfaces as an exception, so flag set to false in the catch blocks
+                // Any failure surfaces as an exception, so blnReturn set to false in the catch blocks
                 // is never returned.
-                flag = clsDALDepartmentCosting.SelectRow(vintPK, ref rdtDepartmentCosting);
+                blnReturn = clsDALDepartmentCosting.SelectRow(vintPK, ref rdtDepartmentCosting);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				// "throw ex" replaces the stack trace with this frame, which hides where inside
 				// the data access the failure occurred.
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -46,25 +46,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetDepartmentCostingRows(ref dstDepartmentCosting.tblDepartmentCostingDataTable rdtDepartmentCosting)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.SelectRows(ref rdtDepartmentCosting);
+                blnReturn = clsDALDepartmentCosting.SelectRows(ref rdtDepartmentCosting);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -72,25 +72,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteDepartmentCostingRow(int vintPK)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.DeleteRow(vintPK);
+                blnReturn = clsDALDepartmentCosting.DeleteRow(vintPK);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -98,25 +98,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteDepartmentCostingRows()
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.DeleteRows();
+                blnReturn = clsDALDepartmentCosting.DeleteRows();
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -125,7 +125,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstDepartmentCosting.tblDepartmentCostingRow vdrDepartmentCosting, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
             clsDepartmentCostingValidate clsDepartmentCostingValidate = new clsDepartmentCostingValidate();
 
@@ -134,22 +134,22 @@ namespace CALDATIX
                 // The outcome depends on rlsBLLMessage already being empty, so pass a fresh or
                 // cleared list for each save.
                 if (clsDepartmentCostingValidate.ValidateDepartmentCosting(vdrDepartmentCosting, ref rlsBLLMessage))
-                    flag = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted);
+                    blnReturn = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted);
 				else
-					flag = false;
+					blnReturn = false;
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
 		}
 
         /// <summary>
@@ -158,29 +158,29 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstDepartmentCosting.tblDepartmentCostingRow vdrDepartmentCosting, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-            bool flag = true;
+            bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
             clsDepartmentCostingValidate clsDepartmentCostingValidate = new clsDepartmentCostingValidate();
 
 			try
             {
                 if (clsDepartmentCostingValidate.ValidateDepartmentCosting(vdrDepartmentCosting, ref rlsBLLMessage))
-                    flag = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 				else
-					flag = false;
+					blnReturn = false;
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -188,29 +188,29 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstDepartmentCosting.tblDepartmentCostingRow vdrDepartmentCosting, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
             clsDepartmentCostingValidate clsDepartmentCostingValidate = new clsDepartmentCostingValidate();
 
 			try
 			{
                 if (clsDepartmentCostingValidate.ValidateDepartmentCosting(vdrDepartmentCosting, ref rlsBLLMessage))
-                    flag = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting);
+                    blnReturn = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting);
 				else
-					flag = false;
+					blnReturn = false;
 			}
             catch (SqlException ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -218,29 +218,29 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstDepartmentCosting.tblDepartmentCostingRow vdrDepartmentCosting, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-            bool flag = true;
+            bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
             clsDepartmentCostingValidate clsDepartmentCostingValidate = new clsDepartmentCostingValidate();
 
 			try
 			{
                 if (clsDepartmentCostingValidate.ValidateDepartmentCosting(vdrDepartmentCosting, ref rlsBLLMessage))
-                    flag = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting, ref rcnn, ref rtrn);
+                    blnReturn = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting, ref rcnn, ref rtrn);
 				else
-					flag = false;
+					blnReturn = false;
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -249,28 +249,28 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstDepartmentCosting.tblDepartmentCostingRow vdrDepartmentCosting, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 			
 			try
 			{
                 if (vdrDepartmentCosting.lngPKDepartmentCosting > 0)
-                    flag = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting);
+                    blnReturn = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting);
 				else
-                    flag = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted);
+                    blnReturn = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -279,28 +279,28 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstDepartmentCosting.tblDepartmentCostingRow vdrDepartmentCosting, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 			
 			try
 			{
                 if (vdrDepartmentCosting.lngPKDepartmentCosting > 0)
-                    flag = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting, ref rcnn, ref rtrn);
+                    blnReturn = clsDALDepartmentCosting.UpdateRow(vdrDepartmentCosting, ref rcnn, ref rtrn);
 				else
-                    flag = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = clsDALDepartmentCosting.InsertRow(vdrDepartmentCosting, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -308,25 +308,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetRowsByFKEmployee(int vintFK, ref dstDepartmentCosting.tblDepartmentCostingDataTable rdtDepartmentCosting)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.SelectByFKEmployee(vintFK, ref rdtDepartmentCosting);
+                blnReturn = clsDALDepartmentCosting.SelectByFKEmployee(vintFK, ref rdtDepartmentCosting);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -334,25 +334,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetRowsByFKDepartment(int vintFK, ref dstDepartmentCosting.tblDepartmentCostingDataTable rdtDepartmentCosting)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.SelectByFKDepartment(vintFK, ref rdtDepartmentCosting);
+                blnReturn = clsDALDepartmentCosting.SelectByFKDepartment(vintFK, ref rdtDepartmentCosting);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -360,25 +360,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKEmployee(int vintFK)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.DeleteByFKEmployee(vintFK);
+                blnReturn = clsDALDepartmentCosting.DeleteByFKEmployee(vintFK);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -386,25 +386,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKDepartment(int vintFK)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALDepartmentCosting clsDALDepartmentCosting = new clsDALDepartmentCosting();
 
 			try
 			{
-                flag = clsDALDepartmentCosting.DeleteByFKDepartment(vintFK);
+                blnReturn = clsDALDepartmentCosting.DeleteByFKDepartment(vintFK);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 	}
 }

@@ -17,29 +17,29 @@ namespace CALDATIX
         /// </summary>
         public bool GetEmployeeAEORow(int vintPK, ref dstEmployeeAEO.tblEmployeeAEODataTable rdtEmployeeAEO)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                // flag is only read when SelectRow returns normally, so the assignments to false
+                // blnReturn is only read when SelectRow returns normally, so the assignments to false
                 // in the catch blocks never reach the caller.
-                flag = clsDALEmployeeAEO.SelectRow(vintPK, ref rdtEmployeeAEO);
+                blnReturn = clsDALEmployeeAEO.SelectRow(vintPK, ref rdtEmployeeAEO);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				// "throw ex" resets the stack trace to this line, so callers see the rethrow point
 				// rather than the data-access frame where the error began.
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -47,25 +47,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetEmployeeAEORows(ref dstEmployeeAEO.tblEmployeeAEODataTable rdtEmployeeAEO)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.SelectRows(ref rdtEmployeeAEO);
+                blnReturn = clsDALEmployeeAEO.SelectRows(ref rdtEmployeeAEO);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -73,25 +73,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteEmployeeAEORow(int vintPK)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.DeleteRow(vintPK);
+                blnReturn = clsDALEmployeeAEO.DeleteRow(vintPK);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -99,25 +99,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteEmployeeAEORows()
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.DeleteRows();
+                blnReturn = clsDALEmployeeAEO.DeleteRows();
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -126,7 +126,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstEmployeeAEO.tblEmployeeAEORow vdrEmployeeAEO, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
             clsEmployeeAEOValidate clsEmployeeAEOValidate = new clsEmployeeAEOValidate();
 
@@ -135,22 +135,22 @@ namespace CALDATIX
                 // The validator can reject a row because of messages already in the list, so a
                 // caller reusing one list must clear it between saves.
                 if (clsEmployeeAEOValidate.ValidateEmployeeAEO(vdrEmployeeAEO, ref rlsBLLMessage))
-                    flag = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted);
+                    blnReturn = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted);
 				else
-					flag = false;
+					blnReturn = false;
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
 		}
 
         /// <summary>
@@ -159,29 +159,29 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstEmployeeAEO.tblEmployeeAEORow vdrEmployeeAEO, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-            bool flag = true;
+            bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
             clsEmployeeAEOValidate clsEmployeeAEOValidate = new clsEmployeeAEOValidate();
 
 			try
 			{
                 if (clsEmployeeAEOValidate.ValidateEmployeeAEO(vdrEmployeeAEO, ref rlsBLLMessage))
-                    flag = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 				else
-					flag = false;
+					blnReturn = false;
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -190,29 +190,29 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstEmployeeAEO.tblEmployeeAEORow vdrEmployeeAEO, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
             clsEmployeeAEOValidate clsEmployeeAEOValidate = new clsEmployeeAEOValidate();
 
 			try
 			{
                 if (clsEmployeeAEOValidate.ValidateEmployeeAEO(vdrEmployeeAEO, ref rlsBLLMessage))
-                    flag = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO);
+                    blnReturn = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO);
 				else
-					flag = false;
+					blnReturn = false;
 			}
             catch (SqlException ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -221,29 +221,29 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstEmployeeAEO.tblEmployeeAEORow vdrEmployeeAEO, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-            bool flag = true;
+            bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
             clsEmployeeAEOValidate clsEmployeeAEOValidate = new clsEmployeeAEOValidate();
 
 			try
 			{
                 if (clsEmployeeAEOValidate.ValidateEmployeeAEO(vdrEmployeeAEO, ref rlsBLLMessage))
-                    flag = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO, ref rcnn, ref rtrn);
+                    blnReturn = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO, ref rcnn, ref rtrn);
 				else
-					flag = false;
+					blnReturn = false;
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -252,7 +252,7 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstEmployeeAEO.tblEmployeeAEORow vdrEmployeeAEO, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 			
 			try
@@ -260,22 +260,22 @@ namespace CALDATIX
                 // This path calls the data layer directly, so it never validates and leaves
                 // rlsBLLMessage untouched.
                 if (vdrEmployeeAEO.lngPKEmployeeAEO > 0)
-                    flag = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO);
+                    blnReturn = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO);
 				else
-                    flag = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted);
+                    blnReturn = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -284,28 +284,28 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstEmployeeAEO.tblEmployeeAEORow vdrEmployeeAEO, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 			
 			try
 			{
                 if (vdrEmployeeAEO.lngPKEmployeeAEO > 0)
-                    flag = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO, ref rcnn, ref rtrn);
+                    blnReturn = clsDALEmployeeAEO.UpdateRow(vdrEmployeeAEO, ref rcnn, ref rtrn);
 				else
-                    flag = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = clsDALEmployeeAEO.InsertRow(vdrEmployeeAEO, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -313,25 +313,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetRowsByFKEmployee(int vintFK, ref dstEmployeeAEO.tblEmployeeAEODataTable rdtEmployeeAEO)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.SelectByFKEmployee(vintFK, ref rdtEmployeeAEO);
+                blnReturn = clsDALEmployeeAEO.SelectByFKEmployee(vintFK, ref rdtEmployeeAEO);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -339,25 +339,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetRowsByFKLUAEO(int vintFK, ref dstEmployeeAEO.tblEmployeeAEODataTable rdtEmployeeAEO)
 		{
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.SelectByFKLUAEO(vintFK, ref rdtEmployeeAEO);
+                blnReturn = clsDALEmployeeAEO.SelectByFKLUAEO(vintFK, ref rdtEmployeeAEO);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -366,25 +366,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKEmployee(int vintFK)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.DeleteByFKEmployee(vintFK);
+                blnReturn = clsDALEmployeeAEO.DeleteByFKEmployee(vintFK);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 
         /// <summary>
@@ -392,25 +392,25 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKLUAEO(int vintFK)
         {
-			bool flag = true;
+			bool blnReturn = true;
             clsDALEmployeeAEO clsDALEmployeeAEO = new clsDALEmployeeAEO();
 
 			try
 			{
-                flag = clsDALEmployeeAEO.DeleteByFKLUAEO(vintFK);
+                blnReturn = clsDALEmployeeAEO.DeleteByFKLUAEO(vintFK);
 			}
 			catch (SqlException ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			catch (Exception ex)
 			{
-				flag = false;
+				blnReturn = false;
 				throw ex;
 			}
 			
-			return flag;
+			return blnReturn;
         }
 	}
 }

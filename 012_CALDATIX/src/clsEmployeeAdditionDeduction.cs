@@ -18,23 +18,23 @@ namespace CALDATIX
 		/// </summary>
 		public bool GetEmployeeAdditionDeductionRow(int vintPK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectRow(vintPK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectRow(vintPK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		
 		/// <summary>
@@ -42,23 +42,23 @@ namespace CALDATIX
 		/// </summary>
 		public bool GetEmployeeAdditionDeductionRows(ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectRows(ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectRows(ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		
 		/// <summary>
@@ -66,23 +66,23 @@ namespace CALDATIX
 		/// </summary>
 		public bool DeleteEmployeeAdditionDeductionRow(int vintPK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteRow(vintPK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteRow(vintPK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		
 		/// <summary>
@@ -90,23 +90,23 @@ namespace CALDATIX
 		/// </summary>
 		public bool DeleteEmployeeAdditionDeductionRows()
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteRows();
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteRows();
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		
 		/// <summary>
@@ -117,7 +117,7 @@ namespace CALDATIX
 		/// </summary>
 		public bool InsertRow(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			clsEmployeeAdditionDeductionValidate clsEmployeeAdditionDeductionValidate = new clsEmployeeAdditionDeductionValidate();
 			try
@@ -126,24 +126,24 @@ namespace CALDATIX
 				// database.
 				if (clsEmployeeAdditionDeductionValidate.ValidateEmployeeAdditionDeduction(vdrEmployeeAdditionDeduction, ref rlsBLLMessage))
 				{
-					flag = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted);
+					blnReturn = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted);
 				}
 				else
 				{
-					flag = false;
+					blnReturn = false;
 				}
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 
@@ -154,31 +154,31 @@ namespace CALDATIX
 		/// </summary>
 		public bool InsertRow(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			clsEmployeeAdditionDeductionValidate clsEmployeeAdditionDeductionValidate = new clsEmployeeAdditionDeductionValidate();
 			try
 			{
 				if (clsEmployeeAdditionDeductionValidate.ValidateEmployeeAdditionDeduction(vdrEmployeeAdditionDeduction, ref rlsBLLMessage))
 				{
-					flag = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+					blnReturn = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 				}
 				else
 				{
-					flag = false;
+					blnReturn = false;
 				}
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 		/// <summary>
@@ -187,31 +187,31 @@ namespace CALDATIX
 		/// </summary>
 		public bool UpdateRow(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			clsEmployeeAdditionDeductionValidate clsEmployeeAdditionDeductionValidate = new clsEmployeeAdditionDeductionValidate();
 			try
 			{
 				if (clsEmployeeAdditionDeductionValidate.ValidateEmployeeAdditionDeduction(vdrEmployeeAdditionDeduction, ref rlsBLLMessage))
 				{
-					flag = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction);
+					blnReturn = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction);
 				}
 				else
 				{
-					flag = false;
+					blnReturn = false;
 				}
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 
@@ -221,31 +221,31 @@ namespace CALDATIX
 		/// </summary>
 		public bool UpdateRow(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			clsEmployeeAdditionDeductionValidate clsEmployeeAdditionDeductionValidate = new clsEmployeeAdditionDeductionValidate();
 			try
 			{
 				if (clsEmployeeAdditionDeductionValidate.ValidateEmployeeAdditionDeduction(vdrEmployeeAdditionDeduction, ref rlsBLLMessage))
 				{
-					flag = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction, ref rcnn, ref rtrn);
+					blnReturn = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction, ref rcnn, ref rtrn);
 				}
 				else
 				{
-					flag = false;
+					blnReturn = false;
 				}
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 		/// <summary>
@@ -256,7 +256,7 @@ namespace CALDATIX
 		/// </summary>
 		public bool SaveRow(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
@@ -264,24 +264,24 @@ namespace CALDATIX
 				// while 0 inserts a new row.
 				if (vdrEmployeeAdditionDeduction.lngPKEmployeeAdditionDeduction > 0)
 				{
-					flag = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction);
+					blnReturn = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction);
 				}
 				else
 				{
-					flag = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted);
+					blnReturn = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted);
 				}
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 		/// <summary>
@@ -290,30 +290,30 @@ namespace CALDATIX
 		/// </summary>
 		public bool SaveRow(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
 				if (vdrEmployeeAdditionDeduction.lngPKEmployeeAdditionDeduction > 0)
 				{
-					flag = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction, ref rcnn, ref rtrn);
+					blnReturn = clsDALEmployeeAdditionDeduction.UpdateRow(vdrEmployeeAdditionDeduction, ref rcnn, ref rtrn);
 				}
 				else
 				{
-					flag = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+					blnReturn = clsDALEmployeeAdditionDeduction.InsertRow(vdrEmployeeAdditionDeduction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 				}
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 		/// <summary>
@@ -323,184 +323,184 @@ namespace CALDATIX
 		/// </summary>
 		public bool GetRowsByFKAdditionDeduction(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKAdditionDeduction(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKAdditionDeduction(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one employee key.
 		/// </summary>
 		public bool GetRowsByFKEmployee(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKEmployee(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKEmployee(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one LUPaymentMethod key.
 		/// </summary>
 		public bool GetRowsByFKLUPaymentMethod(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKLUPaymentMethod(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKLUPaymentMethod(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one bank account key.
 		/// </summary>
 		public bool GetRowsByFKBankAccount(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKBankAccount(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKBankAccount(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one customer key.
 		/// </summary>
 		public bool GetRowsByFKCustomer(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKCustomer(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKCustomer(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one billing rate key.
 		/// </summary>
 		public bool GetRowsByFKBillingRate(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKBillingRate(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKBillingRate(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one general ledger key.
 		/// </summary>
 		public bool GetRowsByFKGeneralLedger(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKGeneralLedger(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKGeneralLedger(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Loads the rows for one department key.
 		/// </summary>
 		public bool GetRowsByFKDepartment(int vintFK, ref dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionDataTable rdtEmployeeAdditionDeduction)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.SelectByFKDepartment(vintFK, ref rdtEmployeeAdditionDeduction);
+				blnReturn = clsDALEmployeeAdditionDeduction.SelectByFKDepartment(vintFK, ref rdtEmployeeAdditionDeduction);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 
 		/// <summary>
@@ -509,184 +509,184 @@ namespace CALDATIX
 		/// </summary>
 		public bool DeleteRowsByFKAdditionDeduction(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKAdditionDeduction(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKAdditionDeduction(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one employee key.
 		/// </summary>
 		public bool DeleteRowsByFKEmployee(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKEmployee(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKEmployee(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one LUPaymentMethod key.
 		/// </summary>
 		public bool DeleteRowsByFKLUPaymentMethod(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKLUPaymentMethod(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKLUPaymentMethod(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one bank account key.
 		/// </summary>
 		public bool DeleteRowsByFKBankAccount(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKBankAccount(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKBankAccount(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one customer key.
 		/// </summary>
 		public bool DeleteRowsByFKCustomer(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKCustomer(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKCustomer(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one billing rate key.
 		/// </summary>
 		public bool DeleteRowsByFKBillingRate(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKBillingRate(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKBillingRate(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one general ledger key.
 		/// </summary>
 		public bool DeleteRowsByFKGeneralLedger(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKGeneralLedger(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKGeneralLedger(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 		/// <summary>
 		/// Deletes every row for one department key.
 		/// </summary>
 		public bool DeleteRowsByFKDepartment(int vintFK)
 		{
-			bool flag = true;
+			bool blnReturn = true;
 			clsDALEmployeeAdditionDeduction clsDALEmployeeAdditionDeduction = new clsDALEmployeeAdditionDeduction();
 			try
 			{
-				flag = clsDALEmployeeAdditionDeduction.DeleteByFKDepartment(vintFK);
+				blnReturn = clsDALEmployeeAdditionDeduction.DeleteByFKDepartment(vintFK);
 			}
 			catch (SqlException e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
 			catch (Exception e)
 			{
-				flag = false;
+				blnReturn = false;
 				throw e;
 			}
-			return flag;
+			return blnReturn;
 		}
 	}
 }

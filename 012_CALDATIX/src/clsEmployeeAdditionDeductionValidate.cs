@@ -14,27 +14,27 @@ namespace CALDATIX
 	{
         public bool ValidateEmployeeAdditionDeduction(dstEmployeeAdditionDeduction.tblEmployeeAdditionDeductionRow vdrEmployeeAdditionDeduction, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
 
             try
             {
                 // Returns false whenever the list already holds any message, including messages
                 // left over from earlier checks. A null list throws.
                 if (rlsBLLMessage.Count > 0)
-                    flag = false;
+                    blnReturn = false;
             }
             catch (SqlException ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                flag = false;
+                blnReturn = false;
                 throw ex;
             }
 
-            return flag;
+            return blnReturn;
         }
     }
 }

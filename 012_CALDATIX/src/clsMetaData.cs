@@ -20,23 +20,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetStoredProcedures(ref DataTable rdtStoredProcedures, string vstrStoredProcedureNamePrefix)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectStoredProcedureRows(ref rdtStoredProcedures, vstrStoredProcedureNamePrefix);
+                blnReturn = clsDALMetaData.SelectStoredProcedureRows(ref rdtStoredProcedures, vstrStoredProcedureNamePrefix);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -44,23 +44,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetStoredProcedureDefinition(ref DataTable rdtStoredProcedureDefinition, string vstrStoredProcedureName)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectStoredProcedureDefinition(ref rdtStoredProcedureDefinition, vstrStoredProcedureName);
+                blnReturn = clsDALMetaData.SelectStoredProcedureDefinition(ref rdtStoredProcedureDefinition, vstrStoredProcedureName);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -69,23 +69,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetFunctions(ref DataTable rdtFunctions, string vstrFunctionNamePrefix)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectFunctionRows(ref rdtFunctions, vstrFunctionNamePrefix);
+                blnReturn = clsDALMetaData.SelectFunctionRows(ref rdtFunctions, vstrFunctionNamePrefix);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -93,23 +93,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetFunctionDefinition(ref DataTable rdtFunctionDefinition, string vstrFunctionName)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectFunctionDefinition(ref rdtFunctionDefinition, vstrFunctionName);
+                blnReturn = clsDALMetaData.SelectFunctionDefinition(ref rdtFunctionDefinition, vstrFunctionName);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -117,23 +117,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetTables(ref DataTable rdtTables, string vstrTableNamePrefix)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectTableRows(ref rdtTables, vstrTableNamePrefix);
+                blnReturn = clsDALMetaData.SelectTableRows(ref rdtTables, vstrTableNamePrefix);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -141,23 +141,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetTable(ref DataTable rdtTables, string vstrTableName)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectTableRow(ref rdtTables, vstrTableName);
+                blnReturn = clsDALMetaData.SelectTableRow(ref rdtTables, vstrTableName);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -165,23 +165,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetTableFields(ref DataTable rdtTables, string vstrTableName)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectTableFieldsDefinition(ref rdtTables, vstrTableName);
+                blnReturn = clsDALMetaData.SelectTableFieldsDefinition(ref rdtTables, vstrTableName);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -189,23 +189,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetViews(ref DataTable rdtViews, string strViewNamePrefix)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectViewRows(ref rdtViews, strViewNamePrefix);
+                blnReturn = clsDALMetaData.SelectViewRows(ref rdtViews, strViewNamePrefix);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -213,23 +213,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetViewDefinition(ref DataTable rdtViewDefinition, string vstrViewName)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectViewDefinition(ref rdtViewDefinition, vstrViewName);
+                blnReturn = clsDALMetaData.SelectViewDefinition(ref rdtViewDefinition, vstrViewName);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -238,7 +238,7 @@ namespace CALDATIX
         /// </summary>
         public bool GetViewDefinition(ref DataTable rdtViewDefinition, string vstrViewName, List<string> lsViewsToExclude)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
@@ -246,26 +246,26 @@ namespace CALDATIX
                 // default string equality.
                 if (!lsViewsToExclude.Contains(vstrViewName))
                 {
-                    flag = clsDALMetaData.SelectViewDefinition(ref rdtViewDefinition, vstrViewName); 
+                    blnReturn = clsDALMetaData.SelectViewDefinition(ref rdtViewDefinition, vstrViewName); 
                 }
                 else
                 {
                     // For an excluded view, false is returned and the data layer is never called,
                     // so rdtViewDefinition is left as the caller passed it in.
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -274,23 +274,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetTableDefinition(ref DataTable rdtTableDefinition, string vstrTableName)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectTableDefinition(ref rdtTableDefinition, vstrTableName);
+                blnReturn = clsDALMetaData.SelectTableDefinition(ref rdtTableDefinition, vstrTableName);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -298,23 +298,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetField(ref DataTable rdtTables, string vstrTableName, string vstrFieldname)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALMetaData clsDALMetaData = new clsDALMetaData();
             try
             {
-                flag = clsDALMetaData.SelectFieldDefinition(ref rdtTables, vstrTableName, vstrFieldname);
+                blnReturn = clsDALMetaData.SelectFieldDefinition(ref rdtTables, vstrTableName, vstrFieldname);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -324,7 +324,7 @@ namespace CALDATIX
         /// </summary>
         public bool CopyTableObjectValues(string vstrTableName, ref DataRow rdrSource, ref DataRow rdrTarget)
         {
-            bool flag = true;
+            bool blnReturn = true;
             DataTable table = new DataTable();
             string str = "";
             try
@@ -354,7 +354,7 @@ namespace CALDATIX
                             // copied stay written to rdrTarget.
                             if (!ex.Message.Contains("does not belong to table " + vstrTableName))
                             {
-                                flag = false;
+                                blnReturn = false;
                                 throw ex;
                             }
                         }
@@ -363,15 +363,15 @@ namespace CALDATIX
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

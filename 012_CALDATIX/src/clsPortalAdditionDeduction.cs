@@ -289,23 +289,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalAdditionDeductionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdt)
         {
-            bool flag = true;
+            bool blnRtn = true;
             clsDALPortalAdditionDeduction objDAL = new clsDALPortalAdditionDeduction();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnRtn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception2;
             }
-            return flag;
+            return blnRtn;
         }
     }
 }

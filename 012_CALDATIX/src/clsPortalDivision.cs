@@ -14,23 +14,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalDivisionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDivision.vwPortalDivisionDataTable rdt)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalDivision objDAL = new clsDALPortalDivision();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -17,7 +17,7 @@ namespace CALDATIX
         /// </summary>
         public bool TransferPortalEOYTotalToEOYTotal(ref dstxPortalEOYTotal.vwPortalEOYTotalRow rdrEOYTotalPortal, ref dstEOYTotal.tblEOYTotalRow rdrEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             try
             {
                 // The null test is needed because reading a null column through the typed property
@@ -33,15 +33,15 @@ namespace CALDATIX
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -51,7 +51,7 @@ namespace CALDATIX
         /// </summary>
         public bool SavePortalEOYTotal(dstxPortalEOYTotal.vwPortalEOYTotalRow vdrPortalEOYTotal, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALEOYTotal total = new clsDALEOYTotal();
             clsEOYTotal total2 = new clsEOYTotal();
             clsConnection connection = new clsConnection();
@@ -62,7 +62,7 @@ namespace CALDATIX
             SqlConnection rcnn = null;
             int rintPKRowJustInserted = 0;
             int num2 = 0;
-            bool flag2 = false;
+            bool blnNewRow = false;
             try
             {
                 connection.GetConnectionString(ref rstrConnectionString);
@@ -91,34 +91,34 @@ namespace CALDATIX
                         rlsBLLMessage.Add(new clsBLLMessage("Error: The Portal EOYTotal Keys do not match. ", clsEnum.enmMessageType.Critical));
                         // On a key mismatch no save, commit or rollback happens here; the
                         // transaction is left open until the connection closes.
-                        flag = false;
+                        blnReturn = false;
                     }
                     else
                     {
-                        flag = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
+                        blnReturn = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
                     }
                 }
                 else
                 {
-                    flag2 = true;
+                    blnNewRow = true;
                     // NewRow creates a detached row; SaveRow sees its key as not positive and
                     // inserts it.
                     rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.NewRow();
                     this.SetDefaultsForNewEOYTotal(ref rdrEOYTotal);
-                    flag = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
+                    blnReturn = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
                 }
-                if (flag)
+                if (blnReturn)
                 {
                     // The shared rcnn and rtrn make the save part of this method's transaction.
                     if (total2.SaveRow(rdrEOYTotal, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn))
                     {
                         rtrn.Commit();
-                        flag = true;
+                        blnReturn = true;
                     }
                     else
                     {
                         rtrn.Rollback();
-                        flag = false;
+                        blnReturn = false;
                     }
                 }
                 rcnn.Close();
@@ -131,7 +131,7 @@ namespace CALDATIX
                 {
                     rtrn.Rollback();
                 }
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
@@ -140,7 +140,7 @@ namespace CALDATIX
                 {
                     rtrn.Rollback();
                 }
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             finally
@@ -150,7 +150,7 @@ namespace CALDATIX
                     rcnn.Dispose();
                 }
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -159,7 +159,7 @@ namespace CALDATIX
         /// </summary>
         public bool SetDefaultsForNewEOYTotal(ref dstEOYTotal.tblEOYTotalRow rdrEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             try
             {
             }
@@ -171,49 +171,49 @@ namespace CALDATIX
             {
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetPortalEOYTotalRow(int vintPK, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
             try
             {
-                flag = total.SelectRow(vintPK, ref rdtPortalEOYTotal);
+                blnReturn = total.SelectRow(vintPK, ref rdtPortalEOYTotal);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetPortalEOYTotalRows(ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
             try
             {
-                flag = total.SelectRows(ref rdtPortalEOYTotal);
+                blnReturn = total.SelectRows(ref rdtPortalEOYTotal);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -221,23 +221,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalEOYTotalRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdt)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

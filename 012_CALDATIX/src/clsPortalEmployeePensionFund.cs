@@ -285,23 +285,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalEmployeePensionFundRowsPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdt)
         {
-            bool flag = true;
+            bool blnRtn = true;
             clsDALPortalEmployeePensionFund objDAL = new clsDALPortalEmployeePensionFund();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdt);
+                blnRtn = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception2;
             }
-            return flag;
+            return blnRtn;
         }
     }
 }

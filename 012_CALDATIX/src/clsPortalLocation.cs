@@ -14,23 +14,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalLocationRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalLocation.vwPortalLocationDataTable rdt)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalLocation objDAL = new clsDALPortalLocation();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -94,24 +94,24 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalPayPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalPay.vwPortalPayDataTable rdtPortalPay)
         {
-            bool flag = true;
+            bool blnRtn = true;
             dstxPortalPay objPortalPay = new dstxPortalPay();
             try
             {
-                flag = this.GetPortalPayByEmployee(vlngFKEmployee, ref objPortalPay);
+                blnRtn = this.GetPortalPayByEmployee(vlngFKEmployee, ref objPortalPay);
                 rdtPortalPay.Merge(objPortalPay.vwPortalPay);
             }
             catch (System.Data.SqlClient.SqlException exception)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception2;
             }
-            return flag;
+            return blnRtn;
         }
     }
 }

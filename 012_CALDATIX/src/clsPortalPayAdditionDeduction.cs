@@ -14,23 +14,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalPayAdditionDeductionRowByPay(int vintFKPay, ref dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable rdt)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPayAdditionDeduction objDAL = new clsDALPortalPayAdditionDeduction();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -14,23 +14,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalPaySickRowByPay(int vintFKPay, ref dstxPortalPaySick.vwPortalPaySickDataTable rdt)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPaySick objDAL = new clsDALPortalPaySick();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

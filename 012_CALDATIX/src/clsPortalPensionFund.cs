@@ -495,23 +495,23 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalPensionFundRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdt)
         {
-            bool flag = true;
+            bool blnResult = true;
             clsDALPortalPensionFund objDAL = new clsDALPortalPensionFund();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnResult = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnResult = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnResult = false;
                 throw exception2;
             }
-            return flag;
+            return blnResult;
         }
     }
 }

@@ -14,65 +14,65 @@ namespace CALDATIX
     {
         public bool GetPortalTransactionRow(int vintPK, ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.SelectRow(vintPK, ref rdtPortalTransaction);
+                blnReturn = transaction.SelectRow(vintPK, ref rdtPortalTransaction);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetPortalTransactionRows(ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.SelectRows(ref rdtPortalTransaction);
+                blnReturn = transaction.SelectRows(ref rdtPortalTransaction);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool DeletePortalTransactionRow(int vintPK)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.DeleteRow(vintPK);
+                blnReturn = transaction.DeleteRow(vintPK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -80,23 +80,23 @@ namespace CALDATIX
         /// </summary>
         public bool DeletePortalTransactionRows()
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.DeleteRows();
+                blnReturn = transaction.DeleteRows();
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -105,31 +105,31 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
             try
             {
                 if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    flag = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
+                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -138,31 +138,31 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
             try
             {
                 if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    flag = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -170,60 +170,60 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
             try
             {
                 if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    flag = transaction.UpdateRow(vdrPortalTransaction);
+                    blnReturn = transaction.UpdateRow(vdrPortalTransaction);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool UpdateRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
             try
             {
                 if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    flag = transaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
+                    blnReturn = transaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -232,30 +232,30 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
                 if (vdrPortalTransaction.lngPKPortalTransaction > 0L)
                 {
-                    flag = transaction.UpdateRow(vdrPortalTransaction);
+                    blnReturn = transaction.UpdateRow(vdrPortalTransaction);
                 }
                 else
                 {
-                    flag = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
+                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -264,72 +264,72 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
                 if (vdrPortalTransaction.lngPKPortalTransaction > 0L)
                 {
-                    flag = transaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
+                    blnReturn = transaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetRowsByFKUser(int vintFK, ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.SelectByFKUser(vintFK, ref rdtPortalTransaction);
+                blnReturn = transaction.SelectByFKUser(vintFK, ref rdtPortalTransaction);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool DeleteRowsByFKUser(int vintFK)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.DeleteByFKUser(vintFK);
+                blnReturn = transaction.DeleteByFKUser(vintFK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -337,25 +337,25 @@ namespace CALDATIX
         /// </summary>
         public bool GetPortalTransactionMaxRow(ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalTransaction transaction = new clsDALPortalTransaction();
             try
             {
-                flag = transaction.SelectMaxRow(ref rdtPortalTransaction);
+                blnReturn = transaction.SelectMaxRow(ref rdtPortalTransaction);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 // Bare "throw" keeps the original stack trace, unlike the "throw exception" form
                 // used elsewhere in this file.
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -16,88 +16,88 @@ namespace CALDATIX
         {
             // Starts true but is only ever replaced by the DAL result; the false set in the catch
             // blocks is never returned because the exception is rethrown.
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
+                blnReturn = status.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 // "throw exception" resets the stack trace to this line, so callers see the
                 // failure as raised here rather than inside the DAL.
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetReportEPSPayrollStatusRows(ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectRows(ref rdtReportEPSPayrollStatus);
+                blnReturn = status.SelectRows(ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool DeleteReportEPSPayrollStatusRow(int vintPK)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteRow(vintPK);
+                blnReturn = status.DeleteRow(vintPK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool DeleteReportEPSPayrollStatusRows()
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteRows();
+                blnReturn = status.DeleteRows();
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -106,7 +106,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
             clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
             try
@@ -117,24 +117,24 @@ namespace CALDATIX
                 {
                     // The DAL writes the new key into rintPKRowJustInserted; it keeps its incoming
                     // value when validation fails.
-                    flag = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                    blnReturn = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -143,31 +143,31 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
             clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
             try
             {
                 if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    flag = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -176,31 +176,31 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
             clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
             try
             {
                 if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    flag = status2.UpdateRow(vdrReportEPSPayrollStatus);
+                    blnReturn = status2.UpdateRow(vdrReportEPSPayrollStatus);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -208,31 +208,31 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
             clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
             try
             {
                 if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    flag = status2.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                    blnReturn = status2.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -242,7 +242,7 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
@@ -250,24 +250,24 @@ namespace CALDATIX
                 // be sent as an update instead of an insert.
                 if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
                 {
-                    flag = status.UpdateRow(vdrReportEPSPayrollStatus);
+                    blnReturn = status.UpdateRow(vdrReportEPSPayrollStatus);
                 }
                 else
                 {
-                    flag = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                    blnReturn = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -276,72 +276,72 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
                 if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
                 {
-                    flag = status.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                    blnReturn = status.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetRowsByFKCompany(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
+                blnReturn = status.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetRowsByFKUser(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
+                blnReturn = status.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -349,23 +349,23 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKCompany(int vintFK)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteByFKCompany(vintFK);
+                blnReturn = status.DeleteByFKCompany(vintFK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -373,23 +373,23 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKUser(int vintFK)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteByFKUser(vintFK);
+                blnReturn = status.DeleteByFKUser(vintFK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
             catch (Exception exception2)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception2;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }
