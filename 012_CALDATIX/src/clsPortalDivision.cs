@@ -25,10 +25,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }

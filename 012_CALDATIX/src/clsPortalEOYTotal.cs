@@ -167,9 +167,9 @@ namespace CALDATIX
             {
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -232,10 +232,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }

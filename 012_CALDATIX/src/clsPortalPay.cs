@@ -106,10 +106,10 @@ namespace CALDATIX
                 blnRtn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnRtn = false;
-                throw exception2;
+                throw exception;
             }
             return blnRtn;
         }

@@ -506,10 +506,10 @@ namespace CALDATIX
                 blnResult = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnResult = false;
-                throw exception2;
+                throw exception;
             }
             return blnResult;
         }

@@ -25,10 +25,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -46,10 +46,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -67,10 +67,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -91,10 +91,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -124,10 +124,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -157,10 +157,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -189,10 +189,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -218,10 +218,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -250,10 +250,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -282,10 +282,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -303,10 +303,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -324,10 +324,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }

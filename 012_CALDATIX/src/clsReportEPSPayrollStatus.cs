@@ -29,10 +29,10 @@ namespace CALDATIX
                 // failure as raised here rather than inside the DAL.
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -50,10 +50,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -71,10 +71,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -92,10 +92,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -129,10 +129,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -162,10 +162,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -195,10 +195,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -227,10 +227,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -262,10 +262,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -294,10 +294,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -315,10 +315,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -336,10 +336,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -360,10 +360,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
@@ -384,10 +384,10 @@ namespace CALDATIX
                 blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
                 blnReturn = false;
-                throw exception2;
+                throw exception;
             }
             return blnReturn;
         }
