@@ -17,10 +17,10 @@ namespace CALDATIX
         public bool GetAverageWeeklyEarningsRow( int vintPK, ref dstAverageWeeklyEarnings.tblAverageWeeklyEarningsDataTable rdtAverageWeeklyEarnings )
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             try
             {
-                blnRtn = obj.SelectRow(vintPK, ref rdtAverageWeeklyEarnings);
+                blnRtn = objDAL.SelectRow(vintPK, ref rdtAverageWeeklyEarnings);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -43,10 +43,10 @@ namespace CALDATIX
         public bool GetAverageWeeklyEarningsRows( ref dstAverageWeeklyEarnings.tblAverageWeeklyEarningsDataTable rdtAverageWeeklyEarnings )
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             try
             {
-                blnRtn = obj.SelectRows(ref rdtAverageWeeklyEarnings);
+                blnRtn = objDAL.SelectRows(ref rdtAverageWeeklyEarnings);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -64,10 +64,10 @@ namespace CALDATIX
         public bool DeleteAverageWeeklyEarningsRow( int vintPK )
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             try
             {
-                blnRtn = obj.DeleteRow(vintPK);
+                blnRtn = objDAL.DeleteRow(vintPK);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -88,10 +88,10 @@ namespace CALDATIX
         public bool DeleteAverageWeeklyEarningsRows()
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             try
             {
-                blnRtn = obj.DeleteRows();
+                blnRtn = objDAL.DeleteRows();
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -321,10 +321,10 @@ namespace CALDATIX
         public bool GetRowsByFKEmployee(int vintFK, ref dstAverageWeeklyEarnings.tblAverageWeeklyEarningsDataTable rdtAverageWeeklyEarnings)
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             try
             {
-                blnRtn = obj.SelectByFKEmployee(vintFK, ref rdtAverageWeeklyEarnings);
+                blnRtn = objDAL.SelectByFKEmployee(vintFK, ref rdtAverageWeeklyEarnings);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -345,10 +345,10 @@ namespace CALDATIX
         public bool GetRowsByFKUser(int vintFK, ref dstAverageWeeklyEarnings.tblAverageWeeklyEarningsDataTable rdtAverageWeeklyEarnings)
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             try
             {
-                blnRtn = obj.SelectByFKUser(vintFK, ref rdtAverageWeeklyEarnings);
+                blnRtn = objDAL.SelectByFKUser(vintFK, ref rdtAverageWeeklyEarnings);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -371,11 +371,11 @@ namespace CALDATIX
         public bool DeleteRowsByFKEmployee(int vintFK)
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             
             try
             {
-                blnRtn = obj.DeleteByFKEmployee(vintFK);
+                blnRtn = objDAL.DeleteByFKEmployee(vintFK);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -396,11 +396,11 @@ namespace CALDATIX
         public bool DeleteRowsByFKUser(int vintFK)
         {
             bool blnRtn = true;
-            clsDALAverageWeeklyEarnings obj = new clsDALAverageWeeklyEarnings();
+            clsDALAverageWeeklyEarnings objDAL = new clsDALAverageWeeklyEarnings();
             
             try
             {
-                blnRtn = obj.DeleteByFKUser(vintFK);
+                blnRtn = objDAL.DeleteByFKUser(vintFK);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {

@@ -552,10 +552,10 @@ namespace CALDATIX
                     new dstBankAccount.tblBankAccountDataTable();
             dstBankAccount.tblBankAccountRow drowBankAccount;
 
-            clsBankAccount clsBankAccount2 = new clsBankAccount();
-            dstBankAccount.tblBankAccountDataTable dtblBankAccount2 =
+            clsBankAccount clsBankAccountHMRC = new clsBankAccount();
+            dstBankAccount.tblBankAccountDataTable dtblBankAccountHMRC =
                     new dstBankAccount.tblBankAccountDataTable();
-            dstBankAccount.tblBankAccountRow drowBankAccount2;
+            dstBankAccount.tblBankAccountRow drowBankAccountHMRC;
 
             clsLUTitle clsLUTitle = new clsLUTitle();
             dstLUTitle.tblLUTitleDataTable dtblLUTitle =
@@ -650,14 +650,14 @@ namespace CALDATIX
                 // A second, separate account row is created with the same "(None)" bank and
                 // company name so that the HMRC account has its own PK distinct from the main
                 // account.
-                drowBankAccount2 =
+                drowBankAccountHMRC =
                     (dstBankAccount.tblBankAccountRow)dtblBankAccount.NewRow();
 
-                drowBankAccount2.lngFKLUBank = intPKRow;
-                drowBankAccount2.strBankAccountName = rdrCompany.strCompanyName;
+                drowBankAccountHMRC.lngFKLUBank = intPKRow;
+                drowBankAccountHMRC.strBankAccountName = rdrCompany.strCompanyName;
 
                 blnSuccess &= clsBankAccount.SaveRow(
-                drowBankAccount2, ref intPKBankAccountHMRC, ref lsBLLMessage);
+                drowBankAccountHMRC, ref intPKBankAccountHMRC, ref lsBLLMessage);
                 
 
                 intBankAccountHMRC = intPKBankAccountHMRC;

@@ -15,10 +15,10 @@ namespace CALDATIX {
     public class clsLUActivityType {
         public bool GetLUActivityTypeRow(int vintPK, ref dstLUActivityType.tblLUActivityTypeDataTable rdtLUActivityType) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
-                blnReturn = obj.SelectRow(vintPK, ref rdtLUActivityType);
+                blnReturn = objDALLUActivityType.SelectRow(vintPK, ref rdtLUActivityType);
             } catch (SqlException SQLex) {
                 // The flag is never returned once the exception is rethrown; rethrowing the caught
                 // object resets its stack trace.
@@ -33,10 +33,10 @@ namespace CALDATIX {
 
         public bool GetLUActivityTypeRows(ref dstLUActivityType.tblLUActivityTypeDataTable rdtLUActivityType) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
-                blnReturn = obj.SelectRows(ref rdtLUActivityType);
+                blnReturn = objDALLUActivityType.SelectRows(ref rdtLUActivityType);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -49,10 +49,10 @@ namespace CALDATIX {
         }
         public bool DeleteLUActivityTypeRow(int vintPK) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
-                blnReturn = obj.DeleteRow(vintPK);
+                blnReturn = objDALLUActivityType.DeleteRow(vintPK);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -68,10 +68,10 @@ namespace CALDATIX {
         /// </summary>
         public bool DeleteLUActivityTypeRows() {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
-                blnReturn = obj.DeleteRows();
+                blnReturn = objDALLUActivityType.DeleteRows();
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -89,11 +89,11 @@ namespace CALDATIX {
         public bool InsertRow(dstLUActivityType.tblLUActivityTypeRow vdrLUActivityType
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
             clsLUActivityTypeValidate objValidate = new clsLUActivityTypeValidate();
             try {
                 if (objValidate.ValidateLUActivityType(vdrLUActivityType, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted);
+                    blnReturn = objDALLUActivityType.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted);
                 } else {
                     blnReturn = false;
                 }
@@ -115,11 +115,11 @@ namespace CALDATIX {
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref  SqlConnection rcnn
         , ref SqlTransaction rtrn) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
             clsLUActivityTypeValidate objValidate = new clsLUActivityTypeValidate();
             try {
                 if (objValidate.ValidateLUActivityType(vdrLUActivityType, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALLUActivityType.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 } else {
                     blnReturn = false;
                 }
@@ -139,11 +139,11 @@ namespace CALDATIX {
         public bool UpdateRow(dstLUActivityType.tblLUActivityTypeRow vdrLUActivityType
         , ref List<clsBLLMessage> rlsBLLMessage) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
             clsLUActivityTypeValidate objValidate = new clsLUActivityTypeValidate();
             try {
                 if (objValidate.ValidateLUActivityType(vdrLUActivityType, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.UpdateRow(vdrLUActivityType);
+                    blnReturn = objDALLUActivityType.UpdateRow(vdrLUActivityType);
                 } else {
                     blnReturn = false;
                 }
@@ -163,11 +163,11 @@ namespace CALDATIX {
         public bool UpdateRow(dstLUActivityType.tblLUActivityTypeRow vdrLUActivityType
         , ref List<clsBLLMessage> rlsBLLMessage, ref  SqlConnection rcnn, ref SqlTransaction rtrn) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
             clsLUActivityTypeValidate objValidate = new clsLUActivityTypeValidate();
             try {
                 if (objValidate.ValidateLUActivityType(vdrLUActivityType, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.UpdateRow(vdrLUActivityType, ref rcnn, ref rtrn);
+                    blnReturn = objDALLUActivityType.UpdateRow(vdrLUActivityType, ref rcnn, ref rtrn);
                 } else {
                     blnReturn = false;
                 }
@@ -187,15 +187,15 @@ namespace CALDATIX {
         public bool SaveRow(dstLUActivityType.tblLUActivityTypeRow vdrLUActivityType
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
                 // A positive key updates the existing row; zero or less inserts a new one and
                 // returns its key through the reference argument.
                 if (vdrLUActivityType.lngPKLUActivityType > 0) {
-                    blnReturn = obj.UpdateRow(vdrLUActivityType);
+                    blnReturn = objDALLUActivityType.UpdateRow(vdrLUActivityType);
                 } else {
-                    blnReturn = obj.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted);
+                    blnReturn = objDALLUActivityType.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted);
                 }
             } catch (SqlException SQLex) {
                 blnReturn = false;
@@ -214,13 +214,13 @@ namespace CALDATIX {
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref  SqlConnection rcnn
         , ref SqlTransaction rtrn) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
                 if (vdrLUActivityType.lngPKLUActivityType > 0) {
-                    blnReturn = obj.UpdateRow(vdrLUActivityType, ref rcnn, ref rtrn);
+                    blnReturn = objDALLUActivityType.UpdateRow(vdrLUActivityType, ref rcnn, ref rtrn);
                 } else {
-                    blnReturn = obj.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALLUActivityType.InsertRow(vdrLUActivityType, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             } catch (SqlException SQLex) {
                 blnReturn = false;
@@ -236,10 +236,10 @@ namespace CALDATIX {
         /// </summary>
         public bool GetLUActivityTypeRowsForKeyFields(ref dstxLUActivityTypeKeyFields.vwLUActivityTypeKeyFieldsDataTable rdtLUActivityType) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
-                blnReturn = obj.SelectRowsForKeyFields(ref rdtLUActivityType);
+                blnReturn = objDALLUActivityType.SelectRowsForKeyFields(ref rdtLUActivityType);
             } catch (SqlException) {
                 blnReturn = false;
                 throw;

@@ -19,10 +19,10 @@ namespace CALDATIX
 		public bool GetLUTaxYearRow(int vintPK, ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear)
 		{
 			bool blnRecordFound = true;
-			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			try
 			{
-				blnRecordFound = obj.SelectRow(vintPK, ref rdtLUTaxYear);
+				blnRecordFound = objDALLUTaxYear.SelectRow(vintPK, ref rdtLUTaxYear);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -42,10 +42,10 @@ namespace CALDATIX
 		public bool GetLUTaxYearRows(ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear)
 		{
 			bool blnRecordFound = true;
-			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			try
 			{
-				blnRecordFound = obj.SelectRows(ref rdtLUTaxYear);
+				blnRecordFound = objDALLUTaxYear.SelectRows(ref rdtLUTaxYear);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -65,11 +65,11 @@ namespace CALDATIX
 		public bool DeleteLUTaxYearRow(int vintPK)
 		{
 			bool blnDeleteWorked = true;
-			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			try
 			{
 				//use Datalayer to delete
-				blnDeleteWorked = obj.DeleteRow(vintPK);
+				blnDeleteWorked = objDALLUTaxYear.DeleteRow(vintPK);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -89,11 +89,11 @@ namespace CALDATIX
 		public bool DeleteLUTaxYearRows()
 		{
 			bool blnDeleteWorked = true;
-			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			try
 			{
 				//use Datalayer to delete
-				blnDeleteWorked = obj.DeleteRows();
+				blnDeleteWorked = objDALLUTaxYear.DeleteRows();
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -115,7 +115,7 @@ namespace CALDATIX
       public bool InsertRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
       {
       	bool blnInsertSuccessful = true;
-         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
          clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
          try
          {
@@ -123,7 +123,7 @@ namespace CALDATIX
             if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnInsertSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted); 
+               blnInsertSuccessful = objDALLUTaxYear.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted); 
             }
             else
             {
@@ -152,7 +152,7 @@ namespace CALDATIX
 							ref SqlTransaction rtrn)
       {
       	bool blnInsertSuccessful = true;
-         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
          clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
          try
          {
@@ -160,7 +160,7 @@ namespace CALDATIX
             if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnInsertSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+               blnInsertSuccessful = objDALLUTaxYear.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
             }
             else
             {
@@ -188,7 +188,7 @@ namespace CALDATIX
       public bool UpdateRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, ref List<clsBLLMessage> rlsBLLMessage)
       {
       	bool blnUpdateSuccessful = true;
-         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
          clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
          try
          {
@@ -196,7 +196,7 @@ namespace CALDATIX
             if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnUpdateSuccessful = obj.UpdateRow(vdrLUTaxYear);
+               blnUpdateSuccessful = objDALLUTaxYear.UpdateRow(vdrLUTaxYear);
             }
             else
             {
@@ -224,7 +224,7 @@ namespace CALDATIX
 							ref SqlTransaction rtrn)
       {
       	bool blnUpdateSuccessful = true;
-         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
          clsLUTaxYearValidate objValidate = new clsLUTaxYearValidate();
          try
          {
@@ -232,7 +232,7 @@ namespace CALDATIX
             if (objValidate.ValidateLUTaxYear(vdrLUTaxYear, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnUpdateSuccessful = obj.UpdateRow(vdrLUTaxYear, ref rcnn, ref rtrn);
+               blnUpdateSuccessful = objDALLUTaxYear.UpdateRow(vdrLUTaxYear, ref rcnn, ref rtrn);
             }
             else
             {
@@ -259,19 +259,19 @@ namespace CALDATIX
       public bool SaveRow(dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
       {
       	bool blnSaveSuccessful = true;
-         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
          try
          {
             //Determine whether to do an update or an insert
             if (vdrLUTaxYear.lngPKLUTaxYear > 0)
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.UpdateRow(vdrLUTaxYear);
+               blnSaveSuccessful = objDALLUTaxYear.UpdateRow(vdrLUTaxYear);
             }
             else
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted);
+               blnSaveSuccessful = objDALLUTaxYear.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted);
             }
          }
          catch (SqlException vexSQLException)
@@ -296,19 +296,19 @@ namespace CALDATIX
 							ref SqlTransaction rtrn)
       {
       	bool blnSaveSuccessful = true;
-         clsDALLUTaxYear obj = new clsDALLUTaxYear();
+         clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
          try
          {
             //Determine whether to do an update or an insert
             if (vdrLUTaxYear.lngPKLUTaxYear > 0)
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.UpdateRow(vdrLUTaxYear, ref rcnn, ref rtrn);
+               blnSaveSuccessful = objDALLUTaxYear.UpdateRow(vdrLUTaxYear, ref rcnn, ref rtrn);
             }
             else
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+               blnSaveSuccessful = objDALLUTaxYear.InsertRow(vdrLUTaxYear, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
             }
          }
          catch (SqlException vexSQLException)
@@ -337,11 +337,11 @@ namespace CALDATIX
 		public bool GetPKFromTaxYearName(ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear, string vstrTaxYear, ref Int32 rlngPKLUTaxYear)
 		{
 			bool blnRecordFound;
-			clsDALLUTaxYear obj = new clsDALLUTaxYear();
+			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear;
 			try
 			{
-				blnRecordFound = obj.SelectPKFromTaxYear(ref rdtLUTaxYear, vstrTaxYear);
+				blnRecordFound = objDALLUTaxYear.SelectPKFromTaxYear(ref rdtLUTaxYear, vstrTaxYear);
 				if(blnRecordFound)
 				{					
 					// Takes the first row only; if several rows share the name, the rest are

@@ -325,25 +325,25 @@ namespace CALDATIX
         public bool CopyTableObjectValues(string vstrTableName, ref DataRow rdrSource, ref DataRow rdrTarget)
         {
             bool blnReturn = true;
-            DataTable table = new DataTable();
-            string str = "";
+            DataTable dtTableDefinition = new DataTable();
+            string strColumnName = "";
             try
             {
                 // The columns to copy come from the database definition, not from the DataRow
                 // schema. A column can therefore exist in the table but be missing from one of the
                 // rows.
-                this.GetTableDefinition(ref table, vstrTableName);
-                foreach (DataRow row in table.Rows)
+                this.GetTableDefinition(ref dtTableDefinition, vstrTableName);
+                foreach (DataRow row in dtTableDefinition.Rows)
                 {
-                    str = row["COLUMN_NAME"].ToString();
+                    strColumnName = row["COLUMN_NAME"].ToString();
                     // Key columns are recognised only by the prefixes lngPK and lngFK, compared
                     // case-sensitively. For example, lngPKEmployee and lngFKDepartment are
                     // skipped, while strName is copied.
-                    if (!str.StartsWith("lngPK", StringComparison.Ordinal) && !str.StartsWith("lngFK", StringComparison.Ordinal))
+                    if (!strColumnName.StartsWith("lngPK", StringComparison.Ordinal) && !strColumnName.StartsWith("lngFK", StringComparison.Ordinal))
                     {
                         try
                         {
-                            rdrTarget[str] = rdrSource[str];
+                            rdrTarget[strColumnName] = rdrSource[strColumnName];
                         }
                         catch (Exception ex)
                         {

@@ -20,10 +20,10 @@ namespace CALDATIX
 		public bool GetNestSubmissionPayLinkRow(int vintPK, ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
 			bool blnRecordFound = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = obj.SelectRow(vintPK, ref rdtNestSubmissionPayLink);
+				blnRecordFound = objDALNestSubmissionPayLink.SelectRow(vintPK, ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -43,10 +43,10 @@ namespace CALDATIX
 		public bool GetNestSubmissionPayLinkRows(ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
 			bool blnRecordFound = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = obj.SelectRows(ref rdtNestSubmissionPayLink);
+				blnRecordFound = objDALNestSubmissionPayLink.SelectRows(ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -66,11 +66,11 @@ namespace CALDATIX
 		public bool DeleteNestSubmissionPayLinkRow(int vintPK)
 		{
 			bool blnDeleteWorked = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
 				//use Datalayer to delete
-				blnDeleteWorked = obj.DeleteRow(vintPK);
+				blnDeleteWorked = objDALNestSubmissionPayLink.DeleteRow(vintPK);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -90,11 +90,11 @@ namespace CALDATIX
 		public bool DeleteNestSubmissionPayLinkRows()
 		{
 			bool blnDeleteWorked = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
 				//use Datalayer to delete
-				blnDeleteWorked = obj.DeleteRows();
+				blnDeleteWorked = objDALNestSubmissionPayLink.DeleteRows();
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -120,7 +120,7 @@ namespace CALDATIX
       public bool InsertRow(dstNestSubmissionPayLink.tblNestSubmissionPayLinkRow vdrNestSubmissionPayLink, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
       {
       	bool blnInsertSuccessful = true;
-         clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
          clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          try
          {
@@ -128,7 +128,7 @@ namespace CALDATIX
             if (objValidate.ValidateNestSubmissionPayLink(vdrNestSubmissionPayLink, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnInsertSuccessful = obj.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted); 
+               blnInsertSuccessful = objDALNestSubmissionPayLink.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted); 
             }
             else
             {
@@ -157,7 +157,7 @@ namespace CALDATIX
 							ref SqlTransaction rtrn)
       {
       	bool blnInsertSuccessful = true;
-         clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
          clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          try
          {
@@ -165,7 +165,7 @@ namespace CALDATIX
             if (objValidate.ValidateNestSubmissionPayLink(vdrNestSubmissionPayLink, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnInsertSuccessful = obj.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+               blnInsertSuccessful = objDALNestSubmissionPayLink.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
             }
             else
             {
@@ -197,7 +197,7 @@ namespace CALDATIX
       public bool UpdateRow(dstNestSubmissionPayLink.tblNestSubmissionPayLinkRow vdrNestSubmissionPayLink, ref List<clsBLLMessage> rlsBLLMessage)
       {
       	bool blnUpdateSuccessful = true;
-         clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
          clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          try
          {
@@ -205,7 +205,7 @@ namespace CALDATIX
             if (objValidate.ValidateNestSubmissionPayLink(vdrNestSubmissionPayLink, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnUpdateSuccessful = obj.UpdateRow(vdrNestSubmissionPayLink);
+               blnUpdateSuccessful = objDALNestSubmissionPayLink.UpdateRow(vdrNestSubmissionPayLink);
             }
             else
             {
@@ -233,7 +233,7 @@ namespace CALDATIX
 							ref SqlTransaction rtrn)
       {
       	bool blnUpdateSuccessful = true;
-         clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
          clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          try
          {
@@ -241,7 +241,7 @@ namespace CALDATIX
             if (objValidate.ValidateNestSubmissionPayLink(vdrNestSubmissionPayLink, ref rlsBLLMessage))
             {
                //Call the Method in the DAL
-               blnUpdateSuccessful = obj.UpdateRow(vdrNestSubmissionPayLink, ref rcnn, ref rtrn);
+               blnUpdateSuccessful = objDALNestSubmissionPayLink.UpdateRow(vdrNestSubmissionPayLink, ref rcnn, ref rtrn);
             }
             else
             {
@@ -268,7 +268,7 @@ namespace CALDATIX
       public bool SaveRow(dstNestSubmissionPayLink.tblNestSubmissionPayLinkRow vdrNestSubmissionPayLink, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
       {
       	bool blnSaveSuccessful = true;
-         clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
          clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          // Save runs the validator like InsertRow and UpdateRow; messages go to rlsBLLMessage and
          // invalid rows are not written.
@@ -282,12 +282,12 @@ namespace CALDATIX
             else if (vdrNestSubmissionPayLink.lngPKNestSubmissionPayLink > 0)
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.UpdateRow(vdrNestSubmissionPayLink);
+               blnSaveSuccessful = objDALNestSubmissionPayLink.UpdateRow(vdrNestSubmissionPayLink);
             }
             else
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted);
+               blnSaveSuccessful = objDALNestSubmissionPayLink.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted);
             }
          }
          catch (SqlException vexSQLException)
@@ -312,7 +312,7 @@ namespace CALDATIX
 							ref SqlTransaction rtrn)
       {
       	bool blnSaveSuccessful = true;
-         clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+         clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
          clsNestSubmissionPayLinkValidate objValidate = new clsNestSubmissionPayLinkValidate();
          // Same update-or-insert choice as the non-transaction overload, but both calls run on the
          // caller's connection and transaction, so committing or rolling back stays with the
@@ -327,12 +327,12 @@ namespace CALDATIX
             else if (vdrNestSubmissionPayLink.lngPKNestSubmissionPayLink > 0)
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.UpdateRow(vdrNestSubmissionPayLink, ref rcnn, ref rtrn);
+               blnSaveSuccessful = objDALNestSubmissionPayLink.UpdateRow(vdrNestSubmissionPayLink, ref rcnn, ref rtrn);
             }
             else
             {
                //Call the Method in the DAL
-               blnSaveSuccessful = obj.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+               blnSaveSuccessful = objDALNestSubmissionPayLink.InsertRow(vdrNestSubmissionPayLink, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
             }
          }
          catch (SqlException vexSQLException)
@@ -360,10 +360,10 @@ namespace CALDATIX
 		public bool GetRowsByFKNestTransaction(int vintFK, ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
 			bool blnRecordFound = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = obj.SelectByFKNestTransaction(vintFK, ref rdtNestSubmissionPayLink);
+				blnRecordFound = objDALNestSubmissionPayLink.SelectByFKNestTransaction(vintFK, ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -383,10 +383,10 @@ namespace CALDATIX
 		public bool GetRowsByFKPay(int vintFK, ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
 			bool blnRecordFound = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = obj.SelectByFKPay(vintFK, ref rdtNestSubmissionPayLink);
+				blnRecordFound = objDALNestSubmissionPayLink.SelectByFKPay(vintFK, ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -406,11 +406,11 @@ namespace CALDATIX
 		public bool DeleteRowsByFKNestTransaction(int vintFK)
 		{
 			bool blnDeleteWorked = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
 				// Removes all links for the given transaction key in one call.
-				blnDeleteWorked = obj.DeleteByFKNestTransaction(vintFK);
+				blnDeleteWorked = objDALNestSubmissionPayLink.DeleteByFKNestTransaction(vintFK);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
@@ -430,11 +430,11 @@ namespace CALDATIX
 		public bool DeleteRowsByFKPay(int vintFK)
 		{
 			bool blnDeleteWorked = true;
-			clsDALNestSubmissionPayLink obj = new clsDALNestSubmissionPayLink();
+			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
 				// Removes all links for the given pay key, which may be many rows.
-				blnDeleteWorked = obj.DeleteByFKPay(vintFK);
+				blnDeleteWorked = objDALNestSubmissionPayLink.DeleteByFKPay(vintFK);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{

@@ -13,10 +13,10 @@ namespace CALDATIX
         public bool GetPlannedPeriodRow( int vintPK, ref dstPlannedPeriod.tblPlannedPeriodDataTable rdtPlannedPeriod )
         {
             bool blnRtn = true;
-            clsDALPlannedPeriod obj = new clsDALPlannedPeriod();
+            clsDALPlannedPeriod objDAL = new clsDALPlannedPeriod();
             try
             {
-                blnRtn = obj.SelectRow(vintPK, ref rdtPlannedPeriod);
+                blnRtn = objDAL.SelectRow(vintPK, ref rdtPlannedPeriod);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -36,10 +36,10 @@ namespace CALDATIX
         public bool GetPlannedPeriodRows( ref dstPlannedPeriod.tblPlannedPeriodDataTable rdtPlannedPeriod )
         {
             bool blnRtn = true;
-            clsDALPlannedPeriod obj = new clsDALPlannedPeriod();
+            clsDALPlannedPeriod objDAL = new clsDALPlannedPeriod();
             try
             {
-                blnRtn = obj.SelectRows(ref rdtPlannedPeriod);
+                blnRtn = objDAL.SelectRows(ref rdtPlannedPeriod);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -57,10 +57,10 @@ namespace CALDATIX
         public bool DeletePlannedPeriodRow( int vintPK )
         {
             bool blnRtn = true;
-            clsDALPlannedPeriod obj = new clsDALPlannedPeriod();
+            clsDALPlannedPeriod objDAL = new clsDALPlannedPeriod();
             try
             {
-                blnRtn = obj.DeleteRow(vintPK);
+                blnRtn = objDAL.DeleteRow(vintPK);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -81,10 +81,10 @@ namespace CALDATIX
         public bool DeletePlannedPeriodRows()
         {
             bool blnRtn = true;
-            clsDALPlannedPeriod obj = new clsDALPlannedPeriod();
+            clsDALPlannedPeriod objDAL = new clsDALPlannedPeriod();
             try
             {
-                blnRtn = obj.DeleteRows();
+                blnRtn = objDAL.DeleteRows();
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -307,10 +307,10 @@ namespace CALDATIX
         public bool GetRowsByFKPlannedResource(int vintFK, ref dstPlannedPeriod.tblPlannedPeriodDataTable rdtPlannedPeriod)
         {
             bool blnRtn = true;
-            clsDALPlannedPeriod obj = new clsDALPlannedPeriod();
+            clsDALPlannedPeriod objDAL = new clsDALPlannedPeriod();
             try
             {
-                blnRtn = obj.SelectByFKPlannedResource(vintFK, ref rdtPlannedPeriod);
+                blnRtn = objDAL.SelectByFKPlannedResource(vintFK, ref rdtPlannedPeriod);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {
@@ -333,11 +333,11 @@ namespace CALDATIX
         public bool DeleteRowsByFKPlannedResource(int vintFK)
         {
             bool blnRtn = true;
-            clsDALPlannedPeriod obj = new clsDALPlannedPeriod();
+            clsDALPlannedPeriod objDAL = new clsDALPlannedPeriod();
             
             try
             {
-                blnRtn = obj.DeleteByFKPlannedResource(vintFK);
+                blnRtn = objDAL.DeleteByFKPlannedResource(vintFK);
             }
             catch ( System.Data.SqlClient.SqlException e )
             {

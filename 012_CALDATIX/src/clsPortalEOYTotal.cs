@@ -52,9 +52,9 @@ namespace CALDATIX
         public bool SavePortalEOYTotal(dstxPortalEOYTotal.vwPortalEOYTotalRow vdrPortalEOYTotal, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALEOYTotal total = new clsDALEOYTotal();
-            clsEOYTotal total2 = new clsEOYTotal();
-            clsConnection connection = new clsConnection();
+            clsDALEOYTotal objDALEOYTotal = new clsDALEOYTotal();
+            clsEOYTotal objEOYTotal = new clsEOYTotal();
+            clsConnection objConnection = new clsConnection();
             dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal = new dstEOYTotal.tblEOYTotalDataTable();
             dstEOYTotal.tblEOYTotalRow rdrEOYTotal = null;
             string rstrConnectionString = "";
@@ -65,7 +65,7 @@ namespace CALDATIX
             bool blnNewRow = false;
             try
             {
-                connection.GetConnectionString(ref rstrConnectionString);
+                objConnection.GetConnectionString(ref rstrConnectionString);
                 // Only the success path reaches Close; on the exception path the connection is
                 // disposed in the finally block.
                 rcnn = new SqlConnection(rstrConnectionString);
@@ -79,7 +79,7 @@ namespace CALDATIX
                     num2 = vdrPortalEOYTotal.lngPKEOYTotal;
                     // This read goes through clsEOYTotal without rcnn or rtrn, so it is outside
                     // the transaction just begun.
-                    total2.GetEOYTotalRow(num2, ref rdtEOYTotal);
+                    objEOYTotal.GetEOYTotalRow(num2, ref rdtEOYTotal);
                     // Assumes the key exists; an empty result makes Rows[0] throw, which the catch
                     // turns into a rollback and rethrow.
                     rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.Rows[0];
@@ -110,7 +110,7 @@ namespace CALDATIX
                 if (blnReturn)
                 {
                     // The shared rcnn and rtrn make the save part of this method's transaction.
-                    if (total2.SaveRow(rdrEOYTotal, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn))
+                    if (objEOYTotal.SaveRow(rdrEOYTotal, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn))
                     {
                         rtrn.Commit();
                         blnReturn = true;
@@ -177,10 +177,10 @@ namespace CALDATIX
         public bool GetPortalEOYTotalRow(int vintPK, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn = true;
-            clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
+            clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                blnReturn = total.SelectRow(vintPK, ref rdtPortalEOYTotal);
+                blnReturn = objDAL.SelectRow(vintPK, ref rdtPortalEOYTotal);
             }
             catch (SqlException)
             {
@@ -198,10 +198,10 @@ namespace CALDATIX
         public bool GetPortalEOYTotalRows(ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn = true;
-            clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
+            clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                blnReturn = total.SelectRows(ref rdtPortalEOYTotal);
+                blnReturn = objDAL.SelectRows(ref rdtPortalEOYTotal);
             }
             catch (SqlException)
             {

@@ -15,10 +15,10 @@ namespace CALDATIX
         public bool GetPortalTransactionRow(int vintPK, ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.SelectRow(vintPK, ref rdtPortalTransaction);
+                blnReturn = objDALPortalTransaction.SelectRow(vintPK, ref rdtPortalTransaction);
             }
             catch (SqlException exception)
             {
@@ -36,10 +36,10 @@ namespace CALDATIX
         public bool GetPortalTransactionRows(ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.SelectRows(ref rdtPortalTransaction);
+                blnReturn = objDALPortalTransaction.SelectRows(ref rdtPortalTransaction);
             }
             catch (SqlException exception)
             {
@@ -57,10 +57,10 @@ namespace CALDATIX
         public bool DeletePortalTransactionRow(int vintPK)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.DeleteRow(vintPK);
+                blnReturn = objDALPortalTransaction.DeleteRow(vintPK);
             }
             catch (SqlException exception)
             {
@@ -81,10 +81,10 @@ namespace CALDATIX
         public bool DeletePortalTransactionRows()
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.DeleteRows();
+                blnReturn = objDALPortalTransaction.DeleteRows();
             }
             catch (SqlException exception)
             {
@@ -106,13 +106,13 @@ namespace CALDATIX
         public bool InsertRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
-            clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
+            clsPortalTransactionValidate objPortalTransactionValidate = new clsPortalTransactionValidate();
             try
             {
-                if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
+                if (objPortalTransactionValidate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
+                    blnReturn = objDALPortalTransaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
                 }
                 else
                 {
@@ -139,13 +139,13 @@ namespace CALDATIX
         public bool InsertRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
-            clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
+            clsPortalTransactionValidate objPortalTransactionValidate = new clsPortalTransactionValidate();
             try
             {
-                if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
+                if (objPortalTransactionValidate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALPortalTransaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
@@ -171,13 +171,13 @@ namespace CALDATIX
         public bool UpdateRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
-            clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
+            clsPortalTransactionValidate objPortalTransactionValidate = new clsPortalTransactionValidate();
             try
             {
-                if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
+                if (objPortalTransactionValidate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    blnReturn = transaction.UpdateRow(vdrPortalTransaction);
+                    blnReturn = objDALPortalTransaction.UpdateRow(vdrPortalTransaction);
                 }
                 else
                 {
@@ -200,13 +200,13 @@ namespace CALDATIX
         public bool UpdateRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
-            clsPortalTransactionValidate validate = new clsPortalTransactionValidate();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
+            clsPortalTransactionValidate objPortalTransactionValidate = new clsPortalTransactionValidate();
             try
             {
-                if (validate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
+                if (objPortalTransactionValidate.ValidatePortalTransaction(vdrPortalTransaction, ref rlsBLLMessage))
                 {
-                    blnReturn = transaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
+                    blnReturn = objDALPortalTransaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
                 }
                 else
                 {
@@ -233,16 +233,16 @@ namespace CALDATIX
         public bool SaveRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
                 if (vdrPortalTransaction.lngPKPortalTransaction > 0L)
                 {
-                    blnReturn = transaction.UpdateRow(vdrPortalTransaction);
+                    blnReturn = objDALPortalTransaction.UpdateRow(vdrPortalTransaction);
                 }
                 else
                 {
-                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
+                    blnReturn = objDALPortalTransaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted);
                 }
             }
             catch (SqlException exception)
@@ -265,16 +265,16 @@ namespace CALDATIX
         public bool SaveRow(dstPortalTransaction.tblPortalTransactionRow vdrPortalTransaction, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
                 if (vdrPortalTransaction.lngPKPortalTransaction > 0L)
                 {
-                    blnReturn = transaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
+                    blnReturn = objDALPortalTransaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnReturn = transaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALPortalTransaction.InsertRow(vdrPortalTransaction, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException exception)
@@ -293,10 +293,10 @@ namespace CALDATIX
         public bool GetRowsByFKUser(int vintFK, ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.SelectByFKUser(vintFK, ref rdtPortalTransaction);
+                blnReturn = objDALPortalTransaction.SelectByFKUser(vintFK, ref rdtPortalTransaction);
             }
             catch (SqlException exception)
             {
@@ -314,10 +314,10 @@ namespace CALDATIX
         public bool DeleteRowsByFKUser(int vintFK)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.DeleteByFKUser(vintFK);
+                blnReturn = objDALPortalTransaction.DeleteByFKUser(vintFK);
             }
             catch (SqlException exception)
             {
@@ -338,10 +338,10 @@ namespace CALDATIX
         public bool GetPortalTransactionMaxRow(ref dstPortalTransaction.tblPortalTransactionDataTable rdtPortalTransaction)
         {
             bool blnReturn = true;
-            clsDALPortalTransaction transaction = new clsDALPortalTransaction();
+            clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                blnReturn = transaction.SelectMaxRow(ref rdtPortalTransaction);
+                blnReturn = objDALPortalTransaction.SelectMaxRow(ref rdtPortalTransaction);
             }
             catch (SqlException)
             {

@@ -15,10 +15,10 @@ namespace CALDATIX {
     public class clsPreviousEmployment {
         public bool GetPreviousEmploymentRow(int vintPK, ref dstPreviousEmployment.tblPreviousEmploymentDataTable rdtPreviousEmployment) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.SelectRow(vintPK, ref rdtPreviousEmployment);
+                blnReturn = objDALPreviousEmployment.SelectRow(vintPK, ref rdtPreviousEmployment);
             } catch (SqlException SQLex) {
                 // Setting the flag has no effect because the exception is rethrown; rethrowing the
                 // caught object this way also restarts its stack trace at this method.
@@ -33,10 +33,10 @@ namespace CALDATIX {
 
         public bool GetPreviousEmploymentRows(ref dstPreviousEmployment.tblPreviousEmploymentDataTable rdtPreviousEmployment) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.SelectRows(ref rdtPreviousEmployment);
+                blnReturn = objDALPreviousEmployment.SelectRows(ref rdtPreviousEmployment);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -49,10 +49,10 @@ namespace CALDATIX {
         }
         public bool DeletePreviousEmploymentRow(int vintPK) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.DeleteRow(vintPK);
+                blnReturn = objDALPreviousEmployment.DeleteRow(vintPK);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -65,10 +65,10 @@ namespace CALDATIX {
         }
         public bool DeletePreviousEmploymentRows() {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.DeleteRows();
+                blnReturn = objDALPreviousEmployment.DeleteRows();
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -86,11 +86,11 @@ namespace CALDATIX {
         public bool InsertRow(dstPreviousEmployment.tblPreviousEmploymentRow vdrPreviousEmployment
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
             clsPreviousEmploymentValidate objValidate = new clsPreviousEmploymentValidate();
             try {
                 if (objValidate.ValidatePreviousEmployment(vdrPreviousEmployment, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted);
+                    blnReturn = objDALPreviousEmployment.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted);
                 } else {
                     blnReturn = false;
                 }
@@ -112,11 +112,11 @@ namespace CALDATIX {
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref  SqlConnection rcnn
         , ref SqlTransaction rtrn) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
             clsPreviousEmploymentValidate objValidate = new clsPreviousEmploymentValidate();
             try {
                 if (objValidate.ValidatePreviousEmployment(vdrPreviousEmployment, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALPreviousEmployment.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 } else {
                     blnReturn = false;
                 }
@@ -136,11 +136,11 @@ namespace CALDATIX {
         public bool UpdateRow(dstPreviousEmployment.tblPreviousEmploymentRow vdrPreviousEmployment
         , ref List<clsBLLMessage> rlsBLLMessage) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
             clsPreviousEmploymentValidate objValidate = new clsPreviousEmploymentValidate();
             try {
                 if (objValidate.ValidatePreviousEmployment(vdrPreviousEmployment, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.UpdateRow(vdrPreviousEmployment);
+                    blnReturn = objDALPreviousEmployment.UpdateRow(vdrPreviousEmployment);
                 } else {
                     blnReturn = false;
                 }
@@ -161,11 +161,11 @@ namespace CALDATIX {
         public bool UpdateRow(dstPreviousEmployment.tblPreviousEmploymentRow vdrPreviousEmployment
         , ref List<clsBLLMessage> rlsBLLMessage, ref  SqlConnection rcnn, ref SqlTransaction rtrn) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
             clsPreviousEmploymentValidate objValidate = new clsPreviousEmploymentValidate();
             try {
                 if (objValidate.ValidatePreviousEmployment(vdrPreviousEmployment, ref rlsBLLMessage) == true) {
-                    blnReturn = obj.UpdateRow(vdrPreviousEmployment, ref rcnn, ref rtrn);
+                    blnReturn = objDALPreviousEmployment.UpdateRow(vdrPreviousEmployment, ref rcnn, ref rtrn);
                 } else {
                     blnReturn = false;
                 }
@@ -186,16 +186,16 @@ namespace CALDATIX {
         public bool SaveRow(dstPreviousEmployment.tblPreviousEmploymentRow vdrPreviousEmployment
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
                 // A positive key means the row already exists and is updated; zero or negative
                 // means a new row, and the generated key comes back through the reference
                 // argument.
                 if (vdrPreviousEmployment.lngPKPreviousEmployment > 0) {
-                    blnReturn = obj.UpdateRow(vdrPreviousEmployment);
+                    blnReturn = objDALPreviousEmployment.UpdateRow(vdrPreviousEmployment);
                 } else {
-                    blnReturn = obj.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted);
+                    blnReturn = objDALPreviousEmployment.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted);
                 }
             } catch (SqlException SQLex) {
                 blnReturn = false;
@@ -214,15 +214,15 @@ namespace CALDATIX {
         , ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref  SqlConnection rcnn
         , ref SqlTransaction rtrn) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
                 // Keys at or below zero are treated as unsaved rows and inserted; the new key is
                 // written to the reference argument.
                 if (vdrPreviousEmployment.lngPKPreviousEmployment > 0) {
-                    blnReturn = obj.UpdateRow(vdrPreviousEmployment, ref rcnn, ref rtrn);
+                    blnReturn = objDALPreviousEmployment.UpdateRow(vdrPreviousEmployment, ref rcnn, ref rtrn);
                 } else {
-                    blnReturn = obj.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALPreviousEmployment.InsertRow(vdrPreviousEmployment, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             } catch (SqlException SQLex) {
                 blnReturn = false;
@@ -235,10 +235,10 @@ namespace CALDATIX {
         }
         public bool GetRowsByFKEmployee(int vintFK, ref dstPreviousEmployment.tblPreviousEmploymentDataTable rdtPreviousEmployment) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.SelectByFKEmployee(vintFK, ref rdtPreviousEmployment);
+                blnReturn = objDALPreviousEmployment.SelectByFKEmployee(vintFK, ref rdtPreviousEmployment);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -250,10 +250,10 @@ namespace CALDATIX {
         }
         public bool GetRowsByFKTaxDistrict(int vintFK, ref dstPreviousEmployment.tblPreviousEmploymentDataTable rdtPreviousEmployment) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.SelectByFKTaxDistrict(vintFK, ref rdtPreviousEmployment);
+                blnReturn = objDALPreviousEmployment.SelectByFKTaxDistrict(vintFK, ref rdtPreviousEmployment);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -269,10 +269,10 @@ namespace CALDATIX {
         /// </summary>
         public bool DeleteRowsByFKEmployee(int vintFK) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.DeleteByFKEmployee(vintFK);
+                blnReturn = objDALPreviousEmployment.DeleteByFKEmployee(vintFK);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;
@@ -289,10 +289,10 @@ namespace CALDATIX {
         /// </summary>
         public bool DeleteRowsByFKTaxDistrict(int vintFK) {
             bool blnReturn = true;
-            clsDALPreviousEmployment obj = new clsDALPreviousEmployment();
+            clsDALPreviousEmployment objDALPreviousEmployment = new clsDALPreviousEmployment();
 
             try {
-                blnReturn = obj.DeleteByFKTaxDistrict(vintFK);
+                blnReturn = objDALPreviousEmployment.DeleteByFKTaxDistrict(vintFK);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;

@@ -17,10 +17,10 @@ namespace CALDATIX
             // Starts true but is only ever replaced by the DAL result; the false set in the catch
             // blocks is never returned because the exception is rethrown.
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
@@ -40,10 +40,10 @@ namespace CALDATIX
         public bool GetReportEPSPayrollStatusRows(ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.SelectRows(ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectRows(ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
@@ -61,10 +61,10 @@ namespace CALDATIX
         public bool DeleteReportEPSPayrollStatusRow(int vintPK)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.DeleteRow(vintPK);
+                blnReturn = objDALReportEPSPayrollStatus.DeleteRow(vintPK);
             }
             catch (SqlException exception)
             {
@@ -82,10 +82,10 @@ namespace CALDATIX
         public bool DeleteReportEPSPayrollStatusRows()
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.DeleteRows();
+                blnReturn = objDALReportEPSPayrollStatus.DeleteRows();
             }
             catch (SqlException exception)
             {
@@ -107,17 +107,17 @@ namespace CALDATIX
         public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
                 // Validation messages are added to the caller's list, so repeated calls with the
                 // same list accumulate messages.
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
                     // The DAL writes the new key into rintPKRowJustInserted; it keeps its incoming
                     // value when validation fails.
-                    blnReturn = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
                 }
                 else
                 {
@@ -144,13 +144,13 @@ namespace CALDATIX
         public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    blnReturn = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
@@ -177,13 +177,13 @@ namespace CALDATIX
         public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    blnReturn = status2.UpdateRow(vdrReportEPSPayrollStatus);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus);
                 }
                 else
                 {
@@ -209,13 +209,13 @@ namespace CALDATIX
         public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    blnReturn = status2.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
                 else
                 {
@@ -243,18 +243,18 @@ namespace CALDATIX
         public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
                 // A row that is new but carries a positive key left over from another record would
                 // be sent as an update instead of an insert.
                 if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
                 {
-                    blnReturn = status.UpdateRow(vdrReportEPSPayrollStatus);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus);
                 }
                 else
                 {
-                    blnReturn = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
                 }
             }
             catch (SqlException exception)
@@ -277,16 +277,16 @@ namespace CALDATIX
         public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
                 if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
                 {
-                    blnReturn = status.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnReturn = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException exception)
@@ -305,10 +305,10 @@ namespace CALDATIX
         public bool GetRowsByFKCompany(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
@@ -326,10 +326,10 @@ namespace CALDATIX
         public bool GetRowsByFKUser(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
@@ -350,10 +350,10 @@ namespace CALDATIX
         public bool DeleteRowsByFKCompany(int vintFK)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.DeleteByFKCompany(vintFK);
+                blnReturn = objDALReportEPSPayrollStatus.DeleteByFKCompany(vintFK);
             }
             catch (SqlException exception)
             {
@@ -374,10 +374,10 @@ namespace CALDATIX
         public bool DeleteRowsByFKUser(int vintFK)
         {
             bool blnReturn = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                blnReturn = status.DeleteByFKUser(vintFK);
+                blnReturn = objDALReportEPSPayrollStatus.DeleteByFKUser(vintFK);
             }
             catch (SqlException exception)
             {
