@@ -124,7 +124,7 @@ namespace CALDATIX
 
                 // Dates on or after the start of the next tax year skip the schedule and use the
                 // input date plus 28 days.
-                if (dtmDateInPeriod >= Convert.ToDateTime(DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1)))
+                if (dtmDateInPeriod >= DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                 {
                     dtmPayslipDate = dtmDateInPeriod.AddDays(28);
                 }

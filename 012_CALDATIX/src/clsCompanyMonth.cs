@@ -101,7 +101,7 @@ namespace CALDATIX
                 // Any date on or after one year past the tax year start skips the table entirely
                 // and is returned one month later, time included. For example, a date in the
                 // second month of the following year returns a date in its third month.
-                if (dtmDateInPeriod >= Convert.ToDateTime(clsConstTaxYear.dtmTaxYearStart.AddYears(1)))
+                if (dtmDateInPeriod >= clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                 {
                     //if the date is in the next tax year, just add a month.
                     //since if the next year is in question, that month's payroll

@@ -138,7 +138,7 @@ namespace CALDATIX
                 }
 
                 // use new HMRC rules which are calendar monthly, weekly (or 2 week).
-                if (dtmDateInPeriod >= Convert.ToDateTime(DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1))) 
+                if (dtmDateInPeriod >= DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1)) 
                 {
                     // From one year after the tax year start, the calendar table is not used: the
                     // payslip date is simply 14 days after the given date.

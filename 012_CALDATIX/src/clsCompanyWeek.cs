@@ -470,7 +470,7 @@ namespace CALDATIX
                 }
                 // Dates on or after the start of the next tax year skip the table. The payslip
                 // date is simply the input plus 7 days, with its full time kept.
-                if (dtmDateInPeriod >= Convert.ToDateTime(clsConstTaxYear.dtmTaxYearStart.AddYears(1)))
+                if (dtmDateInPeriod >= clsConstTaxYear.dtmTaxYearStart.AddYears(1))
                 {
                     dtmPayslipDate = dtmDateInPeriod.AddDays(7);
                 }

@@ -28,7 +28,7 @@ namespace CALDATIX
             {
                 // The caller's table is passed by ref, so the data layer may fill it or replace
                 // it. The caller should read the table only after this returns true.
-                blnRetVal = objLUAEOIssuingBody.SelectRow((int)vintPK, ref rdtLUAEOIssuingBody);
+                blnRetVal = objLUAEOIssuingBody.SelectRow(vintPK, ref rdtLUAEOIssuingBody);
 
             }
             catch (System.Data.SqlClient.SqlException SQLex)
@@ -95,7 +95,7 @@ namespace CALDATIX
             {
                 // A delete that fails because other tables still refer to this row surfaces here
                 // as a SqlException and is rethrown.
-                blnRetVal = objLUAEOIssuingBody.DeleteRow((int)vintPK);
+                blnRetVal = objLUAEOIssuingBody.DeleteRow(vintPK);
 
             }
             catch (System.Data.SqlClient.SqlException SQLex)

@@ -114,7 +114,7 @@ namespace CALDATIX
             {
                 // The table comes back through the ref parameter and may hold no rows if the PK is
                 // not found. Check the row count before reading row 0.
-                blnRetVal = objLocation.SelectRow((int)vintPK, ref rdtLocation);
+                blnRetVal = objLocation.SelectRow(vintPK, ref rdtLocation);
 
             }
             catch (System.Data.SqlClient.SqlException SQLex)
@@ -177,7 +177,7 @@ namespace CALDATIX
             clsDALLocation objLocation = new clsDALLocation();
             try
             {
-                blnRetVal = objLocation.DeleteRow((int)vintPK);
+                blnRetVal = objLocation.DeleteRow(vintPK);
 
             }
             catch (System.Data.SqlClient.SqlException SQLex)
@@ -508,7 +508,7 @@ namespace CALDATIX
             try
             {
                 // vintFK is not checked. A company key that does not exist simply finds no rows.
-                blnRetVal = objLocation.SelectByFKCompany((int)vintFK, ref rdtLocation);
+                blnRetVal = objLocation.SelectByFKCompany(vintFK, ref rdtLocation);
 
             }
             catch (System.Data.SqlClient.SqlException SQLex)
@@ -541,7 +541,7 @@ namespace CALDATIX
             {
                 // This delete runs outside any transaction, so it commits on its own and cannot be
                 // rolled back with other changes.
-                blnRetVal = objLocation.DeleteByFKCompany((int)vintFK);
+                blnRetVal = objLocation.DeleteByFKCompany(vintFK);
 
             }
             catch (System.Data.SqlClient.SqlException SQLex)

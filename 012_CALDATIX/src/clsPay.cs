@@ -5425,7 +5425,7 @@ namespace CALDATIX
                             // DayOfMonth builds the date directly. A configured day past the
                             // month's length, such as 31 in April, throws
                             // ArgumentOutOfRangeException.
-                            dtmPayDate = new DateTime(dtmPeriodDate.Year, dtmPeriodDate.Month, (int)drCompany.lngDayOfMonth);
+                            dtmPayDate = new DateTime(dtmPeriodDate.Year, dtmPeriodDate.Month, drCompany.lngDayOfMonth);
                         }
                         else if (drCompany.lngenmMonthlyPayslipDateSetting == 
                             (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.LastDayOfMonth)

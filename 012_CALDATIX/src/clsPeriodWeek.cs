@@ -55,8 +55,7 @@ namespace CALDATIX
             BELNETIX.clsDALPeriodWeek objClsDALPeriodWeek = new BELNETIX.clsDALPeriodWeek();
             try
             {
-                // The int cast is a no-op.
-                blnRetVal = objClsDALPeriodWeek.SelectRow((int)vintPK, ref rdtPeriodWeek);
+                blnRetVal = objClsDALPeriodWeek.SelectRow(vintPK, ref rdtPeriodWeek);
             }
             catch (System.Data.SqlClient.SqlException SqlDBExcep)
             {
@@ -112,7 +111,7 @@ namespace CALDATIX
             {
                 // A false result from the data layer is passed through, and no exception is raised
                 // for a missing row.
-                blnRetVal = objClsDALPeriodWeek.DeleteRow((int)vintPK);
+                blnRetVal = objClsDALPeriodWeek.DeleteRow(vintPK);
 
             }
             catch (System.Data.SqlClient.SqlException SqlDBExcep)

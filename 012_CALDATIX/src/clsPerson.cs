@@ -197,8 +197,7 @@ namespace CALDATIX
             BELNETIX.clsDALPerson objClsDALPerson = new BELNETIX.clsDALPerson();
             try
             {
-                // The cast is a no-op, because vintPK is already an int.
-                blnRetVal = objClsDALPerson.SelectRow((int)vintPK, ref rdtPerson);
+                blnRetVal = objClsDALPerson.SelectRow(vintPK, ref rdtPerson);
             }
             catch (System.Data.SqlClient.SqlException SqlDBExcep)
             {
@@ -255,7 +254,7 @@ namespace CALDATIX
             {
                 // A false return is passed through unchanged. A missing key is not turned into an
                 // exception at this level.
-                blnRetVal = objClsDALPerson.DeleteRow((int)vintPK);
+                blnRetVal = objClsDALPerson.DeleteRow(vintPK);
 
             }
             catch (System.Data.SqlClient.SqlException SqlDBExcep)
