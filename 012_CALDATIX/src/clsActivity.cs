@@ -733,7 +733,7 @@ namespace CALDATIX
             {
                 //*************************************************************************************
                 //### For scenario where due date relative to payslip date and correct month is sought
-                if(vdrLUActivityType.lngenmRescheduleAction == 3)
+                if(vdrLUActivityType.lngenmRescheduleAction == (int)DraleRix.WorkManagement.Enums.ActivityRescheduleAction.Move_Relative_To_Payslip_Date)
                 {                    
                     //set what the payslip date should be for the activity
                     dtmPayslipDateForThisActivity = rdtmDueDate;
@@ -778,7 +778,7 @@ namespace CALDATIX
                     }
                 }
                 //### For scenario where date falls on weekend we move activity to Friday
-                else if (vdrLUActivityType.lngenmRescheduleAction == 1)
+                else if (vdrLUActivityType.lngenmRescheduleAction == (int)DraleRix.WorkManagement.Enums.ActivityRescheduleAction.Bring_Forward)
                 {
                     //if falls on a working day we do nothing as it is not on a weekend, if it is
                     if (objDate.DateFallsOnWorkingDay(rdtmDueDate) == false)
@@ -787,7 +787,7 @@ namespace CALDATIX
                     }
                 }
                 //### For scenario where date falls on weekend we move activity to Monday 
-                else if (vdrLUActivityType.lngenmRescheduleAction == 2)
+                else if (vdrLUActivityType.lngenmRescheduleAction == (int)DraleRix.WorkManagement.Enums.ActivityRescheduleAction.Move_Back)
                 {
                     //if falls on a working day we do nothing as it is not on a weekend, if it is
                     if (objDate.DateFallsOnWorkingDay(rdtmDueDate) == false)
@@ -898,31 +898,31 @@ namespace CALDATIX
             switch (intPayFrequency)
             {
                 //Monthly
-                case 1:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.Monthly:
                     blnRetVal = createMonthlyActivities(dtmSeedDate, 1, vobjRecurringPeriodSelection, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //Weekly
-                case 2:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.Weekly:
                     blnRetVal = createWeeklyActivities(dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency.Weekly, 7, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //2-Weekly
-                case 3:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.TwoWeekly:
                     blnRetVal = createWeeklyActivities(dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency.TwoWeekly, 14, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //4-Weekly
-                case 4:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.FourWeekly:
                     blnRetVal = createWeeklyActivities(dtmSeedDate, DraleRix.Payroll.Enums.PayFrequency.FourWeekly, 28, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //Quarterly
-                case 5:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.Quarterly:
                     blnRetVal = createMonthlyActivities(dtmSeedDate, 3, vobjRecurringPeriodSelection, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //6-Monthly
-                case 6:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.HalfYearly:
                     blnRetVal = createMonthlyActivities(dtmSeedDate, 6, vobjRecurringPeriodSelection, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
                 //Yearly
-                case 7:
+                case (int)DraleRix.Payroll.Enums.PayFrequency.Yearly:
                     blnRetVal = createMonthlyActivities(dtmSeedDate, 12, vobjRecurringPeriodSelection, vdrActivity, vdrCompanyActivity, ref lsBLLMessages);
                     break;
             }
@@ -1597,7 +1597,7 @@ namespace CALDATIX
                 blnRetVal = objLUPayFrequency.GetDescriptionFromPK(ref strPayFrequency, vdtActivity[0].lngFKLUPayFrequency);
 
                 //Set height in months up to a year for recurring activities. 
-                if (vdtActivity[0].lngenmRecurringType == 1)
+                if (vdtActivity[0].lngenmRecurringType == (int)DraleRix.WorkManagement.Enums.ActivityRecurringType.Weekly_Standard)
                 {
                     //pay frequency text matters here
                     if (strPayFrequency == "Weekly")
@@ -1629,7 +1629,7 @@ namespace CALDATIX
                     }
                     
                 }
-                else if (vdtActivity[0].lngenmRecurringType == 2)
+                else if (vdtActivity[0].lngenmRecurringType == (int)DraleRix.WorkManagement.Enums.ActivityRecurringType.Monthly_Last_Day_Of_Month)
                 {
                     // The month is added first and then snapped to the month end. This keeps a 31
                     // January due date from drifting: AddMonths gives 28 or 29 February, and the
@@ -1638,7 +1638,7 @@ namespace CALDATIX
                     blnRetVal = SetPayslipDateBasedOnDueDate(ref vdtActivity, intPeriod, vintPKCompany);
                     vdtActivity[0].lngPayWM = IncrementPayWM(vdtActivity, strPayFrequency, intPeriod);
                 }
-                else if (vdtActivity[0].lngenmRecurringType == 3)
+                else if (vdtActivity[0].lngenmRecurringType == (int)DraleRix.WorkManagement.Enums.ActivityRecurringType.Monthly_Specific_Day_Number_In_Month)
                 {
                     // lngDayInMonth is capped at the length of the current due date's month, so a
                     // 31 against a 30-day month gives the 30th.
@@ -1651,7 +1651,7 @@ namespace CALDATIX
                     blnRetVal = SetPayslipDateBasedOnDueDate(ref vdtActivity, intPeriod, vintPKCompany);
                     vdtActivity[0].lngPayWM = IncrementPayWM(vdtActivity, strPayFrequency, intPeriod);
                 }
-                else if (vdtActivity[0].lngenmRecurringType == 4)
+                else if (vdtActivity[0].lngenmRecurringType == (int)DraleRix.WorkManagement.Enums.ActivityRecurringType.Monthly_Specific_Day_Within_Week_Of_Month)
                 {
                     var objEnumConversion = new DraleRix.Payroll.Calendar.EnumConversion.clsEnumConversion();
                     DraleRix.Payroll.Calendar.Enums.DayOfWeek enmDayOfWeek = new DraleRix.Payroll.Calendar.Enums.DayOfWeek();
@@ -1816,15 +1816,15 @@ namespace CALDATIX
                     switch (dtCompany[0].lngenmMonthlyPayslipDateSetting)
                     {
                         //Day Of The Month
-                        case 1:
+                        case (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.DayOfMonth:
                             vdtActivity[0].dtmPayslipDate = objDate.GetDateOfSpecifiedDayInMonth(vdtActivity[0].dtmPayslipDate.AddMonths(vintIncrement), dtCompany[0].lngDayOfMonth);
                             break;
                         //Day Of The Week
-                        case 2:
+                        case (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.WeekInMonthAndDayOfWeek:
                             vdtActivity[0].dtmPayslipDate = objDate.GetDateOfSpecifiedWeekAndDayInTheWeekOfThatMonth(enmWeekInMonth, enmDayOfWeek, vdtActivity[0].dtmPayslipDate.AddMonths(vintIncrement));
                             break;
                         //Last Working Day of the Month
-                        case 0:
+                        case (int)DraleRix.Payroll.Enums.MonthlyPayslipDateSetting.LastDayOfMonth:
                             vdtActivity[0].dtmPayslipDate = objDate.GetDateOfLastDayOfTheMonth(vdtActivity[0].dtmPayslipDate.AddMonths(vintIncrement));
                             break;
                     }
@@ -1863,9 +1863,9 @@ namespace CALDATIX
             drTarget.dtmDueDate = vdtActivity[0].dtmDueDate;
             drTarget.dtmModifiedOn = DateTime.Now;
             drTarget.lngenmAction = vdtActivity[0].lngenmAction;
-            drTarget.lngenmProgress = 1;
+            drTarget.lngenmProgress = (int)DraleRix.WorkManagement.Enums.ActivityProgress.Scheduled;
             drTarget.lngenmRecurringType = vdtActivity[0].lngenmRecurringType;
-            drTarget.lngenmState = 1;
+            drTarget.lngenmState = (int)DraleRix.WorkManagement.Enums.ActivityState.Active;
             drTarget.lngFKAssignedTo = vdtActivity[0].lngFKAssignedTo;
             drTarget.lngFKCreatedBy = vdtActivity[0].lngFKCreatedBy;
             drTarget.lngFKLUActivityGroup = vdtActivity[0].lngFKLUActivityGroup;

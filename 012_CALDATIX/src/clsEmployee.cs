@@ -1091,7 +1091,7 @@ namespace CALDATIX
                 {
                     // Dates on or before 01/01/1900 mean "not set" throughout this class. A worker
                     // postponement date is checked before an earnings-trigger date.
-                    if (vdrEmployee.dtmWorkerPostponeDate > Convert.ToDateTime("01/01/1900"))
+                    if (vdrEmployee.dtmWorkerPostponeDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                     {
                         objCompany.GetCompanyRow(vdrEmployee.lngFKCompany, ref dtCompany);
 
@@ -1106,7 +1106,7 @@ namespace CALDATIX
                             renmAutoEnrolPostponementType = AutoEnrolmentPostponementType.NewEmployeePostponement;
                         }
                     }
-                    else if (vdrEmployee.dtmEJPostponementDate > Convert.ToDateTime("01/01/1900"))
+                    else if (vdrEmployee.dtmEJPostponementDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                     {
                         renmAutoEnrolPostponementType = AutoEnrolmentPostponementType.EarningsTriggerPostponement;
                     }
@@ -1124,9 +1124,9 @@ namespace CALDATIX
                 {
                     // A company with no duty start set never gets a postponement kind from this
                     // branch.
-                    if (dtCompany[0].dtmDutyStart > Convert.ToDateTime("01/01/1900"))
+                    if (dtCompany[0].dtmDutyStart > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                     {
-                        if (vdrEmployee.dtmEJPostponementDate > Convert.ToDateTime("01/01/1900"))
+                        if (vdrEmployee.dtmEJPostponementDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                         {
                             if (dtCompany[0].blnAllowTalmevikToAssessWorkers && dtCompany[0].blnEnableEJPostponement)
                             {
@@ -1856,11 +1856,11 @@ namespace CALDATIX
         /// </summary>
         public DateTime GetPostponementEndDate(dstEmployee.tblEmployeeRow vdrEmployee)
         {
-            if (vdrEmployee.dtmWorkerPostponeDate > Convert.ToDateTime("01/01/1900"))
+            if (vdrEmployee.dtmWorkerPostponeDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
             {
                 return vdrEmployee.dtmWorkerPostponeDate;
             }
-            else if (vdrEmployee.dtmEJPostponementDate > Convert.ToDateTime("01/01/1900"))
+            else if (vdrEmployee.dtmEJPostponementDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
             {
                 return vdrEmployee.dtmEJPostponementDate;
             }
@@ -1883,11 +1883,11 @@ namespace CALDATIX
             }
             else
             {
-                if (vdrEmployee.dtmWorkerPostponeDate > Convert.ToDateTime("01/01/1900"))
+                if (vdrEmployee.dtmWorkerPostponeDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                 {
                     return vdrEmployee.dtmWorkerPostponeDate.AddDays(1);
                 }
-                else if (vdrEmployee.dtmEJPostponementDate > Convert.ToDateTime("01/01/1900"))
+                else if (vdrEmployee.dtmEJPostponementDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                 {
                     return vdrEmployee.dtmEJPostponementDate.AddDays(1);
                 }
@@ -1909,11 +1909,11 @@ namespace CALDATIX
             }
             else
             {
-                if (vdtmWorkerPostponeDate > Convert.ToDateTime("01/01/1900"))
+                if (vdtmWorkerPostponeDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                 {
                     return vdtmWorkerPostponeDate.AddDays(1);
                 }
-                else if (vdtmEJPostponementDate > Convert.ToDateTime("01/01/1900"))
+                else if (vdtmEJPostponementDate > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                 {
                     return vdtmEJPostponementDate.AddDays(1);
                 }

@@ -1298,7 +1298,7 @@ namespace CALDATIX
                     case "4-weekly":
                         // Definition 3 always uses the fixed tax period dates, whatever PRP type
                         // is passed in. The company calendar tables are not read on this path.
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1388,7 +1388,7 @@ namespace CALDATIX
                     case "Quarterly":
                     case "Half-Yearly":
                     case "Annual":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1557,7 +1557,7 @@ namespace CALDATIX
                     case "Weekly":
                     case "2-weekly":
                     case "4-weekly":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1635,7 +1635,7 @@ namespace CALDATIX
                     case "Quarterly":
                     case "Half-Yearly":
                     case "Annual":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1797,7 +1797,7 @@ namespace CALDATIX
                     case "2-weekly":
 
                     case "4-weekly":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             if (vlngTaxPeriod > 52)
@@ -1873,7 +1873,7 @@ namespace CALDATIX
                     case "Quarterly":
                     case "Half-Yearly":
                     case "Annual":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             if (vlngTaxPeriod > 12)
