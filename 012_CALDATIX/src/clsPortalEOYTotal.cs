@@ -61,7 +61,6 @@ namespace CALDATIX
             SqlTransaction rtrn = null;
             SqlConnection rcnn = null;
             int rintPKRowJustInserted = 0;
-            int num2 = 0;
             bool blnNewRow = false;
             try
             {
@@ -76,10 +75,9 @@ namespace CALDATIX
                 command.Transaction = rtrn;
                 if (vdrPortalEOYTotal.lngPKEOYTotal > 0L)
                 {
-                    num2 = vdrPortalEOYTotal.lngPKEOYTotal;
                     // This read goes through clsEOYTotal without rcnn or rtrn, so it is outside
                     // the transaction just begun.
-                    objEOYTotal.GetEOYTotalRow(num2, ref rdtEOYTotal);
+                    objEOYTotal.GetEOYTotalRow(vdrPortalEOYTotal.lngPKEOYTotal, ref rdtEOYTotal);
                     // Assumes the key exists; an empty result makes Rows[0] throw, which the catch
                     // turns into a rollback and rethrow.
                     rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.Rows[0];
