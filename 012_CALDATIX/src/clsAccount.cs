@@ -907,10 +907,9 @@ namespace CALDATIX
 
 
         /// <summary>
-        /// In spite of its prefix, rintIntermediaryID is a string. It is left unchanged when the
-        /// lookup returns false.
+        /// rstrIntermediaryID is left unchanged when the lookup returns false.
         /// </summary>
-        public bool GetPensionSyncIntermediaryID(ref string rintIntermediaryID)
+        public bool GetPensionSyncIntermediaryID(ref string rstrIntermediaryID)
         {
 
             //declare return variable and assign default value
@@ -932,7 +931,7 @@ namespace CALDATIX
                 if (oclsGeneric.IsTalmevikDeveloper() == true && (oclsConfiguration.GetFeatureSet() == DraleRix.Generic.Enums.FeatureSet.Dev))
                 {
                     //return the demo identifier for development web site
-                    rintIntermediaryID = "YOUR_DEMO_INTERMEDIARY_ID";
+                    rstrIntermediaryID = "YOUR_DEMO_INTERMEDIARY_ID";
                 }
                 else
                 {
@@ -944,7 +943,7 @@ namespace CALDATIX
                         drowPensionSyncIntermediary = (spxSelectPensionSyncIntermediaryRow)dtbPensionSyncIntermediary.Rows[0];
                         // Rows[0] throws IndexOutOfRangeException if the select reports success
                         // but returns no rows.
-                        rintIntermediaryID = drowPensionSyncIntermediary.strIdentifier;
+                        rstrIntermediaryID = drowPensionSyncIntermediary.strIdentifier;
 
                     }
                     else

@@ -2628,14 +2628,14 @@ namespace CALDATIX
         /// <summary>
         /// The employee key string is passed to the DAL exactly as given.
         /// </summary>
-        public bool GetAutoEnrolmentLetterByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxAutoEnrolmentLetter.vwAutoEnrolmentLetterDataTable rdtAutoEnrolmentLetter)
+        public bool GetAutoEnrolmentLetterByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxAutoEnrolmentLetter.vwAutoEnrolmentLetterDataTable rdtAutoEnrolmentLetter)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectAutoEnrolmentLetterByEmployee(vlngEmployeePKs, ref rdtAutoEnrolmentLetter);
+                blnOK = objDALPensionFund.SelectAutoEnrolmentLetterByEmployee(vstrEmployeePKs, ref rdtAutoEnrolmentLetter);
             }
             catch (SqlException SQLexec)
             {
@@ -2649,14 +2649,14 @@ namespace CALDATIX
             return blnOK;
         }
 
-        public bool GetAutoEnrolmentInsertByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxAutoEnrolmentInsert.vwAutoEnrolmentInsertDataTable rdtAutoEnrolmentInsert)
+        public bool GetAutoEnrolmentInsertByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxAutoEnrolmentInsert.vwAutoEnrolmentInsertDataTable rdtAutoEnrolmentInsert)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectAutoEnrolmentInsertByEmployee(vlngEmployeePKs, ref rdtAutoEnrolmentInsert);
+                blnOK = objDALPensionFund.SelectAutoEnrolmentInsertByEmployee(vstrEmployeePKs, ref rdtAutoEnrolmentInsert);
             }
             catch (SqlException SQLexec)
             {
@@ -2670,14 +2670,14 @@ namespace CALDATIX
             return blnOK;
         }
 
-        public bool GetNonEnrolmentLetterByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxNonEnrolmentLetter.vwNonEnrolmentLetterDataTable rdtNonEnrolmentLetter)
+        public bool GetNonEnrolmentLetterByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxNonEnrolmentLetter.vwNonEnrolmentLetterDataTable rdtNonEnrolmentLetter)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectNonEnrolmentLetterByEmployee(vlngEmployeePKs, ref rdtNonEnrolmentLetter);
+                blnOK = objDALPensionFund.SelectNonEnrolmentLetterByEmployee(vstrEmployeePKs, ref rdtNonEnrolmentLetter);
             }
             catch (SqlException SQLexec)
             {
@@ -2691,14 +2691,14 @@ namespace CALDATIX
             return blnOK;
         }
 
-        public bool GetPostponementLetterByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxPostponementLetter.vwPostponementLetterDataTable rdtPostponementLetter)
+        public bool GetPostponementLetterByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxPostponementLetter.vwPostponementLetterDataTable rdtPostponementLetter)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectPostponementLetterByEmployee(vlngEmployeePKs, ref rdtPostponementLetter);
+                blnOK = objDALPensionFund.SelectPostponementLetterByEmployee(vstrEmployeePKs, ref rdtPostponementLetter);
             }
             catch (SqlException SQLexec)
             {
