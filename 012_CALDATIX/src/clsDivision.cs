@@ -21,7 +21,7 @@ namespace CALDATIX
             ref dstDivision.tblDivisionDataTable rdtDivision)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -29,18 +29,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to return row
-                blnRecordFound = clsDALDivision.SelectRow(
+                blnReturn = clsDALDivision.SelectRow(
                     vintPK, ref rdtDivision);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -52,7 +52,7 @@ namespace CALDATIX
             ref dstDivision.tblDivisionDataTable rdtDivision)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -60,18 +60,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to return rows
-                blnRecordFound = clsDALDivision.SelectRows(
+                blnReturn = clsDALDivision.SelectRows(
                     ref rdtDivision);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -84,7 +84,7 @@ namespace CALDATIX
             int vintPK)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -92,18 +92,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to delete row
-                blnRecordFound = clsDALDivision.DeleteRow(
+                blnReturn = clsDALDivision.DeleteRow(
                     vintPK);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -115,7 +115,7 @@ namespace CALDATIX
         public bool DeleteDivisionRows()
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -123,17 +123,17 @@ namespace CALDATIX
             try
             {
                 //Call dll to delete rows
-                blnRecordFound = clsDALDivision.DeleteRows();
-                return blnRecordFound;
+                blnReturn = clsDALDivision.DeleteRows();
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -147,7 +147,7 @@ namespace CALDATIX
             ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -162,25 +162,25 @@ namespace CALDATIX
                     vdrDivision, ref rlsBLLMessage))
                 {
                     //Insert row
-                    blnRecordFound = clsDALDivision.InsertRow(
+                    blnReturn = clsDALDivision.InsertRow(
                         vdrDivision, ref rintPKRowJustInserted);
                 }
                 else
                 {
                     // This false means validation failed. The reasons are the messages added to
                     // rlsBLLMessage.
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -196,7 +196,7 @@ namespace CALDATIX
             ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -209,24 +209,24 @@ namespace CALDATIX
                     vdrDivision, ref rlsBLLMessage))
                 {
                     //Insert row
-                    blnRecordFound = clsDALDivision.InsertRow(
+                    blnReturn = clsDALDivision.InsertRow(
                         vdrDivision, ref rintPKRowJustInserted, ref rcnn,
                         ref rtrn);
                 }
                 else
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -240,7 +240,7 @@ namespace CALDATIX
             ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -253,23 +253,23 @@ namespace CALDATIX
                     vdrDivision, ref rlsBLLMessage))
                 {
                     //Update row
-                    blnRecordFound = clsDALDivision.UpdateRow(
+                    blnReturn = clsDALDivision.UpdateRow(
                         vdrDivision);
                 }
                 else
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -285,7 +285,7 @@ namespace CALDATIX
             ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -298,23 +298,23 @@ namespace CALDATIX
                     vdrDivision, ref rlsBLLMessage))
                 {
                     //Update row
-                    blnRecordFound = clsDALDivision.UpdateRow(
+                    blnReturn = clsDALDivision.UpdateRow(
                         vdrDivision, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -328,7 +328,7 @@ namespace CALDATIX
             ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -339,24 +339,24 @@ namespace CALDATIX
                 // an update of division 12.
                 if (vdrDivision.lngPKDivision > 0)
                 {
-                    blnRecordFound = clsDALDivision.UpdateRow(vdrDivision);
+                    blnReturn = clsDALDivision.UpdateRow(vdrDivision);
                 }
                 else
                 {
                     // Only this path sets rintPKRowJustInserted.
-                    blnRecordFound = clsDALDivision.InsertRow(vdrDivision, ref rintPKRowJustInserted);
+                    blnReturn = clsDALDivision.InsertRow(vdrDivision, ref rintPKRowJustInserted);
                 }
 
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -371,7 +371,7 @@ namespace CALDATIX
             ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -380,23 +380,23 @@ namespace CALDATIX
             {
                 if (vdrDivision.lngPKDivision > 0)
                 {
-                    blnRecordFound = clsDALDivision.UpdateRow(vdrDivision, ref rcnn, ref rtrn);
+                    blnReturn = clsDALDivision.UpdateRow(vdrDivision, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnRecordFound = clsDALDivision.InsertRow(vdrDivision, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = clsDALDivision.InsertRow(vdrDivision, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
 
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -408,22 +408,22 @@ namespace CALDATIX
             int vintFK,
             ref dstDivision.tblDivisionDataTable rdtDivision)
         {
-            bool blnRecordFound = true;
+            bool blnReturn = true;
             clsDALDivision clsDALDivision = new clsDALDivision();
 
             try
             {
-                blnRecordFound = clsDALDivision.SelectByFKCompany(vintFK, ref rdtDivision);
-                return blnRecordFound;
+                blnReturn = clsDALDivision.SelectByFKCompany(vintFK, ref rdtDivision);
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -435,22 +435,22 @@ namespace CALDATIX
         public bool DeleteRowsByFKCompany(
             int vintFK)
         {
-            bool blnRecordFound = true;
+            bool blnReturn = true;
             clsDALDivision clsDALDivision = new clsDALDivision();
 
             try
             {
-                blnRecordFound = clsDALDivision.DeleteByFKCompany(vintFK);
-                return blnRecordFound;
+                blnReturn = clsDALDivision.DeleteByFKCompany(vintFK);
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -463,7 +463,7 @@ namespace CALDATIX
             ref dstDivisionKeyFields.vwDivisionKeyFieldsDataTable rdtDivision,
             BELNETIX.clsEnum.enmDivisionKeyFieldsOrder enmOrder)
         {
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALDivision clsDALDivision = new clsDALDivision();
@@ -471,18 +471,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to return rows
-                blnRecordFound = clsDALDivision.SelectRowsForKeyFields(
+                blnReturn = clsDALDivision.SelectRowsForKeyFields(
                     ref rdtDivision, enmOrder);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
         }
@@ -494,7 +494,7 @@ namespace CALDATIX
         public bool InsertNoneRow(int vintFKCompany, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             dstDivision.tblDivisionDataTable dtDivision = new dstDivision.tblDivisionDataTable();
@@ -515,18 +515,18 @@ namespace CALDATIX
                 drDivision.strDivisionName = '(' + "None" + ')';
                 
                 //Insert row
-                blnRecordFound = clsDALDivision.InsertRow(
+                blnReturn = clsDALDivision.InsertRow(
                     drDivision, ref rintPKRowJustInserted);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
         }
@@ -538,7 +538,7 @@ namespace CALDATIX
         public bool InsertNoneRow(int vintFKCompany, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             dstDivision.tblDivisionDataTable dtDivision = new dstDivision.tblDivisionDataTable();
@@ -555,18 +555,18 @@ namespace CALDATIX
                 drDivision.strDivisionName = '(' + "None" + ')';
                 
                 //Insert row
-                blnRecordFound = clsDALDivision.InsertRow(
+                blnReturn = clsDALDivision.InsertRow(
                     drDivision, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
         }

@@ -18,7 +18,7 @@ namespace CALDATIX
                 <clsBLLMessage> rlsBLLMessage)
             {
                 //Declare variables and objects
-                bool blnRecordFound = true;
+                bool blnReturn = true;
 
                 try
                 {
@@ -26,19 +26,19 @@ namespace CALDATIX
                     // here instead.
                     if (rlsBLLMessage.Count > 0)
                     {
-                        blnRecordFound = false;
+                        blnReturn = false;
                     }
 
-                    return blnRecordFound;
+                    return blnReturn;
                 }
                 catch (System.Data.SqlClient.SqlException SQLexc)
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                     throw (SQLexc);
                 }
                 catch (Exception exc)
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                     throw (exc);
                 }
             }

@@ -21,7 +21,7 @@ namespace CALDATIX
             string vstrPensionSchemeType,
             ref int rlngPKLUPensionSchemeType)
         {
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -29,11 +29,11 @@ namespace CALDATIX
             try
             {
                 //Call dll to return row
-                blnRecordFound = clsDALLUPensionSchemeType.SelectPKFromPensionSchemeType(ref rdtLUPensionSchemeType, vstrPensionSchemeType);
+                blnReturn = clsDALLUPensionSchemeType.SelectPKFromPensionSchemeType(ref rdtLUPensionSchemeType, vstrPensionSchemeType);
 
                 // Rows[0] is read only after the data layer reports a match. If several rows share
                 // the name, the first row the table holds supplies the key.
-                if (blnRecordFound == true)
+                if (blnReturn == true)
                 {
                     dstLUPensionSchemeType.tblLUPensionSchemeTypeRow dr;
                     dr = (dstLUPensionSchemeType.tblLUPensionSchemeTypeRow)rdtLUPensionSchemeType.Rows[0];
@@ -43,18 +43,18 @@ namespace CALDATIX
                     // "not found".
                     rlngPKLUPensionSchemeType = dr.lngPKLUPensionSchemeType;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
                 // Any database error reaches the caller unchanged. The return value is never
                 // produced on a failed lookup.
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
             catch (System.Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw;
             }
         }
@@ -67,7 +67,7 @@ namespace CALDATIX
             ref dstLUPensionSchemeType.tblLUPensionSchemeTypeDataTable rdtLUPensionSchemeType)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -77,18 +77,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to return row
-                blnRecordFound = clsDALLUPensionSchemeType.SelectRow(
+                blnReturn = clsDALLUPensionSchemeType.SelectRow(
                     vintPK, ref rdtLUPensionSchemeType);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -101,7 +101,7 @@ namespace CALDATIX
             ref dstLUPensionSchemeType.tblLUPensionSchemeTypeDataTable rdtLUPensionSchemeType)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -109,18 +109,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to return rows
-                blnRecordFound = clsDALLUPensionSchemeType.SelectRows(
+                blnReturn = clsDALLUPensionSchemeType.SelectRows(
                     ref rdtLUPensionSchemeType);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -133,7 +133,7 @@ namespace CALDATIX
             int vintPK)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -141,18 +141,18 @@ namespace CALDATIX
             try
             {
                 //Call dll to delete row
-                blnRecordFound = clsDALLUPensionSchemeType.DeleteRow(
+                blnReturn = clsDALLUPensionSchemeType.DeleteRow(
                     vintPK);
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -164,7 +164,7 @@ namespace CALDATIX
         public bool DeleteLUPensionSchemeTypeRows()
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -172,17 +172,17 @@ namespace CALDATIX
             try
             {
                 //Call dll to delete rows
-                blnRecordFound = clsDALLUPensionSchemeType.DeleteRows();
-                return blnRecordFound;
+                blnReturn = clsDALLUPensionSchemeType.DeleteRows();
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -196,7 +196,7 @@ namespace CALDATIX
             ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -211,25 +211,25 @@ namespace CALDATIX
                     vdrLUPensionSchemeType, ref rlsBLLMessage))
                 {
                     //Insert row
-                    blnRecordFound = clsDALLUPensionSchemeType.InsertRow(
+                    blnReturn = clsDALLUPensionSchemeType.InsertRow(
                         vdrLUPensionSchemeType, ref rintPKRowJustInserted);
                 }
                 else
                 {
                     // False here means the row was rejected by validation, not that the data layer
                     // failed. Callers tell the two apart by checking rlsBLLMessage.
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -245,7 +245,7 @@ namespace CALDATIX
             ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -260,24 +260,24 @@ namespace CALDATIX
                     vdrLUPensionSchemeType, ref rlsBLLMessage))
                 {
                     //Insert row
-                    blnRecordFound = clsDALLUPensionSchemeType.InsertRow(
+                    blnReturn = clsDALLUPensionSchemeType.InsertRow(
                         vdrLUPensionSchemeType, ref rintPKRowJustInserted, ref rcnn,
                         ref rtrn);
                 }
                 else
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -291,7 +291,7 @@ namespace CALDATIX
             ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -306,23 +306,23 @@ namespace CALDATIX
                     vdrLUPensionSchemeType, ref rlsBLLMessage))
                 {
                     //Update row
-                    blnRecordFound = clsDALLUPensionSchemeType.UpdateRow(
+                    blnReturn = clsDALLUPensionSchemeType.UpdateRow(
                         vdrLUPensionSchemeType);
                 }
                 else
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -338,7 +338,7 @@ namespace CALDATIX
             ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -351,23 +351,23 @@ namespace CALDATIX
                     vdrLUPensionSchemeType, ref rlsBLLMessage))
                 {
                     //Update row
-                    blnRecordFound = clsDALLUPensionSchemeType.UpdateRow(
+                    blnReturn = clsDALLUPensionSchemeType.UpdateRow(
                         vdrLUPensionSchemeType, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnRecordFound = false;
+                    blnReturn = false;
                 }
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -382,7 +382,7 @@ namespace CALDATIX
             ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -393,25 +393,25 @@ namespace CALDATIX
                 // key of 7 goes to UpdateRow.
                 if (vdrLUPensionSchemeType.lngPKLUPensionSchemeType > 0)
                 {
-                    blnRecordFound = clsDALLUPensionSchemeType.UpdateRow(vdrLUPensionSchemeType);
+                    blnReturn = clsDALLUPensionSchemeType.UpdateRow(vdrLUPensionSchemeType);
                 }
                 else
                 {
                     // rintPKRowJustInserted is set only on this insert path. After an update it
                     // keeps the caller's value.
-                    blnRecordFound = clsDALLUPensionSchemeType.InsertRow(vdrLUPensionSchemeType, ref rintPKRowJustInserted);
+                    blnReturn = clsDALLUPensionSchemeType.InsertRow(vdrLUPensionSchemeType, ref rintPKRowJustInserted);
                 }
 
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }
@@ -426,7 +426,7 @@ namespace CALDATIX
             ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
             //Declare variables and objects
-            bool blnRecordFound = true;
+            bool blnReturn = true;
 
             //Declare local variables
             clsDALLUPensionSchemeType clsDALLUPensionSchemeType = new clsDALLUPensionSchemeType();
@@ -437,23 +437,23 @@ namespace CALDATIX
                 // throws when a non-nullable column it reads holds DBNull.
                 if (vdrLUPensionSchemeType.lngPKLUPensionSchemeType > 0)
                 {
-                    blnRecordFound = clsDALLUPensionSchemeType.UpdateRow(vdrLUPensionSchemeType, ref rcnn, ref rtrn);
+                    blnReturn = clsDALLUPensionSchemeType.UpdateRow(vdrLUPensionSchemeType, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnRecordFound = clsDALLUPensionSchemeType.InsertRow(vdrLUPensionSchemeType, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = clsDALLUPensionSchemeType.InsertRow(vdrLUPensionSchemeType, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
 
-                return blnRecordFound;
+                return blnReturn;
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (SQLexc);
             }
             catch (Exception exc)
             {
-                blnRecordFound = false;
+                blnReturn = false;
                 throw (exc);
             }
         }

@@ -18,46 +18,46 @@ namespace CALDATIX
       #region Get single row
 		public bool GetLUTaxYearRow(int vintPK, ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear)
 		{
-			bool blnRecordFound = true;
+			bool blnReturn = true;
 			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			try
 			{
-				blnRecordFound = objDALLUTaxYear.SelectRow(vintPK, ref rdtLUTaxYear);
+				blnReturn = objDALLUTaxYear.SelectRow(vintPK, ref rdtLUTaxYear);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexSQLExceptionError;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexException;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 			
 		#region Get all rows
 		public bool GetLUTaxYearRows(ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear)
 		{
-			bool blnRecordFound = true;
+			bool blnReturn = true;
 			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			try
 			{
-				blnRecordFound = objDALLUTaxYear.SelectRows(ref rdtLUTaxYear);
+				blnReturn = objDALLUTaxYear.SelectRows(ref rdtLUTaxYear);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexSQLExceptionError;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexException;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 		
@@ -336,13 +336,13 @@ namespace CALDATIX
 		/// </summary>
 		public bool GetPKFromTaxYearName(ref dstLUTaxYear.tblLUTaxYearDataTable rdtLUTaxYear, string vstrTaxYear, ref Int32 rlngPKLUTaxYear)
 		{
-			bool blnRecordFound;
+			bool blnReturn;
 			clsDALLUTaxYear objDALLUTaxYear = new clsDALLUTaxYear();
 			dstLUTaxYear.tblLUTaxYearRow vdrLUTaxYear;
 			try
 			{
-				blnRecordFound = objDALLUTaxYear.SelectPKFromTaxYear(ref rdtLUTaxYear, vstrTaxYear);
-				if(blnRecordFound)
+				blnReturn = objDALLUTaxYear.SelectPKFromTaxYear(ref rdtLUTaxYear, vstrTaxYear);
+				if(blnReturn)
 				{					
 					// Takes the first row only; if several rows share the name, the rest are
 					// ignored and their order depends on the query.
@@ -354,17 +354,17 @@ namespace CALDATIX
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				// A bare throw keeps the original stack trace, unlike "throw ex" in the other
 				// methods. The flag set just above is never returned.
 				throw ;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw ;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 

@@ -19,46 +19,46 @@ namespace CALDATIX
       #region Get single row
 		public bool GetNestSubmissionPayLinkRow(int vintPK, ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
-			bool blnRecordFound = true;
+			bool blnReturn = true;
 			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = objDALNestSubmissionPayLink.SelectRow(vintPK, ref rdtNestSubmissionPayLink);
+				blnReturn = objDALNestSubmissionPayLink.SelectRow(vintPK, ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexSQLExceptionError;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexException;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 			
 		#region Get all rows
 		public bool GetNestSubmissionPayLinkRows(ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
-			bool blnRecordFound = true;
+			bool blnReturn = true;
 			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = objDALNestSubmissionPayLink.SelectRows(ref rdtNestSubmissionPayLink);
+				blnReturn = objDALNestSubmissionPayLink.SelectRows(ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexSQLExceptionError;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexException;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 		
@@ -359,46 +359,46 @@ namespace CALDATIX
 		/// </summary>
 		public bool GetRowsByFKNestTransaction(int vintFK, ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
-			bool blnRecordFound = true;
+			bool blnReturn = true;
 			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = objDALNestSubmissionPayLink.SelectByFKNestTransaction(vintFK, ref rdtNestSubmissionPayLink);
+				blnReturn = objDALNestSubmissionPayLink.SelectByFKNestTransaction(vintFK, ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexSQLExceptionError;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexException;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 			
 		#region GetRowsByFKPay
 		public bool GetRowsByFKPay(int vintFK, ref dstNestSubmissionPayLink.tblNestSubmissionPayLinkDataTable rdtNestSubmissionPayLink)
 		{
-			bool blnRecordFound = true;
+			bool blnReturn = true;
 			clsDALNestSubmissionPayLink objDALNestSubmissionPayLink = new clsDALNestSubmissionPayLink();
 			try
 			{
-				blnRecordFound = objDALNestSubmissionPayLink.SelectByFKPay(vintFK, ref rdtNestSubmissionPayLink);
+				blnReturn = objDALNestSubmissionPayLink.SelectByFKPay(vintFK, ref rdtNestSubmissionPayLink);
 			}
 			catch (SqlException vexSQLExceptionError)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexSQLExceptionError;
 			}
 			catch (Exception vexException)
 			{
-				blnRecordFound = false;
+				blnReturn = false;
 				throw vexException;
 			}
-			return blnRecordFound;
+			return blnReturn;
 		}
 		#endregion
 			
