@@ -73,7 +73,7 @@ namespace CALDATIX
                 // The transaction lets SaveRow's writes be committed or rolled back as one unit.
                 rtrn = rcnn.BeginTransaction();
                 command.Transaction = rtrn;
-                if (vdrPortalEOYTotal.lngPKEOYTotal > 0L)
+                if (vdrPortalEOYTotal.lngPKEOYTotal > 0)
                 {
                     // This read goes through clsEOYTotal without rcnn or rtrn, so it is outside
                     // the transaction just begun.
@@ -84,7 +84,7 @@ namespace CALDATIX
                     // A stored portal key of zero or less counts as unset and is overwritten; only
                     // two different positive keys are refused. Example: stored 5, incoming 7 is
                     // refused; stored 0, incoming 7 is copied.
-                    if ((rdrEOYTotal.lngWPKEOYTotal != vdrPortalEOYTotal.lngWPKEOYTotal) && (rdrEOYTotal.lngWPKEOYTotal > 0L))
+                    if ((rdrEOYTotal.lngWPKEOYTotal != vdrPortalEOYTotal.lngWPKEOYTotal) && (rdrEOYTotal.lngWPKEOYTotal > 0))
                     {
                         rlsBLLMessage.Add(new clsBLLMessage("Error: The Portal EOYTotal Keys do not match. ", clsEnum.enmMessageType.Critical));
                         // On a key mismatch no save, commit or rollback happens here; the

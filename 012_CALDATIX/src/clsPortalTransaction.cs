@@ -236,7 +236,7 @@ namespace CALDATIX
             clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                if (vdrPortalTransaction.lngPKPortalTransaction > 0L)
+                if (vdrPortalTransaction.lngPKPortalTransaction > 0)
                 {
                     blnReturn = objDALPortalTransaction.UpdateRow(vdrPortalTransaction);
                 }
@@ -268,7 +268,7 @@ namespace CALDATIX
             clsDALPortalTransaction objDALPortalTransaction = new clsDALPortalTransaction();
             try
             {
-                if (vdrPortalTransaction.lngPKPortalTransaction > 0L)
+                if (vdrPortalTransaction.lngPKPortalTransaction > 0)
                 {
                     blnReturn = objDALPortalTransaction.UpdateRow(vdrPortalTransaction, ref rcnn, ref rtrn);
                 }

@@ -248,7 +248,7 @@ namespace CALDATIX
             {
                 // A row that is new but carries a positive key left over from another record would
                 // be sent as an update instead of an insert.
-                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
+                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0)
                 {
                     blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus);
                 }
@@ -280,7 +280,7 @@ namespace CALDATIX
             clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
+                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0)
                 {
                     blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
