@@ -202,7 +202,7 @@ namespace CALDATIX
             // for a failure are left in rlsBLLMessage.
             try
             {
-                //This calls the method in the CompanyAELettersValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyAELettersValidate.cs file
                 if (clsVal.ValidateCompanyAELetters(vdrCompanyAELetters, ref rlsBLLMessage) == true)
                 {
 
@@ -268,7 +268,7 @@ namespace CALDATIX
             // stays with the caller.
             try
             {
-                //This calls the method in the CompanyAELettersValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyAELettersValidate.cs file
                 if (clsVal.ValidateCompanyAELetters(vdrCompanyAELetters, ref rlsBLLMessage) == true)
                 {
 
@@ -328,7 +328,7 @@ namespace CALDATIX
             // Validation comes before the DAL update, so an invalid row is never written.
             try
             {
-                //This calls the method in the CompanyAELettersValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyAELettersValidate.cs file
                 if (clsVal.ValidateCompanyAELetters(vdrCompanyAELetters, ref rlsBLLMessage) == true)
                 {
                     //This line will call the UpdateRow method in the DAL.
@@ -389,7 +389,7 @@ namespace CALDATIX
             // The update joins the caller's transaction and neither commits nor rolls back.
             try
             {
-                //This calls the method in the CompanyAELettersValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyAELettersValidate.cs file
                 if (clsVal.ValidateCompanyAELetters(vdrCompanyAELetters, ref rlsBLLMessage) == true)
                 {
                     //This line will call the UpdateRow method in the DAL.

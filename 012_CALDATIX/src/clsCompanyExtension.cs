@@ -205,7 +205,7 @@ namespace CALDATIX
             // nothing is written and rlsBLLMessage holds the reasons.
             try
             {
-                //This calls the method in the CompanyExtensionValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyExtensionValidate.cs file
                 if (clsVal.ValidateCompanyExtension(vdrCompanyExtension, ref rlsBLLMessage) == true)
                 {
 
@@ -273,7 +273,7 @@ namespace CALDATIX
             // nor rolls back, so that choice stays with whoever opened the transaction.
             try
             {
-                //This calls the method in the CompanyExtensionValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyExtensionValidate.cs file
                 if (clsVal.ValidateCompanyExtension(vdrCompanyExtension, ref rlsBLLMessage) == true)
                 {
 
@@ -335,7 +335,7 @@ namespace CALDATIX
             // reasons are left in rlsBLLMessage.
             try
             {
-                //This calls the method in the CompanyExtensionValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyExtensionValidate.cs file
                 if (clsVal.ValidateCompanyExtension(vdrCompanyExtension, ref rlsBLLMessage) == true)
                 {
                     //This line will call the UpdateRow method in the DAL.
@@ -397,7 +397,7 @@ namespace CALDATIX
             // The update joins the caller's transaction. Nothing here commits or rolls back.
             try
             {
-                //This calls the method in the CompanyExtensionValidation.cs file in the BLL folder
+                //This calls the method in the clsCompanyExtensionValidate.cs file
                 if (clsVal.ValidateCompanyExtension(vdrCompanyExtension, ref rlsBLLMessage) == true)
                 {
                     //This line will call the UpdateRow method in the DAL.
