@@ -287,13 +287,13 @@ namespace CALDATIX
         /// <summary>
         /// The company's additions and deductions waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalAdditionDeductionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdt)
+        public bool GetPortalAdditionDeductionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
         {
             bool blnRtn = true;
             clsDALPortalAdditionDeduction objDAL = new clsDALPortalAdditionDeduction();
             try
             {
-                blnRtn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnRtn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalAdditionDeduction);
             }
             catch (SqlException exception)
             {

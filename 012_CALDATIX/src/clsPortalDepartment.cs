@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The company's departments waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalDepartmentRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDepartment.vwPortalDepartmentDataTable rdt)
+        public bool GetPortalDepartmentRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDepartment.vwPortalDepartmentDataTable rdtPortalDepartment)
         {
             bool blnReturn = true;
             clsDALPortalDepartment objDAL = new clsDALPortalDepartment();
             try
             {
-                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalDepartment);
             }
             catch (SqlException exception)
             {

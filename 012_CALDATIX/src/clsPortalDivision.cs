@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The company's divisions waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalDivisionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDivision.vwPortalDivisionDataTable rdt)
+        public bool GetPortalDivisionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDivision.vwPortalDivisionDataTable rdtPortalDivision)
         {
             bool blnReturn = true;
             clsDALPortalDivision objDAL = new clsDALPortalDivision();
             try
             {
-                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalDivision);
             }
             catch (SqlException exception)
             {

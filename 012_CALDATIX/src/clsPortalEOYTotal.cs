@@ -217,13 +217,13 @@ namespace CALDATIX
         /// <summary>
         /// The company's year-end totals waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalEOYTotalRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdt)
+        public bool GetPortalEOYTotalRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
             bool blnReturn = true;
             clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalEOYTotal);
             }
             catch (SqlException exception)
             {

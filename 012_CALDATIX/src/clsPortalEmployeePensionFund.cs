@@ -283,13 +283,13 @@ namespace CALDATIX
         /// <summary>
         /// The employee's pension funds waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalEmployeePensionFundRowsPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdt)
+        public bool GetPortalEmployeePensionFundRowsPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
         {
             bool blnRtn = true;
             clsDALPortalEmployeePensionFund objDAL = new clsDALPortalEmployeePensionFund();
             try
             {
-                blnRtn = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdt);
+                blnRtn = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdtPortalEmployeePensionFund);
             }
             catch (SqlException exception)
             {

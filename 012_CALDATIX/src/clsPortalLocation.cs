@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The company's locations waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalLocationRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalLocation.vwPortalLocationDataTable rdt)
+        public bool GetPortalLocationRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalLocation.vwPortalLocationDataTable rdtPortalLocation)
         {
             bool blnReturn = true;
             clsDALPortalLocation objDAL = new clsDALPortalLocation();
             try
             {
-                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalLocation);
             }
             catch (SqlException exception)
             {

@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's attachment of earnings orders rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayAEORowByPay(int vintFKPay, ref dstxPortalPayAEO.vwPortalPayAEODataTable rdt)
+        public bool GetPortalPayAEORowByPay(int vintFKPay, ref dstxPortalPayAEO.vwPortalPayAEODataTable rdtPortalPayAEO)
         {
             bool blnReturn = true;
             clsDALPortalPayAEO objDAL = new clsDALPortalPayAEO();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayAEO);
             }
             catch (SqlException exception)
             {

@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's additions and deductions rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayAdditionDeductionRowByPay(int vintFKPay, ref dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable rdt)
+        public bool GetPortalPayAdditionDeductionRowByPay(int vintFKPay, ref dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable rdtPortalPayAdditionDeduction)
         {
             bool blnReturn = true;
             clsDALPortalPayAdditionDeduction objDAL = new clsDALPortalPayAdditionDeduction();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayAdditionDeduction);
             }
             catch (SqlException exception)
             {

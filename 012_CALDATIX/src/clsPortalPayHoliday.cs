@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's holiday rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayHolidayRowByPay(int vintFKPay, ref dstxPortalPayHoliday.vwPortalPayHolidayDataTable rdt)
+        public bool GetPortalPayHolidayRowByPay(int vintFKPay, ref dstxPortalPayHoliday.vwPortalPayHolidayDataTable rdtPortalPayHoliday)
         {
             bool blnReturn = true;
             clsDALPortalPayHoliday objDAL = new clsDALPortalPayHoliday();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayHoliday);
             }
             catch (SqlException exception)
             {

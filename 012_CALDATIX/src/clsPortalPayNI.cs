@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's NI rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayNIRowByPay(int vintFKPay, ref dstxPortalPayNI.vwPortalPayNIDataTable rdt)
+        public bool GetPortalPayNIRowByPay(int vintFKPay, ref dstxPortalPayNI.vwPortalPayNIDataTable rdtPortalPayNI)
         {
             bool blnReturn = true;
             clsDALPortalPayNI objDAL = new clsDALPortalPayNI();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayNI);
             }
             catch (SqlException exception)
             {

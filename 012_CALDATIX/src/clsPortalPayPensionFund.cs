@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's pension funds rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayPensionFundRowByPay(int vintFKPay, ref dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable rdt)
+        public bool GetPortalPayPensionFundRowByPay(int vintFKPay, ref dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable rdtPortalPayPensionFund)
         {
             bool blnReturn = true;
             clsDALPortalPayPensionFund objDAL = new clsDALPortalPayPensionFund();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayPensionFund);
             }
             catch (SqlException exception)
             {

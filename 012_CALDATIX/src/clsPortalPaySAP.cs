@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's SAP rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySAPRowByPay(int vintFKPay, ref dstxPortalPaySAP.vwPortalPaySAPDataTable rdt)
+        public bool GetPortalPaySAPRowByPay(int vintFKPay, ref dstxPortalPaySAP.vwPortalPaySAPDataTable rdtPortalPaySAP)
         {
             bool blnReturn = true;
             clsDALPortalPaySAP objDAL = new clsDALPortalPaySAP();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySAP);
             }
             catch (SqlException exception)
             {

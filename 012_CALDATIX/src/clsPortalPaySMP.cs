@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's SMP rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySMPRowByPay(int vintFKPay, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdt)
+        public bool GetPortalPaySMPRowByPay(int vintFKPay, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
             bool blnReturn = true;
             clsDALPortalPaySMP objDAL = new clsDALPortalPaySMP();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySMP);
             }
             catch (SqlException exception)
             {

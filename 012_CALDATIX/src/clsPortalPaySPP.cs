@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's SPP rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySPPRowByPay(int vintFKPay, ref dstxPortalPaySPP.vwPortalPaySPPDataTable rdt)
+        public bool GetPortalPaySPPRowByPay(int vintFKPay, ref dstxPortalPaySPP.vwPortalPaySPPDataTable rdtPortalPaySPP)
         {
             bool blnReturn = true;
             clsDALPortalPaySPP objDAL = new clsDALPortalPaySPP();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySPP);
             }
             catch (SqlException exception)
             {

@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's shared parental leave rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySharedPLByPay(int vintFKPay, ref dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable rdt)
+        public bool GetPortalPaySharedPLByPay(int vintFKPay, ref dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable rdtPortalPaySharedPL)
         {
             bool blnReturn = true;
             clsDALPortalPaySharedPL objDAL = new clsDALPortalPaySharedPL();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySharedPL);
             }
             catch (SqlException exception)
             {

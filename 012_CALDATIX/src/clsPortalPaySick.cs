@@ -12,13 +12,13 @@ namespace CALDATIX
         /// <summary>
         /// The pay's sick pay rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySickRowByPay(int vintFKPay, ref dstxPortalPaySick.vwPortalPaySickDataTable rdt)
+        public bool GetPortalPaySickRowByPay(int vintFKPay, ref dstxPortalPaySick.vwPortalPaySickDataTable rdtPortalPaySick)
         {
             bool blnReturn = true;
             clsDALPortalPaySick objDAL = new clsDALPortalPaySick();
             try
             {
-                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySick);
             }
             catch (SqlException exception)
             {

@@ -493,13 +493,13 @@ namespace CALDATIX
         /// <summary>
         /// The company's pension funds waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPensionFundRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdt)
+        public bool GetPortalPensionFundRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdtPortalPensionFund)
         {
             bool blnResult = true;
             clsDALPortalPensionFund objDAL = new clsDALPortalPensionFund();
             try
             {
-                blnResult = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnResult = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalPensionFund);
             }
             catch (SqlException exception)
             {
