@@ -184,7 +184,7 @@ Imports System.Reflection
 	''' collection for each row; the collection clsXs of the entity is made when Nothing is handed in.
 	''' </summary>
 	Private Function SelectRows(ByVal vstrEntity As String, ByVal vstrSQL As String, ByRef robjCollection As Object, ByVal ParamArray vobjValues() As Object) As Boolean
-		Dim intValue As Integer
+		Dim intIndex As Integer
 		Dim objEntity As Object
 
 		If robjCollection Is Nothing Then
@@ -192,8 +192,8 @@ Imports System.Reflection
 		End If
 
 		Using cmd As New SqlCommand(vstrSQL, mcnnQGold)
-			For intValue = 0 To UBound(vobjValues)
-				cmd.Parameters.AddWithValue("@P" & intValue, vobjValues(intValue))
+			For intIndex = 0 To UBound(vobjValues)
+				cmd.Parameters.AddWithValue("@P" & intIndex, vobjValues(intIndex))
 			Next
 			Using rdr As SqlDataReader = cmd.ExecuteReader()
 				Do While rdr.Read()
