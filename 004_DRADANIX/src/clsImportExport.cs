@@ -14,7 +14,7 @@ namespace DRADANIX
         private clsQTACBL gobjDRADANIX = new clsQTACBL();
         
         /// <summary>
-        /// Classic ADO connection to the admissions database, kept alongside the SqlClient one
+        /// Classic ADO connection to the payroll database, kept alongside the SqlClient one
         /// below.
         /// </summary>
         private Connection mcnnQGold;
