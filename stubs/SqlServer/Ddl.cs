@@ -67,7 +67,7 @@ namespace SqlServerStandIn
                 else if (pk != null && pk.Columns.Count == 1 && Eq(ColName(pk.Columns[0]), ident.ColumnIdentifier.Value)) identPk = pk.ConstraintIdentifier?.Value ?? $"PK__{t}";
                 else pk = null;
             }
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             tr.PushScope(new Source { Alias = t, Table = t, Cols = def.ColumnDefinitions.Select(x => new ColInfo(x.ColumnIdentifier.Value, x.DataType == null ? null : TType.From(x.DataType))).ToList() });
             var elems = def.ColumnDefinitions.Select(x => ColumnSql(x, t, tr, x == ident ? identPk : null, false)).ToList();
             foreach (var con in def.TableConstraints)
@@ -90,7 +90,7 @@ namespace SqlServerStandIn
                 Raw($"CREATE {(ix.Unique ? "UNIQUE " : "")}INDEX [{t}__{ix.Name.Value}] ON [{t}] ({string.Join(", ", ix.Columns.Select(x => $"[{ColName(x)}]"))})");
         }
 
-        string ColumnSql(ColumnDefinition c, string table, Tr tr, string identPk, bool forAdd)
+        string ColumnSql(ColumnDefinition c, string table, Translator tr, string identPk, bool forAdd)
         {
             if (c.DataType == null) throw new TsqlError(40000, "The stand-in does not support computed columns.");
             var t = TType.From(c.DataType); string n = c.ColumnIdentifier.Value;
@@ -114,7 +114,7 @@ namespace SqlServerStandIn
             return sb.ToString();
         }
 
-        string ConstraintSql(ConstraintDefinition con, string table, Tr tr, bool hasIdentity) => con switch
+        string ConstraintSql(ConstraintDefinition con, string table, Translator tr, bool hasIdentity) => con switch
         {
             UniqueConstraintDefinition u => $"CONSTRAINT [{u.ConstraintIdentifier?.Value ?? (u.IsPrimaryKey ? $"PK__{table}" : $"UQ__{table}")}] "
                 + $"{(u.IsPrimaryKey && !hasIdentity ? "PRIMARY KEY" : "UNIQUE")} ({string.Join(", ", u.Columns.Select(x => $"[{ColName(x)}]"))})",
@@ -199,7 +199,7 @@ namespace SqlServerStandIn
         {
             string t = a.SchemaObjectName.BaseIdentifier.Value;
             var meta = Meta(t);
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             tr.PushScope(new Source
             {
                 Alias = t, Table = t,
@@ -221,7 +221,7 @@ namespace SqlServerStandIn
             foreach (var con in a.Definition.TableConstraints) AddConstraint(t, con, tr);
         }
 
-        void AddConstraint(string t, ConstraintDefinition con, Tr tr)
+        void AddConstraint(string t, ConstraintDefinition con, Translator tr)
         {
             var meta = Meta(t);
             var ident = meta.FirstOrDefault(c => c.Identity);

@@ -232,8 +232,8 @@ namespace SqlServerStandIn
             return Flow.Next;
         }
 
-        object Eval(ScalarExpression e, Frame f) { var tr = new Tr(f); string sql = "SELECT " + tr.Expr(e); return Scalar(sql, tr.Args); }
-        bool Truth(BooleanExpression b, Frame f) { var tr = new Tr(f); string sql = $"SELECT CASE WHEN {tr.Pred(b)} THEN 1 ELSE 0 END"; return (long)Scalar(sql, tr.Args) == 1; }
+        object Eval(ScalarExpression e, Frame f) { var tr = new Translator(f); string sql = "SELECT " + tr.Expr(e); return Scalar(sql, tr.Args); }
+        bool Truth(BooleanExpression b, Frame f) { var tr = new Translator(f); string sql = $"SELECT CASE WHEN {tr.Pred(b)} THEN 1 ELSE 0 END"; return (long)Scalar(sql, tr.Args) == 1; }
 
         void Done(Frame f, ushort curcmd, long count) => Out.Done(f.Top ? (byte)0xFD : (byte)0xFF, (ushort)(NoCount ? 0x01 : 0x11), curcmd, count);
 
@@ -251,7 +251,7 @@ namespace SqlServerStandIn
                     foreach (var el in d.Declarations)
                     {
                         var t = TType.From(el.DataType);
-                        f.Vars[el.VariableName.Value] = new Var { Type = t, Value = el.Value == null ? null : Conv.To(t, Eval(el.Value, f), new Tr(f).TypeOf(el.Value)) };
+                        f.Vars[el.VariableName.Value] = new Var { Type = t, Value = el.Value == null ? null : Conv.To(t, Eval(el.Value, f), new Translator(f).TypeOf(el.Value)) };
                     }
                     return Flow.Next;
                 case SetVariableStatement sv:
@@ -271,7 +271,7 @@ namespace SqlServerStandIn
                                 }
                             }
                         };
-                        v.Value = Conv.To(v.Type, Eval(e, f), new Tr(f).TypeOf(e));
+                        v.Value = Conv.To(v.Type, Eval(e, f), new Translator(f).TypeOf(e));
                         return Flow.Next;
                     }
                 case SelectStatement s: Select(s, f); return Flow.Next;
@@ -296,7 +296,7 @@ namespace SqlServerStandIn
         // ---------- SELECT / INSERT / UPDATE / DELETE ----------
         void Select(SelectStatement s, Frame f)
         {
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             string sql = tr.Query(s.QueryExpression, out var cols);
             if (s.Into != null) throw new TsqlError(40000, "The stand-in does not support SELECT ... INTO.");
             var rows = Rows(sql, tr.Args, out var names, out var decls);
@@ -336,7 +336,7 @@ namespace SqlServerStandIn
             string table = TableName(ins.Target);
             var meta = Meta(table);
             var cols = ins.Columns.Count > 0 ? ins.Columns.Select(c => ColOf(meta, c.MultiPartIdentifier.Identifiers[^1].Value)).ToList() : meta.Where(c => !c.Identity).ToList();
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             var stmts = new List<string>();
             switch (ins.InsertSource)
             {
@@ -374,7 +374,7 @@ namespace SqlServerStandIn
         }
 
         /// <summary>UPDATE and DELETE with a FROM clause: find the target rows first, then change them by rowid.</summary>
-        (string rowid, string real, string from, string where) Target(UpdateDeleteSpecificationBase u, Tr tr, string table)
+        (string rowid, string real, string from, string where) Target(UpdateDeleteSpecificationBase u, Translator tr, string table)
         {
             string from = string.Join(", ", u.FromClause.TableReferences.Select(tr.TableRef));
             var src = tr.Scope.FirstOrDefault(s => s.Alias.Equals(table, StringComparison.OrdinalIgnoreCase));
@@ -391,7 +391,7 @@ namespace SqlServerStandIn
         void Update(UpdateSpecification u, Frame f)
         {
             string table = TableName(u.Target);
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             var sets = u.SetClauses.Select(s => s as AssignmentSetClause ?? throw new TsqlError(40000, "The stand-in does not support this SET clause.")).ToList();
             if (sets.Any(s => s.Column == null)) throw new TsqlError(40000, "The stand-in does not support SET @variable in UPDATE.");
             string Value(AssignmentSetClause s, List<ColMeta> meta)
@@ -437,7 +437,7 @@ namespace SqlServerStandIn
         void Delete(DeleteSpecification d, Frame f)
         {
             string table = TableName(d.Target);
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             string sql;
             if (d.FromClause == null)
             {
@@ -548,7 +548,7 @@ namespace SqlServerStandIn
                     {
                         var pref = pr.ProcedureReference;
                         string name = pref.ProcedureReference?.Name.BaseIdentifier.Value ?? f.Get(pref.ProcedureVariable.Name)?.Value as string;
-                        var tr = new Tr(f);
+                        var tr = new Translator(f);
                         var args = pr.Parameters.Select(p => new ProcArg
                         {
                             Name = p.Variable?.Name, IsOutput = p.IsOutput, IsDefault = p.ParameterValue is DefaultLiteral,

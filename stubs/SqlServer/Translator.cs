@@ -14,7 +14,7 @@ namespace SqlServerStandIn
     /// Turns T-SQL expressions and queries (ScriptDom trees) into SQLite SQL. Variables become SQLite parameters
     /// (Args); types are inferred the way SQL Server types them, so comparisons and results convert as it would.
     /// </summary>
-    sealed class Tr
+    sealed class Translator
     {
         readonly Frame f;
         Session S => f.S;
@@ -22,7 +22,7 @@ namespace SqlServerStandIn
         readonly List<List<Source>> scopes = new();
         int argNo;
 
-        public Tr(Frame f) { this.f = f; }
+        public Translator(Frame f) { this.f = f; }
         public static string Q(string id) => "[" + id + "]";
         static bool Eq(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
         static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
