@@ -65,7 +65,7 @@ namespace DRADANIX.Tests
             Assert.True(mobjQTACBL.QGoldDeleteEntity("AutoEnrolHistory", colByKey[1]));
             Assert.False(mobjQTACBL.QGoldSelectEntity("AutoEnrolHistory", lngPK, new clsAutoEnrolHistorys()));
             Assert.False(mobjQTACBL.QGoldDeleteEntity("AutoEnrolHistory", colByKey[1]));
-            // Nothing found is false, as 011 reads Item(1) on true (frmFBILogon.vb:427).
+            // Nothing found is false, as 011 reads Item(1) on true (frmFBILogon.vb).
             Assert.False(mobjQTACBL.QGoldSelectEntityByFK("AutoEnrolHistory", "Employee", -lngEMPLOYEE, new clsAutoEnrolHistorys(), ""));
             colByFK = new clsAutoEnrolHistorys();
             mobjQTACBL.QGoldSelectEntityByFK("AutoEnrolHistory", "Employee", lngEMPLOYEE, colByFK, "");
