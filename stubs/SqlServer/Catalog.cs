@@ -109,15 +109,15 @@ namespace SqlServerStandIn
             };
         }
 
-        static object W(Func<object> fn)
+        static object CarryTsqlError(Func<object> fn)
         {
             try { return fn(); }
             catch (TsqlError e) { throw new InvalidOperationException($"\u0001{e.Number}\u0001{e.Message}\u0001"); }
         }
         static bool Null(params object[] v) => v.Any(x => x == null || x is DBNull);
-        static DateTime D(object v) => Conv.ParseDate((string)Conv.To(TType.DateTime, v));
-        static long L(object v) => (long)Conv.To(TType.BigInt, v);
-        static string S(object v) => (string)Conv.To(new TType("nvarchar", -1), v);
+        static DateTime ToDateTime(object v) => Conv.ParseDate((string)Conv.To(TType.DateTime, v));
+        static long ToLong(object v) => (long)Conv.To(TType.BigInt, v);
+        static string ToText(object v) => (string)Conv.To(new TType("nvarchar", -1), v);
 
         static string Part(string p) => p.ToLowerInvariant() switch
         {
@@ -145,24 +145,24 @@ namespace SqlServerStandIn
             c.CreateFunction("_objid", (object n) => Null(n) ? null : (object)ObjectId((string)n));
             c.CreateFunction("_typeinfo", (string t, long k) => TypeInfo(t, k));
             c.CreateFunction("_constraints", (string sql) => Constraints(sql));
-            c.CreateFunction("_conv", (string t, object v) => W(() => Conv.To(TType.Parse(t), v)));
-            c.CreateFunction("_cast", (string t, object v, object style, string src) => W(() => Conv.To(TType.Parse(t), v, TType.Parse(src), Null(style) ? -1 : (int)L(style), true)));
-            c.CreateFunction("_dateadd", (string p, object n, object d) => W(() => Null(n, d) ? null : Conv.Dt(DateAdd(p, L(n), D(d)))));
-            c.CreateFunction("_plus", (object a, object b) => W(() =>
+            c.CreateFunction("_conv", (string t, object v) => CarryTsqlError(() => Conv.To(TType.Parse(t), v)));
+            c.CreateFunction("_cast", (string t, object v, object style, string src) => CarryTsqlError(() => Conv.To(TType.Parse(t), v, TType.Parse(src), Null(style) ? -1 : (int)ToLong(style), true)));
+            c.CreateFunction("_dateadd", (string p, object n, object d) => CarryTsqlError(() => Null(n, d) ? null : Conv.Dt(DateAdd(p, ToLong(n), ToDateTime(d)))));
+            c.CreateFunction("_plus", (object a, object b) => CarryTsqlError(() =>
             {
                 if (Null(a, b)) return null;
                 if (a is string x && b is string y) return x + y;
                 a = Num(a); b = Num(b);
                 return a is long la && b is long lb ? (object)(la + lb) : Convert.ToDouble(a, Conv.Inv) + Convert.ToDouble(b, Conv.Inv);
             }));
-            c.CreateFunction("_div", (object a, object b) => W(() =>
+            c.CreateFunction("_div", (object a, object b) => CarryTsqlError(() =>
             {
                 if (Null(a, b)) return null;
                 a = Num(a); b = Num(b);
                 if (Convert.ToDouble(b, Conv.Inv) == 0) throw new TsqlError(8134, "Divide by zero error encountered.");
                 return a is long la && b is long lb ? (object)(la / lb) : Convert.ToDouble(a, Conv.Inv) / Convert.ToDouble(b, Conv.Inv);
             }));
-            c.CreateFunction("_charindex", (object f, object v) => Null(f, v) ? null : (object)(long)(S(v).IndexOf(S(f), StringComparison.OrdinalIgnoreCase) + 1));
+            c.CreateFunction("_charindex", (object f, object v) => Null(f, v) ? null : (object)(long)(ToText(v).IndexOf(ToText(f), StringComparison.OrdinalIgnoreCase) + 1));
             foreach (var (name, cols, sql) in views)
                 using (var cmd = c.CreateCommand())
                 {
