@@ -147,7 +147,7 @@ namespace SqlServerStandIn
             c.CreateFunction("_constraints", (string sql) => Constraints(sql));
             c.CreateFunction("_conv", (string t, object v) => CarryTsqlError(() => Conv.To(TType.Parse(t), v)));
             c.CreateFunction("_cast", (string t, object v, object style, string src) => CarryTsqlError(() => Conv.To(TType.Parse(t), v, TType.Parse(src), Null(style) ? -1 : (int)ToLong(style), true)));
-            c.CreateFunction("_dateadd", (string p, object n, object d) => CarryTsqlError(() => Null(n, d) ? null : Conv.Dt(DateAdd(p, ToLong(n), ToDateTime(d)))));
+            c.CreateFunction("_dateadd", (string p, object n, object d) => CarryTsqlError(() => Null(n, d) ? null : Conv.StoredDate(DateAdd(p, ToLong(n), ToDateTime(d)))));
             c.CreateFunction("_plus", (object a, object b) => CarryTsqlError(() =>
             {
                 if (Null(a, b)) return null;

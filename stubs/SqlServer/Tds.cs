@@ -243,7 +243,7 @@ namespace SqlServerStandIn
                 case 0x28:
                     {
                         byte len = r.ReadByte(); if (len == 0) return (new TType("date"), null);
-                        var b = r.ReadBytes(3); return (new TType("date"), Conv.Dt(DateTime.MinValue.AddDays(b[0] | b[1] << 8 | b[2] << 16)));
+                        var b = r.ReadBytes(3); return (new TType("date"), Conv.StoredDate(DateTime.MinValue.AddDays(b[0] | b[1] << 8 | b[2] << 16)));
                     }
                 case 0x29: case 0x2A: case 0x2B:
                     {
@@ -257,7 +257,7 @@ namespace SqlServerStandIn
                         if (tt != 0x29) { var b = r.ReadBytes(3); d = d.AddDays(b[0] | b[1] << 8 | b[2] << 16); }
                         if (tt == 0x2B) r.ReadInt16();
                         d = d.AddSeconds(secs);
-                        return (t, tt == 0x29 ? d.ToString("HH:mm:ss.fff", Conv.Inv) : Conv.Dt(d));
+                        return (t, tt == 0x29 ? d.ToString("HH:mm:ss.fff", Conv.Inv) : Conv.StoredDate(d));
                     }
                 case 0xA7: case 0xAF: case 0xE7: case 0xEF:
                     {
@@ -295,8 +295,8 @@ namespace SqlServerStandIn
         }
 
         static double Money8(BinaryReader r) { long hi = r.ReadInt32(); long lo = r.ReadUInt32(); return (double)((decimal)((hi << 32) | lo) / 10000m); }
-        static string DateTime8(BinaryReader r) { int days = r.ReadInt32(); uint ticks = r.ReadUInt32(); return Conv.Dt(new DateTime(1900, 1, 1).AddDays(days).AddMilliseconds(Math.Round(ticks / 0.3))); }
-        static string DateTime4(BinaryReader r) { ushort days = r.ReadUInt16(), mins = r.ReadUInt16(); return Conv.Dt(new DateTime(1900, 1, 1).AddDays(days).AddMinutes(mins)); }
+        static string DateTime8(BinaryReader r) { int days = r.ReadInt32(); uint ticks = r.ReadUInt32(); return Conv.StoredDate(new DateTime(1900, 1, 1).AddDays(days).AddMilliseconds(Math.Round(ticks / 0.3))); }
+        static string DateTime4(BinaryReader r) { ushort days = r.ReadUInt16(), mins = r.ReadUInt16(); return Conv.StoredDate(new DateTime(1900, 1, 1).AddDays(days).AddMinutes(mins)); }
 
         public static string ReadUtf16(BinaryReader r, int chars) => Utf16(r, chars);
     }

@@ -111,8 +111,8 @@ namespace SqlServerStandIn
         static Conv() { Encoding.RegisterProvider(CodePagesEncodingProvider.Instance); }
         public static Encoding Ansi => Encoding.GetEncoding(1252);
 
-        public static string Dt(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.fff", Inv);
-        public static string Now() => Dt(System.DateTime.Now);
+        public static string StoredDate(DateTime d) => d.ToString("yyyy-MM-dd HH:mm:ss.fff", Inv);
+        public static string Now() => StoredDate(System.DateTime.Now);
 
         /// <summary>Takes a CLR value (from the wire or SQLite) to its stored form, without a target type.</summary>
         public static object Norm(object v) => v switch
@@ -122,7 +122,7 @@ namespace SqlServerStandIn
             byte or sbyte or short or ushort or int or uint or long => Convert.ToInt64(v),
             decimal m => (double)m,
             float f => (double)f,
-            DateTime d => Dt(d),
+            DateTime d => StoredDate(d),
             Guid g => g.ToString("D").ToUpperInvariant(),
             _ => v
         };
@@ -195,7 +195,7 @@ namespace SqlServerStandIn
                         else throw Fail(v, t);
                         if (t.Name == "date") d = d.Date;
                         if (t.Name == "smalldatetime") d = new DateTime(d.Year, d.Month, d.Day, d.Hour, d.Minute, 0).AddMinutes(d.Second >= 30 ? 1 : 0);
-                        return Dt(d);
+                        return StoredDate(d);
                     }
                 case "uniqueidentifier":
                     if (v is byte[] gb && gb.Length == 16) return new Guid(gb).ToString("D").ToUpperInvariant();
