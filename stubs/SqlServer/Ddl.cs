@@ -32,7 +32,7 @@ namespace SqlServerStandIn
                     {
                         string t = o.BaseIdentifier.Value;
                         if (Columns(t) == null) { if (d.IsIfExists) continue; throw new TsqlError(3701, $"Cannot drop the table '{t}', because it does not exist or you do not have permission.", 11); }
-                        if (Scalar("SELECT 1 FROM main.sqlite_master m, pragma_foreign_key_list(m.name) k WHERE m.type = 'table' AND k.\"table\" = @n COLLATE NOCASE AND m.name <> @n COLLATE NOCASE", A("@n", t)) != null)
+                        if (Scalar("SELECT 1 FROM main.sqlite_master m, pragma_foreign_key_list(m.name) k WHERE m.type = 'table' AND k.\"table\" = @n COLLATE NOCASE AND m.name <> @n COLLATE NOCASE", Args("@n", t)) != null)
                             throw new TsqlError(3726, $"Could not drop object '{t}' because it is referenced by a FOREIGN KEY constraint.");
                         Raw($"DROP TABLE [{t}]");
                     }
@@ -84,7 +84,7 @@ namespace SqlServerStandIn
             if (ident?.IdentityOptions.IdentitySeed != null && !t.StartsWith('#'))
             {
                 long seed = (long)Conv.To(TType.BigInt, Eval(ident.IdentityOptions.IdentitySeed, f));
-                if (seed != 1) NonQuery("INSERT INTO main.sqlite_sequence (name, seq) VALUES (@n, @s)", A("@n", t, "@s", seed - 1));
+                if (seed != 1) NonQuery("INSERT INTO main.sqlite_sequence (name, seq) VALUES (@n, @s)", Args("@n", t, "@s", seed - 1));
             }
             foreach (var ix in def.Indexes)
                 Raw($"CREATE {(ix.Unique ? "UNIQUE " : "")}INDEX [{t}__{ix.Name.Value}] ON [{t}] ({string.Join(", ", ix.Columns.Select(x => $"[{ColName(x)}]"))})");
@@ -155,7 +155,7 @@ namespace SqlServerStandIn
         static string SetDefault(string e, string dflt, string name) =>
             Regex.Replace(e, @"(\s+CONSTRAINT\s+\[[^\]]+\])?\s+DEFAULT\s.*$", "", RegexOptions.Singleline) + (name != null ? $" CONSTRAINT [{name}]" : "") + " DEFAULT " + dflt;
 
-        string TableSql(string t) => (string)Scalar("SELECT sql FROM main.sqlite_master WHERE type = 'table' AND name = @n COLLATE NOCASE", A("@n", t))
+        string TableSql(string t) => (string)Scalar("SELECT sql FROM main.sqlite_master WHERE type = 'table' AND name = @n COLLATE NOCASE", Args("@n", t))
             ?? throw new TsqlError(4902, $"Cannot find the object \"{t}\" because it does not exist or you do not have permissions.");
 
         /// <summary>
@@ -165,14 +165,14 @@ namespace SqlServerStandIn
         void Rebuild(string table, Func<List<string>, List<string>> change, Dictionary<string, string> copy = null)
         {
             string sql = TableSql(table);
-            string real = (string)Scalar("SELECT name FROM main.sqlite_master WHERE type = 'table' AND name = @n COLLATE NOCASE", A("@n", table));
+            string real = (string)Scalar("SELECT name FROM main.sqlite_master WHERE type = 'table' AND name = @n COLLATE NOCASE", Args("@n", table));
             var elems = change(Elements(sql));
             elems = elems.Where(IsColumn).Concat(elems.Where(e => !IsColumn(e))).ToList();
             var old = Columns(real).Select(c => c.Name).ToList();
             var keep = elems.Where(IsColumn).Select(ElemName).Where(n => old.Any(o => Eq(o, n))).ToList();
-            var indexes = Rows("SELECT sql FROM main.sqlite_master WHERE type = 'index' AND tbl_name = @n AND sql IS NOT NULL", A("@n", real), out _, out _).Select(r => (string)r[0]).ToList();
+            var indexes = Rows("SELECT sql FROM main.sqlite_master WHERE type = 'index' AND tbl_name = @n AND sql IS NOT NULL", Args("@n", real), out _, out _).Select(r => (string)r[0]).ToList();
             bool seqTable = Scalar("SELECT 1 FROM main.sqlite_master WHERE name = 'sqlite_sequence'", null) != null;
-            object seq = seqTable ? Scalar("SELECT seq FROM main.sqlite_sequence WHERE name = @n", A("@n", real)) : null;
+            object seq = seqTable ? Scalar("SELECT seq FROM main.sqlite_sequence WHERE name = @n", Args("@n", real)) : null;
             Raw("SAVEPOINT rebuild");
             Raw("PRAGMA legacy_alter_table = ON");
             try
@@ -182,7 +182,7 @@ namespace SqlServerStandIn
                 Raw($"INSERT INTO [{real}] ({string.Join(", ", keep.Select(k => $"[{k}]"))}) SELECT {string.Join(", ", keep.Select(k => copy != null && copy.TryGetValue(k, out var x) ? x : $"[{k}]"))} FROM [{real}__old]");
                 Raw($"DROP TABLE [{real}__old]");
                 foreach (var ix in indexes) Raw(ix);
-                if (seq != null) NonQuery("UPDATE main.sqlite_sequence SET seq = max(seq, @s) WHERE name = @n", A("@n", real, "@s", seq));
+                if (seq != null) NonQuery("UPDATE main.sqlite_sequence SET seq = max(seq, @s) WHERE name = @n", Args("@n", real, "@s", seq));
                 SchemaChanged();
                 Raw("RELEASE rebuild");
             }
@@ -226,7 +226,7 @@ namespace SqlServerStandIn
             var meta = Meta(t);
             var ident = meta.FirstOrDefault(c => c.Identity);
             string name = con.ConstraintIdentifier?.Value;
-            if (name != null && Scalar("SELECT 1 FROM temp.[sys.objects] WHERE name = @n COLLATE NOCASE", A("@n", name)) != null)
+            if (name != null && Scalar("SELECT 1 FROM temp.[sys.objects] WHERE name = @n COLLATE NOCASE", Args("@n", name)) != null)
                 throw new TsqlError(2714, $"There is already an object named '{name}' in the database.");
             switch (con)
             {
@@ -234,7 +234,7 @@ namespace SqlServerStandIn
                     {
                         var cols = u.Columns.Select(ColName).ToList();
                         foreach (var c in cols) ColOf(meta, c);
-                        if (u.IsPrimaryKey && Scalar("SELECT 1 FROM temp.[INFORMATION_SCHEMA.TABLE_CONSTRAINTS] WHERE TABLE_NAME = @n COLLATE NOCASE AND CONSTRAINT_TYPE = 'PRIMARY KEY'", A("@n", t)) != null)
+                        if (u.IsPrimaryKey && Scalar("SELECT 1 FROM temp.[INFORMATION_SCHEMA.TABLE_CONSTRAINTS] WHERE TABLE_NAME = @n COLLATE NOCASE AND CONSTRAINT_TYPE = 'PRIMARY KEY'", Args("@n", t)) != null)
                             throw new TsqlError(1779, $"Table '{t}' already has a primary key defined on it.");
                         if (u.IsPrimaryKey && ident != null && cols.Count == 1 && Eq(cols[0], ident.Name))
                             Rebuild(t, els => els.Select(e => IsColumn(e) && Eq(ElemName(e), ident.Name)
@@ -326,7 +326,7 @@ namespace SqlServerStandIn
                 if (Columns(nn) != null) throw new TsqlError(15335, $"Error: The new name '{nn}' is already in use as a object name and would cause a duplicate that is not permitted.", 11);
                 Raw($"ALTER TABLE [{parts[0]}] RENAME TO [{nn}]");
             }
-            else if (parts.Count == 1 && NonQuery("UPDATE __procs SET name = @nn WHERE name = @n", A("@n", parts[0], "@nn", nn)) == 1) { }
+            else if (parts.Count == 1 && NonQuery("UPDATE __procs SET name = @nn WHERE name = @n", Args("@n", parts[0], "@nn", nn)) == 1) { }
             else throw bad;
             SchemaChanged();
             Out.Message(false, 15477, 10, "Caution: Changing any part of an object name could break scripts and stored procedures.", "sp_rename", 1);

@@ -175,7 +175,7 @@ namespace SqlServerStandIn
         public void Raw(string sql) { using var c = Cmd(sql, null); c.ExecuteNonQuery(); }
         public int NonQuery(string sql, Dictionary<string, object> args) { using var c = Cmd(sql, args); return c.ExecuteNonQuery(); }
         public object Scalar(string sql, Dictionary<string, object> args) { using var c = Cmd(sql, args); var v = c.ExecuteScalar(); return v is DBNull ? null : v; }
-        static Dictionary<string, object> A(params object[] kv) { var d = new Dictionary<string, object>(); for (int i = 0; i < kv.Length; i += 2) d[(string)kv[i]] = kv[i + 1]; return d; }
+        static Dictionary<string, object> Args(params object[] kv) { var d = new Dictionary<string, object>(); for (int i = 0; i < kv.Length; i += 2) d[(string)kv[i]] = kv[i + 1]; return d; }
 
         public List<object[]> Rows(string sql, Dictionary<string, object> args, out string[] names, out string[] decls)
         {
@@ -193,7 +193,7 @@ namespace SqlServerStandIn
         {
             if (colCache.TryGetValue(table, out var c)) return c;
             string schema = table.StartsWith('#') ? "temp" : "main";
-            var sql = (string)Scalar($"SELECT sql FROM {schema}.sqlite_master WHERE type IN ('table','view') AND name = @n COLLATE NOCASE", A("@n", table));
+            var sql = (string)Scalar($"SELECT sql FROM {schema}.sqlite_master WHERE type IN ('table','view') AND name = @n COLLATE NOCASE", Args("@n", table));
             if (sql == null) return null;
             c = Rows($"PRAGMA {schema}.table_info([{table}])", null, out _, out _).Select(r => new ColMeta
             {
@@ -465,10 +465,10 @@ namespace SqlServerStandIn
         void SaveProc(ProcedureStatementBody p, Frame f)
         {
             string name = p.ProcedureReference.Name.BaseIdentifier.Value;
-            bool exists = Scalar("SELECT 1 FROM __procs WHERE name = @n", A("@n", name)) != null;
+            bool exists = Scalar("SELECT 1 FROM __procs WHERE name = @n", Args("@n", name)) != null;
             if (p is CreateProcedureStatement && exists) throw new TsqlError(2714, $"There is already an object named '{name}' in the database.");
             if (p is AlterProcedureStatement && !exists) throw new TsqlError(208, $"Invalid object name '{name}'.");
-            NonQuery("INSERT OR REPLACE INTO __procs (name, body) VALUES (@n, @b)", A("@n", name, "@b", f.Text.Substring(p.StartOffset, p.FragmentLength)));
+            NonQuery("INSERT OR REPLACE INTO __procs (name, body) VALUES (@n, @b)", Args("@n", name, "@b", f.Text.Substring(p.StartOffset, p.FragmentLength)));
         }
 
         /// <summary>Runs a procedure; returns its status and, for each argument passed as OUTPUT, its index, type and value.</summary>
@@ -493,7 +493,7 @@ namespace SqlServerStandIn
                 case "sp_rename": Rename(args.Select(a => Conv.To(TType.NVarChar, a.Value) as string).ToList()); return (0, new());
                 default:
                     {
-                        var src = (string)Scalar("SELECT body FROM __procs WHERE name = @n", A("@n", name)) ?? throw new TsqlError(2812, $"Could not find stored procedure '{name}'.");
+                        var src = (string)Scalar("SELECT body FROM __procs WHERE name = @n", Args("@n", name)) ?? throw new TsqlError(2812, $"Could not find stored procedure '{name}'.");
                         var p = ParseOne<ProcedureStatementBody>(src);
                         ps = p.Parameters; body = p.StatementList;
                         break;
