@@ -17,10 +17,10 @@ namespace SqlServerStandIn
     /// <summary>One scope of execution: a batch, a procedure call, sp_executesql or EXEC('...').</summary>
     sealed class Frame
     {
-        public readonly Session S; public readonly bool Top; public readonly int Depth;
+        public readonly Session Session; public readonly bool Top; public readonly int Depth;
         public readonly Dictionary<string, Var> Vars = new(StringComparer.OrdinalIgnoreCase);
         public object ScopeIdentity; public string ProcName, Text; public int? Return;
-        public Frame(Session s, bool top, int depth) { S = s; Top = top; Depth = depth; }
+        public Frame(Session s, bool top, int depth) { Session = s; Top = top; Depth = depth; }
         public Var Get(string name) => Vars.TryGetValue(name, out var v) ? v : null;
     }
 

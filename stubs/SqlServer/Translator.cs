@@ -17,7 +17,7 @@ namespace SqlServerStandIn
     sealed class Translator
     {
         readonly Frame f;
-        Session S => f.S;
+        Session Session => f.Session;
         public readonly Dictionary<string, object> Args = new(StringComparer.OrdinalIgnoreCase);
         readonly List<List<Source>> scopes = new();
         int argNo;
@@ -52,7 +52,7 @@ namespace SqlServerStandIn
                 case IdentifierLiteral il: return Lit(il.Value);
                 case DefaultLiteral: throw new TsqlError(40000, "DEFAULT is only supported as a whole INSERT value.");
                 case VariableReference v: return Var(v.Name);
-                case GlobalVariableExpression g: return Arg(S.Global(g.Name));
+                case GlobalVariableExpression g: return Arg(Session.Global(g.Name));
                 case ColumnReferenceExpression c: return Col(c);
                 case ParenthesisExpression p: return "(" + Expr(p.Expression) + ")";
                 case UnaryExpression u:
@@ -386,7 +386,7 @@ namespace SqlServerStandIn
                         }
                         if (schema != null && (Eq(schema, "INFORMATION_SCHEMA") || Eq(schema, "sys")))
                             throw new TsqlError(208, $"Invalid object name '{schema}.{name}'.");
-                        Scope.Add(new Source { Alias = alias ?? name, Table = name, Cols = S.Columns(name)?.Select(c => new ColInfo(c.Name, c.Type)).ToList() });
+                        Scope.Add(new Source { Alias = alias ?? name, Table = name, Cols = Session.Columns(name)?.Select(c => new ColInfo(c.Name, c.Type)).ToList() });
                         return Q(name) + (alias != null ? " AS " + Q(alias) : "");
                     }
                 case QualifiedJoin j:
