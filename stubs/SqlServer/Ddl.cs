@@ -17,7 +17,7 @@ namespace SqlServerStandIn
     /// </summary>
     sealed partial class Session
     {
-        static bool Eq(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
+        static bool SameName(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
 
         void Ddl(TSqlStatement st, Frame f)
         {
@@ -64,7 +64,7 @@ namespace SqlServerStandIn
             {
                 var colPk = ident.Constraints.OfType<UniqueConstraintDefinition>().FirstOrDefault(u => u.IsPrimaryKey);
                 if (colPk != null) identPk = colPk.ConstraintIdentifier?.Value ?? $"PK__{t}";
-                else if (pk != null && pk.Columns.Count == 1 && Eq(ColName(pk.Columns[0]), ident.ColumnIdentifier.Value)) identPk = pk.ConstraintIdentifier?.Value ?? $"PK__{t}";
+                else if (pk != null && pk.Columns.Count == 1 && SameName(ColName(pk.Columns[0]), ident.ColumnIdentifier.Value)) identPk = pk.ConstraintIdentifier?.Value ?? $"PK__{t}";
                 else pk = null;
             }
             var tr = new Translator(f);
@@ -75,8 +75,8 @@ namespace SqlServerStandIn
                 if (con == pk && identPk != null) continue;
                 if (con is DefaultConstraintDefinition dc)
                 {
-                    int i = elems.FindIndex(e => Eq(ElemName(e), dc.Column.Value));
-                    elems[i] = SetDefault(elems[i], DefaultSql(dc.Expression, TType.From(def.ColumnDefinitions.First(x => Eq(x.ColumnIdentifier.Value, dc.Column.Value)).DataType), false), dc.ConstraintIdentifier?.Value);
+                    int i = elems.FindIndex(e => SameName(ElemName(e), dc.Column.Value));
+                    elems[i] = SetDefault(elems[i], DefaultSql(dc.Expression, TType.From(def.ColumnDefinitions.First(x => SameName(x.ColumnIdentifier.Value, dc.Column.Value)).DataType), false), dc.ConstraintIdentifier?.Value);
                 }
                 else elems.Add(ConstraintSql(con, t, tr, ident != null));
             }
@@ -169,7 +169,7 @@ namespace SqlServerStandIn
             var elems = change(Elements(sql));
             elems = elems.Where(IsColumn).Concat(elems.Where(e => !IsColumn(e))).ToList();
             var old = Columns(real).Select(c => c.Name).ToList();
-            var keep = elems.Where(IsColumn).Select(ElemName).Where(n => old.Any(o => Eq(o, n))).ToList();
+            var keep = elems.Where(IsColumn).Select(ElemName).Where(n => old.Any(o => SameName(o, n))).ToList();
             var indexes = Rows("SELECT sql FROM main.sqlite_master WHERE type = 'index' AND tbl_name = @n AND sql IS NOT NULL", Args("@n", real), out _, out _).Select(r => (string)r[0]).ToList();
             bool seqTable = Scalar("SELECT 1 FROM main.sqlite_master WHERE name = 'sqlite_sequence'", null) != null;
             object seq = seqTable ? Scalar("SELECT seq FROM main.sqlite_sequence WHERE name = @n", Args("@n", real)) : null;
@@ -208,7 +208,7 @@ namespace SqlServerStandIn
             foreach (var c in a.Definition.ColumnDefinitions)
             {
                 string n = c.ColumnIdentifier.Value;
-                if (meta.Any(m => Eq(m.Name, n)))
+                if (meta.Any(m => SameName(m.Name, n)))
                     throw new TsqlError(2705, $"Column names in each table must be unique. Column name '{n}' in table '{t}' is specified more than once.");
                 if (c.IdentityOptions != null) throw new TsqlError(40000, "The stand-in does not support adding an IDENTITY column.");
                 string def = ColumnSql(c, t, tr, null, true);
@@ -236,8 +236,8 @@ namespace SqlServerStandIn
                         foreach (var c in cols) ColOf(meta, c);
                         if (u.IsPrimaryKey && Scalar("SELECT 1 FROM temp.[INFORMATION_SCHEMA.TABLE_CONSTRAINTS] WHERE TABLE_NAME = @n COLLATE NOCASE AND CONSTRAINT_TYPE = 'PRIMARY KEY'", Args("@n", t)) != null)
                             throw new TsqlError(1779, $"Table '{t}' already has a primary key defined on it.");
-                        if (u.IsPrimaryKey && ident != null && cols.Count == 1 && Eq(cols[0], ident.Name))
-                            Rebuild(t, els => els.Select(e => IsColumn(e) && Eq(ElemName(e), ident.Name)
+                        if (u.IsPrimaryKey && ident != null && cols.Count == 1 && SameName(cols[0], ident.Name))
+                            Rebuild(t, els => els.Select(e => IsColumn(e) && SameName(ElemName(e), ident.Name)
                                 ? e.Replace("INTEGER PRIMARY KEY AUTOINCREMENT", $"INTEGER CONSTRAINT [{name ?? "PK__" + t}] PRIMARY KEY AUTOINCREMENT") : e).ToList());
                         else Rebuild(t, els => els.Append(ConstraintSql(u, t, tr, ident != null)).ToList());
                         break;
@@ -254,7 +254,7 @@ namespace SqlServerStandIn
                     {
                         var col = ColOf(meta, d.Column.Value);
                         string dflt = DefaultSql(d.Expression, col.Type, false);
-                        Rebuild(t, els => els.Select(e => IsColumn(e) && Eq(ElemName(e), col.Name) ? SetDefault(e, dflt, name) : e).ToList());
+                        Rebuild(t, els => els.Select(e => IsColumn(e) && SameName(ElemName(e), col.Name) ? SetDefault(e, dflt, name) : e).ToList());
                         break;
                     }
                 default: throw new TsqlError(40000, $"The stand-in does not support adding {con.GetType().Name}.");
@@ -274,7 +274,7 @@ namespace SqlServerStandIn
                 string rest = Regex.Replace(m.Groups[3].Value, @"\s+COLLATE\s+TSQL|\s+NOT NULL", "", RegexOptions.IgnoreCase);
                 return $"{m.Groups[1].Value} {nt.Decl}{(nt.IsString ? " COLLATE TSQL" : "")}{(notNull ? " NOT NULL" : "")}{rest}";
             }
-            Rebuild(t, els => els.Select(e => IsColumn(e) && Eq(ElemName(e), col.Name) ? Retype(e) : e).ToList(),
+            Rebuild(t, els => els.Select(e => IsColumn(e) && SameName(ElemName(e), col.Name) ? Retype(e) : e).ToList(),
                 new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase) { [col.Name] = $"_conv('{nt.Decl}', [{col.Name}])" });
         }
 
@@ -286,13 +286,13 @@ namespace SqlServerStandIn
                 string n = el.Name.Value;
                 if (el.TableElementType == TableElementType.Column)
                 {
-                    if (!Meta(t).Any(c => Eq(c.Name, n)))
+                    if (!Meta(t).Any(c => SameName(c.Name, n)))
                     {
                         if (el.IsIfExists) continue;
                         throw new TsqlError(4924, $"ALTER TABLE DROP COLUMN failed because column '{n}' does not exist in table '{t}'.");
                     }
                     try { Raw($"ALTER TABLE [{t}] DROP COLUMN [{n}]"); }
-                    catch (SqliteException) { Rebuild(t, els => els.Where(e => !(IsColumn(e) && Eq(ElemName(e), n))).ToList()); }
+                    catch (SqliteException) { Rebuild(t, els => els.Where(e => !(IsColumn(e) && SameName(ElemName(e), n))).ToList()); }
                     SchemaChanged();
                     continue;
                 }
@@ -313,12 +313,12 @@ namespace SqlServerStandIn
         {
             if (args.Count < 2) throw new TsqlError(201, "Procedure or function 'sp_rename' expects parameter '@newname', which was not supplied.");
             var parts = args[0].Split('.').Select(p => p.Trim().Trim('[', ']')).Where(p => p.Length > 0).ToList();
-            if (parts.Count > 1 && Eq(parts[0], "dbo")) parts.RemoveAt(0);
+            if (parts.Count > 1 && SameName(parts[0], "dbo")) parts.RemoveAt(0);
             string nn = args[1].Trim().Trim('[', ']'), type = args.Count > 2 ? args[2] : null;
             var bad = new TsqlError(15248, "Either the parameter @objname is ambiguous or the claimed @objtype (" + (type ?? "") + ") is wrong.", 11);
-            if (Eq(type, "COLUMN") || (type == null && parts.Count == 2))
+            if (SameName(type, "COLUMN") || (type == null && parts.Count == 2))
             {
-                if (parts.Count != 2 || Columns(parts[0]) is not List<ColMeta> meta || !meta.Any(c => Eq(c.Name, parts[1]))) throw bad;
+                if (parts.Count != 2 || Columns(parts[0]) is not List<ColMeta> meta || !meta.Any(c => SameName(c.Name, parts[1]))) throw bad;
                 Raw($"ALTER TABLE [{parts[0]}] RENAME COLUMN [{parts[1]}] TO [{nn}]");
             }
             else if (parts.Count == 1 && Columns(parts[0]) != null)

@@ -24,7 +24,7 @@ namespace SqlServerStandIn
 
         public Translator(Frame f) { this.f = f; }
         public static string Q(string id) => "[" + id + "]";
-        static bool Eq(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
+        static bool SameName(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
         static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
         public string Arg(object v) { string p = "@a" + argNo++; Args[p] = v; return p; }
         public void PushScope(params Source[] s) => scopes.Add(s.ToList());
@@ -223,8 +223,8 @@ namespace SqlServerStandIn
             for (int i = scopes.Count - 1; i >= 0; i--)
                 foreach (var s in scopes[i])
                 {
-                    if (qual != null && !Eq(s.Alias, qual)) continue;
-                    var ci = s.Cols?.FirstOrDefault(x => Eq(x.Name, col));
+                    if (qual != null && !SameName(s.Alias, qual)) continue;
+                    var ci = s.Cols?.FirstOrDefault(x => SameName(x.Name, col));
                     if (ci != null) return ci.Type;
                 }
             return null;
@@ -337,12 +337,12 @@ namespace SqlServerStandIn
                         case SelectStarExpression st:
                             {
                                 string qual = st.Qualifier?.Identifiers[^1].Value;
-                                foreach (var s in Scope.Where(s => qual == null || Eq(s.Alias, qual)))
+                                foreach (var s in Scope.Where(s => qual == null || SameName(s.Alias, qual)))
                                 {
                                     if (s.Cols == null) { unknown = true; parts.Add(Q(s.Alias) + ".*"); continue; }
                                     foreach (var c in s.Cols) { parts.Add(Q(s.Alias) + "." + Q(c.Name) + " AS " + Q(c.Name)); cols.Add(c); }
                                 }
-                                if (!Scope.Any(s => qual == null || Eq(s.Alias, qual)))
+                                if (!Scope.Any(s => qual == null || SameName(s.Alias, qual)))
                                     throw new TsqlError(qual == null ? 263 : 107, qual == null ? "Must specify table to select from." : $"The column prefix '{qual}' does not match with a table name or alias name used in the query.");
                                 break;
                             }
@@ -378,13 +378,13 @@ namespace SqlServerStandIn
                     {
                         var so = n.SchemaObject;
                         string name = so.BaseIdentifier.Value, schema = so.SchemaIdentifier?.Value, alias = n.Alias?.Value;
-                        string key = (schema != null && !Eq(schema, "dbo") ? schema + "." : "") + name;
+                        string key = (schema != null && !SameName(schema, "dbo") ? schema + "." : "") + name;
                         if (Catalog.SysViewCols.TryGetValue(key, out var vcols))
                         {
                             Scope.Add(new Source { Alias = alias ?? name, Table = key, Cols = vcols });
                             return "temp." + Q(key) + " AS " + Q(alias ?? name);
                         }
-                        if (schema != null && (Eq(schema, "INFORMATION_SCHEMA") || Eq(schema, "sys")))
+                        if (schema != null && (SameName(schema, "INFORMATION_SCHEMA") || SameName(schema, "sys")))
                             throw new TsqlError(208, $"Invalid object name '{schema}.{name}'.");
                         Scope.Add(new Source { Alias = alias ?? name, Table = name, Cols = Session.Columns(name)?.Select(c => new ColInfo(c.Name, c.Type)).ToList() });
                         return Q(name) + (alias != null ? " AS " + Q(alias) : "");
