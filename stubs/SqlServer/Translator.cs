@@ -23,7 +23,7 @@ namespace SqlServerStandIn
         int argNo;
 
         public Translator(Frame f) { this.f = f; }
-        public static string Q(string id) => "[" + id + "]";
+        public static string QuoteName(string id) => "[" + id + "]";
         static bool SameName(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
         static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
         public string Arg(object v) { string p = "@a" + argNo++; Args[p] = v; return p; }
@@ -79,9 +79,9 @@ namespace SqlServerStandIn
 
         string Col(ColumnReferenceExpression c)
         {
-            if (c.ColumnType == ColumnType.Wildcard) return c.MultiPartIdentifier == null ? "*" : Q(c.MultiPartIdentifier.Identifiers[^1].Value) + ".*";
+            if (c.ColumnType == ColumnType.Wildcard) return c.MultiPartIdentifier == null ? "*" : QuoteName(c.MultiPartIdentifier.Identifiers[^1].Value) + ".*";
             var ids = c.MultiPartIdentifier.Identifiers;
-            return ids.Count == 1 ? Q(ids[0].Value) : Q(ids[^2].Value) + "." + Q(ids[^1].Value);
+            return ids.Count == 1 ? QuoteName(ids[0].Value) : QuoteName(ids[^2].Value) + "." + QuoteName(ids[^1].Value);
         }
 
         string Binary(BinaryExpression b)
@@ -330,7 +330,7 @@ namespace SqlServerStandIn
                         case SelectScalarExpression se:
                             {
                                 string name = se.ColumnName?.Value ?? (se.Expression is ColumnReferenceExpression c && c.MultiPartIdentifier != null ? c.MultiPartIdentifier.Identifiers[^1].Value : "");
-                                parts.Add(Expr(se.Expression) + " AS " + Q(name.Length > 0 ? name : "__c" + i));
+                                parts.Add(Expr(se.Expression) + " AS " + QuoteName(name.Length > 0 ? name : "__c" + i));
                                 cols.Add(new ColInfo(name, TypeOf(se.Expression)));
                                 break;
                             }
@@ -339,8 +339,8 @@ namespace SqlServerStandIn
                                 string qual = st.Qualifier?.Identifiers[^1].Value;
                                 foreach (var s in Scope.Where(s => qual == null || SameName(s.Alias, qual)))
                                 {
-                                    if (s.Cols == null) { unknown = true; parts.Add(Q(s.Alias) + ".*"); continue; }
-                                    foreach (var c in s.Cols) { parts.Add(Q(s.Alias) + "." + Q(c.Name) + " AS " + Q(c.Name)); cols.Add(c); }
+                                    if (s.Cols == null) { unknown = true; parts.Add(QuoteName(s.Alias) + ".*"); continue; }
+                                    foreach (var c in s.Cols) { parts.Add(QuoteName(s.Alias) + "." + QuoteName(c.Name) + " AS " + QuoteName(c.Name)); cols.Add(c); }
                                 }
                                 if (!Scope.Any(s => qual == null || SameName(s.Alias, qual)))
                                     throw new TsqlError(qual == null ? 263 : 107, qual == null ? "Must specify table to select from." : $"The column prefix '{qual}' does not match with a table name or alias name used in the query.");
@@ -350,7 +350,7 @@ namespace SqlServerStandIn
                             {
                                 string e = Expr(sv.Expression);
                                 if (sv.AssignmentKind != AssignmentKind.Equals) e = $"_plus({Var(sv.Variable.Name)}, {e})";
-                                parts.Add(e + " AS " + Q("__v" + i));
+                                parts.Add(e + " AS " + QuoteName("__v" + i));
                                 cols.Add(new ColInfo(sv.Variable.Name, TypeOf(sv.Expression)) { Var = sv.Variable.Name });
                                 break;
                             }
@@ -382,12 +382,12 @@ namespace SqlServerStandIn
                         if (Catalog.SysViewCols.TryGetValue(key, out var vcols))
                         {
                             Scope.Add(new Source { Alias = alias ?? name, Table = key, Cols = vcols });
-                            return "temp." + Q(key) + " AS " + Q(alias ?? name);
+                            return "temp." + QuoteName(key) + " AS " + QuoteName(alias ?? name);
                         }
                         if (schema != null && (SameName(schema, "INFORMATION_SCHEMA") || SameName(schema, "sys")))
                             throw new TsqlError(208, $"Invalid object name '{schema}.{name}'.");
                         Scope.Add(new Source { Alias = alias ?? name, Table = name, Cols = Session.Columns(name)?.Select(c => new ColInfo(c.Name, c.Type)).ToList() });
-                        return Q(name) + (alias != null ? " AS " + Q(alias) : "");
+                        return QuoteName(name) + (alias != null ? " AS " + QuoteName(alias) : "");
                     }
                 case QualifiedJoin j:
                     {
@@ -403,7 +403,7 @@ namespace SqlServerStandIn
                     {
                         string sql = Query(d.QueryExpression, out var cols);
                         Scope.Add(new Source { Alias = d.Alias.Value, Cols = cols });
-                        return "(" + sql + ") AS " + Q(d.Alias.Value);
+                        return "(" + sql + ") AS " + QuoteName(d.Alias.Value);
                     }
             }
             throw new TsqlError(40000, $"The stand-in does not support the table source {t.GetType().Name}.");
