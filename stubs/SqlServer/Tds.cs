@@ -17,56 +17,56 @@ namespace SqlServerStandIn
     /// <summary>Builds the tokens of one response (COLMETADATA, ROW, DONE, ERROR, ...) in memory.</summary>
     sealed class TdsWriter
     {
-        readonly MemoryStream ms = new();
-        readonly BinaryWriter w;
+        readonly MemoryStream buffer = new();
+        readonly BinaryWriter writer;
         int lastDone = -1;
         public static readonly byte[] Collation = { 0x09, 0x04, 0xD0, 0x00, 0x34 }; // SQL_Latin1_General_CP1_CI_AS
-        public TdsWriter() { w = new BinaryWriter(ms, Encoding.Unicode); }
+        public TdsWriter() { writer = new BinaryWriter(buffer, Encoding.Unicode); }
 
-        void BVarChar(string s) { s ??= ""; w.Write((byte)s.Length); w.Write(Encoding.Unicode.GetBytes(s)); }
-        void USVarChar(string s) { s ??= ""; w.Write((ushort)s.Length); w.Write(Encoding.Unicode.GetBytes(s)); }
-        int Begin(byte token) { w.Write(token); int at = (int)ms.Position; w.Write((ushort)0); return at; }
-        void End(int at) { long p = ms.Position; ms.Position = at; w.Write((ushort)(p - at - 2)); ms.Position = p; }
+        void BVarChar(string s) { s ??= ""; writer.Write((byte)s.Length); writer.Write(Encoding.Unicode.GetBytes(s)); }
+        void USVarChar(string s) { s ??= ""; writer.Write((ushort)s.Length); writer.Write(Encoding.Unicode.GetBytes(s)); }
+        int Begin(byte token) { writer.Write(token); int at = (int)buffer.Position; writer.Write((ushort)0); return at; }
+        void End(int at) { long p = buffer.Position; buffer.Position = at; writer.Write((ushort)(p - at - 2)); buffer.Position = p; }
 
-        public void EnvChange(byte type, string nv, string ov) { int at = Begin(0xE3); w.Write(type); BVarChar(nv); BVarChar(ov); End(at); }
-        public void EnvChange(byte type, byte[] nv, byte[] ov) { int at = Begin(0xE3); w.Write(type); w.Write((byte)nv.Length); w.Write(nv); w.Write((byte)ov.Length); w.Write(ov); End(at); }
+        public void EnvChange(byte type, string nv, string ov) { int at = Begin(0xE3); writer.Write(type); BVarChar(nv); BVarChar(ov); End(at); }
+        public void EnvChange(byte type, byte[] nv, byte[] ov) { int at = Begin(0xE3); writer.Write(type); writer.Write((byte)nv.Length); writer.Write(nv); writer.Write((byte)ov.Length); writer.Write(ov); End(at); }
 
         public void LoginAck(uint tdsVersion)
         {
-            int at = Begin(0xAD); w.Write((byte)1);
-            w.Write(new[] { (byte)(tdsVersion >> 24), (byte)(tdsVersion >> 16), (byte)(tdsVersion >> 8), (byte)tdsVersion });
-            BVarChar("Microsoft SQL Server"); w.Write(new byte[] { 11, 0, 0x0B, 0xB8 }); End(at);
+            int at = Begin(0xAD); writer.Write((byte)1);
+            writer.Write(new[] { (byte)(tdsVersion >> 24), (byte)(tdsVersion >> 16), (byte)(tdsVersion >> 8), (byte)tdsVersion });
+            BVarChar("Microsoft SQL Server"); writer.Write(new byte[] { 11, 0, 0x0B, 0xB8 }); End(at);
         }
 
         public void Message(bool error, int number, byte cls, string msg, string proc, int line)
         {
             int at = Begin(error ? (byte)0xAA : (byte)0xAB);
-            w.Write(number); w.Write((byte)1); w.Write(cls); USVarChar(msg); BVarChar("SQLSTANDIN"); BVarChar(proc); w.Write(line); End(at);
+            writer.Write(number); writer.Write((byte)1); writer.Write(cls); USVarChar(msg); BVarChar("SQLSTANDIN"); BVarChar(proc); writer.Write(line); End(at);
         }
 
         public void Done(byte token, ushort status, ushort curcmd, long count)
         {
-            lastDone = (int)ms.Position;
-            w.Write(token); w.Write(status); w.Write(curcmd); w.Write(count);
+            lastDone = (int)buffer.Position;
+            writer.Write(token); writer.Write(status); writer.Write(curcmd); writer.Write(count);
         }
 
-        public void ReturnStatus(int v) { w.Write((byte)0x79); w.Write(v); }
+        public void ReturnStatus(int v) { writer.Write((byte)0x79); writer.Write(v); }
 
         public void ReturnValue(int ordinal, string name, TType t, object v)
         {
-            w.Write((byte)0xAC); w.Write((ushort)ordinal); BVarChar(name); w.Write((byte)1); w.Write(0u); w.Write((ushort)1);
+            writer.Write((byte)0xAC); writer.Write((ushort)ordinal); BVarChar(name); writer.Write((byte)1); writer.Write(0u); writer.Write((ushort)1);
             t = Fit(t, new[] { v }); TypeInfo(t); Value(t, v);
         }
 
         public void ColMetadata(IList<string> names, IList<TType> types)
         {
-            w.Write((byte)0x81); w.Write((ushort)names.Count);
-            for (int i = 0; i < names.Count; i++) { w.Write(0u); w.Write((ushort)0x09); TypeInfo(types[i]); BVarChar(names[i]); }
+            writer.Write((byte)0x81); writer.Write((ushort)names.Count);
+            for (int i = 0; i < names.Count; i++) { writer.Write(0u); writer.Write((ushort)0x09); TypeInfo(types[i]); BVarChar(names[i]); }
         }
 
         public void Row(object[] values, IList<TType> types)
         {
-            w.Write((byte)0xD1);
+            writer.Write((byte)0xD1);
             for (int i = 0; i < types.Count; i++) Value(types[i], values[i]);
         }
 
@@ -99,23 +99,23 @@ namespace SqlServerStandIn
         {
             switch (t.Name)
             {
-                case "tinyint": w.Write((byte)0x26); w.Write((byte)1); break;
-                case "smallint": w.Write((byte)0x26); w.Write((byte)2); break;
-                case "int": w.Write((byte)0x26); w.Write((byte)4); break;
-                case "bigint": w.Write((byte)0x26); w.Write((byte)8); break;
-                case "bit": w.Write((byte)0x68); w.Write((byte)1); break;
-                case "money": w.Write((byte)0x6E); w.Write((byte)8); break;
-                case "smallmoney": w.Write((byte)0x6E); w.Write((byte)4); break;
+                case "tinyint": writer.Write((byte)0x26); writer.Write((byte)1); break;
+                case "smallint": writer.Write((byte)0x26); writer.Write((byte)2); break;
+                case "int": writer.Write((byte)0x26); writer.Write((byte)4); break;
+                case "bigint": writer.Write((byte)0x26); writer.Write((byte)8); break;
+                case "bit": writer.Write((byte)0x68); writer.Write((byte)1); break;
+                case "money": writer.Write((byte)0x6E); writer.Write((byte)8); break;
+                case "smallmoney": writer.Write((byte)0x6E); writer.Write((byte)4); break;
                 case "decimal": case "numeric":
-                    w.Write(t.Name == "decimal" ? (byte)0x6A : (byte)0x6C); w.Write((byte)DecSize(t.Precision)); w.Write((byte)t.Precision); w.Write((byte)t.Scale); break;
-                case "float": w.Write((byte)0x6D); w.Write((byte)8); break;
-                case "real": w.Write((byte)0x6D); w.Write((byte)4); break;
-                case "datetime": w.Write((byte)0x6F); w.Write((byte)8); break;
-                case "smalldatetime": w.Write((byte)0x6F); w.Write((byte)4); break;
-                case "date": w.Write((byte)0x28); break;
-                case "uniqueidentifier": w.Write((byte)0x24); w.Write((byte)16); break;
-                case "varbinary": w.Write((byte)0xA5); w.Write(t.Length == -1 ? (ushort)0xFFFF : (ushort)t.Length); break;
-                default: w.Write((byte)0xE7); w.Write(t.Length == -1 ? (ushort)0xFFFF : (ushort)(t.Length * 2)); w.Write(Collation); break;
+                    writer.Write(t.Name == "decimal" ? (byte)0x6A : (byte)0x6C); writer.Write((byte)DecSize(t.Precision)); writer.Write((byte)t.Precision); writer.Write((byte)t.Scale); break;
+                case "float": writer.Write((byte)0x6D); writer.Write((byte)8); break;
+                case "real": writer.Write((byte)0x6D); writer.Write((byte)4); break;
+                case "datetime": writer.Write((byte)0x6F); writer.Write((byte)8); break;
+                case "smalldatetime": writer.Write((byte)0x6F); writer.Write((byte)4); break;
+                case "date": writer.Write((byte)0x28); break;
+                case "uniqueidentifier": writer.Write((byte)0x24); writer.Write((byte)16); break;
+                case "varbinary": writer.Write((byte)0xA5); writer.Write(t.Length == -1 ? (ushort)0xFFFF : (ushort)t.Length); break;
+                default: writer.Write((byte)0xE7); writer.Write(t.Length == -1 ? (ushort)0xFFFF : (ushort)(t.Length * 2)); writer.Write(Collation); break;
             }
         }
 
@@ -124,44 +124,44 @@ namespace SqlServerStandIn
             v = Conv.To(t, v);
             if (v == null)
             {
-                if (t.Length == -1 && (t.IsString || t.IsBinary)) w.Write(ulong.MaxValue);
-                else if (t.IsString || t.IsBinary) w.Write((ushort)0xFFFF);
-                else w.Write((byte)0);
+                if (t.Length == -1 && (t.IsString || t.IsBinary)) writer.Write(ulong.MaxValue);
+                else if (t.IsString || t.IsBinary) writer.Write((ushort)0xFFFF);
+                else writer.Write((byte)0);
                 return;
             }
             switch (t.Name)
             {
-                case "tinyint": w.Write((byte)1); w.Write((byte)(long)v); break;
-                case "smallint": w.Write((byte)2); w.Write((short)(long)v); break;
-                case "int": w.Write((byte)4); w.Write((int)(long)v); break;
-                case "bigint": w.Write((byte)8); w.Write((long)v); break;
-                case "bit": w.Write((byte)1); w.Write((byte)(long)v); break;
-                case "money": { long m = (long)Math.Round((decimal)(double)v * 10000m); w.Write((byte)8); w.Write((int)(m >> 32)); w.Write((uint)m); break; }
-                case "smallmoney": w.Write((byte)4); w.Write((int)Math.Round((double)v * 10000)); break;
+                case "tinyint": writer.Write((byte)1); writer.Write((byte)(long)v); break;
+                case "smallint": writer.Write((byte)2); writer.Write((short)(long)v); break;
+                case "int": writer.Write((byte)4); writer.Write((int)(long)v); break;
+                case "bigint": writer.Write((byte)8); writer.Write((long)v); break;
+                case "bit": writer.Write((byte)1); writer.Write((byte)(long)v); break;
+                case "money": { long m = (long)Math.Round((decimal)(double)v * 10000m); writer.Write((byte)8); writer.Write((int)(m >> 32)); writer.Write((uint)m); break; }
+                case "smallmoney": writer.Write((byte)4); writer.Write((int)Math.Round((double)v * 10000)); break;
                 case "decimal": case "numeric":
                     {
                         var n = Conv.Scaled((double)v, t.Scale); int size = DecSize(t.Precision);
                         var mag = System.Numerics.BigInteger.Abs(n).ToByteArray(); Array.Resize(ref mag, size - 1);
-                        w.Write((byte)size); w.Write(n.Sign < 0 ? (byte)0 : (byte)1); w.Write(mag); break;
+                        writer.Write((byte)size); writer.Write(n.Sign < 0 ? (byte)0 : (byte)1); writer.Write(mag); break;
                     }
-                case "float": w.Write((byte)8); w.Write((double)v); break;
-                case "real": w.Write((byte)4); w.Write((float)(double)v); break;
+                case "float": writer.Write((byte)8); writer.Write((double)v); break;
+                case "real": writer.Write((byte)4); writer.Write((float)(double)v); break;
                 case "datetime": case "smalldatetime": case "date":
                     {
                         var d = Conv.ParseDate((string)v);
-                        if (t.Name == "date") { int days = (int)(d.Date - DateTime.MinValue).TotalDays; w.Write((byte)3); w.Write((byte)days); w.Write((byte)(days >> 8)); w.Write((byte)(days >> 16)); break; }
+                        if (t.Name == "date") { int days = (int)(d.Date - DateTime.MinValue).TotalDays; writer.Write((byte)3); writer.Write((byte)days); writer.Write((byte)(days >> 8)); writer.Write((byte)(days >> 16)); break; }
                         int day = (int)(d.Date - new DateTime(1900, 1, 1)).TotalDays;
-                        if (t.Name == "smalldatetime") { w.Write((byte)4); w.Write((ushort)day); w.Write((ushort)d.TimeOfDay.TotalMinutes); break; }
+                        if (t.Name == "smalldatetime") { writer.Write((byte)4); writer.Write((ushort)day); writer.Write((ushort)d.TimeOfDay.TotalMinutes); break; }
                         long ticks = (long)Math.Round(d.TimeOfDay.TotalMilliseconds * 0.3);
                         if (ticks >= 25920000) { day++; ticks = 0; }
-                        w.Write((byte)8); w.Write(day); w.Write((uint)ticks); break;
+                        writer.Write((byte)8); writer.Write(day); writer.Write((uint)ticks); break;
                     }
-                case "uniqueidentifier": w.Write((byte)16); w.Write(Guid.Parse((string)v).ToByteArray()); break;
+                case "uniqueidentifier": writer.Write((byte)16); writer.Write(Guid.Parse((string)v).ToByteArray()); break;
                 default:
                     {
                         byte[] b = v as byte[] ?? Encoding.Unicode.GetBytes((string)v);
-                        if (t.Length != -1) { w.Write((ushort)b.Length); w.Write(b); }
-                        else { w.Write((ulong)b.Length); if (b.Length > 0) { w.Write(b.Length); w.Write(b); } w.Write(0); }
+                        if (t.Length != -1) { writer.Write((ushort)b.Length); writer.Write(b); }
+                        else { writer.Write((ulong)b.Length); if (b.Length > 0) { writer.Write(b.Length); writer.Write(b); } writer.Write(0); }
                         break;
                     }
             }
@@ -170,9 +170,9 @@ namespace SqlServerStandIn
         /// <summary>The response bytes; the last DONE loses its MORE bit (or a final DONE is added).</summary>
         public byte[] Finish()
         {
-            if (lastDone < 0 || lastDone + 13 != ms.Length) Done(0xFD, 0, 0, 0);
-            var b = ms.ToArray(); b[lastDone + 1] &= 0xFE;
-            ms.SetLength(0); lastDone = -1;
+            if (lastDone < 0 || lastDone + 13 != buffer.Length) Done(0xFD, 0, 0, 0);
+            var b = buffer.ToArray(); b[lastDone + 1] &= 0xFE;
+            buffer.SetLength(0); lastDone = -1;
             return b;
         }
     }
