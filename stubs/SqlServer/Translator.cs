@@ -126,7 +126,7 @@ namespace SqlServerStandIn
         {
             string n = fc.FunctionName.Value.ToUpperInvariant();
             var p = fc.Parameters;
-            string A(int i) => Expr(p[i]);
+            string ParamSql(int i) => Expr(p[i]);
             string All() => string.Join(", ", p.Select(Expr));
             string distinct = fc.UniqueRowFilter == UniqueRowFilter.Distinct ? "DISTINCT " : "";
             if (fc.OverClause != null) throw new TsqlError(40000, "The stand-in does not support OVER.");
@@ -136,17 +136,17 @@ namespace SqlServerStandIn
                 case "ISNULL":
                     {
                         var t0 = TypeOf(p[0]); var t1 = TypeOf(p[1]);
-                        string b = t0 != null && t1 != null && t0.IsString != t1.IsString ? $"_conv('{t0.Decl}', {A(1)})" : A(1);
-                        return $"ifnull({A(0)}, {b})";
+                        string b = t0 != null && t1 != null && t0.IsString != t1.IsString ? $"_conv('{t0.Decl}', {ParamSql(1)})" : ParamSql(1);
+                        return $"ifnull({ParamSql(0)}, {b})";
                     }
-                case "DATEADD": return $"_dateadd('{DatePart(p[0])}', {A(1)}, {A(2)})";
+                case "DATEADD": return $"_dateadd('{DatePart(p[0])}', {ParamSql(1)}, {ParamSql(2)})";
                 case "SUBSTRING": return $"substr({All()})";
                 case "REPLACE": return $"replace({All()})";
                 case "CHARINDEX": return $"_charindex({All()})";
                 case "SCOPE_IDENTITY": return Arg(f.ScopeIdentity);
                 case "COUNT":
-                    return p.Count == 1 && p[0] is ColumnReferenceExpression { ColumnType: ColumnType.Wildcard } ? "count(*)" : $"count({distinct}{A(0)})";
-                case "SUM": case "MIN": case "MAX": return $"{n.ToLowerInvariant()}({distinct}{A(0)})";
+                    return p.Count == 1 && p[0] is ColumnReferenceExpression { ColumnType: ColumnType.Wildcard } ? "count(*)" : $"count({distinct}{ParamSql(0)})";
+                case "SUM": case "MIN": case "MAX": return $"{n.ToLowerInvariant()}({distinct}{ParamSql(0)})";
             }
             throw new TsqlError(195, $"'{fc.FunctionName.Value}' is not a recognized built-in function name.", 15);
         }
@@ -186,19 +186,19 @@ namespace SqlServerStandIn
                 case ScalarSubquery sq: { Query(sq.QueryExpression, out var cols); return cols?.FirstOrDefault()?.Type; }
                 case FunctionCall fc:
                     {
-                        var p = fc.Parameters; TType P(int i) => i < p.Count ? TypeOf(p[i]) : null;
+                        var p = fc.Parameters; TType ParamType(int i) => i < p.Count ? TypeOf(p[i]) : null;
                         switch (fc.FunctionName.Value.ToUpperInvariant())
                         {
                             case "GETDATE": return TType.DateTime;
-                            case "ISNULL": return P(0) ?? P(1);
-                            case "DATEADD": return P(2)?.IsDate == true ? P(2) : TType.DateTime;
+                            case "ISNULL": return ParamType(0) ?? ParamType(1);
+                            case "DATEADD": return ParamType(2)?.IsDate == true ? ParamType(2) : TType.DateTime;
                             case "CHARINDEX": case "COUNT": return TType.Int;
-                            case "SUBSTRING": case "REPLACE": return StringOf(P(0));
-                            case "MIN": case "MAX": return P(0);
+                            case "SUBSTRING": case "REPLACE": return StringOf(ParamType(0));
+                            case "MIN": case "MAX": return ParamType(0);
                             case "SCOPE_IDENTITY": return TType.Identity;
                             case "SUM":
                                 {
-                                    var t = P(0);
+                                    var t = ParamType(0);
                                     if (t == null) return null;
                                     if (t.Name is "tinyint" or "smallint" or "bit") return TType.Int;
                                     if (t.Name is "decimal" or "numeric") return new TType("decimal", 0, 38, t.Scale);
