@@ -60,7 +60,6 @@ Partial Module modProcessing
 
     WriteToFile("", True, "")
 
-    'Multi Migration Bug
     'set migrated flag
     Dim strSQL As String
     ' On a first migration of a company that already has a recorded pay frequency, every source
@@ -97,7 +96,6 @@ Partial Module modProcessing
       End If
     End If
 
-    'Fix for migration issue 5930 
     'Select the source CompanyMonth records for the company
     SelectSourceCompanyMonths(lngSourceCompaniesPFPK, objSourceCompanyMonths)
 
@@ -201,7 +199,6 @@ Partial Module modProcessing
       Else
         vobjCompany.PayPeriodsAccepted = True
       End If
-      ' 18012012 bug 6270
       vobjCompany.TaxRef = Replace(vobjCompany.TaxRef, " ", "")
 
 
@@ -252,7 +249,6 @@ Partial Module modProcessing
           Next
         End If
 
-        'Fix for migration issue 6312 
         Dim strNormalHoursWorked As String = .NormalHoursWorked
         ' An empty NormalHoursWorked becomes "D".
         If strNormalHoursWorked = "" Then
@@ -353,7 +349,6 @@ Partial Module modProcessing
         InsertCompanyTwoWeekRecord(lngCompanyPK, objSourceCompanyTwoWeek)
 
         'Create CompanyFourWeek records for the company
-        'Fix for migration issue 5929 
         objSourceCompanyFourWeek = objSourceCompanyFourWeeks.Item(13)
         InsertCompanyFourWeekRecord(lngCompanyPK, objSourceCompanyFourWeek)
 

@@ -8,7 +8,7 @@ Partial Module modProcessing
 
         'This procedure will process LastYearPay records for the specified employee
         '************************************************************************
-        'Amended (QTAC-487)    07/09/16    CR002 - Additional fields to cope with the lack of Payroll records for 2015-2016
+        'Amended 07/09/16 - Additional fields to cope with the lack of Payroll records for 2015-2016
         '************************************************************************
 
         Dim objSourcePayNIs As RALNOVEL.clsPayNIs
