@@ -199,11 +199,11 @@ Partial Module modProcessing
 			Dim lstrOldNICodeLetter As String
 			lusTargetNICodes = New DRADANIX.clsLUNICodes
 			If gobjQTACBLTarget.QGoldSelectEntity("LUNICode", lngTargetPKNICode, lusTargetNICodes) Then
-				lstrOldNICodeLetter = CStr(lusTargetNICodes.Item(1).NICode.Substring(0, 1))
+				lstrOldNICodeLetter = lusTargetNICodes.Item(1).NICode.Substring(0, 1)
 				Select Case lstrOldNICodeLetter
 					Case "D"
 						For Each lobjNewLUNICode In gobjGlobalData.TargetLUNICodes.CollectionObj
-							If CStr(lobjNewLUNICode.NICode.Substring(0, 1)) = "A" Then
+							If lobjNewLUNICode.NICode.Substring(0, 1) = "A" Then
 								lobjNewEmployee.FKLUNICode = lobjNewLUNICode.PKLUNICode
 								WriteToFile("", True)
 								WriteToFile("Changed NI Code Letter from D to A", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")
@@ -212,7 +212,7 @@ Partial Module modProcessing
 						Next
 					Case "E"
 						For Each lobjNewLUNICode In gobjGlobalData.TargetLUNICodes.CollectionObj
-							If CStr(lobjNewLUNICode.NICode.Substring(0, 1)) = "B" Then
+							If lobjNewLUNICode.NICode.Substring(0, 1) = "B" Then
 								lobjNewEmployee.FKLUNICode = lobjNewLUNICode.PKLUNICode
 								WriteToFile("", True)
 								WriteToFile("Changed NI Code Letter from E to B", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")
@@ -221,7 +221,7 @@ Partial Module modProcessing
 						Next
 					Case "L"
 						For Each lobjNewLUNICode In gobjGlobalData.TargetLUNICodes.CollectionObj
-							If CStr(lobjNewLUNICode.NICode.Substring(0, 1)) = "J" Then
+							If lobjNewLUNICode.NICode.Substring(0, 1) = "J" Then
 								lobjNewEmployee.FKLUNICode = lobjNewLUNICode.PKLUNICode
 								WriteToFile("", True)
 								WriteToFile("Changed NI Code Letter from L to J", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")
@@ -230,7 +230,7 @@ Partial Module modProcessing
 						Next
 					Case "I"
 						For Each lobjNewLUNICode In gobjGlobalData.TargetLUNICodes.CollectionObj
-							If CStr(lobjNewLUNICode.NICode.Substring(0, 1)) = "M" Then
+							If lobjNewLUNICode.NICode.Substring(0, 1) = "M" Then
 								lobjNewEmployee.FKLUNICode = lobjNewLUNICode.PKLUNICode
 								WriteToFile("", True)
 								WriteToFile("Changed NI Code Letter from I to M", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")
@@ -239,7 +239,7 @@ Partial Module modProcessing
 						Next
 					Case "K"
 						For Each lobjNewLUNICode In gobjGlobalData.TargetLUNICodes.CollectionObj
-							If CStr(lobjNewLUNICode.NICode.Substring(0, 1)) = "Z" Then
+							If lobjNewLUNICode.NICode.Substring(0, 1) = "Z" Then
 								lobjNewEmployee.FKLUNICode = lobjNewLUNICode.PKLUNICode
 								WriteToFile("", True)
 								WriteToFile("Changed NI Code Letter from K to Z", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")

@@ -146,7 +146,7 @@ ProcessEmployeeBankAccount_Error:
         ' The source rows are read by the source employee key, and the target rows by the target
         ' key. The two keys differ because each database numbers its own employees. The global
         ' target collection is reset and refilled for this employee only, before any insert.
-        lblnOK = gobjQTACBLSource.QGoldSelectEntityByFK("EmployeeAEO", "Employee", CInt(vlngSourcePKEmployee), lcolEmployeeAEOs)
+        lblnOK = gobjQTACBLSource.QGoldSelectEntityByFK("EmployeeAEO", "Employee", vlngSourcePKEmployee, lcolEmployeeAEOs)
 
         '2) Clear the Target Collection
         gobjGlobalData.TargetEmployeeAEOs = New DRADANIX.clsEmployeeAEOs

@@ -101,7 +101,7 @@ Partial Module modProcessing
                         ' GrossPay is the sum of NIGrs over every PayNI row of this pay, for
                         ' example 1200.50 + 300.00 = 1500.50. It stays 0 when the select fails or
                         ' returns no rows.
-                        If gobjQTACBLSource.QGoldSelectPayNIs(CInt(.PKPay), objSourcePayNIs) Then
+                        If gobjQTACBLSource.QGoldSelectPayNIs(.PKPay, objSourcePayNIs) Then
 
                             For Each objSourcePayNI In objSourcePayNIs.CollectionObj
                                 dblSumOfNIGrs += objSourcePayNI.NIGrs
@@ -122,13 +122,13 @@ Partial Module modProcessing
                         targetLastYearPay.LastYearsFKEmployee = vlngSourcePKEmployee
 
                         'Deal with LUPayFrequency field
-                        Call IdentifyTargetLUPayFrequencyPK(CInt(objSourcePay.FKLUPayFrequency), gobjGlobalData.SourceLUPayFrequencys, gobjGlobalData.TargetLUPayFrequencys, lngTargetLUPayFrequencyPK)
+                        Call IdentifyTargetLUPayFrequencyPK(objSourcePay.FKLUPayFrequency, gobjGlobalData.SourceLUPayFrequencys, gobjGlobalData.TargetLUPayFrequencys, lngTargetLUPayFrequencyPK)
 
                         targetLastYearPay.FKLUPayFrequency = lngTargetLUPayFrequencyPK
 
                         objSourcePaySicks = New RALNOVEL.clsPaySicks
 
-                        blnTargetPay = gobjQTACBLSource.QGoldSelectEntityByFK("PaySick", "Pay", CInt(.PKPay), objSourcePaySicks, "")
+                        blnTargetPay = gobjQTACBLSource.QGoldSelectEntityByFK("PaySick", "Pay", .PKPay, objSourcePaySicks, "")
                         ' 1 January 1800 is the base date that stands for "no date". It is what
                         ' gets saved when the pay has no sick rows.
                         dtmEndPIWDate = #1/1/1800#
@@ -172,7 +172,7 @@ Partial Module modProcessing
                         dblNumberOfHours = objSourcePay.BasicHrs
 
                         objCustomLastYearPayAdditionDeductions = New RALNOVEL.clsPayAdditionDeductions
-                        If gobjQTACBLSource.QGoldSelectPayAdditionDeductions(CInt(.PKPay), objCustomLastYearPayAdditionDeductions) Then
+                        If gobjQTACBLSource.QGoldSelectPayAdditionDeductions(.PKPay, objCustomLastYearPayAdditionDeductions) Then
 
                             For Each objCustomPayAdditionDeduction In objCustomLastYearPayAdditionDeductions.CollectionObj
 
@@ -182,7 +182,7 @@ Partial Module modProcessing
                                 ' rather than adding to it.
                                 If objCustomPayAdditionDeduction.SalaryExchange = True Then
                                     objSourceCustomAdditionDeduction = New RALNOVEL.clsAdditionDeductions
-                                    If gobjQTACBLSource.QGoldSelectEntity("AdditionDeduction", CInt(objCustomPayAdditionDeduction.FKAdditionDeduction), objSourceCustomAdditionDeduction) Then
+                                    If gobjQTACBLSource.QGoldSelectEntity("AdditionDeduction", objCustomPayAdditionDeduction.FKAdditionDeduction, objSourceCustomAdditionDeduction) Then
 
                                         ' String.Contains is case-sensitive, so a description
                                         ' holding "avc" in lower case does not match.
@@ -208,7 +208,7 @@ Partial Module modProcessing
 
                             SourcePPF = New RALNOVEL.clsPayPensionFunds
 
-                            If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", CInt(.PKPay), SourcePPF, "") Then
+                            If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", .PKPay, SourcePPF, "") Then
 
                                 ' The contributions are added across all pension fund rows of this
                                 ' pay. For example, MPEE of 40 and 25 gives OptOutEeContributions
@@ -218,7 +218,7 @@ Partial Module modProcessing
 
                                     SSPPPF = New RALNOVEL.clsPensionFunds
 
-                                    If gobjQTACBLSource.QGoldSelectEntity("PensionFund", CInt(SourcePPFVal.FKPensionFund), SSPPPF) Then
+                                    If gobjQTACBLSource.QGoldSelectEntity("PensionFund", SourcePPFVal.FKPensionFund, SSPPPF) Then
 
                                         If SourcePPF.Item(1).AEPension Then
                                             'This is an auto enrolment fund, find the pension figures
@@ -464,7 +464,7 @@ ProcessLUVPDBNames_Error:
 
         'Begin with the addition of the variant record containing the correct setting for PAYE/NIC processing
         objCollVariants = New RALNOVEL.clsVariants
-        blnOK = gobjQTACBLSource.QGoldSelectEntity("Variant", CInt(objSourceConfiguration.FKVariant), objCollVariants)
+        blnOK = gobjQTACBLSource.QGoldSelectEntity("Variant", objSourceConfiguration.FKVariant, objCollVariants)
 
         'From the values obtained assign whether the Target Umbrella Company flag should be set
         gobjGlobalData.UmbrellaCompany = objSourceConfiguration.UmbrellaCompany

@@ -320,7 +320,7 @@ ProcessErrorLog_ERROR:
 							' A Pension Fund may exist where it hasn't previously been migrated because they aren't
 							' contributed to by this pension fund migration, but are used as lookups by that source,
 							' in which case create a record as necessary in the target database.
-							IdentifyTargetPensionFundPK(CInt(objSourceCompanyAELetters.FKPensionFund), gobjGlobalData.SourceCompanyPensionFunds, colTargetPensionFunds, lngFKPensionFund)
+							IdentifyTargetPensionFundPK(objSourceCompanyAELetters.FKPensionFund, gobjGlobalData.SourceCompanyPensionFunds, colTargetPensionFunds, lngFKPensionFund)
 							modCopyClass.CopySourceToTargetCompanyAELetters(objSourceCompanyAELetters, objTargetCompanyAELetters)
 
 							' These FK assignments must come after the copy, which would otherwise
@@ -329,16 +329,16 @@ ProcessErrorLog_ERROR:
 
 							'*** SUPPORT FOR SRE PLANS
 							' pass the target and source AEContactCollections into the proceudre.
-							IdentifyTargetAEContactPK(CInt(objSourceCompanyAELetters.FKGeneralAEQueries), vcolSourceAEContacts, vcolTargetAEContacts, lngFKGeneralAEquery)
+							IdentifyTargetAEContactPK(objSourceCompanyAELetters.FKGeneralAEQueries, vcolSourceAEContacts, vcolTargetAEContacts, lngFKGeneralAEquery)
 							objTargetCompanyAELetters.FKGeneralAEQueries = lngFKGeneralAEquery
 
-							IdentifyTargetAEContactPK(CInt(objSourceCompanyAELetters.FKSignatoryAELetters), vcolSourceAEContacts, vcolTargetAEContacts, lngFKSignatoryAELetters)
+							IdentifyTargetAEContactPK(objSourceCompanyAELetters.FKSignatoryAELetters, vcolSourceAEContacts, vcolTargetAEContacts, lngFKSignatoryAELetters)
 							objTargetCompanyAELetters.FKSignatoryAELetters = lngFKSignatoryAELetters
 
-							IdentifyTargetAEContactPK(CInt(objSourceCompanyAELetters.FKEmpOptOut), vcolSourceAEContacts, vcolTargetAEContacts, lngFKEmpOptOut)
+							IdentifyTargetAEContactPK(objSourceCompanyAELetters.FKEmpOptOut, vcolSourceAEContacts, vcolTargetAEContacts, lngFKEmpOptOut)
 							objTargetCompanyAELetters.FKEmpOptOut = lngFKEmpOptOut
 
-							IdentifyTargetAEContactPK(CInt(objSourceCompanyAELetters.FKEmpOptIn), vcolSourceAEContacts, vcolTargetAEContacts, lngFKEmpOptIn)
+							IdentifyTargetAEContactPK(objSourceCompanyAELetters.FKEmpOptIn, vcolSourceAEContacts, vcolTargetAEContacts, lngFKEmpOptIn)
 							objTargetCompanyAELetters.FKEmpOptIn = lngFKEmpOptIn
 
 							' need to add the Target PK Company to the FK Company field on the target object
@@ -431,7 +431,7 @@ ProcessCompanyAELetters_ERROR:
 					' Each record is copied in turn, with the Key Ancillary function being called to
 					' look up key IDs and also add to the target database if necessary
 
-					IdentifyTargetLUTitlePK(CInt(objTmpAEContact.FKLUTitle), gobjGlobalData.SourceLUTitles, gobjGlobalData.TargetLUTitles, lngFKLUTitle)
+					IdentifyTargetLUTitlePK(objTmpAEContact.FKLUTitle, gobjGlobalData.SourceLUTitles, gobjGlobalData.TargetLUTitles, lngFKLUTitle)
 					modCopyClass.CopySourceToTargetAEContact(objTmpAEContact, objTargetAEContact)
 					objTargetAEContact.FKLUTitle = lngFKLUTitle
 

@@ -156,7 +156,7 @@ ErrLabel:
         lobjSourceCompany = vcolSourceCompanys.Item(lintListIndex)
 
         With lobjSourceCompany
-          lblnResult = SelectSourceEmployeesForCompany(CInt(.PKCompany), lblnNewAEs, lobjEmployees)
+          lblnResult = SelectSourceEmployeesForCompany(.PKCompany, lblnNewAEs, lobjEmployees)
           llngTotalEmployees = llngTotalEmployees + lobjEmployees.Count
           lobjEmployees.Clear()
         End With
