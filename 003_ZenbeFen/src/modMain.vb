@@ -1129,12 +1129,10 @@ PROC_ERR:
         On Error GoTo PROC_ERR
 
         Dim lblnResult As Boolean
-        Dim lstrLine As String
 
         With gobjGlobalData
             .LogFileTextStream.WriteBlankLines(1)
-            lstrLine = "End of log file"
-            .LogFileTextStream.WriteLine(lstrLine)
+            .LogFileTextStream.WriteLine("End of log file")
         End With
 
         lblnResult = True
@@ -1280,7 +1278,6 @@ PROC_ERR:
 
         Dim lblnResult As Boolean
 
-        Dim lstrText As String
         Dim lstrTime As String
         Dim lstrBanner As String
 
@@ -1310,8 +1307,7 @@ PROC_ERR:
 
                 End Select
 
-                lstrText = lstrTime & lstrBanner & vstrDetails
-                gobjGlobalData.LogFileTextStream.WriteLine(lstrText)
+                gobjGlobalData.LogFileTextStream.WriteLine(lstrTime & lstrBanner & vstrDetails)
 
         End Select
 
@@ -1506,15 +1502,13 @@ PROC_ERR:
         On Error GoTo PROC_ERR
 
         Dim lblnResult As Boolean
-        Dim lstrLine As String
         Dim objTextStream As Scripting.TextStream
 
         With gobjGlobalData
             ' The stream is only written to here. It stays open until CloseCommentsFile.
             objTextStream = .ProblemsFileTextStream
             objTextStream.WriteBlankLines(1)
-            lstrLine = "End of comments file"
-            objTextStream.WriteLine(lstrLine)
+            objTextStream.WriteLine("End of comments file")
             objTextStream = Nothing
         End With
 
@@ -1554,7 +1548,6 @@ PROC_ERR:
 
         Dim lblnResult As Boolean
 
-        Dim lstrText As String
         Dim lstrTime As String
         Dim lstrBanner As String
 
@@ -1582,8 +1575,7 @@ PROC_ERR:
 
                 End Select
 
-                lstrText = lstrTime & lstrBanner & vstrDetails
-                gobjGlobalData.ProblemsFileTextStream.WriteLine(lstrText)
+                gobjGlobalData.ProblemsFileTextStream.WriteLine(lstrTime & lstrBanner & vstrDetails)
 
         End Select
 

@@ -249,9 +249,8 @@ Partial Module modProcessing
           Next
         End If
 
-        Dim strNormalHoursWorked As String = .NormalHoursWorked
         ' An empty NormalHoursWorked becomes "D".
-        If strNormalHoursWorked = "" Then
+        If .NormalHoursWorked = "" Then
           .NormalHoursWorked = "D"
         End If
       End With

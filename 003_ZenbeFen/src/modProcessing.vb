@@ -209,7 +209,6 @@ ErrLabel:
     Dim lstrMessage As String = ""
     Dim lstrFullStop As String = ""
     Dim lstrSQLCompanyName As String = ""
-    Dim lstrNextCompName As String = ""
 
     rblnCancelled = False
 
@@ -251,8 +250,7 @@ ErrLabel:
           'get rid of any apostrophes...
 
           If lstrSQLCompanyName.Contains("'") Then
-            lstrNextCompName = lstrSQLCompanyName.Replace("'", "''")
-            lstrSQLCompanyName = lstrNextCompName
+            lstrSQLCompanyName = lstrSQLCompanyName.Replace("'", "''")
           End If
 
           lstrClientCode = lobjSourceCompany.ClientNumber

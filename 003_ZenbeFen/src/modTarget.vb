@@ -29,7 +29,6 @@ Module modTarget
         On Error GoTo ErrLabel
 
         Dim blnOK As Boolean
-        Dim strErrorMessage As String
         Dim objGlobalData As clsGlobalData
 
         objGlobalData = gobjGlobalData
@@ -62,8 +61,7 @@ Module modTarget
         WriteToFile("Open Target Database Connection", blnOK, "[" & objGlobalData.TargetDBFile & "]")
 
         If Not blnOK Then
-            strErrorMessage = "Can't connect to the " & objGlobalData.TargetDBFile & " target database in " & objGlobalData.TargetFolder & "."
-            MsgBox(strErrorMessage, MsgBoxStyle.Exclamation, gobjGlobalData.ApplicationTitle)
+            MsgBox("Can't connect to the " & objGlobalData.TargetDBFile & " target database in " & objGlobalData.TargetFolder & ".", MsgBoxStyle.Exclamation, gobjGlobalData.ApplicationTitle)
         End If
 
         ' This releases only the local reference; gobjGlobalData keeps its settings.
@@ -2596,15 +2594,12 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        Dim blnOK As Boolean
-
         ' A collection passed in is filled as it is; it is not cleared here.
         If rcolPaymentSources Is Nothing Then
             rcolPaymentSources = New DRADANIX.clsPaymentSources
         End If
 
-        blnOK = gobjQTACBLTarget.QGoldSelectEntityByFK("PaymentSource", "Company", vlngPKCompany, rcolPaymentSources)
-        SelectTargetPaymentSource = blnOK
+        SelectTargetPaymentSource = gobjQTACBLTarget.QGoldSelectEntityByFK("PaymentSource", "Company", vlngPKCompany, rcolPaymentSources)
 
         Exit Function
 
@@ -3096,15 +3091,12 @@ ErrLabel:
 
         On Error GoTo ErrLabel
 
-        Dim blnOK As Boolean
-
         ' A collection passed in is not cleared here before it is filled.
         If rcolAEGroups Is Nothing Then
             rcolAEGroups = New DRADANIX.clsAEGroups
         End If
 
-        blnOK = gobjQTACBLTarget.QGoldSelectEntityByFK("AEGroup", "Company", vlngPKCompany, rcolAEGroups)
-        SelectTargetAEGroupRecords = blnOK
+        SelectTargetAEGroupRecords = gobjQTACBLTarget.QGoldSelectEntityByFK("AEGroup", "Company", vlngPKCompany, rcolAEGroups)
 
         Exit Function
 
