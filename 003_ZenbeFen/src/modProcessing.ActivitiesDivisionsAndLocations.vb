@@ -17,7 +17,7 @@ Partial Module modProcessing
 
     Dim tblTarget As QUAVOLIX.Datasets.Standard.dstPlannedPeriod.tblPlannedPeriodDataTable = New QUAVOLIX.Datasets.Standard.dstPlannedPeriod.tblPlannedPeriodDataTable
 
-    Dim datX As DataTable
+    Dim tblMetaData As DataTable
     Dim colMessages As List(Of OBROTOR.clsBLLMessage)
 
     Dim objSource As CALDATIX.clsPlannedPeriod = New CALDATIX.clsPlannedPeriod
@@ -31,13 +31,13 @@ Partial Module modProcessing
 
     Dim objMetaData As New CALDATIX.clsMetaData
 
-    datX = New DataTable()
+    tblMetaData = New DataTable()
 
     On Error GoTo ProcessPlannedPeriod_Error
 
     ' Rows are copied only when metadata for tblPlannedPeriod is found. Otherwise nothing is
     ' migrated and the call still returns True.
-    If objMetaData.GetTable(datX, "tblPlannedPeriod") Then
+    If objMetaData.GetTable(tblMetaData, "tblPlannedPeriod") Then
 
       tblTarget = New QUAVOLIX.Datasets.Standard.dstPlannedPeriod.tblPlannedPeriodDataTable
       tblSource = New BELNETIX.dstPlannedPeriod.tblPlannedPeriodDataTable
@@ -132,7 +132,7 @@ ProcessPlannedPeriod_Error:
 
     Dim blnAlreadyMigrated As Boolean
 
-    Dim datX As DataTable
+    Dim tblMetaData As DataTable
     Dim colMessages As List(Of OBROTOR.clsBLLMessage)
 
     Dim objSource As New CALDATIX.clsAccountBureau
@@ -146,13 +146,13 @@ ProcessPlannedPeriod_Error:
 
     blnAlreadyMigrated = False
 
-    datX = New DataTable
+    tblMetaData = New DataTable
 
     Dim objMetaData As New CALDATIX.clsMetaData
 
     On Error GoTo ProcessAccountBureau_Error
 
-    If objMetaData.GetTable(datX, "tblAccountBureau") Then
+    If objMetaData.GetTable(tblMetaData, "tblAccountBureau") Then
 
       tblAccountBureausSource = New BELNETIX.dstAccountBureau.tblAccountBureauDataTable
 
@@ -239,7 +239,7 @@ ProcessAccountBureau_Error:
 
     Dim blnAlreadyMigrated As Boolean
 
-    Dim datX As DataTable
+    Dim tblMetaData As DataTable
     Dim colMessages As List(Of OBROTOR.clsBLLMessage)
 
     Dim objSource As CALDATIX.clsSectionActivity = New CALDATIX.clsSectionActivity
@@ -253,13 +253,13 @@ ProcessAccountBureau_Error:
 
     blnAlreadyMigrated = False
 
-    datX = New DataTable
+    tblMetaData = New DataTable
 
     Dim objMetaData As New CALDATIX.clsMetaData
 
     On Error GoTo ProcessSectionActivity_Error
 
-    If objMetaData.GetTable(datX, "tblSectionActivity") Then
+    If objMetaData.GetTable(tblMetaData, "tblSectionActivity") Then
 
       tblSource = New BELNETIX.dstSectionActivity.tblSectionActivityDataTable
 
@@ -354,7 +354,7 @@ ProcessSectionActivity_Error:
 
     Dim blnAlreadyMigrated As Boolean
 
-    Dim datX As DataTable
+    Dim tblMetaData As DataTable
     Dim colMessages As List(Of OBROTOR.clsBLLMessage)
 
     Dim objSource As New CALDATIX.clsActivity
@@ -369,11 +369,11 @@ ProcessSectionActivity_Error:
 
     Dim objMetaData As New CALDATIX.clsMetaData
 
-    datX = New DataTable
+    tblMetaData = New DataTable
 
     On Error GoTo ProcessActivity_Error
 
-    If objMetaData.GetTable(datX, "tblActivity") Then
+    If objMetaData.GetTable(tblMetaData, "tblActivity") Then
 
       ' Reset only when metadata is found. If it is not, the caller's variable keeps whatever it
       ' held.
@@ -472,7 +472,7 @@ ProcessActivity_Error:
 
     Dim blnAlreadyMigrated As Boolean
 
-    Dim datX As DataTable
+    Dim tblMetaData As DataTable
     Dim colMessages As List(Of OBROTOR.clsBLLMessage)
 
     Dim objSource As New CALDATIX.clsActivityDetail
@@ -487,11 +487,11 @@ ProcessActivity_Error:
 
     Dim objMetaData As New CALDATIX.clsMetaData
 
-    datX = New DataTable
+    tblMetaData = New DataTable
 
     On Error GoTo ProcessActivityDetail_Error
 
-    If objMetaData.GetTable(datX, "tblActivityDetail") Then
+    If objMetaData.GetTable(tblMetaData, "tblActivityDetail") Then
       tblSource = New BELNETIX.dstActivityDetail.tblActivityDetailDataTable
       If objSource.GetRowsByFKActivity(vlngFKActivity, tblSource) Then
         If tblSource.Count > 0 Then
@@ -557,7 +557,7 @@ ProcessActivityDetail_Error:
 
     Dim tblTarget As QUAVOLIX.Datasets.Standard.dstContactType.tblContactTypeDataTable = New QUAVOLIX.Datasets.Standard.dstContactType.tblContactTypeDataTable
 
-    Dim datX As DataTable
+    Dim tblMetaData As DataTable
     Dim colMessages As List(Of OBROTOR.clsBLLMessage)
 
     Dim objSource As New CALDATIX.clsContactType
@@ -565,13 +565,13 @@ ProcessActivityDetail_Error:
 
     colMessages = New List(Of OBROTOR.clsBLLMessage)
 
-    datX = New DataTable
+    tblMetaData = New DataTable
 
     Dim objMetaData As New CALDATIX.clsMetaData
 
     On Error GoTo ProcessContactType_Error
 
-    If objMetaData.GetTable(datX, "tblContactType") Then
+    If objMetaData.GetTable(tblMetaData, "tblContactType") Then
 
       tblSource = New BELNETIX.dstContactType.tblContactTypeDataTable
       If objSource.GetRowsByFKContact(vlngSourceFKContact, tblSource) Then

@@ -39,7 +39,7 @@ Partial Module modProcessing
 		Dim lngTargetPKLUPayFrequency As Integer
 		Dim lngTargetPKCountry As Integer
 
-		Dim lusTargetNICodes As DRADANIX.clsLUNICodes
+		Dim lcolTargetNICodes As DRADANIX.clsLUNICodes
 		Dim lobjNewLUNICode As DRADANIX.clsLUNICode
 		Dim lstrNILetter1 As String
 		Dim lobjPayrollStatus As New DRADANIX.clsLUPayrollStatus
@@ -197,9 +197,9 @@ Partial Module modProcessing
 			'Change NICode letter if needed
 			'for example NICode letter changes from D to A and E to B
 			Dim lstrOldNICodeLetter As String
-			lusTargetNICodes = New DRADANIX.clsLUNICodes
-			If gobjQTACBLTarget.QGoldSelectEntity("LUNICode", lngTargetPKNICode, lusTargetNICodes) Then
-				lstrOldNICodeLetter = lusTargetNICodes.Item(1).NICode.Substring(0, 1)
+			lcolTargetNICodes = New DRADANIX.clsLUNICodes
+			If gobjQTACBLTarget.QGoldSelectEntity("LUNICode", lngTargetPKNICode, lcolTargetNICodes) Then
+				lstrOldNICodeLetter = lcolTargetNICodes.Item(1).NICode.Substring(0, 1)
 				Select Case lstrOldNICodeLetter
 					Case "D"
 						For Each lobjNewLUNICode In gobjGlobalData.TargetLUNICodes.CollectionObj

@@ -26,9 +26,9 @@ Partial Module modProcessing
         Dim blnTargetPay As Boolean
         Dim objCustomAutoEnrolHistorys As RALNOVEL.clsAutoEnrolHistorys
         Dim objCustomAutoEnrolHistory As RALNOVEL.clsAutoEnrolHistory
-        Dim SourcePPF As RALNOVEL.clsPayPensionFunds
-        Dim SourcePPFVal As RALNOVEL.clsPayPensionFund
-        Dim SSPPPF As RALNOVEL.clsPensionFunds
+        Dim objSourcePayPensionFunds As RALNOVEL.clsPayPensionFunds
+        Dim objSourcePayPensionFund As RALNOVEL.clsPayPensionFund
+        Dim objSourcePensionFunds As RALNOVEL.clsPensionFunds
         Dim objCustomLastYearPayAdditionDeductions As RALNOVEL.clsPayAdditionDeductions
         Dim objCustomPayAdditionDeduction As RALNOVEL.clsPayAdditionDeduction
         Dim objSourceCustomAdditionDeduction As RALNOVEL.clsAdditionDeductions
@@ -206,30 +206,30 @@ Partial Module modProcessing
                         'Pension figures are only picked up when auto enrolment applies
                         If blnAutoEnrolment Then
 
-                            SourcePPF = New RALNOVEL.clsPayPensionFunds
+                            objSourcePayPensionFunds = New RALNOVEL.clsPayPensionFunds
 
-                            If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", .PKPay, SourcePPF, "") Then
+                            If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", .PKPay, objSourcePayPensionFunds, "") Then
 
                                 ' The contributions are added across all pension fund rows of this
                                 ' pay. For example, MPEE of 40 and 25 gives OptOutEeContributions
                                 ' of 65. The four totals start from whatever the new LastYearPay
                                 ' object holds.
-                                For Each SourcePPFVal In SourcePPF.CollectionObj
+                                For Each objSourcePayPensionFund In objSourcePayPensionFunds.CollectionObj
 
-                                    SSPPPF = New RALNOVEL.clsPensionFunds
+                                    objSourcePensionFunds = New RALNOVEL.clsPensionFunds
 
-                                    If gobjQTACBLSource.QGoldSelectEntity("PensionFund", SourcePPFVal.FKPensionFund, SSPPPF) Then
+                                    If gobjQTACBLSource.QGoldSelectEntity("PensionFund", objSourcePayPensionFund.FKPensionFund, objSourcePensionFunds) Then
 
-                                        If SourcePPF.Item(1).AEPension Then
+                                        If objSourcePayPensionFunds.Item(1).AEPension Then
                                             'This is an auto enrolment fund, find the pension figures
                                             'The field name is the same as the old one
-                                            targetLastYearPay.OptOutEeContributions = targetLastYearPay.OptOutEeContributions + SourcePPFVal.MPEE
+                                            targetLastYearPay.OptOutEeContributions = targetLastYearPay.OptOutEeContributions + objSourcePayPensionFund.MPEE
                                             'OptOutErContribs is a new field
-                                            targetLastYearPay.OptOutErContribs = targetLastYearPay.OptOutErContribs + SourcePPFVal.MPER
+                                            targetLastYearPay.OptOutErContribs = targetLastYearPay.OptOutErContribs + objSourcePayPensionFund.MPER
                                             'OptOutAVCContributions is a new field
-                                            targetLastYearPay.OptOutAVCContributions = targetLastYearPay.OptOutAVCContributions + SourcePPFVal.EmpAVCValue
+                                            targetLastYearPay.OptOutAVCContributions = targetLastYearPay.OptOutAVCContributions + objSourcePayPensionFund.EmpAVCValue
                                             'OptOutGovContributions is a new field
-                                            targetLastYearPay.OptOutGovContributions = targetLastYearPay.OptOutGovContributions + SourcePPFVal.GovPenContribution
+                                            targetLastYearPay.OptOutGovContributions = targetLastYearPay.OptOutGovContributions + objSourcePayPensionFund.GovPenContribution
                                         Else
                                             'This is a non-Auto enrolment pension. Do NOT pick up any values here...
                                         End If
@@ -254,9 +254,9 @@ Partial Module modProcessing
 
         objCustomAutoEnrolHistorys = Nothing
         objCustomAutoEnrolHistory = Nothing
-        SourcePPF = Nothing
-        SourcePPFVal = Nothing
-        SSPPPF = Nothing
+        objSourcePayPensionFunds = Nothing
+        objSourcePayPensionFund = Nothing
+        objSourcePensionFunds = Nothing
         objSourcePays = Nothing
         targetLastYearPay = Nothing
         objSourcePay = Nothing
