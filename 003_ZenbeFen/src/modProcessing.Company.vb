@@ -383,7 +383,6 @@ Partial Module modProcessing
         blnOK = gobjQTACBLTarget.QGoldUpdateEntity("Company", objTargetCompany)
       End If
 
-      'TTP6046
       'Process the AEContact records for the target company
       ProcessCompanyAEContacts(lngSourceCompaniesPFPK, lngCompanyPK, blnFound, objTargetAEContacts, objSourceAEContacts)
 
@@ -396,7 +395,6 @@ Partial Module modProcessing
         ProcessCompanyStandardGLs(lngSourceCompaniesPFPK, lngCompanyPK)
 
         'Process the UserCompany records for the target company
-        'QT-220
         ProcessUserCompanys(lngSourceCompaniesPFPK, lngCompanyPK, objSourceUserCompanys, objTargetUserCompanys, vblnRTIEnabled)
 
         'Process the CompanyIndex record for the target company

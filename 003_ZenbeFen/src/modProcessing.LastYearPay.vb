@@ -495,7 +495,6 @@ ProcessLUVPDBNames_Error:
                     objTargetVariant.ApplicationTitle = vstrVariantName
                 Else
                     objTargetVariant.ApplicationTitle = objCollVariants.Item(1).ApplicationTitle
-                    'QTAC455
                     objTargetVariant.ApplicationTitle = objTargetVariant.ApplicationTitle.Replace(CStr(2015) & "-" & CStr(2016), CStr(2016) & "-" & CStr(2017))
                 End If
                 blnOK = gobjQTACBLTarget.QGoldUpdateEntity("Variant", objTargetVariant)

@@ -3253,7 +3253,6 @@ ErrLabel:
         CopySourceToTargetCompanyExtension(vobjSourceCompanyExtension, objCompanyExtension)
         ' This is set after the copy, so the target company key replaces whatever the copy wrote.
         objCompanyExtension.FKCompany = vlngPKCompany
-        '20140106 Txn491.1 Report Launch Station
         'Zero out CIS next due because of date change on 2014-04-06.
         If CDate2Julian(Date.FromOADate(objCompanyExtension.NextCISDue)) < CDate2Julian(#4/6/2016#) Then
             objCompanyExtension.NextCISDue = 0
