@@ -495,7 +495,7 @@ ProcessLUVPDBNames_Error:
                     objTargetVariant.ApplicationTitle = vstrVariantName
                 Else
                     objTargetVariant.ApplicationTitle = objCollVariants.Item(1).ApplicationTitle
-                    objTargetVariant.ApplicationTitle = objTargetVariant.ApplicationTitle.Replace(CStr(2015) & "-" & CStr(2016), CStr(2016) & "-" & CStr(2017))
+                    objTargetVariant.ApplicationTitle = objTargetVariant.ApplicationTitle.Replace("2015-2016", "2016-2017")
                 End If
                 blnOK = gobjQTACBLTarget.QGoldUpdateEntity("Variant", objTargetVariant)
                 Exit For

@@ -18,8 +18,8 @@ Partial Module modProcessing
       .DateChanged = Now
       .TimeChanged = TimeOfDay
       .ChangeDescription = "Tables populated by Year End migration from " & gobjGlobalData.SourceDBFile & " database in " & gobjGlobalData.SourceFolder
-      .OldValue = CStr(1)
-      .NewValue = CStr(1)
+      .OldValue = "1"
+      .NewValue = "1"
     End With
 
     ProcessAudit = modTarget.InsertTargetAuditRecord(lobjAudit)
