@@ -130,7 +130,7 @@ PROC_ERR:
                 End If
             End If
 
-            .AppVariant = lstrACCTradingName.Substring(0, llngLength).ToString.ToUpper
+            .AppVariant = lstrACCTradingName.Substring(0, llngLength).ToUpper
 
             'Set the Source Hardcoded Section
             Dim lintCount As Integer = 1
