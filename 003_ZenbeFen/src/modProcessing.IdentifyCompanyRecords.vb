@@ -5,7 +5,7 @@ Partial Module modProcessing
     ''' its PKPensionFund through rlngPKPensionFund. Returns True only on a match. Otherwise the key
     ''' stays -1 and the result is False.
     ''' </summary>
-    Public Function IdentifyPensionFundRecord(ByVal vstrPensionFundName As Date, _
+    Public Function IdentifyPensionFundRecord(ByVal vdtmPensionFundName As Date, _
                                               ByVal vcolPensionFunds As RALNOVEL.clsPensionFunds, _
                                               ByRef rlngPKPensionFund As Integer) As Boolean
 
@@ -23,11 +23,11 @@ Partial Module modProcessing
                 ' CDate raises an error for a value it cannot convert. That error goes to
                 ' ErrHandler and is raised again, so one unconvertible name ahead of the match
                 ' ends the whole search.
-                If CDate(.PensionFundName) = vstrPensionFundName Then
+                If CDate(.PensionFundName) = vdtmPensionFundName Then
                     rlngPKPensionFund = .PKPensionFund
                     blnReturn = True
                     ' Only a match is logged. A search that finds nothing writes no line.
-                    WriteToFile("Identify Pension Fund [" & vstrPensionFundName & "]", blnReturn, "[PensionFundPK " & rlngPKPensionFund & "]")
+                    WriteToFile("Identify Pension Fund [" & vdtmPensionFundName & "]", blnReturn, "[PensionFundPK " & rlngPKPensionFund & "]")
                     ' When several funds share the date, the first one in the collection wins.
                     Exit For
                 End If
