@@ -230,7 +230,7 @@ PROC_ERR:
         SelectTargetPensionExportFieldRecords()
         SelectTargetPensionExportGroupRecords()
         SelectTargetLUActivityRecords()
-        IdentifyLUTaxYearRecord(MakeTaxYearString(2016), lintTargetPKLUTaxYear)
+        IdentifyLUTaxYearRecord(MakeTaxYearString(qgTaxYearEnum.qgTaxYear1617), lintTargetPKLUTaxYear)
         SelectTargetCompanyMonths(lintTargetPKLUTaxYear)
         SelectTargetCompanyWeeks(lintTargetPKLUTaxYear)
         SelectSourceLookupRecords()

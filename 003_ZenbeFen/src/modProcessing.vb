@@ -293,10 +293,10 @@ ErrLabel:
             If lblnClientCodeExists Then
 
               If gobjGlobalData.ClientCode Then
-                lstrMessage = "Client Code """ & lstrClientCode & """ has already been migrated to this database for " & MakeTaxYearString(2016) & "."
+                lstrMessage = "Client Code """ & lstrClientCode & """ has already been migrated to this database for " & MakeTaxYearString(qgTaxYearEnum.qgTaxYear1617) & "."
 
               Else
-                lstrMessage = "Company """ & lstrCompanyName & """ has already been migrated to this database for " & MakeTaxYearString(2016) & "."
+                lstrMessage = "Company """ & lstrCompanyName & """ has already been migrated to this database for " & MakeTaxYearString(qgTaxYearEnum.qgTaxYear1617) & "."
 
               End If
 
