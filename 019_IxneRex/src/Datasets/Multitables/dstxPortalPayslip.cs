@@ -3,7 +3,7 @@ namespace IxneRex.Datasets.Multitables {
     
     /// <summary>
     ///The rest of the payslip view DataSet whose generated pieces are dstxPortalPayslip.Designer.cs
-    ///and dstxPortalPayslip.2.Designer.cs: the table's constructor, its row and row-change event.
+    ///and dstxPortalPayslip.TableInitAndRowEvents.Designer.cs: the table's constructor, its row and row-change event.
     ///</summary>
     public partial class dstxPortalPayslip : global::System.Data.DataSet {
         
