@@ -13,10 +13,10 @@ namespace OBROTOR
     {
         public bool GetLUActivityTypeRows(ref dstLUActivityType.tblLUActivityTypeDataTable rdtLUActivityType) {
             bool blnReturn = true;
-            clsDALLUActivityType obj = new clsDALLUActivityType();
+            clsDALLUActivityType objDALLUActivityType = new clsDALLUActivityType();
 
             try {
-                blnReturn = obj.SelectRows(ref rdtLUActivityType);
+                blnReturn = objDALLUActivityType.SelectRows(ref rdtLUActivityType);
             } catch (SqlException SQLex) {
                 blnReturn = false;
                 throw SQLex;

@@ -47,13 +47,13 @@ namespace OBROTOR
         {
             Boolean blnRetValue = true;
             clsDALPlannedResource objPlannedResource = new clsDALPlannedResource();
-            clsPlannedResourceValidate vObj = new clsPlannedResourceValidate();
+            clsPlannedResourceValidate objPlannedResourceValidate = new clsPlannedResourceValidate();
 
             try
             {
                 // The same list is passed on, so messages the caller already put in it may affect
                 // the validator's result.
-                if (vObj.ValidatePlannedResource(vdrPlannedResource, ref rlsBLLMessage))
+                if (objPlannedResourceValidate.ValidatePlannedResource(vdrPlannedResource, ref rlsBLLMessage))
                 {
                     blnRetValue = objPlannedResource.InsertRow(vdrPlannedResource, ref rintPKRowJustInserted);
                 }

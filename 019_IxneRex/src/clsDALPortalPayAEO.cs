@@ -128,7 +128,7 @@ namespace IxneRex
             bool blnSuccess = true;
             string strStoredProcedureName = "";
             string strConnection = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
 
             try
             {
@@ -147,11 +147,11 @@ namespace IxneRex
                 using (cnn)
                 {
                     cnn.Open();
-                    aintralc = cmd.ExecuteNonQuery();
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
                     // Only 0 counts as failure. ExecuteNonQuery returns -1 when the procedure
                     // suppresses row counts with SET NOCOUNT ON, and that is treated as success here.
-                    if (aintralc == 0)
+                    if (intRowsAffected == 0)
                     {
                         blnSuccess = false;
                     }
@@ -183,7 +183,7 @@ namespace IxneRex
             bool blnSuccess = true;
             string strStoredProcedureName = "";
             string strConnection = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
 
             try
             {
@@ -201,9 +201,9 @@ namespace IxneRex
                 using (cnn)
                 {
                     cnn.Open();
-                    aintralc = cmd.ExecuteNonQuery();
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                    if (aintralc == 0)
+                    if (intRowsAffected == 0)
                     {
                         blnSuccess = false;
                     }
@@ -326,7 +326,7 @@ namespace IxneRex
             bool blnSuccess = true;
             string strStoredProcedureName = "";
             string strConnection = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
             clsDALPortalPayAEOParameter objDALPortalPayAEOParameter = new clsDALPortalPayAEOParameter();
 
             try
@@ -346,9 +346,9 @@ namespace IxneRex
                 using (cnn)
                 {
                     cnn.Open();
-                    aintralc = cmd.ExecuteNonQuery();
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                    if (aintralc == 0)
+                    if (intRowsAffected == 0)
                     {
                         blnSuccess = false;
                     }
@@ -379,7 +379,7 @@ namespace IxneRex
 
             bool blnSuccess = true;
             string strStoredProcedureName = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
             clsDALPortalPayAEOParameter objDALPortalPayAEOParameter = new clsDALPortalPayAEOParameter();
 
             try
@@ -392,9 +392,9 @@ namespace IxneRex
                 objDALPortalPayAEOParameter.SetParameter(ref cmd, vdrPortalPayAEO, clsEnum.enmSQLOperation.Update);
                 cmd.Connection = rcnn;
                 cmd.Transaction = rtrn;
-                aintralc = cmd.ExecuteNonQuery();
+                intRowsAffected = cmd.ExecuteNonQuery();
 
-                if (aintralc == 0)
+                if (intRowsAffected == 0)
                 {
                     blnSuccess = false;
                 }
@@ -571,7 +571,7 @@ namespace IxneRex
             bool blnSuccess = true;
             string strStoredProcedureName = "";
             string strConnection = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
 
             try
             {
@@ -590,9 +590,9 @@ namespace IxneRex
                 using (cnn)
                 {
                     cnn.Open();
-                    aintralc = cmd.ExecuteNonQuery();
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                    if (aintralc == 0)
+                    if (intRowsAffected == 0)
                     {
                         blnSuccess = false;
                     }
@@ -623,7 +623,7 @@ namespace IxneRex
             bool blnSuccess = true;
             string strStoredProcedureName = "";
             string strConnection = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
 
             try
             {
@@ -642,9 +642,9 @@ namespace IxneRex
                 using (cnn)
                 {
                     cnn.Open();
-                    aintralc = cmd.ExecuteNonQuery();
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                    if (aintralc == 0)
+                    if (intRowsAffected == 0)
                     {
                         blnSuccess = false;
                     }
@@ -675,7 +675,7 @@ namespace IxneRex
             bool blnSuccess = true;
             string strStoredProcedureName = "";
             string strConnection = "";
-            Int32 aintralc = 0;
+            Int32 intRowsAffected = 0;
 
             try
             {
@@ -694,9 +694,9 @@ namespace IxneRex
                 using (cnn)
                 {
                     cnn.Open();
-                    aintralc = cmd.ExecuteNonQuery();
+                    intRowsAffected = cmd.ExecuteNonQuery();
 
-                    if (aintralc == 0)
+                    if (intRowsAffected == 0)
                     {
                         blnSuccess = false;
                     }

@@ -72,7 +72,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }
@@ -125,7 +125,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }
@@ -534,7 +534,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }
@@ -592,7 +592,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }
@@ -647,7 +647,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }
@@ -702,7 +702,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }
@@ -757,7 +757,7 @@ namespace IxneRex
             }
             catch (Exception excError)
             {
-                System.Data.DataRow[] ederLog = rdtPortalPayAdditionDeduction.GetErrors();
+                System.Data.DataRow[] errRows = rdtPortalPayAdditionDeduction.GetErrors();
                 blnResult = false;
                 throw (excError);
             }

@@ -15,15 +15,15 @@ namespace OBROTOR.Classes.WebAPI.Complex
         /// Backing fields are plain references; the setters store the caller's object as given, so
         /// changes made through a list reference show up here as well.
         /// </summary>
-        OBROTOR.Classes.WebAPI.Standard.clsCompany gc;
-        List<Classes.WebAPI.Standard.clsDivision> gd;
-        List<Classes.WebAPI.Standard.clsDepartment> ge;
-        List<Classes.WebAPI.Standard.clsLocation> gf;
-        List<Standard.clsEOYTotal> gg;
-        List<Standard.clsAdditionDeduction> gh;
-        List<Standard.clsPensionFund> gi;
+        OBROTOR.Classes.WebAPI.Standard.clsCompany _company;
+        List<Classes.WebAPI.Standard.clsDivision> _divisions;
+        List<Classes.WebAPI.Standard.clsDepartment> _departments;
+        List<Classes.WebAPI.Standard.clsLocation> _locations;
+        List<Standard.clsEOYTotal> _eoyTotals;
+        List<Standard.clsAdditionDeduction> _additionDeductions;
+        List<Standard.clsPensionFund> _pensionFunds;
 
-        List<clsEmployee> gj;
+        List<clsEmployee> _employees;
 
         #region Get/Set Methods
 
@@ -31,11 +31,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gc;
+                return _company;
             }
             set
             {
-                gc = value;
+                _company = value;
             }
         }
 
@@ -43,11 +43,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gd;
+                return _divisions;
             }
             set
             {
-                gd = value;
+                _divisions = value;
             }
         }
 
@@ -55,11 +55,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return ge;
+                return _departments;
             }
             set
             {
-                ge = value;
+                _departments = value;
             }
         }
 
@@ -67,11 +67,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gf;
+                return _locations;
             }
             set
             {
-                gf = value;
+                _locations = value;
             }
         }
 
@@ -79,11 +79,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gg;
+                return _eoyTotals;
             }
             set
             {
-                gg = value;
+                _eoyTotals = value;
             }
         }
 
@@ -91,11 +91,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gh;
+                return _additionDeductions;
             }
             set
             {
-                gh = value;
+                _additionDeductions = value;
             }
         }
 
@@ -103,11 +103,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gi;
+                return _pensionFunds;
             }
             set
             {
-                gi = value;
+                _pensionFunds = value;
             }
         }
 
@@ -119,11 +119,11 @@ namespace OBROTOR.Classes.WebAPI.Complex
         {
             get
             {
-                return gj;
+                return _employees;
             }
             set
             {
-                gj = value;
+                _employees = value;
             }
         }
 
