@@ -64,7 +64,7 @@ namespace BELNETIX
                 // table so the result reflects this query alone.
                 if (rdtEYU.Rows.Count == 0)
                 {
-                    //failure to find row - A1.1.6
+                    //failure to find row
                     blnSuccess = false;
                 }
 
@@ -127,7 +127,7 @@ namespace BELNETIX
 
                 if (rdtEYU.Rows.Count == 0)
                 {
-                    //failure to find row - A1.1.6
+                    //failure to find row
                     blnSuccess = false;
                 }
 
@@ -198,7 +198,7 @@ namespace BELNETIX
                 // with SET NOCOUNT ON the count is -1, which this check treats as success.
                 if (intRowsAffected == 0)
                 {
-                    //failure to delete row - A1.1.7
+                    //failure to delete row
                     blnSuccess = false;
                 }
 
@@ -263,7 +263,7 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    //failure to delete row - A1.1.7
+                    //failure to delete row
                     blnSuccess = false;
                 }
 
@@ -465,7 +465,7 @@ namespace BELNETIX
                 // and passes as success.
                 if (intRowsAffected == 0)
                 {
-                    //failure to udpate row - A1.1.8
+                    //failure to udpate row
                     blnSuccess = false;
                 }
 
@@ -530,7 +530,7 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    //failure to udpate row - A1.1.8
+                    //failure to udpate row
                     blnSuccess = false;
                 }
             }
@@ -595,7 +595,7 @@ namespace BELNETIX
 
                 if (rdtEYU.Rows.Count == 0)
                 {
-                    //failure to find row - A1.1.6
+                    //failure to find row
                     blnSuccess = false;
                 }
 
@@ -663,7 +663,7 @@ namespace BELNETIX
 
                 if (rdtEYU.Rows.Count == 0)
                 {
-                    //failure to find row - A1.1.6
+                    //failure to find row
                     blnSuccess = false;
                 }
 
@@ -731,7 +731,7 @@ namespace BELNETIX
 
                 if (rdtEYU.Rows.Count == 0)
                 {
-                    //failure to find row - A1.1.6
+                    //failure to find row
                     blnSuccess = false;
                 }
 
@@ -800,7 +800,7 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    //failure to delete row - A1.1.7
+                    //failure to delete row
                     blnSuccess = false;
                 }
 
@@ -869,7 +869,7 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    //failure to delete row - A1.1.7
+                    //failure to delete row
                     blnSuccess = false;
                 }
 
@@ -938,7 +938,7 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    //failure to delete row - A1.1.7
+                    //failure to delete row
                     blnSuccess = false;
                 }
 

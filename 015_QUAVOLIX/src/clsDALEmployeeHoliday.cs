@@ -60,7 +60,7 @@ namespace BELNETIX
                     // where one exists. Pass an empty table so the result reflects this query alone.
                     if (rdtEmployeeHoliday.Rows.Count == 0)
                     {
-                        //failure to find row - A1.1.6
+                        //failure to find row
                         blnSuccess = false;
                     }
                 }
@@ -125,7 +125,7 @@ namespace BELNETIX
 
                     if (rdtEmployeeHoliday.Rows.Count == 0)
                     {
-                        //failure to find row - A1.1.6
+                        //failure to find row
                         blnSuccess = false;
                     }
                 }
@@ -197,7 +197,7 @@ namespace BELNETIX
                     // success.
                     if (intRowsAffected == 0)
                     {
-                        //failure to delete row - A1.1.7
+                        //failure to delete row
                         blnSuccess = false;
                     }
                 }
@@ -264,7 +264,7 @@ namespace BELNETIX
 
                     if (intRowsAffected == 0)
                     {
-                        //failure to delete row - A1.1.7
+                        //failure to delete row
                         blnSuccess = false;
                     }
                 }
@@ -467,7 +467,7 @@ namespace BELNETIX
                     // as success.
                     if (intRowsAffected == 0)
                     {
-                        //failure to udpate row - A1.1.8
+                        //failure to udpate row
                         blnSuccess = false;
                     }
                 }
@@ -533,7 +533,7 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    //failure to udpate row - A1.1.8
+                    //failure to udpate row
                     blnSuccess = false;
                 }
             }
@@ -598,7 +598,7 @@ namespace BELNETIX
 
                     if (rdtEmployeeHoliday.Rows.Count == 0)
                     {
-                        //failure to find row - A1.1.6
+                        //failure to find row
                         blnSuccess = false;
                     }
                 }
@@ -669,7 +669,7 @@ namespace BELNETIX
 
                     if (intRowsAffected == 0)
                     {
-                        //failure to delete row - A1.1.7
+                        //failure to delete row
                         blnSuccess = false;
                     }
                 }
