@@ -13,8 +13,7 @@ namespace OBROTOR
 
             if (blnNextTaxYear)
             {
-                DateTime dtmTaxYearStart = (DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart);
-                retValue = dtmTaxYearStart.AddYears(1);
+                retValue = DraleRix.Payroll.clsConstTaxYear.dtmTaxYearStart.AddYears(1);
                 vintTaxWM -= 12;
             }
             else
