@@ -18,13 +18,13 @@ namespace BELNETIX
         /// </summary>
         public bool SelectRow(int vintPK, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -39,7 +39,7 @@ namespace BELNETIX
 
                 if (rdtPortalPaySMP.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
 
@@ -48,18 +48,18 @@ namespace BELNETIX
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                bol = false;
+                blnSuccess = false;
                 // A bare throw keeps the original stack trace; the flag set above is never
                 // returned.
                 throw;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End SelectRow
 
 
@@ -68,13 +68,13 @@ namespace BELNETIX
 
         public bool SelectRowByPay(int vintFK, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -88,7 +88,7 @@ namespace BELNETIX
 
                 if (rdtPortalPaySMP.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
 
@@ -97,16 +97,16 @@ namespace BELNETIX
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End SelectRowByPay
 
         /// <summary>
@@ -114,13 +114,13 @@ namespace BELNETIX
         /// </summary>
         public bool SelectRows(ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -133,7 +133,7 @@ namespace BELNETIX
 
                 if (rdtPortalPaySMP.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
@@ -141,15 +141,15 @@ namespace BELNETIX
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw;
             }
-            return bol;
+            return blnSuccess;
         }    // End SelectRows
 
     }

@@ -22,7 +22,7 @@ namespace BELNETIX
         /// </summary>
         public bool SelectRow(int vintPK, ref dstPrinterReport.tblPrinterReportDataTable rdtPrinterReport)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
@@ -30,7 +30,7 @@ namespace BELNETIX
                 clsConnection Conn = new clsConnection();
                 // The result of GetConnectionString is overwritten later, so a false here does not
                 // by itself make this method return false.
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -46,7 +46,7 @@ namespace BELNETIX
                 // False here means no row was found, not an error; errors arrive as exceptions.
                 if (rdtPrinterReport.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 // Close runs only on success. If the reader or Open throws, the connection is not
@@ -55,17 +55,17 @@ namespace BELNETIX
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 // Rethrowing with "throw exc" resets the stack trace to this method.
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End  SelectRow
 
 
@@ -77,13 +77,13 @@ namespace BELNETIX
         /// </summary>
         public bool SelectRows(ref dstPrinterReport.tblPrinterReportDataTable rdtPrinterReport)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -100,22 +100,22 @@ namespace BELNETIX
                 // failure by the result alone; failures throw.
                 if (rdtPrinterReport.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
         }    // End SelectRows
 
         /// <summary>
@@ -125,14 +125,14 @@ namespace BELNETIX
         /// </summary>
         public bool DeleteRow(int vintPK)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             int intRowsAffected = 0;
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -147,22 +147,22 @@ namespace BELNETIX
                 // ExecuteNonQuery returns -1 and this check never sees 0.
                 if (intRowsAffected == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
 
         }    // End  DeleteRow
 
@@ -173,14 +173,14 @@ namespace BELNETIX
         /// </summary>
         public bool DeleteRows()
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             int intRowsAffected = 0;
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -194,22 +194,22 @@ namespace BELNETIX
                 // wrong.
                 if (intRowsAffected == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
         }    // End  DeleteRows
 
         /// <summary>
@@ -220,7 +220,7 @@ namespace BELNETIX
         public bool InsertRow(dstPrinterReport.tblPrinterReportRow vdrPrinterReport, ref int rintPKRowJustInserted)
         {
 
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             clsDALPrinterReportParameter dalParameter = new clsDALPrinterReportParameter();
@@ -228,7 +228,7 @@ namespace BELNETIX
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -249,16 +249,16 @@ namespace BELNETIX
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End InsertRow
 
         /// <summary>
@@ -271,7 +271,7 @@ namespace BELNETIX
         public bool InsertRow(dstPrinterReport.tblPrinterReportRow vdrPrinterReport, ref int rintPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
 
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             clsDALPrinterReportParameter dalParameter = new clsDALPrinterReportParameter();
 
@@ -293,16 +293,16 @@ namespace BELNETIX
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End InsertRow
 
         /// <summary>
@@ -312,7 +312,7 @@ namespace BELNETIX
         /// </summary>
         public bool UpdateRow(dstPrinterReport.tblPrinterReportRow vdrPrinterReport)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             int intRowsAffected = 0;
@@ -321,7 +321,7 @@ namespace BELNETIX
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -339,23 +339,23 @@ namespace BELNETIX
                 // exception.
                 if (intRowsAffected == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End UpdateRow
 
         /// <summary>
@@ -366,7 +366,7 @@ namespace BELNETIX
         /// </summary>
         public bool UpdateRow(dstPrinterReport.tblPrinterReportRow vdrPrinterReport, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             int intRowsAffected = 0;
             clsDALPrinterReportParameter dalParameter = new clsDALPrinterReportParameter();
@@ -387,23 +387,23 @@ namespace BELNETIX
 
                 if (intRowsAffected == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException SQLexc)
             {
-                bol = false;
+                blnSuccess = false;
                 // A bare throw keeps the stack trace, unlike the connection-opening methods, which
                 // use "throw exc".
                 throw;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw;
             }
 
-            return bol;
+            return blnSuccess;
         }    // End UpdateRow
 
         /// <summary>
@@ -413,13 +413,13 @@ namespace BELNETIX
         /// </summary>
         public bool SelectByFKPrinter(int vintFK, ref dstPrinterReport.tblPrinterReportDataTable rdtPrinterReport)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -434,22 +434,22 @@ namespace BELNETIX
 
                 if (rdtPrinterReport.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
         }    // End SelectByFKPrinter
 
         /// <summary>
@@ -459,13 +459,13 @@ namespace BELNETIX
         /// </summary>
         public bool SelectByFKReport(int vintFK, ref dstPrinterReport.tblPrinterReportDataTable rdtPrinterReport)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -480,22 +480,22 @@ namespace BELNETIX
 
                 if (rdtPrinterReport.Rows.Count == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
         }    // End SelectByFKReport
 
         /// <summary>
@@ -505,14 +505,14 @@ namespace BELNETIX
         /// </summary>
         public bool DeleteByFKPrinter(int vintFK)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             int intRowsAffected = 0;
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -527,22 +527,22 @@ namespace BELNETIX
                 // when the printer had none.
                 if (intRowsAffected == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
 
         }    // End  DeleteByFKPrinter
 
@@ -553,14 +553,14 @@ namespace BELNETIX
         /// </summary>
         public bool DeleteByFKReport(int vintFK)
         {
-            bool bol = true;
+            bool blnSuccess = true;
             string strStoredProcedure = "";
             string strConn = "";
             int intRowsAffected = 0;
             try
             {
                 clsConnection Conn = new clsConnection();
-                bol = Conn.GetConnectionString(ref strConn);
+                blnSuccess = Conn.GetConnectionString(ref strConn);
                 SqlConnection cnn = new SqlConnection(strConn);
                 SqlCommand cmd = new SqlCommand();
                 cmd.CommandType = CommandType.StoredProcedure;
@@ -575,22 +575,22 @@ namespace BELNETIX
                 // when the report had none.
                 if (intRowsAffected == 0)
                 {
-                    bol = false;
+                    blnSuccess = false;
                 }
 
                 cnn.Close();
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
             catch (System.Exception exc)
             {
-                bol = false;
+                blnSuccess = false;
                 throw exc;
             }
-            return bol;
+            return blnSuccess;
 
         }    // End  DeleteByFKReport
 

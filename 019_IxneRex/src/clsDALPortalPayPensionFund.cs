@@ -19,7 +19,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectRow(long vlngWPK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -30,7 +30,7 @@ namespace IxneRex
 				// A false from GetConnectionString is kept as the return value even though the
 				// call still goes ahead. Only the row checks below can change it, and they only
 				// set it to false, never back to true.
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -53,7 +53,7 @@ namespace IxneRex
 					// had rows never yields false here, even when the procedure returned nothing.
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -61,16 +61,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectRow
 
 		/// <summary>
@@ -79,7 +79,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectRows(ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -87,7 +87,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -106,7 +106,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -114,16 +114,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectRows
 
 		/// <summary>
@@ -132,7 +132,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteRow(long vlngWPK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -141,7 +141,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -167,7 +167,7 @@ namespace IxneRex
 					// not 0, so it reports true. Rows changed by triggers are also counted.
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -176,15 +176,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteRow
 
 		/// <summary>
@@ -193,7 +193,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteRows()
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -202,7 +202,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -223,7 +223,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -232,15 +232,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteRows
 
 		/// <summary>
@@ -249,7 +249,7 @@ namespace IxneRex
 		/// </summary>
 		public bool InsertRow(dstPortalPayPensionFund.tblPortalPayPensionFundRow vdrPortalPayPensionFund, ref long rlngWPKRowJustInserted)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			clsDALPortalPayPensionFundParameter lclsDALPortalPayPensionFundParameter = new clsDALPortalPayPensionFundParameter();
@@ -258,7 +258,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmInsert = new SqlCommand();
@@ -292,15 +292,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //InsertRow
 
 		/// <summary>
@@ -310,7 +310,7 @@ namespace IxneRex
 		/// </summary>
 		public bool InsertRow(dstPortalPayPensionFund.tblPortalPayPensionFundRow vdrPortalPayPensionFund, ref long rlngWPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			clsDALPortalPayPensionFundParameter lclsDALPortalPayPensionFundParameter = new clsDALPortalPayPensionFundParameter();
 
@@ -338,15 +338,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //InsertRow
 
 		/// <summary>
@@ -462,7 +462,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectByWFKPortalPay(long vlngWFK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -470,7 +470,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -489,7 +489,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -497,21 +497,21 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectByWFKPortalPay
 
 		public bool SelectByFKPay(int vintFK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -519,7 +519,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -538,7 +538,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -546,16 +546,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectByFKPay
 
 		/// <summary>
@@ -564,7 +564,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectByWFKPortalPensionFund(long vlngWFK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -572,7 +572,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -591,7 +591,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -599,16 +599,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectByWFKPortalPensionFund
 
 		/// <summary>
@@ -617,7 +617,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectByWFKPortalPaymentSource(long vlngWFK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -625,7 +625,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -644,7 +644,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -652,16 +652,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectByWFKPortalPaymentSource
 
 		/// <summary>
@@ -670,7 +670,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectByWFKPortalAEGroup(long vlngWFK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -678,7 +678,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -697,7 +697,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -705,16 +705,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectByWFKPortalAEGroup
 
 		/// <summary>
@@ -723,7 +723,7 @@ namespace IxneRex
 		/// </summary>
 		public bool SelectByWFKPortalRegistration(long vlngWFK, ref dstPortalPayPensionFund.tblPortalPayPensionFundDataTable rdtPortalPayPensionFund)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 
@@ -731,7 +731,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmSelect = new SqlCommand();
@@ -750,7 +750,7 @@ namespace IxneRex
 					rdtPortalPayPensionFund.Load(cmmSelect.ExecuteReader());
 					if (rdtPortalPayPensionFund.Rows.Count == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 					//Close Db connection
 					cnn.Close();
@@ -758,16 +758,16 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
 				DataRow[] dtr = rdtPortalPayPensionFund.GetErrors();
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //SelectByWFKPortalRegistration
 
 		/// <summary>
@@ -776,7 +776,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteByWFKPortalPay(long vlngWFK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -785,7 +785,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -807,7 +807,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -816,20 +816,20 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteByWFKPortalPay
 
 		public bool DeleteByFKPay(int vintFK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -838,7 +838,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -860,7 +860,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -869,15 +869,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteByFKPay
 
 		/// <summary>
@@ -886,7 +886,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteByWFKPortalPensionFund(long vlngWFK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -895,7 +895,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -917,7 +917,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -926,15 +926,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteByWFKPortalPensionFund
 
 		/// <summary>
@@ -943,7 +943,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteByWFKPortalPaymentSource(long vlngWFK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -952,7 +952,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -974,7 +974,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -983,15 +983,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteByWFKPortalPaymentSource
 
 		/// <summary>
@@ -1000,7 +1000,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteByWFKPortalAEGroup(long vlngWFK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -1009,7 +1009,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -1031,7 +1031,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -1040,15 +1040,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteByWFKPortalAEGroup
 
 		/// <summary>
@@ -1057,7 +1057,7 @@ namespace IxneRex
 		/// </summary>
 		public bool DeleteByWFKPortalRegistration(long vlngWFK)
 		{
-			bool functionReturnValue = true;
+			bool blnRtn = true;
 			string strSQLCall = "";
 			string strConn = "";
 			int intRows = 0;
@@ -1066,7 +1066,7 @@ namespace IxneRex
 			try
 			{
 				clsConnection lclsConnection = new clsConnection();
-				functionReturnValue = lclsConnection.GetConnectionString(ref strConn);
+				blnRtn = lclsConnection.GetConnectionString(ref strConn);
 				using (SqlConnection cnn = new SqlConnection(strConn))
 				{
 					SqlCommand cmmDelete = new SqlCommand();
@@ -1088,7 +1088,7 @@ namespace IxneRex
 					intRows = cmmDelete.ExecuteNonQuery();
 					if (intRows == 0)
 					{
-						functionReturnValue = false;
+						blnRtn = false;
 					}
 
 					//Close db connection
@@ -1097,15 +1097,15 @@ namespace IxneRex
 			} //try
 			catch (SqlException SQLex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw SQLex;
 			} //catch SQLex
 			catch (Exception Ex)
 			{
-				functionReturnValue = false;
+				blnRtn = false;
 				throw Ex;
 			} //catch Ex
-			return functionReturnValue;
+			return blnRtn;
 		} //DeleteByWFKPortalRegistration
 
 	} //clsDALPortalPayPensionFund
