@@ -39,7 +39,7 @@ namespace IxneRex
         {
             // Is true whenever the method returns. Failures are rethrown, so this flag is never
             // returned as false.
-            Boolean p = true;
+            Boolean blnSuccess = true;
             try
             {
                 // Only an update binds the record key, and it binds it as @lngPK. An insert
@@ -218,16 +218,16 @@ namespace IxneRex
 
             catch (SqlException ex)
             {
-                p = false;
+                blnSuccess = false;
                 throw ex;
             }
 
             catch (Exception ex)
             {
-                p = false;
+                blnSuccess = false;
                 throw ex;
             }
-            return p;
+            return blnSuccess;
         }   //Function
     }   //clsDALPortalPayHolidayParameter
 }   //IxneRex

@@ -38,7 +38,7 @@ namespace IxneRex
         {
             // Stays true on every normal return. Any failure leaves through an exception, so
             // callers never see false from this method.
-            Boolean p = true;
+            Boolean blnSuccess = true;
             try
             {
                 // Only an update gets the row key. An insert leaves it out, so the command text
@@ -109,16 +109,16 @@ namespace IxneRex
 
             catch (SqlException ex)
             {
-                p = false;
+                blnSuccess = false;
                 throw ex;
             }
 
             catch (Exception ex)
             {
-                p = false;
+                blnSuccess = false;
                 throw ex;
             }
-            return p;
+            return blnSuccess;
         }   //Function
     }   //clsDALPortalPaymentSourceParameter
 }   //IxneRex
