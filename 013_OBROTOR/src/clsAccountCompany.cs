@@ -19,35 +19,35 @@ namespace OBROTOR
         /// </summary>
         public bool InsertRow(dstAccountCompany.tblAccountCompanyRow vdrAccountCompany, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool mblnSuccess = true;
-            clsDALAccountCompany mclsDALAccountCompany = new clsDALAccountCompany();
-            clsAccountCompanyValidate mclsAccountCompanyValidate = new clsAccountCompanyValidate();
+            bool blnSuccess = true;
+            clsDALAccountCompany objDALAccountCompany = new clsDALAccountCompany();
+            clsAccountCompanyValidate objAccountCompanyValidate = new clsAccountCompanyValidate();
 
             try 
             {
                 // rlsBLLMessage is shared with the validator, so messages already in the list when
                 // the call starts can also make validation fail.
-                if (mclsAccountCompanyValidate.ValidateAccountCompany(vdrAccountCompany, ref rlsBLLMessage) == true) 
+                if (objAccountCompanyValidate.ValidateAccountCompany(vdrAccountCompany, ref rlsBLLMessage) == true) 
                 {
-                    mblnSuccess = mclsDALAccountCompany.InsertRow(vdrAccountCompany, ref rintPKRowJustInserted);
+                    blnSuccess = objDALAccountCompany.InsertRow(vdrAccountCompany, ref rintPKRowJustInserted);
                 }
                 else 
                 {
-                    mblnSuccess = false;
+                    blnSuccess = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException ex)
             {
-                mblnSuccess = false;
+                blnSuccess = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                mblnSuccess = false;
+                blnSuccess = false;
                 throw ex;
             }
 
-            return mblnSuccess;
+            return blnSuccess;
         }
     }
 }

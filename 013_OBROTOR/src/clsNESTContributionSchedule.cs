@@ -19,34 +19,34 @@ namespace OBROTOR
         public bool InsertRow(dstNESTContributionSchedule.tblNESTContributionScheduleRow vdrNESTContributionSchedule, ref int rintPKRowJustInserted,
                                      ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool rblnReturn = true;
-            clsDALNESTContributionSchedule rclsDALNESTContributionSchedule = new clsDALNESTContributionSchedule();
-            clsNESTContributionScheduleValidate rclsNESTContributionScheduleValidate = new clsNESTContributionScheduleValidate();
+            bool blnReturn = true;
+            clsDALNESTContributionSchedule objDALNESTContributionSchedule = new clsDALNESTContributionSchedule();
+            clsNESTContributionScheduleValidate objNESTContributionScheduleValidate = new clsNESTContributionScheduleValidate();
             try
             {
                 // If validation fails, the DAL is never called, rintPKRowJustInserted keeps its
                 // incoming value, and false is returned. The caller should read rlsBLLMessage to
                 // see why.
-                if (rclsNESTContributionScheduleValidate.ValidateNESTContributionSchedule(vdrNESTContributionSchedule, ref rlsBLLMessage))
+                if (objNESTContributionScheduleValidate.ValidateNESTContributionSchedule(vdrNESTContributionSchedule, ref rlsBLLMessage))
                 {
-                    rblnReturn = rclsDALNESTContributionSchedule.InsertRow(vdrNESTContributionSchedule, ref rintPKRowJustInserted);
+                    blnReturn = objDALNESTContributionSchedule.InsertRow(vdrNESTContributionSchedule, ref rintPKRowJustInserted);
                 }
                 else
                 {
-                    rblnReturn = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException SQLex)
             {
-                rblnReturn = false;
+                blnReturn = false;
                 throw SQLex;
             }
             catch (Exception Ex)
             {
-                rblnReturn = false;
+                blnReturn = false;
                 throw Ex;
             }
-            return rblnReturn;
+            return blnReturn;
         }
     }
 }

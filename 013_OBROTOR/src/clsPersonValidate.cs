@@ -14,27 +14,27 @@ namespace OBROTOR
         /// </summary>
         public bool ValidatePerson(dstPerson.tblPersonRow vdrPerson, ref List<clsBLLMessage> rlsBLLError)
         {
-            bool mblnValidPerson = true;
+            bool blnValidPerson = true;
 
             try
             {
                 if (rlsBLLError.Count > 0)
                 {
-                    mblnValidPerson = false;
+                    blnValidPerson = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException ex)
             {
-                mblnValidPerson = false;
+                blnValidPerson = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                mblnValidPerson = false;
+                blnValidPerson = false;
                 throw ex;
             }
 
-            return mblnValidPerson;
+            return blnValidPerson;
         }
     }
 }

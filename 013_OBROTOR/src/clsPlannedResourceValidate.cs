@@ -15,27 +15,27 @@ namespace OBROTOR
         /// </summary>
         public bool ValidatePlannedResource(dstPlannedResource.tblPlannedResourceRow vdrPlannedResource, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool mblnValidPlannedResource = true;
+            bool blnValidPlannedResource = true;
 
             try
             {
                 if (rlsBLLMessage.Count > 0)
                 {
-                    mblnValidPlannedResource = false;
+                    blnValidPlannedResource = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException ex)
             {
-                mblnValidPlannedResource = false;
+                blnValidPlannedResource = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                mblnValidPlannedResource = false;
+                blnValidPlannedResource = false;
                 throw ex;
             }
 
-            return mblnValidPlannedResource;
+            return blnValidPlannedResource;
         }
     }
 }

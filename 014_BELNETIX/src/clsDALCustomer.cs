@@ -19,27 +19,27 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectRow (int vintPK, ref dstCustomer.tblCustomerDataTable rdtCustomer)
 		{
-			bool vblnRetVal = true;
-			string vstrSQLSections="";
-            string vstrConnectionString = "";
+			bool blnRetVal = true;
+			string strSQLSections="";
+            string strConnectionString = "";
 			
 			try
 			{
 				//Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 
 				//Stored Procedure
 				SqlCommand cmdSelectRow=new SqlCommand();
 				cmdSelectRow.CommandType=CommandType.StoredProcedure;
-				vstrSQLSections="spSelect1Customer";
-				cmdSelectRow.CommandText=vstrSQLSections;
+				strSQLSections="spSelect1Customer";
+				cmdSelectRow.CommandText=strSQLSections;
 				cmdSelectRow.Parameters.Add("@lngPK",SqlDbType.Int).Value=vintPK;
-				cmdSelectRow.Connection=vcnnConnection;
+				cmdSelectRow.Connection=cnnConnection;
 								
 				//Open connection,fill dataset and close
-				vcnnConnection.Open();
+				cnnConnection.Open();
 				try
 				{
 					// Load merges into rdtCustomer rather than replacing it, so rows already in the
@@ -49,25 +49,25 @@ namespace BELNETIX
 
 	                if (rdtCustomer.Rows.Count == 0)
 	                {
-	                    vblnRetVal = false;
+	                    blnRetVal = false;
 	                }
 				}
 				finally
 				{
-					vcnnConnection.Close();
+					cnnConnection.Close();
 				}
 			}
 			catch (SqlException exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			catch (Exception exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
-			return vblnRetVal;
+			return blnRetVal;
 		}
 
 		/// <summary>
@@ -76,50 +76,50 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectRows (ref dstCustomer.tblCustomerDataTable rdtCustomer)
 		{
-			bool vblnRetVal = true;
-			string vstrSQLSections="";
-            string vstrConnectionString = "";
+			bool blnRetVal = true;
+			string strSQLSections="";
+            string strConnectionString = "";
 			
 			try
 			{
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 				
 				//Stored Procedure
 				SqlCommand cmdSelectRows=new SqlCommand();
 				cmdSelectRows.CommandType=CommandType.StoredProcedure;
-				vstrSQLSections="spSelectAllCustomer";
-				cmdSelectRows.CommandText=vstrSQLSections;
-				cmdSelectRows.Connection=vcnnConnection;
+				strSQLSections="spSelectAllCustomer";
+				cmdSelectRows.CommandText=strSQLSections;
+				cmdSelectRows.Connection=cnnConnection;
 								
 				//Open connection,fill dataset and close
-				vcnnConnection.Open();
+				cnnConnection.Open();
 				try
 				{
 					rdtCustomer.Load(cmdSelectRows.ExecuteReader());
 
 	                if (rdtCustomer.Rows.Count == 0)
 	                {
-	                    vblnRetVal = false;
+	                    blnRetVal = false;
 	                }
 				}
 				finally
 				{
-					vcnnConnection.Close();
+					cnnConnection.Close();
 				}
 			}
             catch (SqlException exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
             catch (Exception exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
-			return vblnRetVal;
+			return blnRetVal;
 		}
 
 		/// <summary>
@@ -128,56 +128,56 @@ namespace BELNETIX
 		/// </summary>
 		public bool DeleteRow (int vintPK)
 		{
-			bool vblnRetVal = true;
-			string vstrSQLSections="";
-            string vstrConnectionString = "";
-            int vintRowsAffect = 0;
+			bool blnRetVal = true;
+			string strSQLSections="";
+            string strConnectionString = "";
+            int intRowsAffect = 0;
             
 			try
 			{
                 //Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 				
 				//Stored Procedure
 				SqlCommand cmdDeleteRow=new SqlCommand();
 				cmdDeleteRow.CommandType=CommandType.StoredProcedure;
-				vstrSQLSections="spDelete1Customer";
-				cmdDeleteRow.CommandText=vstrSQLSections;
+				strSQLSections="spDelete1Customer";
+				cmdDeleteRow.CommandText=strSQLSections;
 				cmdDeleteRow.Parameters.Add("@lngPK",SqlDbType.Int).Value=vintPK;
-				cmdDeleteRow.Connection=vcnnConnection;
+				cmdDeleteRow.Connection=cnnConnection;
 				
 				//Open connection, execute and close
-				vcnnConnection.Open();
+				cnnConnection.Open();
 				try
 				{
 	                // If the procedure runs with SET NOCOUNT ON, ExecuteNonQuery returns -1, and the
 	                // zero check below treats that as success.
-	                vintRowsAffect = cmdDeleteRow.ExecuteNonQuery();
+	                intRowsAffect = cmdDeleteRow.ExecuteNonQuery();
 
-	                if (vintRowsAffect == 0)
+	                if (intRowsAffect == 0)
 	                {
-	                    vblnRetVal = false;
+	                    blnRetVal = false;
 	                }
 				}
 				finally
 				{
-					vcnnConnection.Close();
+					cnnConnection.Close();
 				}
 			}
 			catch (SqlException exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			catch (Exception exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			
-			return vblnRetVal;
+			return blnRetVal;
 		}
 
 		/// <summary>
@@ -186,53 +186,53 @@ namespace BELNETIX
 		/// </summary>
 		public bool DeleteRows ()
 		{
-			bool vblnRetVal = true;
-			string vstrSQLSections="";
-            string vstrConnectionString = "";
-            int vintRowsAffect = 0;
+			bool blnRetVal = true;
+			string strSQLSections="";
+            string strConnectionString = "";
+            int intRowsAffect = 0;
 
 			try
 			{
 				//Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 				
 				//Stored Procedure
 				SqlCommand cmdDeleteRows=new SqlCommand();
 				cmdDeleteRows.CommandType=CommandType.StoredProcedure;
-				vstrSQLSections="spDeleteAllCustomer";
-				cmdDeleteRows.CommandText=vstrSQLSections;
-				cmdDeleteRows.Connection=vcnnConnection;
+				strSQLSections="spDeleteAllCustomer";
+				cmdDeleteRows.CommandText=strSQLSections;
+				cmdDeleteRows.Connection=cnnConnection;
 				
 				//Open connection, execute and close
-				vcnnConnection.Open();
+				cnnConnection.Open();
 				try
 				{
-	                vintRowsAffect = cmdDeleteRows.ExecuteNonQuery();
+	                intRowsAffect = cmdDeleteRows.ExecuteNonQuery();
 
-	                if (vintRowsAffect == 0)
+	                if (intRowsAffect == 0)
 	                {
-	                    vblnRetVal = false;
+	                    blnRetVal = false;
 	                }
 				}
 				finally
 				{
-	                vcnnConnection.Close();
+	                cnnConnection.Close();
 				}
 			}
 			catch (SqlException exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			catch (Exception exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			
-			return vblnRetVal;
+			return blnRetVal;
 		}
 
 		/// <summary>
@@ -241,32 +241,32 @@ namespace BELNETIX
 		public bool InsertRow (dstCustomer.tblCustomerRow vdrCustomer, 
 			ref int rintPKRowJustInserted)
 		{
-			bool vblnRetVal = true;
-			string vstrSQLSections="";
-            string vstrConnectionString = "";
+			bool blnRetVal = true;
+			string strSQLSections="";
+            string strConnectionString = "";
 
-            clsDALCustomerParameter vobjParameter = new clsDALCustomerParameter();
+            clsDALCustomerParameter objParameter = new clsDALCustomerParameter();
 			
 			try
 			{
 				//Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 
 				//Stored Procedure
 				SqlCommand cmdInsertRow=new SqlCommand();
 				cmdInsertRow.CommandType=CommandType.StoredProcedure;
-				vstrSQLSections="spInsertCustomer";
-				cmdInsertRow.CommandText=vstrSQLSections;
+				strSQLSections="spInsertCustomer";
+				cmdInsertRow.CommandText=strSQLSections;
 
 				//Parameters
-                vobjParameter.SetParameter(ref cmdInsertRow, vdrCustomer, clsEnum.enmSQLOperation.Insert);
+                objParameter.SetParameter(ref cmdInsertRow, vdrCustomer, clsEnum.enmSQLOperation.Insert);
 
-				cmdInsertRow.Connection=vcnnConnection;
+				cmdInsertRow.Connection=cnnConnection;
 				
 				//Open connection, execute and close
-				vcnnConnection.Open();
+				cnnConnection.Open();
 				try
 				{
 					// The first column of the first row returned must be an int. A null result makes
@@ -277,21 +277,21 @@ namespace BELNETIX
 				}
 				finally
 				{
-					vcnnConnection.Close();
+					cnnConnection.Close();
 				}
 			}
 			catch (SqlException exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			catch (Exception exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			
-			return vblnRetVal;
+			return blnRetVal;
 		}
 
         /// <summary>
@@ -301,21 +301,21 @@ namespace BELNETIX
         public bool InsertRow(dstCustomer.tblCustomerRow vdrCustomer,
             ref int rintPKRowJustInserted, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool vblnRetVal = true;
-            string vstrSQLSections = "";
+            bool blnRetVal = true;
+            string strSQLSections = "";
 
-            clsDALCustomerParameter vobjParameter = new clsDALCustomerParameter();
+            clsDALCustomerParameter objParameter = new clsDALCustomerParameter();
 
             try
             {
                 //Stored Procedure
                 SqlCommand cmdInsertRow = new SqlCommand();
                 cmdInsertRow.CommandType = CommandType.StoredProcedure;
-                vstrSQLSections = "spInsertCustomer";
-                cmdInsertRow.CommandText = vstrSQLSections;
+                strSQLSections = "spInsertCustomer";
+                cmdInsertRow.CommandText = strSQLSections;
 
                 //Parameters
-                vobjParameter.SetParameter(ref cmdInsertRow, vdrCustomer, clsEnum.enmSQLOperation.Insert);
+                objParameter.SetParameter(ref cmdInsertRow, vdrCustomer, clsEnum.enmSQLOperation.Insert);
 
                 cmdInsertRow.Connection = rcnn;
                 // SqlClient rejects a command on a connection with a pending local transaction
@@ -327,74 +327,74 @@ namespace BELNETIX
             }
             catch (SqlException exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
             catch (Exception exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
 
-            return vblnRetVal;
+            return blnRetVal;
         }
 
 		public bool UpdateRow (dstCustomer.tblCustomerRow vdrCustomer)
 		{
-			bool vblnRetVal = true;
-			string vstrSQLSections="";
-            string vstrConnectionString = "";
-            int vintRowsAffect = 0;
+			bool blnRetVal = true;
+			string strSQLSections="";
+            string strConnectionString = "";
+            int intRowsAffect = 0;
             
-            clsDALCustomerParameter vobjParameter = new clsDALCustomerParameter();
+            clsDALCustomerParameter objParameter = new clsDALCustomerParameter();
 			
 			try
 			{
 				//Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 
 				//Stored Procedure
 				SqlCommand cmdUpdateRow=new SqlCommand();
 				cmdUpdateRow.CommandType=CommandType.StoredProcedure;
-				vstrSQLSections="spUpdateCustomer";
-				cmdUpdateRow.CommandText=vstrSQLSections;
+				strSQLSections="spUpdateCustomer";
+				cmdUpdateRow.CommandText=strSQLSections;
 
 				//Parameters
-                vobjParameter.SetParameter(ref cmdUpdateRow, vdrCustomer, clsEnum.enmSQLOperation.Update);
+                objParameter.SetParameter(ref cmdUpdateRow, vdrCustomer, clsEnum.enmSQLOperation.Update);
 
-				cmdUpdateRow.Connection=vcnnConnection;
+				cmdUpdateRow.Connection=cnnConnection;
 				
 				//Open connection, execute and close
-				vcnnConnection.Open();
+				cnnConnection.Open();
 				try
 				{
 					// The same NOCOUNT rule applies here. A return of -1 passes the zero check.
-					vintRowsAffect=cmdUpdateRow.ExecuteNonQuery();
+					intRowsAffect=cmdUpdateRow.ExecuteNonQuery();
 
-	                if (vintRowsAffect == 0)
+	                if (intRowsAffect == 0)
 	                {
-	                    vblnRetVal = false;
+	                    blnRetVal = false;
 	                }
 				}
 				finally
 				{
-					vcnnConnection.Close();
+					cnnConnection.Close();
 				}
 			}
 			catch (SqlException exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			catch (Exception exc)
 			{
-				vblnRetVal=false;
+				blnRetVal=false;
 				throw exc;
 			}
 			
-			return vblnRetVal;
+			return blnRetVal;
 		}
 
         /// <summary>
@@ -404,100 +404,100 @@ namespace BELNETIX
         public bool UpdateRow(dstCustomer.tblCustomerRow vdrCustomer, 
             ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool vblnRetVal = true;
-            string vstrSQLSections = "";
-            int vintRowsAffect = 0;
+            bool blnRetVal = true;
+            string strSQLSections = "";
+            int intRowsAffect = 0;
 
-            clsDALCustomerParameter vobjParameter = new clsDALCustomerParameter();
+            clsDALCustomerParameter objParameter = new clsDALCustomerParameter();
 
             try
             {
                 //Stored Procedure
                 SqlCommand cmdUpdateRow = new SqlCommand();
                 cmdUpdateRow.CommandType = CommandType.StoredProcedure;
-                vstrSQLSections = "spUpdateCustomer";
-                cmdUpdateRow.CommandText = vstrSQLSections;
+                strSQLSections = "spUpdateCustomer";
+                cmdUpdateRow.CommandText = strSQLSections;
 
                 //Parameters
-                vobjParameter.SetParameter(ref cmdUpdateRow, vdrCustomer, clsEnum.enmSQLOperation.Update);
+                objParameter.SetParameter(ref cmdUpdateRow, vdrCustomer, clsEnum.enmSQLOperation.Update);
 
                 cmdUpdateRow.Connection = rcnn;
                 cmdUpdateRow.Transaction = rtrn;
 
                 //Execute within the caller's transaction
-                vintRowsAffect = cmdUpdateRow.ExecuteNonQuery();
+                intRowsAffect = cmdUpdateRow.ExecuteNonQuery();
 
-                if (vintRowsAffect == 0)
+                if (intRowsAffect == 0)
                 {
-                    vblnRetVal = false;
+                    blnRetVal = false;
                 }
             }
             catch (SqlException)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 // A bare throw keeps the original stack trace of the exception.
                 throw;
             }
             catch (Exception)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw;
             }
 
-            return vblnRetVal;
+            return blnRetVal;
         }
 
         //custom
         public bool SelectByFKCompany(int vintFK, ref dstCustomer.tblCustomerDataTable rdtCustomer)
         {
-            bool vblnRetVal = true;
-            string vstrSQLSections = "";
-            string vstrConnectionString = "";
+            bool blnRetVal = true;
+            string strSQLSections = "";
+            string strConnectionString = "";
 
             try
             {
                 //Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 
                 //Stored Procedure
                 SqlCommand cmdSelectRows = new SqlCommand();
                 cmdSelectRows.CommandType = CommandType.StoredProcedure;
-                vstrSQLSections = "spSelectByFKForCustomerByCompany";
-                cmdSelectRows.CommandText = vstrSQLSections;
+                strSQLSections = "spSelectByFKForCustomerByCompany";
+                cmdSelectRows.CommandText = strSQLSections;
                 // Selects the customers belonging to company key vintFK. Rows already in
                 // rdtCustomer count toward the empty check below.
                 cmdSelectRows.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
-                cmdSelectRows.Connection = vcnnConnection;
+                cmdSelectRows.Connection = cnnConnection;
 
                 //Open connection,fill dataset and close
-                vcnnConnection.Open();
+                cnnConnection.Open();
                 try
                 {
                     rdtCustomer.Load(cmdSelectRows.ExecuteReader());
 
                     if (rdtCustomer.Rows.Count == 0)
                     {
-                        vblnRetVal = false;
+                        blnRetVal = false;
                     }
                 }
                 finally
                 {
-                    vcnnConnection.Close();
+                    cnnConnection.Close();
                 }
             }
             catch (SqlException exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
             catch (Exception exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
-            return vblnRetVal;
+            return blnRetVal;
         }
 
         /// <summary>
@@ -505,56 +505,56 @@ namespace BELNETIX
         /// </summary>
         public bool DeleteByFKCompany(int vintFK)
         {
-            bool vblnRetVal = true;
-            string vstrSQLSections = "";
-            string vstrConnectionString = "";
-            int vintRowsAffect = 0;
+            bool blnRetVal = true;
+            string strSQLSections = "";
+            string strConnectionString = "";
+            int intRowsAffect = 0;
 
             try
             {
                 //Get connection object;
-                clsConnection vobjConnection = new clsConnection();
-                vblnRetVal = vobjConnection.GetConnectionString(ref vstrConnectionString);
-                SqlConnection vcnnConnection = new SqlConnection(vstrConnectionString);
+                clsConnection objConnection = new clsConnection();
+                blnRetVal = objConnection.GetConnectionString(ref strConnectionString);
+                SqlConnection cnnConnection = new SqlConnection(strConnectionString);
 
                 //Stored Procedure
                 SqlCommand cmdDeleteRow = new SqlCommand();
                 cmdDeleteRow.CommandType = CommandType.StoredProcedure;
-                vstrSQLSections = "spDeleteByFKForCustomerByCompany";
-                cmdDeleteRow.CommandText = vstrSQLSections;
+                strSQLSections = "spDeleteByFKForCustomerByCompany";
+                cmdDeleteRow.CommandText = strSQLSections;
                 // The parameter is Int, so vintFK is sent as-is. A key the procedure does not
                 // match simply deletes nothing and yields false.
                 cmdDeleteRow.Parameters.Add("@lngFK", SqlDbType.Int).Value = vintFK;
-                cmdDeleteRow.Connection = vcnnConnection;
+                cmdDeleteRow.Connection = cnnConnection;
 
                 //Open connection, execute and close
-                vcnnConnection.Open();
+                cnnConnection.Open();
                 try
                 {
-                    vintRowsAffect = cmdDeleteRow.ExecuteNonQuery();
+                    intRowsAffect = cmdDeleteRow.ExecuteNonQuery();
 
-                    if (vintRowsAffect == 0)
+                    if (intRowsAffect == 0)
                     {
-                        vblnRetVal = false;
+                        blnRetVal = false;
                     }
                 }
                 finally
                 {
-                    vcnnConnection.Close();
+                    cnnConnection.Close();
                 }
             }
             catch (SqlException exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
             catch (Exception exc)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw exc;
             }
 
-            return vblnRetVal;
+            return blnRetVal;
         }
 		
 	}

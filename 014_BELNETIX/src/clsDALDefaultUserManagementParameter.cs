@@ -15,7 +15,7 @@ namespace BELNETIX
                                  dstDefaultUserManagement.tblDefaultUserManagementRow vdrDefaultUserManagement,
                                  clsEnum.enmSQLOperation venmSQLOperation)
         {
-            bool vblnRetVal = true;
+            bool blnRetVal = true;
 
             try
             {
@@ -140,18 +140,18 @@ namespace BELNETIX
             }
             catch (SqlException ex)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw ex;
             }
             catch (Exception ex)
             {
-                vblnRetVal = false;
+                blnRetVal = false;
                 throw ex;
             }
 
             // Reached only after every parameter was added, so the value returned here is always
             // true.
-            return vblnRetVal;
+            return blnRetVal;
         }
     }
 }

@@ -18,16 +18,16 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectRow(int vintPK, ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
+				clsConnection objConnection = new clsConnection();						
 				// A false from the lookup stays in the result even if the command then succeeds,
 				// because nothing later sets the flag back to true.
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -45,7 +45,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -56,15 +56,15 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Loads every line item into the caller's table. When an empty table is passed in, false
@@ -72,14 +72,14 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectRows(ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -94,7 +94,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -105,15 +105,15 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Deletes the line item with this key.
@@ -121,15 +121,15 @@ namespace BELNETIX
 		public bool DeleteRow(int vintPK)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
                
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);			
 				SqlCommand vcmd = new SqlCommand();								
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -146,7 +146,7 @@ namespace BELNETIX
 					// Zero means no row had this key. That is reported as false, not thrown.
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -156,16 +156,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 		/// <summary>
 		/// Removes every line item in one procedure call, with no filter. False only when the table
@@ -174,15 +174,15 @@ namespace BELNETIX
 		public bool DeleteRows()
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
   
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);	
 				SqlCommand vcmd = new SqlCommand();
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -195,7 +195,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -205,16 +205,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 		/// <summary>
 		/// Inserts the row on its own connection and returns the new key through
@@ -224,15 +224,15 @@ namespace BELNETIX
 , ref int rintPKRowJustInserted)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
-			clsDALInvoiceDetailParameter vobjParameters = new clsDALInvoiceDetailParameter();			
+			clsDALInvoiceDetailParameter objParameters = new clsDALInvoiceDetailParameter();			
 			try
 			{
        
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);				
 				SqlCommand vcmd = new SqlCommand();
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -240,7 +240,7 @@ namespace BELNETIX
 				vcmd.CommandText = strProcedure;
 				// Binds the Insert parameter set. The update methods bind with Update instead, so
 				// the same row can produce different parameters.
-				vobjParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Insert);
+				objParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Insert);
            
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
@@ -260,16 +260,16 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}		
 		/// <summary>
 		/// The same insert, run inside the caller's transaction. The caller owns rcnn and rtrn: the
@@ -281,9 +281,9 @@ namespace BELNETIX
 , ref SqlTransaction rtrn)
 		{			
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
-			clsDALInvoiceDetailParameter vobjParameters = new clsDALInvoiceDetailParameter();			
+			clsDALInvoiceDetailParameter objParameters = new clsDALInvoiceDetailParameter();			
 			try
 			{  
 
@@ -292,7 +292,7 @@ namespace BELNETIX
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
 				strProcedure = "spInsertInvoiceDetail";
 				vcmd.CommandText = strProcedure;
-				vobjParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Insert);
+				objParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Insert);
            
 				vcmd.Connection = rcnn;	
 				// SqlCommand must carry the transaction that is pending on the connection. Without
@@ -304,16 +304,16 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}		
 		/// <summary>
 		/// Updates the row on its own connection. False when the procedure reports zero affected
@@ -322,22 +322,22 @@ namespace BELNETIX
 		public bool UpdateRow(dstInvoiceDetail.tblInvoiceDetailRow vdrInvoiceDetail)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
-			clsDALInvoiceDetailParameter vobjParameters = new clsDALInvoiceDetailParameter();			
+			clsDALInvoiceDetailParameter objParameters = new clsDALInvoiceDetailParameter();			
 			try
 			{
    
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);		
 				SqlCommand vcmd = new SqlCommand();
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
 				strProcedure = "spUpdateInvoiceDetail";
 				vcmd.CommandText = strProcedure;
-				vobjParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Update);
+				objParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Update);
            
 				vcmd.Connection = vcnn;				
 				vcnn.Open();
@@ -346,7 +346,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    
+						blnSuccess = false;    
 					}
 				}
 				finally
@@ -358,16 +358,16 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}
 								
 		/// <summary>
@@ -380,10 +380,10 @@ namespace BELNETIX
 , ref SqlTransaction rtrn)
 		{		
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			int intCommandResult = 0;
-			clsDALInvoiceDetailParameter vobjParameters = new clsDALInvoiceDetailParameter();			
+			clsDALInvoiceDetailParameter objParameters = new clsDALInvoiceDetailParameter();			
 			try
 			{  
 
@@ -392,7 +392,7 @@ namespace BELNETIX
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
 				strProcedure = "spUpdateInvoiceDetail";
 				vcmd.CommandText = strProcedure;
-				vobjParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Update);
+				objParameters.SetParameter(ref vcmd, vdrInvoiceDetail, clsEnum.enmSQLOperation.Update);
            
 				vcmd.Connection = rcnn;	
 				// Must be the transaction pending on rcnn, for the same reason as in the insert
@@ -401,24 +401,24 @@ namespace BELNETIX
 				intCommandResult = vcmd.ExecuteNonQuery();
 				if (intCommandResult == 0)
 				{
-					vblnSuccess = false;    
+					blnSuccess = false;    
 				}
 				
           
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				// A bare throw rethrows with the original stack trace of the exception.
 				throw;				
 			}
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}
 				
 				
@@ -428,14 +428,14 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectByFKInvoice(int vintFK, ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -452,7 +452,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -463,15 +463,15 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Loads the line items of one employee into the caller's table. False only when the table
@@ -479,14 +479,14 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectByFKEmployee(int vintFK, ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -502,7 +502,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -513,15 +513,15 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Loads the line items tied to one addition or deduction. The same empty-table rule
@@ -529,14 +529,14 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectByFKAdditionDeduction(int vintFK, ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -552,7 +552,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -563,29 +563,29 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Loads the line items tied to one billing rate. The same empty-table rule applies.
 		/// </summary>
 		public bool SelectByFKBillingRate(int vintFK, ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -601,7 +601,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -612,15 +612,15 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Loads the line items tied to one pay addition or deduction. The same empty-table rule
@@ -628,14 +628,14 @@ namespace BELNETIX
 		/// </summary>
 		public bool SelectByFKPayAdditionDeduction(int vintFK, ref dstInvoiceDetail.tblInvoiceDetailDataTable rdtInvoiceDetail)
 		{		
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			try
 			{
 
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);
 				
 				
@@ -651,7 +651,7 @@ namespace BELNETIX
 					rdtInvoiceDetail.Load(vcmd.ExecuteReader());
 					if (rdtInvoiceDetail.Rows.Count == 0)
 					{
-						vblnSuccess = false;
+						blnSuccess = false;
 					}
 				}
 				finally
@@ -662,15 +662,15 @@ namespace BELNETIX
 			}
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;				
 			}
 			catch (Exception ErrorExp)
 			{
-                vblnSuccess = false;
+                blnSuccess = false;
 				throw ErrorExp;
 			}
-			return vblnSuccess;
+			return blnSuccess;
 		}
 		/// <summary>
 		/// Deletes all line items of one invoice on its own connection, outside any transaction.
@@ -679,15 +679,15 @@ namespace BELNETIX
 		public bool DeleteByFKInvoice(int vintFK)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
                
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);			
 				SqlCommand vcmd = new SqlCommand();								
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -703,7 +703,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -713,16 +713,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 		/// <summary>
 		/// Deletes all line items of one employee. False when no row matched.
@@ -730,15 +730,15 @@ namespace BELNETIX
 		public bool DeleteByFKEmployee(int vintFK)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
                
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);			
 				SqlCommand vcmd = new SqlCommand();								
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -752,7 +752,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -762,16 +762,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 		/// <summary>
 		/// Deletes all line items tied to one addition or deduction. False when no row matched.
@@ -779,15 +779,15 @@ namespace BELNETIX
 		public bool DeleteByFKAdditionDeduction(int vintFK)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
                
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);			
 				SqlCommand vcmd = new SqlCommand();								
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -801,7 +801,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -811,16 +811,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 		/// <summary>
 		/// Deletes all line items tied to one billing rate. False when no row matched.
@@ -828,15 +828,15 @@ namespace BELNETIX
 		public bool DeleteByFKBillingRate(int vintFK)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
                
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);			
 				SqlCommand vcmd = new SqlCommand();								
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -850,7 +850,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -860,16 +860,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 		/// <summary>
 		/// Deletes all line items tied to one pay addition or deduction. False when no row matched.
@@ -877,15 +877,15 @@ namespace BELNETIX
 		public bool DeleteByFKPayAdditionDeduction(int vintFK)
 		{
 			
-			bool vblnSuccess = true;
+			bool blnSuccess = true;
 			string strProcedure = "";
 			string strConnectionString = "";
 			int intCommandResult = 0;
 			try
 			{
                
-				clsConnection vobjConnection = new clsConnection();						
-				vblnSuccess = vobjConnection.GetConnectionString(ref strConnectionString);
+				clsConnection objConnection = new clsConnection();						
+				blnSuccess = objConnection.GetConnectionString(ref strConnectionString);
 				SqlConnection vcnn = new SqlConnection(strConnectionString);			
 				SqlCommand vcmd = new SqlCommand();								
 				vcmd.CommandType = System.Data.CommandType.StoredProcedure;
@@ -899,7 +899,7 @@ namespace BELNETIX
 					intCommandResult = vcmd.ExecuteNonQuery();
 					if (intCommandResult == 0)
 					{
-						vblnSuccess = false;    //"no rows deleted";
+						blnSuccess = false;    //"no rows deleted";
 					}
 				}
 				finally
@@ -909,16 +909,16 @@ namespace BELNETIX
 			}				
 			catch (System.Data.SqlClient.SqlException SqlSQLErrorExp)
 			{
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw SqlSQLErrorExp;					
 			}				
 			catch (Exception ErrorExp)
 			{	
-				vblnSuccess = false;
+				blnSuccess = false;
 				throw ErrorExp;				
 			}
 			
-			return vblnSuccess;
+			return blnSuccess;
 		}			
 	}
 }

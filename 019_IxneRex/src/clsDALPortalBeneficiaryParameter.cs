@@ -21,7 +21,7 @@ namespace IxneRex
         {
             // As with the company parameters, this is true on every path that returns, and
             // failures surface only as exceptions.
-            Boolean rblnResult = true;
+            Boolean blnResult = true;
             try
             {
                 // set workflow key
@@ -237,17 +237,17 @@ namespace IxneRex
             catch (System.Data.SqlClient.SqlException ex)
             {
                 // The flag change is not observed, because the exception is rethrown.
-                rblnResult = false;
+                blnResult = false;
                 throw ex;
             }
             catch (System.Exception ex)
             {
-                rblnResult = false;
+                blnResult = false;
                 throw ex;
             }
             // Each call adds every parameter name once more, so reuse a command only after
             // clearing its Parameters.
-            return rblnResult;
+            return blnResult;
         }
     }
 }

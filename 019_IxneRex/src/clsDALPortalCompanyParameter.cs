@@ -22,7 +22,7 @@ namespace IxneRex
             // This flag starts true and is never set to false on any path that returns. Both catch
             // blocks rethrow, so a caller gets either true or an exception. The return value never
             // signals failure on its own.
-            Boolean rblnResult = true;
+            Boolean blnResult = true;
             try
             {
                 // set workflow key
@@ -605,17 +605,17 @@ namespace IxneRex
             {
                 // Setting the flag to false here has no effect on the caller, because the
                 // exception is rethrown and the return below is not reached.
-                rblnResult = false;
+                blnResult = false;
                 throw ex;
             }
             catch (System.Exception ex)
             {
-                rblnResult = false;
+                blnResult = false;
                 throw ex;
             }
             // This point is reached only when every parameter was added. Calling the method twice
             // on the same command adds each name twice, so it must be called once per command.
-            return rblnResult;
+            return blnResult;
         }
     }
 }

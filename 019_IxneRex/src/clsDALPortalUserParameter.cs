@@ -159,18 +159,18 @@ namespace IxneRex
         }  
       }
       #region catch
-      catch (SqlException vsqlexception)
+      catch (SqlException sqlexception)
       {
         // Setting the flag before rethrowing has no effect on the caller, because the return below
         // is never reached on this path.
         lblnSetParamOK = false;
-        // Rethrowing with "throw vsqlexception" resets the stack trace to this method.
-        throw vsqlexception;
+        // Rethrowing with "throw sqlexception" resets the stack trace to this method.
+        throw sqlexception;
       }
-      catch (Exception vex)
+      catch (Exception ex)
       {
         lblnSetParamOK = false;
-        throw vex;
+        throw ex;
       }
       return lblnSetParamOK;
       #endregion
