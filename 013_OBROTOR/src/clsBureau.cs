@@ -18,10 +18,10 @@ namespace OBROTOR
         public bool GetBureauRows(ref dstBureau.tblBureauDataTable rdtBureau)
         {
             bool lblnResult = true;
-            clsDALBureau oclsBureau = new clsDALBureau();
+            clsDALBureau objDALBureau = new clsDALBureau();
             try
             {
-                lblnResult = oclsBureau.SelectRows(ref rdtBureau);
+                lblnResult = objDALBureau.SelectRows(ref rdtBureau);
             }
             catch (SqlException SQLexc)
             {
@@ -43,7 +43,7 @@ namespace OBROTOR
         public bool InsertRow(dstBureau.tblBureauRow vdrBureau, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool lblnResult = true;
-            clsDALBureau oclsBureau = new clsDALBureau();
+            clsDALBureau objDALBureau = new clsDALBureau();
             clsBureauValidate oclsBureauValidate = new clsBureauValidate();
             try
             {
@@ -53,7 +53,7 @@ namespace OBROTOR
                 {
                     // rintPKRowJustInserted is set by the data layer and is only meaningful when
                     // this branch runs.
-                    lblnResult = oclsBureau.InsertRow(vdrBureau, ref rintPKRowJustInserted);
+                    lblnResult = objDALBureau.InsertRow(vdrBureau, ref rintPKRowJustInserted);
                 }
                 else
                 {

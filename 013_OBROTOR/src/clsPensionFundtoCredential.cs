@@ -19,16 +19,16 @@ namespace OBROTOR
         public bool InsertRow(dstPensionFundtoCredential.tblPensionFundtoCredentialRow vdrPensionFundtoCredential, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             bool blnRVal = true;
-            clsDALPensionFundtoCredential clsDsPensionFundtoCredential = new clsDALPensionFundtoCredential();
-            clsPensionFundtoCredentialValidate clsBVPensionFundtoCredential = new clsPensionFundtoCredentialValidate();
+            clsDALPensionFundtoCredential objDALPensionFundtoCredential = new clsDALPensionFundtoCredential();
+            clsPensionFundtoCredentialValidate objPensionFundtoCredentialValidate = new clsPensionFundtoCredentialValidate();
 
             try
             {
                 // The validator also receives rlsBLLMessage, so messages already in the list when
                 // it arrives can decide the result.
-                if (clsBVPensionFundtoCredential.ValidatePensionFundtoCredential(vdrPensionFundtoCredential, ref rlsBLLMessage) == true)
+                if (objPensionFundtoCredentialValidate.ValidatePensionFundtoCredential(vdrPensionFundtoCredential, ref rlsBLLMessage) == true)
                 {
-                    blnRVal = clsDsPensionFundtoCredential.InsertRow(vdrPensionFundtoCredential, ref rintPKRowJustInserted);
+                    blnRVal = objDALPensionFundtoCredential.InsertRow(vdrPensionFundtoCredential, ref rintPKRowJustInserted);
                 }
                 else
                 {

@@ -27,9 +27,9 @@ namespace BELNETIX
 
             try
             {
-                clsConnection cnConnection = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnRetValue = cnConnection.GetConnectionString(ref strConnectionString);
+                blnRetValue = objConnection.GetConnectionString(ref strConnectionString);
                 cnMain = new SqlConnection(strConnectionString);
 
                 SqlCommand cmdSQL = new SqlCommand();
@@ -89,9 +89,9 @@ namespace BELNETIX
 
             try
             {
-                clsConnection cnConnection = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnRetValue = cnConnection.GetConnectionString(ref strConnectionString);
+                blnRetValue = objConnection.GetConnectionString(ref strConnectionString);
                 cnMain = new SqlConnection(strConnectionString);
 
                 SqlCommand cmdSQL = new SqlCommand();
@@ -146,9 +146,9 @@ namespace BELNETIX
 
             try
             {
-                clsConnection cnConnection = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnRetValue = cnConnection.GetConnectionString(ref strConnectionString);
+                blnRetValue = objConnection.GetConnectionString(ref strConnectionString);
                 cnMain = new SqlConnection(strConnectionString);
 
                 SqlCommand cmdSQL = new SqlCommand();

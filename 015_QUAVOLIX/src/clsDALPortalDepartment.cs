@@ -27,9 +27,9 @@ namespace BELNETIX
 
             try
             {
-                clsConnection cnConnection = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnRetValue = cnConnection.GetConnectionString(ref strConnectionString);
+                blnRetValue = objConnection.GetConnectionString(ref strConnectionString);
                 cnMain = new SqlConnection(strConnectionString);
 
                 SqlCommand cmdSQL = new SqlCommand();
@@ -85,9 +85,9 @@ namespace BELNETIX
 
             try
             {
-                clsConnection cnConnection = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnRetValue = cnConnection.GetConnectionString(ref strConnectionString);
+                blnRetValue = objConnection.GetConnectionString(ref strConnectionString);
                 cnMain = new SqlConnection(strConnectionString);
 
                 SqlCommand cmdSQL = new SqlCommand();

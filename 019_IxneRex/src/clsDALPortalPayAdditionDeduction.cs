@@ -27,11 +27,11 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
                 // The flag starts as whatever GetConnectionString reports. The checks below can
                 // only lower it to false and never raise it back to true.
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -91,9 +91,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -149,9 +149,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -207,9 +207,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -269,11 +269,11 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
                 // Nothing after this line sets the flag except the catches, so on success
                 // InsertRow returns exactly what GetConnectionString reported.
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -387,8 +387,8 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                clsConnection objConnection = new clsConnection();
+                blnResult = objConnection.GetConnectionString(ref strConnString);
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
 
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -498,9 +498,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -554,9 +554,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -612,9 +612,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -667,9 +667,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -722,9 +722,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -781,9 +781,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -836,9 +836,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -892,9 +892,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -947,9 +947,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
@@ -1002,9 +1002,9 @@ namespace IxneRex
 
             try
             {
-                clsConnection cnnDALConn = new clsConnection();
+                clsConnection objConnection = new clsConnection();
 
-                blnResult = cnnDALConn.GetConnectionString(ref strConnString);
+                blnResult = objConnection.GetConnectionString(ref strConnString);
 
                 SqlConnection sqlCnnPooling = new SqlConnection(strConnString);
                 SqlCommand sqlCmmPooling = new SqlCommand();
