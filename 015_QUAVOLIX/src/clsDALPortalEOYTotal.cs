@@ -23,7 +23,7 @@ namespace BELNETIX
                 clsConnection clsConn = new clsConnection();
                 // blnReturn keeps this flag unless the table is empty after loading.
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                using (System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn))
                 {
 
@@ -37,8 +37,8 @@ namespace BELNETIX
                 cmd.Parameters.Add("@lngPK", System.Data.SqlDbType.Int).Value =
                     vintPK;
 
-                cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
+                cmd.Connection = cnn;
+                cnn.Open();
                 // Load merges into rows already present, so pass a cleared table if the row count
                 // should reflect this call alone.
                 rdtPortalEOYTotal.Load(cmd.ExecuteReader());
@@ -46,7 +46,7 @@ namespace BELNETIX
                 {
                     blnReturn = false; //no rows found
                 }
-                sqlConnection1.Close();
+                cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
@@ -80,7 +80,7 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                using (System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn))
                 {
 
@@ -90,14 +90,14 @@ namespace BELNETIX
                 strSQL = "spxSelectPortalEOYTotalAll";
 
                 cmd.CommandText = strSQL;
-                cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
+                cmd.Connection = cnn;
+                cnn.Open();
                 rdtPortalEOYTotal.Load(cmd.ExecuteReader());
                 if (rdtPortalEOYTotal.Rows.Count == 0)
                 {
                     blnReturn = false; //no rows found
                 }
-                sqlConnection1.Close();
+                cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
@@ -134,7 +134,7 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                using (System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn))
                 {
 
@@ -148,14 +148,14 @@ namespace BELNETIX
                 cmd.Parameters.Add("@lngWFKPortalCompany", System.Data.SqlDbType.BigInt).Value =
                     vlngWFKPortalCompany;
 
-                cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
+                cmd.Connection = cnn;
+                cnn.Open();
                 rdtPortalOYTotal.Load(cmd.ExecuteReader());
                 if (rdtPortalOYTotal.Rows.Count == 0)
                 {
                     blnReturn = false; //no rows found
                 }
-                sqlConnection1.Close();
+                cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
@@ -187,7 +187,7 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                using (System.Data.SqlClient.SqlConnection sqlConnection1 =
+                using (System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn))
                 {
 
@@ -201,15 +201,15 @@ namespace BELNETIX
                 cmd.Parameters.Add("@lngFKCompany", System.Data.SqlDbType.Int).Value =
                     vlngFKCompany;
 
-                cmd.Connection = sqlConnection1;
-                sqlConnection1.Open();
+                cmd.Connection = cnn;
+                cnn.Open();
                 rdtPortalEOYTotals.Load(cmd.ExecuteReader());
                 // Rows already in the table before the call count here too.
                 if (rdtPortalEOYTotals.Rows.Count == 0)
                 {
                     blnReturn = false; //no rows found
                 }
-                sqlConnection1.Close();
+                cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)

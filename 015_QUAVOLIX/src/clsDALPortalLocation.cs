@@ -25,7 +25,7 @@ namespace BELNETIX
                 // The connection string comes back through the ref argument. blnReturn keeps the
                 // returned flag unless the row-count check below sets it to false.
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
+                System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn);
 
                 System.Data.SqlClient.SqlCommand cmd =
@@ -40,10 +40,10 @@ namespace BELNETIX
                 cmd.Parameters.Add("@lngPK", System.Data.SqlDbType.Int).Value =
                     vintPK;
 
-                cmd.Connection = sqlConnection1;
-                using (sqlConnection1)
+                cmd.Connection = cnn;
+                using (cnn)
                 {
-                    sqlConnection1.Open();
+                    cnn.Open();
                     // Load adds to whatever rows the table already holds, so the count below includes
                     // rows from before the call.
                     rdtPortalEOYTotal.Load(cmd.ExecuteReader());
@@ -53,7 +53,7 @@ namespace BELNETIX
                     {
                         blnReturn = false; //no rows found
                     }
-                    sqlConnection1.Close();
+                    cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
@@ -88,7 +88,7 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
+                System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn);
 
                 System.Data.SqlClient.SqlCommand cmd =
@@ -97,16 +97,16 @@ namespace BELNETIX
                 strSQL = "spxSelectPortalEOYTotalAll";
 
                 cmd.CommandText = strSQL;
-                cmd.Connection = sqlConnection1;
-                using (sqlConnection1)
+                cmd.Connection = cnn;
+                using (cnn)
                 {
-                    sqlConnection1.Open();
+                    cnn.Open();
                     rdtPortalEOYTotal.Load(cmd.ExecuteReader());
                     if (rdtPortalEOYTotal.Rows.Count == 0)
                     {
                         blnReturn = false; //no rows found
                     }
-                    sqlConnection1.Close();
+                    cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
@@ -143,7 +143,7 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
+                System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn);
 
                 System.Data.SqlClient.SqlCommand cmd =
@@ -156,16 +156,16 @@ namespace BELNETIX
                 cmd.Parameters.Add("@lngFKCompany", System.Data.SqlDbType.Int).Value =
                     vlngFKCompany;
 
-                cmd.Connection = sqlConnection1;
-                using (sqlConnection1)
+                cmd.Connection = cnn;
+                using (cnn)
                 {
-                    sqlConnection1.Open();
+                    cnn.Open();
                     rdtPortalLocation.Load(cmd.ExecuteReader());
                     if (rdtPortalLocation.Rows.Count == 0)
                     {
                         blnReturn = false; //no rows found
                     }
-                    sqlConnection1.Close();
+                    cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
@@ -201,7 +201,7 @@ namespace BELNETIX
             {
                 clsConnection clsConn = new clsConnection();
                 blnReturn = clsConn.GetConnectionString(ref strConn);
-                System.Data.SqlClient.SqlConnection sqlConnection1 =
+                System.Data.SqlClient.SqlConnection cnn =
                     new System.Data.SqlClient.SqlConnection(strConn);
 
                 System.Data.SqlClient.SqlCommand cmd =
@@ -216,16 +216,16 @@ namespace BELNETIX
                 cmd.Parameters.Add("@lngWFKPortalCompany", System.Data.SqlDbType.BigInt).Value =
                     vlngWFKPortalCompany;
 
-                cmd.Connection = sqlConnection1;
-                using (sqlConnection1)
+                cmd.Connection = cnn;
+                using (cnn)
                 {
-                    sqlConnection1.Open();
+                    cnn.Open();
                     rdtPortalLocation.Load(cmd.ExecuteReader());
                     if (rdtPortalLocation.Rows.Count == 0)
                     {
                         blnReturn = false; //no rows found
                     }
-                    sqlConnection1.Close();
+                    cnn.Close();
                 }
             }
             catch (System.Data.SqlClient.SqlException)
