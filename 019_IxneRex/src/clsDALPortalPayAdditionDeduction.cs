@@ -419,10 +419,10 @@ namespace IxneRex
                     sqlCnnPooling.Close();
                 }
             }
-            catch (SqlException degException)
+            catch (SqlException sqlexcError)
             {
                 blnResult = false;
-                throw (degException);
+                throw (sqlexcError);
             }
             catch (Exception excError)
             {
