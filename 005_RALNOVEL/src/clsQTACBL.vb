@@ -20,7 +20,7 @@ Imports System.Reflection
 
 	''' <summary>
 	''' Every selection reads whole rows: callers read other fields after a key-field selection
-	''' (003 modProcessing.LastYearPay.vb reads FKVariant after qgEntitySelectionFieldsPK).
+	''' (003 modProcessing.LastYearPayLookupsAndConfiguration.vb reads FKVariant after qgEntitySelectionFieldsPK).
 	''' </summary>
 	Public Enum QGoldFieldSelectionEnum
 		qgFieldsAll = 0

@@ -12,7 +12,7 @@ namespace CALLENEX.Tests
         [Fact]
         public void Tax_as_the_migration_calls_it_gives_no_emergency_code()
         {
-            // 003_ZenbeFen/src/modProcessing.Employee.vb: no PIN is set.
+            // 003_ZenbeFen/src/modProcessing.EmployeeTaxYearAndPensionExportLookups.vb: no PIN is set.
             PAYEX objPAYE = new PAYEX();
             objPAYE.PAYErr = 32767;
             objPAYE.PayDate = 200;

@@ -69,7 +69,7 @@ Public Class SourceEntityTests
     Public Sub ListsHoldEveryRowOfTheSystemWideEntities()
         Dim colConfigurations As New clsConfigurations
         ' As modMain.vb:810 calls it, the fourth argument left out; a key-field selection still
-        ' gives the other fields (modProcessing.LastYearPay.vb:467 reads FKVariant).
+        ' gives the other fields (modProcessing.LastYearPayLookupsAndConfiguration.vb:467 reads FKVariant).
         Assert.True(mobjQTACBL.QGoldSelectEntities("Configuration", clsQTACBL.QGoldFieldSelectionEnum.qgEntitySelectionFieldsPK, colConfigurations, , clsQTACBL.QGoldSortOrderEnum.qgNoOrder))
         With colConfigurations(1)
             Assert.Equal(New Object() {mobjDB.Keys("Variant"), True, "C:\P45"}, New Object() {.FKVariant, .ClientCodeSet, .EP45FolderPath})
@@ -140,7 +140,7 @@ Public Class SourceEntityTests
         Assert.Equal(New Object() {1, 1500.5}, New Object() {colPayNIs.Count, colPayNIs(1).NIGrs})
         Assert.Equal(New Object() {1, 100.0, 4.0}, New Object() {colPayAddDeds.Count, colPayAddDeds(1).Amount, colPayAddDeds(1).NumberOfHours})
 
-        ' The collection comes first here, as modProcessing.EmployeeAddDedsAndPensions.vb:571 calls it.
+        ' The collection comes first here, as modProcessing.EmployeeAddDedsPensionsCostingsAndPayHistory.vb:571 calls it.
         Dim colPayHistorys As New clsPayHistorys
         Assert.True(mobjQTACBL.QGoldSelectPayHistoryByEmployee(colPayHistorys, mobjDB.Keys("Smith")))
         Assert.Equal({4, 4}, colPayHistorys.CollectionObj.Cast(Of clsPayHistory).Select(Function(h) h.FKPayFrequency))
