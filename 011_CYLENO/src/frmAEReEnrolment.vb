@@ -211,20 +211,20 @@ Friend Class frmAEReEnrolment
         Dim dtmEarliest As Date
         Dim dtmLatest As Date
         Dim dtmLatestPRPDate As Date
-        Dim dtmTempDate As Date
+        Dim dtmStartDate As Date
         Dim lstSelectedDates As New List(Of clsSelectedDates)
         Dim objPayRuns As New CALDATIX.clsPay
 
         Try
 
-            dtmTempDate = DateAdd(DateInterval.Month, -2, vdtmThreeYearAnniversary)
+            dtmStartDate = DateAdd(DateInterval.Month, -2, vdtmThreeYearAnniversary)
 
-            dtmTempDate = DateAdd(DateInterval.Day, -1, dtmTempDate)
+            dtmStartDate = DateAdd(DateInterval.Day, -1, dtmStartDate)
 
             ' The view starts on the first of the month holding the day before the
             ' two-months-earlier date. For example, an anniversary of 15/06/2020 gives 14/04/2020,
             ' then 01/04/2020. An anniversary of 01/06/2020 gives 31/03/2020, then 01/03/2020.
-            dtmEarliest = New Date(dtmTempDate.Year, dtmTempDate.Month, 1)
+            dtmEarliest = New Date(dtmStartDate.Year, dtmStartDate.Month, 1)
 
             dtmLatest = DateAdd(DateInterval.Month, 3, vdtmThreeYearAnniversary)
 
@@ -245,7 +245,7 @@ Friend Class frmAEReEnrolment
             ' dtmStartDate keeps the unrounded start, not the first of the month.
             ' Calendar_DateChanged sends any date before it back to the default, so the leading
             ' days of the first month are shown but cannot be kept.
-            objCalendar.dtmStartDate = dtmTempDate
+            objCalendar.dtmStartDate = dtmStartDate
             objCalendar.dtmEndDate = dtmLatest
 
             objCalendar.SelectionStart = dtmEarliest
@@ -303,16 +303,16 @@ Friend Class frmAEReEnrolment
         Try
 
             Dim blnDateNotAllowed As Boolean
-            Dim dtmTempDate As Date
+            Dim dtmLatestPRPDate As Date
             Dim objPayRuns As New CALDATIX.clsPay
 
             If Me.Populated Then
 
-                If objPayRuns.GetLatestPayPeriodEndDateByFKCompany(gobjGlobalData.CurrentCompany.PKCompany, dtmTempDate) Then
+                If objPayRuns.GetLatestPayPeriodEndDateByFKCompany(gobjGlobalData.CurrentCompany.PKCompany, dtmLatestPRPDate) Then
 
                     ' A date on or before the latest pay period end is rejected. If the lookup
                     ' returns False, no date is rejected here.
-                    If e.Start <= dtmTempDate Then
+                    If e.Start <= dtmLatestPRPDate Then
 
                         blnDateNotAllowed = True
 
@@ -387,17 +387,17 @@ Friend Class frmAEReEnrolment
 
         Try
 
-            Dim dtmDate As Date
+            Dim dtmLatestPRPDate As Date
             Dim objPayRuns As New CALDATIX.clsPay
 
             If Me.Populated Then
 
                 Me.Dirty = True
 
-                If objPayRuns.GetLatestPayPeriodEndDateByFKCompany(gobjGlobalData.CurrentCompany.PKCompany, dtmDate) Then
+                If objPayRuns.GetLatestPayPeriodEndDateByFKCompany(gobjGlobalData.CurrentCompany.PKCompany, dtmLatestPRPDate) Then
 
                     'Date selected must be from a PR Pay period after latest employee pay date
-                    If objCalendar.SelectionRange.Start > dtmDate Then
+                    If objCalendar.SelectionRange.Start > dtmLatestPRPDate Then
 
                         mdtmThreeYearAnniversary = objCalendar.SelectionRange.Start
                         lblSelectedDate.Text = "Selected Date is " & Format(mdtmThreeYearAnniversary.Day, "00") & "/" & Format(mdtmThreeYearAnniversary.Month, "00") & "/" & mdtmThreeYearAnniversary.Year
