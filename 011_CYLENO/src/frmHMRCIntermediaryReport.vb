@@ -103,19 +103,19 @@ Public Class frmHMRCIntermediaryReport
 
         Dim lobjCompany As New CALDATIX.clsCompany
 
-        Dim ldstCompanies As New BELNETIX.dstCompanyKeyFields.vwCompanyKeyFieldsDataTable
+        Dim ldtbCompanies As New BELNETIX.dstCompanyKeyFields.vwCompanyKeyFieldsDataTable
 
 
         Try
 
             'Populate company grid.
-            lobjCompany.GetCompanyRowsForKeyFields(ldstCompanies, BELNETIX.clsEnum.enmCompanyKeyFieldsOrder.CompanyName_Asc)
+            lobjCompany.GetCompanyRowsForKeyFields(ldtbCompanies, BELNETIX.clsEnum.enmCompanyKeyFieldsOrder.CompanyName_Asc)
 
 
             lobjclsDataGridViewPopulate.dgvControl = Me.dgv
             ' dgvControl has to be set before this call, since the helper is passed in as its own
             ' first argument.
-            lobjclsDataGridViewPopulate.PopulateCompanyKeyFields(lobjclsDataGridViewPopulate, ldstCompanies)
+            lobjclsDataGridViewPopulate.PopulateCompanyKeyFields(lobjclsDataGridViewPopulate, ldtbCompanies)
 
         Catch lobjException As Exception
             gobjMessage.DisplayExceptionError(lobjException)
@@ -146,7 +146,7 @@ Public Class frmHMRCIntermediaryReport
 
         Dim lobjEmployee As New CALDATIX.clsEmployee
 
-        Dim ldstReportData As New BELNETIX.dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable
+        Dim ldtbReportData As New BELNETIX.dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable
 
         Dim lstrPKCompanies As String = ""
         Dim lstrFilename As String = ""
@@ -177,13 +177,13 @@ Public Class frmHMRCIntermediaryReport
                 ldtmToDate = CDate(mecPayDateTo.Text)
 
                 'get report data.
-                lobjEmployee.GetHMRCIntermediaryReport(lstrPKCompanies, ldtmFromDate, ldtmToDate, ldstReportData)
+                lobjEmployee.GetHMRCIntermediaryReport(lstrPKCompanies, ldtmFromDate, ldtmToDate, ldtbReportData)
 
                 'get export filename.
                 lstrExportFname = txtExportFile.Text
 
                 'call method to export to csv file.
-                If lobjExport.ExportToCSV(ldstReportData, lstrExportFname, mlsBLLMessage) = True Then
+                If lobjExport.ExportToCSV(ldtbReportData, lstrExportFname, mlsBLLMessage) = True Then
                     ' The message list is passed on success as well, so any messages ExportToCSV
                     ' added are still shown.
                     mobjNotification.Show("Successfully exported file.", mlsBLLMessage)
