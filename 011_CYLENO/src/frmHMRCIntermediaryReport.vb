@@ -152,7 +152,6 @@ Public Class frmHMRCIntermediaryReport
         Dim lstrFilename As String = ""
 
         Dim lobjExport As New CALDATIX.clsExport
-        Dim lstrExportFname As String = ""
 
         Try
 
@@ -179,11 +178,8 @@ Public Class frmHMRCIntermediaryReport
                 'get report data.
                 lobjEmployee.GetHMRCIntermediaryReport(lstrPKCompanies, ldtmFromDate, ldtmToDate, ldtbReportData)
 
-                'get export filename.
-                lstrExportFname = txtExportFile.Text
-
                 'call method to export to csv file.
-                If lobjExport.ExportToCSV(ldtbReportData, lstrExportFname, mlsBLLMessage) = True Then
+                If lobjExport.ExportToCSV(ldtbReportData, txtExportFile.Text, mlsBLLMessage) = True Then
                     ' The message list is passed on success as well, so any messages ExportToCSV
                     ' added are still shown.
                     mobjNotification.Show("Successfully exported file.", mlsBLLMessage)
@@ -213,7 +209,6 @@ Public Class frmHMRCIntermediaryReport
         Dim lobjRow As DataGridViewRow
         Dim lintCount As Integer = 0
         Dim lstrPKCompanies As String = ""
-        Dim lstrPKCompany As String = ""
 
         Try
 
@@ -226,8 +221,7 @@ Public Class frmHMRCIntermediaryReport
                     ' A row counts whenever its colSelect cell holds any value. If a selected row
                     ' has no key, the exception is shown and the keys and count gathered so far
                     ' are still returned.
-                    lstrPKCompany = lobjRow.Cells("lngPKCompany").Value.ToString
-                    lstrPKCompanies = lstrPKCompanies & lstrPKCompany & ","
+                    lstrPKCompanies = lstrPKCompanies & lobjRow.Cells("lngPKCompany").Value.ToString & ","
                     lintCount = lintCount + 1
                 End If
             Next
