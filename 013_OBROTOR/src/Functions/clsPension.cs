@@ -65,10 +65,10 @@ namespace OBROTOR.Functions
                         // Counted from the base date. Weekly, period 3: the start is base+14 days
                         // and the end is base+20, a 7-day span ending on the last day of week 3.
                         intReferenceDays = ((vintTaxPeriod * 7) - (intNumberOfWeeks * 7));
-                        rdtmStartPRP = new DateTime(2016, 4, 6).AddDays(intReferenceDays);
+                        rdtmStartPRP = clsConstTaxYear.dtmTaxYearStart.AddDays(intReferenceDays);
 
                         intReferenceDays = ((vintTaxPeriod * 7) - 1);
-                        rdtmEndPRP = new DateTime(2016, 4, 6).AddDays(intReferenceDays);
+                        rdtmEndPRP = clsConstTaxYear.dtmTaxYearStart.AddDays(intReferenceDays);
                     }
                 }
                 else
@@ -105,8 +105,8 @@ namespace OBROTOR.Functions
                     }
                     else
                     {
-                        strPRPYearFirst = Convert.ToDateTime("06/04/2016").Year.ToString();
-                        strPRPYearSecond = Convert.ToDateTime("06/04/2016").AddYears(1).Year.ToString();
+                        strPRPYearFirst = Convert.ToDateTime(clsConstTaxYear.strTaxYearStart).Year.ToString();
+                        strPRPYearSecond = Convert.ToDateTime(clsConstTaxYear.strTaxYearStart).AddYears(1).Year.ToString();
                         // Tax periods 1 to 8 fall in the first calendar year of the tax year: the
                         // month number is the period plus 4. Period 1 monthly gives an end in
                         // month 5 and a start in month 4.
