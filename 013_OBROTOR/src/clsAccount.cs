@@ -24,12 +24,12 @@ namespace OBROTOR
             bool blnRetVal = true;
 
             //create reference to DAL object
-            clsDALAccount DAL = new clsDALAccount();
+            clsDALAccount objDALAccount = new clsDALAccount();
 
             try
             {
                 //call DAL select all method
-                blnRetVal = DAL.SelectRows(ref rdtAccount);
+                blnRetVal = objDALAccount.SelectRows(ref rdtAccount);
 
             }
             catch (SqlException Ex)
@@ -61,7 +61,7 @@ namespace OBROTOR
             bool blnRetVal = true;
 
             //create reference to DAL object
-            clsDALAccount DAL = new clsDALAccount();
+            clsDALAccount objDALAccount = new clsDALAccount();
 
             //create reference to Validation class
             clsAccountValidate oclsAccountValidate = new clsAccountValidate();
@@ -75,7 +75,7 @@ namespace OBROTOR
                 if (oclsAccountValidate.ValidateAccount(vdrAccount, ref rlsBLLMessage))
                 {
                     // validation passed so call DAL insert method
-                    blnRetVal = DAL.InsertRow(vdrAccount, ref rintPKRowJustInserted);
+                    blnRetVal = objDALAccount.InsertRow(vdrAccount, ref rintPKRowJustInserted);
                 }
                 else
                 {

@@ -20,11 +20,11 @@ namespace OBROTOR
         {
             Boolean blnRetVal = true;
             clsDALActivity objDALActivity = new clsDALActivity();
-            clsActivityValidate clsActivityValidate = new clsActivityValidate();
+            clsActivityValidate objActivityValidate = new clsActivityValidate();
 
             try
             {
-                if (clsActivityValidate.ValidateActivity(vdrActivity, ref rlsBLLMessage))
+                if (objActivityValidate.ValidateActivity(vdrActivity, ref rlsBLLMessage))
                 {
                     blnRetVal = objDALActivity.InsertRow(vdrActivity, ref rintPKRowJustInserted);
                 }

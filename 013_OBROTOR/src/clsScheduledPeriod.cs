@@ -26,12 +26,12 @@ namespace OBROTOR
 
 			clsDALScheduledPeriod dalScheduledPeriod = new clsDALScheduledPeriod();
 
-			clsScheduledPeriodValidate clsScheduledPeriodValidate = new clsScheduledPeriodValidate();
+			clsScheduledPeriodValidate objScheduledPeriodValidate = new clsScheduledPeriodValidate();
 
 			try
 			{
 
-				if (clsScheduledPeriodValidate.ValidateScheduledPeriod(vdrScheduledPeriod, ref rlsBLLMessage) == true)
+				if (objScheduledPeriodValidate.ValidateScheduledPeriod(vdrScheduledPeriod, ref rlsBLLMessage) == true)
 				{
 
 					blnRetValue = dalScheduledPeriod.InsertRow(vdrScheduledPeriod, ref rintPKRowJustInserted);

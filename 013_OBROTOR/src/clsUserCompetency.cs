@@ -20,15 +20,15 @@ namespace OBROTOR
         {
 
             bool blnRetValue = true;
-            clsDALUserCompetency clsDALUserCompetency = new clsDALUserCompetency();
-            clsUserCompetencyValidate clsUserCompetencyValidate = new clsUserCompetencyValidate();
+            clsDALUserCompetency objDALUserCompetency = new clsDALUserCompetency();
+            clsUserCompetencyValidate objUserCompetencyValidate = new clsUserCompetencyValidate();
             try
             {
                 // rlsBLLMessage is handed on by ref, so any messages the validator records reach
                 // the caller.
-                if (clsUserCompetencyValidate.ValidateUserCompetency(vdrUserCompetency, ref rlsBLLMessage))
+                if (objUserCompetencyValidate.ValidateUserCompetency(vdrUserCompetency, ref rlsBLLMessage))
                 {
-                    blnRetValue = clsDALUserCompetency.InsertRow(vdrUserCompetency, ref rintPKRowJustInserted);
+                    blnRetValue = objDALUserCompetency.InsertRow(vdrUserCompetency, ref rintPKRowJustInserted);
                 }
                 else
                 {
