@@ -52,7 +52,7 @@ namespace OBROTOR
         /// </summary>
         /// <param name="vdrAccount">Row containing data to be inserted</param>
         /// <param name="rintPKRowJustInserted">AutoIncrement value of the row that was just inserted</param>
-        /// <param name="messages">Messages describing results (error or success) of action</param>
+        /// <param name="rlsBLLMessage">Messages describing results (error or success) of action</param>
         /// <returns>Wether insert was successful</returns>
         public bool InsertRow(dstAccount.tblAccountRow vdrAccount, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {

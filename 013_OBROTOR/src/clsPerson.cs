@@ -15,8 +15,8 @@ namespace OBROTOR
         /// <summary>
         /// This method will insert a new row in the person table
         /// </summary>
-        /// <param name="dalPerson">The new person to insert</param>
-        /// <param name="intPKRowJustInserted">
+        /// <param name="vdrPerson">The new person to insert</param>
+        /// <param name="rintPKRowJustInserted">
         /// Primary key of the row just inserted. This will also be populated in the datarow
         /// </param>
         /// <param name="rlsBLLError">A list of the error returned from the validation method</param>
