@@ -15,12 +15,12 @@ Public Class clsImportFromTempEmployee
 #End Region
 
 #Region "PRIVATE MEMBER VARIABLES"
-    Private gobjTALMEVIK1415BL As RALNOVEL.clsQTACBL
+    Private gobjTALMEVIK1516BL As RALNOVEL.clsQTACBL
     Private mcnnQGold As ADODB.Connection
 #End Region
 
     Public Sub New()
-        gobjTALMEVIK1415BL = New RALNOVEL.clsQTACBL
+        gobjTALMEVIK1516BL = New RALNOVEL.clsQTACBL
 
     End Sub
 
