@@ -24,7 +24,7 @@ namespace OBROTOR
 			bool lblnReturnValue = true;
 			try
 			{
-				clsDALCompanyBeneficaryCredential lobjCompanyBeneficaryCredential = new clsDALCompanyBeneficaryCredential();
+				clsDALCompanyBeneficaryCredential lobjDALCompanyBeneficaryCredential = new clsDALCompanyBeneficaryCredential();
 				clsCompanyBeneficaryCredentialValidate lobjValidate = new clsCompanyBeneficaryCredentialValidate();
 				// Validation may add to rlsBLLError, so the caller should pass an empty list or
 				// expect earlier messages to count against this row.
@@ -32,7 +32,7 @@ namespace OBROTOR
 				{
 					// rintPKRowJustInserted is set by the data layer only on this path; after a
 					// failed validation it keeps the caller's value.
-					lblnReturnValue = lobjCompanyBeneficaryCredential.InsertRow(vdrCompanyBeneficaryCredential, ref rintPKRowJustInserted);
+					lblnReturnValue = lobjDALCompanyBeneficaryCredential.InsertRow(vdrCompanyBeneficaryCredential, ref rintPKRowJustInserted);
 				}
 				else
 				{

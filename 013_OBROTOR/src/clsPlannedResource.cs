@@ -18,11 +18,11 @@ namespace OBROTOR
         public Boolean GetPlannedResourceRows(ref dstPlannedResource.tblPlannedResourceDataTable rdtPlannedResource)
         {
             Boolean blnRetValue = true;
-            clsDALPlannedResource objPlannedResource = new clsDALPlannedResource();
+            clsDALPlannedResource objDALPlannedResource = new clsDALPlannedResource();
 
             try
             {
-                blnRetValue = objPlannedResource.SelectRows(ref rdtPlannedResource);
+                blnRetValue = objDALPlannedResource.SelectRows(ref rdtPlannedResource);
             }
             catch (SqlException SQLex)
             {
@@ -46,7 +46,7 @@ namespace OBROTOR
         public Boolean InsertRow(dstPlannedResource.tblPlannedResourceRow vdrPlannedResource, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             Boolean blnRetValue = true;
-            clsDALPlannedResource objPlannedResource = new clsDALPlannedResource();
+            clsDALPlannedResource objDALPlannedResource = new clsDALPlannedResource();
             clsPlannedResourceValidate objPlannedResourceValidate = new clsPlannedResourceValidate();
 
             try
@@ -55,7 +55,7 @@ namespace OBROTOR
                 // the validator's result.
                 if (objPlannedResourceValidate.ValidatePlannedResource(vdrPlannedResource, ref rlsBLLMessage))
                 {
-                    blnRetValue = objPlannedResource.InsertRow(vdrPlannedResource, ref rintPKRowJustInserted);
+                    blnRetValue = objDALPlannedResource.InsertRow(vdrPlannedResource, ref rintPKRowJustInserted);
                 }
                 else
                 {
