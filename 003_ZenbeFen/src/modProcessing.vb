@@ -18,8 +18,8 @@ Partial Module modProcessing
       .DateChanged = Now
       .TimeChanged = TimeOfDay
       .ChangeDescription = "Tables populated by Year End migration from " & gobjGlobalData.SourceDBFile & " database in " & gobjGlobalData.SourceFolder
-      .OldValue = CStr(1)
-      .NewValue = CStr(1)
+      .OldValue = "1"
+      .NewValue = "1"
     End With
 
     ProcessAudit = modTarget.InsertTargetAuditRecord(lobjAudit)
@@ -156,7 +156,7 @@ ErrLabel:
         lobjSourceCompany = vcolSourceCompanys.Item(lintListIndex)
 
         With lobjSourceCompany
-          lblnResult = SelectSourceEmployeesForCompany(CInt(.PKCompany), lblnNewAEs, lobjEmployees)
+          lblnResult = SelectSourceEmployeesForCompany(.PKCompany, lblnNewAEs, lobjEmployees)
           llngTotalEmployees = llngTotalEmployees + lobjEmployees.Count
           lobjEmployees.Clear()
         End With
@@ -209,7 +209,6 @@ ErrLabel:
     Dim lstrMessage As String = ""
     Dim lstrFullStop As String = ""
     Dim lstrSQLCompanyName As String = ""
-    Dim lstrNextCompName As String = ""
 
     rblnCancelled = False
 
@@ -251,8 +250,7 @@ ErrLabel:
           'get rid of any apostrophes...
 
           If lstrSQLCompanyName.Contains("'") Then
-            lstrNextCompName = lstrSQLCompanyName.Replace("'", "''")
-            lstrSQLCompanyName = lstrNextCompName
+            lstrSQLCompanyName = lstrSQLCompanyName.Replace("'", "''")
           End If
 
           lstrClientCode = lobjSourceCompany.ClientNumber
@@ -295,10 +293,10 @@ ErrLabel:
             If lblnClientCodeExists Then
 
               If gobjGlobalData.ClientCode Then
-                lstrMessage = "Client Code """ & lstrClientCode & """ has already been migrated to this database for " & MakeTaxYearString(2016) & "."
+                lstrMessage = "Client Code """ & lstrClientCode & """ has already been migrated to this database for " & MakeTaxYearString(qgTaxYearEnum.qgTaxYear1617) & "."
 
               Else
-                lstrMessage = "Company """ & lstrCompanyName & """ has already been migrated to this database for " & MakeTaxYearString(2016) & "."
+                lstrMessage = "Company """ & lstrCompanyName & """ has already been migrated to this database for " & MakeTaxYearString(qgTaxYearEnum.qgTaxYear1617) & "."
 
               End If
 

@@ -16,7 +16,7 @@ Public Class frmAEFlags
     ''' only uses it. The designer starts btnMainAction disabled, and only PopulateList enables it,
     ''' so the connection exists before FixAEFlags can run.
     ''' </summary>
-    Private gobjDRADANIX As clsQTACBL
+    Private mobjDRADANIX As clsQTACBL
 
     Private Sub btnMainAction_Click(sender As Object, e As EventArgs) Handles btnMainAction.Click
         FixAEFlags()
@@ -33,7 +33,7 @@ Public Class frmAEFlags
     Public Function FixAEFlags() As Boolean
         Try
             Dim lclsActiveFlagChangeEmps As clsEmployees
-            Dim i, lngEmployee, lngHyphenOneBased, lngUpdatedCount As Long
+            Dim i, lngEmployee, lngHyphenIndex, lngUpdatedCount As Long
             Dim lstrFullEmp As String
             If lstAEEmployees.SelectedItems.Count > 0 Then
                 prgEmployees.Visible = True
@@ -43,19 +43,19 @@ Public Class frmAEFlags
                 prgEmployees.Maximum = lstAEEmployees.SelectedItems.Count
                 For i = 0 To lstAEEmployees.SelectedItems.Count - 1
                     lstrFullEmp = lstAEEmployees.SelectedItems(i)
-                    ' List entries are built at 458 as "PK - Company Surname , Forenames Staff No:
-                    ' ...". The key is read from the text before the first hyphen.
-                    lngHyphenOneBased = lstrFullEmp.IndexOf("-")
+                    ' PopulateList builds list entries as "PK - Company Surname , Forenames Staff
+                    ' No: ...". The key is read from the text before the first hyphen.
+                    lngHyphenIndex = lstrFullEmp.IndexOf("-")
                     ' For "123 - Acme Ltd ...", IndexOf gives 4 and Substring(0, 3) gives "123".
                     ' This relies on the " - " separator written by PopulateList.
-                    lngEmployee = CLng(Trim(lstrFullEmp.Substring(0, lngHyphenOneBased - 1)))
+                    lngEmployee = CLng(Trim(lstrFullEmp.Substring(0, lngHyphenIndex - 1)))
                     If IsNumeric(lngEmployee) Then
                         lclsActiveFlagChangeEmps = New clsEmployees
-                        If gobjDRADANIX.QGoldSelectEntity("Employee", lngEmployee, lclsActiveFlagChangeEmps) Then
+                        If mobjDRADANIX.QGoldSelectEntity("Employee", lngEmployee, lclsActiveFlagChangeEmps) Then
                             ' The entity collection is indexed from 1, and a select by primary key
                             ' leaves the one employee at Item(1).
                             lclsActiveFlagChangeEmps.Item(1).ActiveAEPension = True
-                            If gobjDRADANIX.QGoldUpdateEntity("Employee", lclsActiveFlagChangeEmps.Item(1)) Then
+                            If mobjDRADANIX.QGoldUpdateEntity("Employee", lclsActiveFlagChangeEmps.Item(1)) Then
 
                                 lngUpdatedCount += 1
                                 prgEmployees.Value = lngUpdatedCount
@@ -96,8 +96,7 @@ Public Class frmAEFlags
             Dim strSQLHistorical As String = ""
             Dim strSQLChangeFlag As String
             Dim strPension As String = ""
-            Dim strTemp As String = ""
-            Dim gstrIniFileMissing As String
+            Dim strSQLEmployees As String = ""
             Dim blnChangeActiveFlag As Boolean = False
             ' 01/01/1800 is the "no date found" marker. Day and month are equal, so CDate gives
             ' the same value under either day/month order.
@@ -108,20 +107,19 @@ Public Class frmAEFlags
             'Checking if PayRoll.ini file exists (if so, then acts accordingly)
             If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & "datafiles\" & gstr_INI_FILE_NAME) Then
                 ' End stops the whole application at once, without closing the form normally.
-                gstrIniFileMissing = My.Application.Info.DirectoryPath & "\Payroll.ini is missing"
-                MsgBox(gstrIniFileMissing)
+                MsgBox(My.Application.Info.DirectoryPath & "\Payroll.ini is missing")
                 End
             End If
             '
             If GetDataSource(lstringDataSource) Then
-                gobjDRADANIX = New clsQTACBL()
-                gobjDRADANIX.QGoldDatabaseType = 1
+                mobjDRADANIX = New clsQTACBL()
+                mobjDRADANIX.QGoldDatabaseType = 1
                 'Get database backend name
                 GetDatabaseName(strDataBaseFrontEndName)
                 ' GetDatabaseName has just replaced strDataBaseFrontEndName with the DatabaseName=
                 ' value, or with an empty string if that line is absent. The same value is passed
                 ' as both of the first two arguments.
-                If gobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
+                If mobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
                                         strDataBaseFrontEndName,
                                        strPassword,
                                        "",
@@ -139,15 +137,15 @@ Public Class frmAEFlags
                     ' Their active flag must be off, they must not be excluded, and
                     ' dtmBFAlreadyPayingIntoAEScheme must not be later than 1901. Ordering by
                     ' company, surname and forenames groups the list by company.
-                    strTemp = "SELECT   tblEmployee.blnQualTransferToAE ,    tblEmployee.lngPKEmployee, tblEmployee.strSurname, tblEmployee.strForenames, tblEmployee.strStaffNo , tblCompany.strCompanyName, tblEmployee.blnActiveAEPension, tblEmployee.blnQualTransferToAE,   tblEmployee.blnAlreadyInQualifyingScheme, tblCompany.dtmDutyStart   FROM            tblEmployee INNER JOIN        tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany " & vbTab & vbTab & " where lngPKEmployee IN (select lngFKEmployee from tblAutoEnrolHistory where lngAutoEnrolType = 0  " & vbTab & vbTab & vbTab & " or  lngAutoEnrolType = 1 or lngAutoEnrolType = 2  or lngAutoEnrolType = 3 or  lngAutoEnrolType = 10 or  lngAutoEnrolType = 11) and  blnActiveAEPension = 0 and dtmBFAlreadyPayingIntoAEScheme <= '01/01/1901' and blnExludedFromAE = 0  order by strcompanyname, strsurname, strforenames"
+                    strSQLEmployees = "SELECT   tblEmployee.blnQualTransferToAE ,    tblEmployee.lngPKEmployee, tblEmployee.strSurname, tblEmployee.strForenames, tblEmployee.strStaffNo , tblCompany.strCompanyName, tblEmployee.blnActiveAEPension, tblEmployee.blnQualTransferToAE,   tblEmployee.blnAlreadyInQualifyingScheme, tblCompany.dtmDutyStart   FROM            tblEmployee INNER JOIN        tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany " & vbTab & vbTab & " where lngPKEmployee IN (select lngFKEmployee from tblAutoEnrolHistory where lngAutoEnrolType = 0  " & vbTab & vbTab & vbTab & " or  lngAutoEnrolType = 1 or lngAutoEnrolType = 2  or lngAutoEnrolType = 3 or  lngAutoEnrolType = 10 or  lngAutoEnrolType = 11) and  blnActiveAEPension = 0 and dtmBFAlreadyPayingIntoAEScheme <= '01/01/1901' and blnExludedFromAE = 0  order by strcompanyname, strsurname, strforenames"
                     ' MultiExtended allows the Ctrl-click and Shift-click selection described in
                     ' Label2, and it allows the select-all loops.
                     lstAEEmployees.SelectionMode = SelectionMode.MultiExtended
                     Dim lstrEmployee As String
-                    ' Pairs with EndUpdate at 468. That call sits outside the nested Ifs, so a
+                    ' Pairs with the EndUpdate below. That call sits outside the nested Ifs, so a
                     ' failed connection or an empty result still ends the update.
                     lstAEEmployees.BeginUpdate()
-                    If gobjDRADANIX.QGoldSelectRecordset(strTemp, lrecsEmployee, 1) Then
+                    If mobjDRADANIX.QGoldSelectRecordset(strSQLEmployees, lrecsEmployee, 1) Then
                         'Check whether the recordset is empty.
                         If Not (lrecsEmployee.BOF And lrecsEmployee.EOF) Then
                             'MoveFirst to sets the current record
@@ -163,7 +161,7 @@ Public Class frmAEFlags
                                 ' outcome.
                                 strSQLChangeFlag = "Select * from tblAutoEnrolHistory where lngfkemployee = " & lrecsEmployee.Fields("lngPKEmployee").Value & " order by dtmTypeDate"
                                 lrecsHistorical = New ADODB.Recordset
-                                If gobjDRADANIX.QGoldSelectRecordset(strSQLChangeFlag, lrecsHistorical, 1) Then
+                                If mobjDRADANIX.QGoldSelectRecordset(strSQLChangeFlag, lrecsHistorical, 1) Then
                                     Do Until lrecsHistorical.EOF
                                         ' A type 3 record turns the flag on only when
                                         ' blnQualTransferToAE is set. Without it, the type 3
@@ -187,7 +185,7 @@ Public Class frmAEFlags
                                                 Else
                                                     If lrecsHistorical.Fields("lngAutoEnrolType").Value = 6 Then
                                                         ' Records the date as a marker so that later
-                                                        ' enrolment rows are ignored at 425.
+                                                        ' enrolment rows are ignored.
                                                         dtmFinalPensionDate = lrecsHistorical.Fields("dtmTypeDate").Value
                                                         blnChangeActiveFlag = False
                                                     Else
@@ -205,7 +203,7 @@ Public Class frmAEFlags
                                 'check for pension between dates if found then do not change Active Flag
                                 strPensionEndDate = "Select dtmPensionEndDate from tblemployeepensionfund where blnAEPension = 1 and lngFKEmployee = " & lrecsEmployee.Fields("lngPKEmployee").Value
                                 lrecsPensionEndDate = New ADODB.Recordset
-                                If gobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, lrecsPensionEndDate, 1) Then
+                                If mobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, lrecsPensionEndDate, 1) Then
                                     If lrecsPensionEndDate.RecordCount > 0 Then
                                         lrecsPensionEndDate.MoveFirst()
                                         ' dtmFinalPensionDate is reused here for the first AE
@@ -346,11 +344,11 @@ Public Class frmAEFlags
         Next
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles cmdAEHistoryFix.Click
+    Private Sub cmdAEHistoryFix_Click(sender As Object, e As EventArgs) Handles cmdAEHistoryFix.Click
         AEHistoryFix()
     End Sub
     ''' <summary>
-    ''' Processes every history record dated 2016-04-01 that passes the filter at 648. It deletes
+    ''' Processes every history record dated 2016-04-01 that passes its query's filter. It deletes
     ''' and recreates records and sets flags as needed. Each change is logged to a timestamped text
     ''' file, which is opened at the end.
     ''' </summary>
@@ -358,7 +356,7 @@ Public Class frmAEFlags
 
 
         Try
-            Dim blnJanThirteen As Boolean
+            Dim blnEnrolmentRecordRemains As Boolean
             Dim strCreateMessage As String = ""
 
 
@@ -386,8 +384,7 @@ Public Class frmAEFlags
             Dim strFirstNames As String = ""
             Dim strPensionEndDate As String = ""
             Dim recsPensionEndDate As ADODB.Recordset
-            Dim strTemp As String = ""
-            Dim gstrIniFileMissing As String
+            Dim strSQLAutoEnrolHistory As String = ""
             Dim blnBackToWork As Boolean
 
             Dim lngTotalNumberOfEmployees As Long = 0
@@ -414,17 +411,16 @@ Public Class frmAEFlags
 
             'Checking if PayRoll.ini file exists (if so, then acts accordingly)
             If Not System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & "datafiles\" & gstr_INI_FILE_NAME) Then
-                gstrIniFileMissing = My.Application.Info.DirectoryPath & "\Payroll.ini is missing"
-                MsgBox(gstrIniFileMissing)
+                MsgBox(My.Application.Info.DirectoryPath & "\Payroll.ini is missing")
                 End
             End If
             '
             If GetDataSource(lstrDataSource) Then
-                gobjDRADANIX = New clsQTACBL()
-                gobjDRADANIX.QGoldDatabaseType = 1
+                mobjDRADANIX = New clsQTACBL()
+                mobjDRADANIX.QGoldDatabaseType = 1
                 'Get database backend name
                 GetDatabaseName(strDataBaseFrontEndName)
-                If gobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
+                If mobjDRADANIX.QGoldOpenConnection(strDataBaseFrontEndName,
                                         strDataBaseFrontEndName,
                                        str_DatabasePassword,
                                        "",
@@ -440,9 +436,9 @@ Public Class frmAEFlags
                     ' must have lngTaxWM = 12. Because of that last condition in the WHERE clause,
                     ' employees without a tblLastYearPay row are dropped despite the LEFT OUTER
                     ' JOIN.
-                    strTemp = "SELECT tblEmployee.dtmContractualEnrolment , tblEmployee.blnQualTransferToAE , tblAutoEnrolHistory.lngPKAutoEnrolHistory ,  tblEmployee.strSurname, tblEmployee.strForenames,  tblCompany.strCompanyName,  tblCompany.strClientNumber,  tblEmployee.dtmOptInEnrolment , tblLastYearPay.dblGrossPay,tblAutoEnrolHistory.dtmTypeDate, tblAutoEnrolHistory.lngFKEmployee, tblAutoEnrolHistory.lngAutoEnrolType,  tblEmployee.lngAECategory, tblEmployee.blnActiveAEPension,tblCompany.dtmDutyStart ,tblEmployee.dtmJoinDate ,tblEmployee.dtmWorkerPostponeDate ,  tblEmployee.dtmEJPostponementDate  , tblEmployee.blnExludedFromAE,tblEmployee.dtmJobholderOptOut , tblEmployee.dtmContractualEnrolment ,tblEmployee.dtmDOB ,   tblLastYearPay.lngTaxWM,tblEmployee.dtmOptInEnrolment   , blnPostponeAssessonStaging, lngMonthlyPostponement,tblLUPayFrequency.strPayFrequency, blnPostponeNewEmployees, lngMonthlyPostponementNewEmp ,lngMonthlyPostponementEJ , blnEnableEJPostponement     FROM            tblEmployee INNER JOIN   tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany INNER JOIN  tblAutoEnrolHistory ON tblEmployee.lngPKEmployee = tblAutoEnrolHistory.lngFKEmployee INNER JOIN  tblLUPayFrequency ON tblEmployee.lngFKLUPayFrequency = tblLUPayFrequency.lngPKLUPayFrequency LEFT OUTER JOIN  tblLastYearPay ON tblEmployee.lngPKEmployee = tblLastYearPay.lngFKEmployee WHERE       (tblAutoEnrolHistory.dtmTypeDate = '2016-04-01') AND (tblEmployee.dtmJoinDate <> '2016-04-01') AND (tblEmployee.dtmWorkerPostponeDate < '2016-03-31') AND    (tblEmployee.dtmEJPostponementDate < '2016-03-31') AND (tblEmployee.dtmJobholderOptOut = '01/01/1800') AND    (tblLastYearPay.lngTaxWM = 12)   ORDER BY strCompanyName, strsurname DESC"
+                    strSQLAutoEnrolHistory = "SELECT tblEmployee.dtmContractualEnrolment , tblEmployee.blnQualTransferToAE , tblAutoEnrolHistory.lngPKAutoEnrolHistory ,  tblEmployee.strSurname, tblEmployee.strForenames,  tblCompany.strCompanyName,  tblCompany.strClientNumber,  tblEmployee.dtmOptInEnrolment , tblLastYearPay.dblGrossPay,tblAutoEnrolHistory.dtmTypeDate, tblAutoEnrolHistory.lngFKEmployee, tblAutoEnrolHistory.lngAutoEnrolType,  tblEmployee.lngAECategory, tblEmployee.blnActiveAEPension,tblCompany.dtmDutyStart ,tblEmployee.dtmJoinDate ,tblEmployee.dtmWorkerPostponeDate ,  tblEmployee.dtmEJPostponementDate  , tblEmployee.blnExludedFromAE,tblEmployee.dtmJobholderOptOut , tblEmployee.dtmContractualEnrolment ,tblEmployee.dtmDOB ,   tblLastYearPay.lngTaxWM,tblEmployee.dtmOptInEnrolment   , blnPostponeAssessonStaging, lngMonthlyPostponement,tblLUPayFrequency.strPayFrequency, blnPostponeNewEmployees, lngMonthlyPostponementNewEmp ,lngMonthlyPostponementEJ , blnEnableEJPostponement     FROM            tblEmployee INNER JOIN   tblCompany ON tblEmployee.lngFKCompany = tblCompany.lngPKCompany INNER JOIN  tblAutoEnrolHistory ON tblEmployee.lngPKEmployee = tblAutoEnrolHistory.lngFKEmployee INNER JOIN  tblLUPayFrequency ON tblEmployee.lngFKLUPayFrequency = tblLUPayFrequency.lngPKLUPayFrequency LEFT OUTER JOIN  tblLastYearPay ON tblEmployee.lngPKEmployee = tblLastYearPay.lngFKEmployee WHERE       (tblAutoEnrolHistory.dtmTypeDate = '2016-04-01') AND (tblEmployee.dtmJoinDate <> '2016-04-01') AND (tblEmployee.dtmWorkerPostponeDate < '2016-03-31') AND    (tblEmployee.dtmEJPostponementDate < '2016-03-31') AND (tblEmployee.dtmJobholderOptOut = '01/01/1800') AND    (tblLastYearPay.lngTaxWM = 12)   ORDER BY strCompanyName, strsurname DESC"
 
-                    If gobjDRADANIX.QGoldSelectRecordset(strTemp, recsAutoEnrolHistory, 1) Then
+                    If mobjDRADANIX.QGoldSelectRecordset(strSQLAutoEnrolHistory, recsAutoEnrolHistory, 1) Then
                         If Not (recsAutoEnrolHistory.BOF And recsAutoEnrolHistory.EOF) Then
 
                             prgEmployees.Visible = True
@@ -460,12 +456,12 @@ Public Class frmAEFlags
                                 System.Windows.Forms.Application.DoEvents()
 
                                 ' Per-record state. blnChangeDate, blnBackToWork and
-                                ' blnJanThirteen must not carry over from the previous history
-                                ' row.
+                                ' blnEnrolmentRecordRemains must not carry over from the previous
+                                ' history row.
                                 lngCount = 0
                                 blnChangeDate = False
                                 blnBackToWork = False
-                                blnJanThirteen = False
+                                blnEnrolmentRecordRemains = False
                                 If recsAutoEnrolHistory.Fields("lngFKEmployee").Value = 1676 Then
                                     System.Windows.Forms.Application.DoEvents()
                                 End If
@@ -487,9 +483,9 @@ Public Class frmAEFlags
 
                                         lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
                                         'delete the record
-                                        If gobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
+                                        If mobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
 
-                                            If gobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
+                                            If mobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
 
 
                                                 ' This check runs after the delete, so it sees only
@@ -510,13 +506,13 @@ Public Class frmAEFlags
 
                                     End If
                                     ' Type 8 rows therefore never reach the flag and recreate
-                                    ' block at 753.
+                                    ' block below.
                                     blnChangeDate = False
                                 Else
                                     If recsAutoEnrolHistory.Fields("lngAutoEnrolType").Value = 9 Then
                                         lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
-                                        If gobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
-                                            If gobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
+                                        If mobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
+                                            If mobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
                                                 If AutoEnrolHistoryTypeExistForEmployee(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 9) = False Then
 
                                                     If CreateAutoEnrolHistory(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 9, recsAutoEnrolHistory.Fields("dtmDutyStart").Value) = True Then
@@ -553,7 +549,7 @@ Public Class frmAEFlags
                                 'check for pension between dates if found then do not change Active Flag
                                 strPensionEndDate = "Select dtmPensionEndDate from tblemployeepensionfund where blnAEPension = 1 and lngFKEmployee = " & recsAutoEnrolHistory.Fields("lngFKEmployee").Value
                                 recsPensionEndDate = New ADODB.Recordset
-                                If gobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, recsPensionEndDate, 1) Then
+                                If mobjDRADANIX.QGoldSelectRecordset(strPensionEndDate, recsPensionEndDate, 1) Then
                                     If recsPensionEndDate.RecordCount > 0 Then
                                         recsPensionEndDate.MoveFirst()
                                         dtmPensionEndDate = recsPensionEndDate.Fields("dtmPensionEndDate").Value
@@ -567,27 +563,27 @@ Public Class frmAEFlags
                                 End If
                                 If blnChangeDate Then
                                     lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
-                                    If gobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
+                                    If mobjDRADANIX.QGoldSelectEntity("AutoEnrolHistory", recsAutoEnrolHistory.Fields("lngPKAutoEnrolHistory").Value, lclsAutoEnrolHistorys) Then
 
 
                                         ' The 2016-04-01 row is deleted before the remaining
                                         ' history is re-read, so it is not counted when looking
                                         ' for types 0, 1 and 2.
-                                        If gobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
+                                        If mobjDRADANIX.QGoldDeleteEntity("AutoEnrolHistory", lclsAutoEnrolHistorys.Item(1)) Then
 
                                             lclsAutoEnrolHistorys = New clsAutoEnrolHistorys
-                                            If gobjDRADANIX.QGoldSelectEntityByFK("AutoEnrolHistory",
+                                            If mobjDRADANIX.QGoldSelectEntityByFK("AutoEnrolHistory",
                                                                                 "Employee",
                                                                                 recsAutoEnrolHistory.Fields("lngFKEmployee").Value,
                                                                                 lclsAutoEnrolHistorys,
                                                                                 "") Then
                                                 For Each lclsAutoEnrolHistory In lclsAutoEnrolHistorys.CollectionObj
 
-                                                    ' blnJanThirteen means the employee still has a type
-                                                    ' 0, 1 or 2 record, so no new type 0 is created at
-                                                    ' 797.
+                                                    ' blnEnrolmentRecordRemains means the employee still has
+                                                    ' a type 0, 1 or 2 record, so no new type 0 is
+                                                    ' created below.
                                                     If lclsAutoEnrolHistory.AutoEnrolType = 0 Or lclsAutoEnrolHistory.AutoEnrolType = 1 Or lclsAutoEnrolHistory.AutoEnrolType = 2 Then
-                                                        blnJanThirteen = True
+                                                        blnEnrolmentRecordRemains = True
                                                     End If
                                                 Next
                                             End If
@@ -630,7 +626,7 @@ Public Class frmAEFlags
                                                 ' A type 0 record is created only when no 0, 1 or 2
                                                 ' record remains and no contractual enrolment date
                                                 ' has been set.
-                                                If Not blnJanThirteen And recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value <= clsDefaultColumnValues.dtm_DEFAULT_VALUE Then
+                                                If Not blnEnrolmentRecordRemains And recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value <= clsDefaultColumnValues.dtm_DEFAULT_VALUE Then
                                                     If CreateAutoEnrolHistory(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 0, dtmTypeDate) = True Then
                                                         strCreateMessage = strCreateMessage & recsAutoEnrolHistory.Fields("strcompanyname").Value & " - " & recsAutoEnrolHistory.Fields("strclientnumber").Value & " - " & recsAutoEnrolHistory.Fields("strsurname").Value & " , " & recsAutoEnrolHistory.Fields("strforenames").Value & " delete month 1 Employee Auto Enrolled Record in AutoEnrol History and create historic record." & vbNewLine
                                                     End If
@@ -720,20 +716,20 @@ Public Class frmAEFlags
     Public Function SetActiveFlagToTrue(vlngPKEmployee As Long,
                                         ByRef rstrMessage As String,
                                         vstrTextforMessage As String) As Boolean
-        Dim lclsEmployee As New clsEmployees
+        Dim lclsEmployees As New clsEmployees
         SetActiveFlagToTrue = False
         ' Errors are re-raised with the same number, source and description. A failure therefore
         ' ends the calling loop through its Catch block.
         On Error GoTo ErrHand
 
-        lclsEmployee = New clsEmployees
+        lclsEmployees = New clsEmployees
 
 
-        If gobjDRADANIX.QGoldSelectEntity(clsQTACBL.gcollEntityConstants("Employee").Name, vlngPKEmployee, lclsEmployee) Then
+        If mobjDRADANIX.QGoldSelectEntity(clsQTACBL.gcollEntityConstants("Employee").Name, vlngPKEmployee, lclsEmployees) Then
 
 
-            lclsEmployee(1).ActiveAEPension = True
-            If gobjDRADANIX.QGoldUpdateEntity(clsQTACBL.gcollEntityConstants("Employee").Name, lclsEmployee(1)) Then
+            lclsEmployees(1).ActiveAEPension = True
+            If mobjDRADANIX.QGoldUpdateEntity(clsQTACBL.gcollEntityConstants("Employee").Name, lclsEmployees(1)) Then
                 rstrMessage = rstrMessage & vstrTextforMessage
             End If
 
@@ -744,7 +740,7 @@ Public Class frmAEFlags
         Exit Function
 
 ErrHand:
-        lclsEmployee = Nothing
+        lclsEmployees = Nothing
         With Err
             .Raise(Err.Number, .Source, Err.Description)
         End With
@@ -762,7 +758,7 @@ ErrHand:
 
         Dim lclsAutoEnrolHistorys As New clsAutoEnrolHistorys
 
-        If gobjDRADANIX.QGoldSelectEntityByFK(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name,
+        If mobjDRADANIX.QGoldSelectEntityByFK(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name,
                                                       clsQTACBL.gcollEntityConstants("Employee").Name,
                                                       vlngPKEmployee,
                                                       lclsAutoEnrolHistorys) Then
@@ -812,7 +808,7 @@ ErrHand:
 
         End With
 
-        If gobjDRADANIX.QGoldInsertEntity(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name, lclsAutoEnrolHistory) Then
+        If mobjDRADANIX.QGoldInsertEntity(clsQTACBL.gcollEntityConstants("AutoEnrolHistory").Name, lclsAutoEnrolHistory) Then
 
 
             CreateAutoEnrolHistory = True

@@ -103,19 +103,19 @@ Public Class frmHMRCIntermediaryReport
 
         Dim lobjCompany As New CALDATIX.clsCompany
 
-        Dim ldstCompanies As New BELNETIX.dstCompanyKeyFields.vwCompanyKeyFieldsDataTable
+        Dim ldtbCompanies As New BELNETIX.dstCompanyKeyFields.vwCompanyKeyFieldsDataTable
 
 
         Try
 
             'Populate company grid.
-            lobjCompany.GetCompanyRowsForKeyFields(ldstCompanies, BELNETIX.clsEnum.enmCompanyKeyFieldsOrder.CompanyName_Asc)
+            lobjCompany.GetCompanyRowsForKeyFields(ldtbCompanies, BELNETIX.clsEnum.enmCompanyKeyFieldsOrder.CompanyName_Asc)
 
 
             lobjclsDataGridViewPopulate.dgvControl = Me.dgv
             ' dgvControl has to be set before this call, since the helper is passed in as its own
             ' first argument.
-            lobjclsDataGridViewPopulate.PopulateCompanyKeyFields(lobjclsDataGridViewPopulate, ldstCompanies)
+            lobjclsDataGridViewPopulate.PopulateCompanyKeyFields(lobjclsDataGridViewPopulate, ldtbCompanies)
 
         Catch lobjException As Exception
             gobjMessage.DisplayExceptionError(lobjException)
@@ -146,13 +146,12 @@ Public Class frmHMRCIntermediaryReport
 
         Dim lobjEmployee As New CALDATIX.clsEmployee
 
-        Dim ldstReportData As New BELNETIX.dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable
+        Dim ldtbReportData As New BELNETIX.dstxHMRCIntermediaryReport.spxSelectHMRCIntermediaryReportDataTable
 
         Dim lstrPKCompanies As String = ""
         Dim lstrFilename As String = ""
 
         Dim lobjExport As New CALDATIX.clsExport
-        Dim lstrExportFname As String = ""
 
         Try
 
@@ -177,13 +176,10 @@ Public Class frmHMRCIntermediaryReport
                 ldtmToDate = CDate(mecPayDateTo.Text)
 
                 'get report data.
-                lobjEmployee.GetHMRCIntermediaryReport(lstrPKCompanies, ldtmFromDate, ldtmToDate, ldstReportData)
-
-                'get export filename.
-                lstrExportFname = txtExportFile.Text
+                lobjEmployee.GetHMRCIntermediaryReport(lstrPKCompanies, ldtmFromDate, ldtmToDate, ldtbReportData)
 
                 'call method to export to csv file.
-                If lobjExport.ExportToCSV(ldstReportData, lstrExportFname, mlsBLLMessage) = True Then
+                If lobjExport.ExportToCSV(ldtbReportData, txtExportFile.Text, mlsBLLMessage) = True Then
                     ' The message list is passed on success as well, so any messages ExportToCSV
                     ' added are still shown.
                     mobjNotification.Show("Successfully exported file.", mlsBLLMessage)
@@ -213,7 +209,6 @@ Public Class frmHMRCIntermediaryReport
         Dim lobjRow As DataGridViewRow
         Dim lintCount As Integer = 0
         Dim lstrPKCompanies As String = ""
-        Dim lstrPKCompany As String = ""
 
         Try
 
@@ -226,8 +221,7 @@ Public Class frmHMRCIntermediaryReport
                     ' A row counts whenever its colSelect cell holds any value. If a selected row
                     ' has no key, the exception is shown and the keys and count gathered so far
                     ' are still returned.
-                    lstrPKCompany = lobjRow.Cells("lngPKCompany").Value.ToString
-                    lstrPKCompanies = lstrPKCompanies & lstrPKCompany & ","
+                    lstrPKCompanies = lstrPKCompanies & lobjRow.Cells("lngPKCompany").Value.ToString & ","
                     lintCount = lintCount + 1
                 End If
             Next

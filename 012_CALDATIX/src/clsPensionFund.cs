@@ -1298,7 +1298,7 @@ namespace CALDATIX
                     case "4-weekly":
                         // Definition 3 always uses the fixed tax period dates, whatever PRP type
                         // is passed in. The company calendar tables are not read on this path.
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1388,7 +1388,7 @@ namespace CALDATIX
                     case "Quarterly":
                     case "Half-Yearly":
                     case "Annual":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1557,7 +1557,7 @@ namespace CALDATIX
                     case "Weekly":
                     case "2-weekly":
                     case "4-weekly":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1635,7 +1635,7 @@ namespace CALDATIX
                     case "Quarterly":
                     case "Half-Yearly":
                     case "Annual":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             objPay.GetStartAndEndOfTaxPeriod(vlngTaxPeriod, strPayFrequencyDescription, ref rdtmPayReferencePeriodStart, ref rdtmPayReferencePeriodEnd);
@@ -1797,7 +1797,7 @@ namespace CALDATIX
                     case "2-weekly":
 
                     case "4-weekly":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             if (vlngTaxPeriod > 52)
@@ -1873,7 +1873,7 @@ namespace CALDATIX
                     case "Quarterly":
                     case "Half-Yearly":
                     case "Annual":
-                        if (lngenmPRPDefinition == 3)
+                        if (lngenmPRPDefinition == (int)Enums.PRPDefinitionEnum.PRPAlignedToTaxperiod)
                         {
                             //always use the Inland Revenue tax period/wm for PRP (dates)
                             if (vlngTaxPeriod > 12)
@@ -2628,14 +2628,14 @@ namespace CALDATIX
         /// <summary>
         /// The employee key string is passed to the DAL exactly as given.
         /// </summary>
-        public bool GetAutoEnrolmentLetterByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxAutoEnrolmentLetter.vwAutoEnrolmentLetterDataTable rdtAutoEnrolmentLetter)
+        public bool GetAutoEnrolmentLetterByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxAutoEnrolmentLetter.vwAutoEnrolmentLetterDataTable rdtAutoEnrolmentLetter)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectAutoEnrolmentLetterByEmployee(vlngEmployeePKs, ref rdtAutoEnrolmentLetter);
+                blnOK = objDALPensionFund.SelectAutoEnrolmentLetterByEmployee(vstrEmployeePKs, ref rdtAutoEnrolmentLetter);
             }
             catch (SqlException SQLexec)
             {
@@ -2649,14 +2649,14 @@ namespace CALDATIX
             return blnOK;
         }
 
-        public bool GetAutoEnrolmentInsertByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxAutoEnrolmentInsert.vwAutoEnrolmentInsertDataTable rdtAutoEnrolmentInsert)
+        public bool GetAutoEnrolmentInsertByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxAutoEnrolmentInsert.vwAutoEnrolmentInsertDataTable rdtAutoEnrolmentInsert)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectAutoEnrolmentInsertByEmployee(vlngEmployeePKs, ref rdtAutoEnrolmentInsert);
+                blnOK = objDALPensionFund.SelectAutoEnrolmentInsertByEmployee(vstrEmployeePKs, ref rdtAutoEnrolmentInsert);
             }
             catch (SqlException SQLexec)
             {
@@ -2670,14 +2670,14 @@ namespace CALDATIX
             return blnOK;
         }
 
-        public bool GetNonEnrolmentLetterByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxNonEnrolmentLetter.vwNonEnrolmentLetterDataTable rdtNonEnrolmentLetter)
+        public bool GetNonEnrolmentLetterByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxNonEnrolmentLetter.vwNonEnrolmentLetterDataTable rdtNonEnrolmentLetter)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectNonEnrolmentLetterByEmployee(vlngEmployeePKs, ref rdtNonEnrolmentLetter);
+                blnOK = objDALPensionFund.SelectNonEnrolmentLetterByEmployee(vstrEmployeePKs, ref rdtNonEnrolmentLetter);
             }
             catch (SqlException SQLexec)
             {
@@ -2691,14 +2691,14 @@ namespace CALDATIX
             return blnOK;
         }
 
-        public bool GetPostponementLetterByEmployee(string vlngEmployeePKs, ref BELNETIX.dstxPostponementLetter.vwPostponementLetterDataTable rdtPostponementLetter)
+        public bool GetPostponementLetterByEmployee(string vstrEmployeePKs, ref BELNETIX.dstxPostponementLetter.vwPostponementLetterDataTable rdtPostponementLetter)
         {
             bool blnOK = true;
             clsDALPensionFund objDALPensionFund = new clsDALPensionFund();
 
             try
             {
-                blnOK = objDALPensionFund.SelectPostponementLetterByEmployee(vlngEmployeePKs, ref rdtPostponementLetter);
+                blnOK = objDALPensionFund.SelectPostponementLetterByEmployee(vstrEmployeePKs, ref rdtPostponementLetter);
             }
             catch (SqlException SQLexec)
             {

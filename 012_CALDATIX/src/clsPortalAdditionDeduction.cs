@@ -287,25 +287,25 @@ namespace CALDATIX
         /// <summary>
         /// The company's additions and deductions waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalAdditionDeductionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdt)
+        public bool GetPortalAdditionDeductionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalAdditionDeduction.vwPortalAdditionDeductionDataTable rdtPortalAdditionDeduction)
         {
-            bool flag = true;
+            bool blnRtn = true;
             clsDALPortalAdditionDeduction objDAL = new clsDALPortalAdditionDeduction();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnRtn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalAdditionDeduction);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnRtn = false;
+                throw exception;
             }
-            return flag;
+            return blnRtn;
         }
     }
 }

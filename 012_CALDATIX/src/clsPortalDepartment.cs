@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The company's departments waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalDepartmentRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDepartment.vwPortalDepartmentDataTable rdt)
+        public bool GetPortalDepartmentRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDepartment.vwPortalDepartmentDataTable rdtPortalDepartment)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalDepartment objDAL = new clsDALPortalDepartment();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalDepartment);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

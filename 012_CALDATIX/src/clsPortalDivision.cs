@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The company's divisions waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalDivisionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDivision.vwPortalDivisionDataTable rdt)
+        public bool GetPortalDivisionRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalDivision.vwPortalDivisionDataTable rdtPortalDivision)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalDivision objDAL = new clsDALPortalDivision();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalDivision);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

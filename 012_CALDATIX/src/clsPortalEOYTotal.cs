@@ -17,7 +17,7 @@ namespace CALDATIX
         /// </summary>
         public bool TransferPortalEOYTotalToEOYTotal(ref dstxPortalEOYTotal.vwPortalEOYTotalRow rdrEOYTotalPortal, ref dstEOYTotal.tblEOYTotalRow rdrEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             try
             {
                 // The null test is needed because reading a null column through the typed property
@@ -33,15 +33,15 @@ namespace CALDATIX
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -51,21 +51,20 @@ namespace CALDATIX
         /// </summary>
         public bool SavePortalEOYTotal(dstxPortalEOYTotal.vwPortalEOYTotalRow vdrPortalEOYTotal, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
-            clsDALEOYTotal total = new clsDALEOYTotal();
-            clsEOYTotal total2 = new clsEOYTotal();
-            clsConnection connection = new clsConnection();
+            bool blnReturn = true;
+            clsDALEOYTotal objDALEOYTotal = new clsDALEOYTotal();
+            clsEOYTotal objEOYTotal = new clsEOYTotal();
+            clsConnection objConnection = new clsConnection();
             dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal = new dstEOYTotal.tblEOYTotalDataTable();
             dstEOYTotal.tblEOYTotalRow rdrEOYTotal = null;
             string rstrConnectionString = "";
             SqlTransaction rtrn = null;
             SqlConnection rcnn = null;
             int rintPKRowJustInserted = 0;
-            int num2 = 0;
-            bool flag2 = false;
+            bool blnNewRow = false;
             try
             {
-                connection.GetConnectionString(ref rstrConnectionString);
+                objConnection.GetConnectionString(ref rstrConnectionString);
                 // Only the success path reaches Close; on the exception path the connection is
                 // disposed in the finally block.
                 rcnn = new SqlConnection(rstrConnectionString);
@@ -74,51 +73,50 @@ namespace CALDATIX
                 // The transaction lets SaveRow's writes be committed or rolled back as one unit.
                 rtrn = rcnn.BeginTransaction();
                 command.Transaction = rtrn;
-                if (vdrPortalEOYTotal.lngPKEOYTotal > 0L)
+                if (vdrPortalEOYTotal.lngPKEOYTotal > 0)
                 {
-                    num2 = vdrPortalEOYTotal.lngPKEOYTotal;
                     // This read goes through clsEOYTotal without rcnn or rtrn, so it is outside
                     // the transaction just begun.
-                    total2.GetEOYTotalRow(num2, ref rdtEOYTotal);
+                    objEOYTotal.GetEOYTotalRow(vdrPortalEOYTotal.lngPKEOYTotal, ref rdtEOYTotal);
                     // Assumes the key exists; an empty result makes Rows[0] throw, which the catch
                     // turns into a rollback and rethrow.
                     rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.Rows[0];
                     // A stored portal key of zero or less counts as unset and is overwritten; only
                     // two different positive keys are refused. Example: stored 5, incoming 7 is
                     // refused; stored 0, incoming 7 is copied.
-                    if ((rdrEOYTotal.lngWPKEOYTotal != vdrPortalEOYTotal.lngWPKEOYTotal) && (rdrEOYTotal.lngWPKEOYTotal > 0L))
+                    if ((rdrEOYTotal.lngWPKEOYTotal != vdrPortalEOYTotal.lngWPKEOYTotal) && (rdrEOYTotal.lngWPKEOYTotal > 0))
                     {
                         rlsBLLMessage.Add(new clsBLLMessage("Error: The Portal EOYTotal Keys do not match. ", clsEnum.enmMessageType.Critical));
                         // On a key mismatch no save, commit or rollback happens here; the
                         // transaction is left open until the connection closes.
-                        flag = false;
+                        blnReturn = false;
                     }
                     else
                     {
-                        flag = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
+                        blnReturn = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
                     }
                 }
                 else
                 {
-                    flag2 = true;
+                    blnNewRow = true;
                     // NewRow creates a detached row; SaveRow sees its key as not positive and
                     // inserts it.
                     rdrEOYTotal = (dstEOYTotal.tblEOYTotalRow) rdtEOYTotal.NewRow();
                     this.SetDefaultsForNewEOYTotal(ref rdrEOYTotal);
-                    flag = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
+                    blnReturn = this.TransferPortalEOYTotalToEOYTotal(ref vdrPortalEOYTotal, ref rdrEOYTotal);
                 }
-                if (flag)
+                if (blnReturn)
                 {
                     // The shared rcnn and rtrn make the save part of this method's transaction.
-                    if (total2.SaveRow(rdrEOYTotal, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn))
+                    if (objEOYTotal.SaveRow(rdrEOYTotal, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn))
                     {
                         rtrn.Commit();
-                        flag = true;
+                        blnReturn = true;
                     }
                     else
                     {
                         rtrn.Rollback();
-                        flag = false;
+                        blnReturn = false;
                     }
                 }
                 rcnn.Close();
@@ -131,7 +129,7 @@ namespace CALDATIX
                 {
                     rtrn.Rollback();
                 }
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
@@ -140,7 +138,7 @@ namespace CALDATIX
                 {
                     rtrn.Rollback();
                 }
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             finally
@@ -150,7 +148,7 @@ namespace CALDATIX
                     rcnn.Dispose();
                 }
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -159,7 +157,7 @@ namespace CALDATIX
         /// </summary>
         public bool SetDefaultsForNewEOYTotal(ref dstEOYTotal.tblEOYTotalRow rdrEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             try
             {
             }
@@ -167,77 +165,77 @@ namespace CALDATIX
             {
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                throw exception2;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetPortalEOYTotalRow(int vintPK, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
-            bool flag = true;
-            clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
+            bool blnReturn = true;
+            clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                flag = total.SelectRow(vintPK, ref rdtPortalEOYTotal);
+                blnReturn = objDAL.SelectRow(vintPK, ref rdtPortalEOYTotal);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetPortalEOYTotalRows(ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
-            bool flag = true;
-            clsDALPortalEOYTotal total = new clsDALPortalEOYTotal();
+            bool blnReturn = true;
+            clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                flag = total.SelectRows(ref rdtPortalEOYTotal);
+                blnReturn = objDAL.SelectRows(ref rdtPortalEOYTotal);
             }
             catch (SqlException)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
             catch (Exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
         /// The company's year-end totals waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalEOYTotalRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdt)
+        public bool GetPortalEOYTotalRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalEOYTotal.vwPortalEOYTotalDataTable rdtPortalEOYTotal)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalEOYTotal objDAL = new clsDALPortalEOYTotal();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalEOYTotal);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

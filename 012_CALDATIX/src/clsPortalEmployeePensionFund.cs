@@ -283,25 +283,25 @@ namespace CALDATIX
         /// <summary>
         /// The employee's pension funds waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalEmployeePensionFundRowsPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdt)
+        public bool GetPortalEmployeePensionFundRowsPendingUploadByEmployee(int vlngFKEmployee, ref dstxPortalEmployeePensionFund.vwPortalEmployeePensionFundDataTable rdtPortalEmployeePensionFund)
         {
-            bool flag = true;
+            bool blnRtn = true;
             clsDALPortalEmployeePensionFund objDAL = new clsDALPortalEmployeePensionFund();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdt);
+                blnRtn = objDAL.SelectRowsPendingUploadByEmployee(vlngFKEmployee, ref rdtPortalEmployeePensionFund);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnRtn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnRtn = false;
+                throw exception;
             }
-            return flag;
+            return blnRtn;
         }
     }
 }

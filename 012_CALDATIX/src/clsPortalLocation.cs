@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The company's locations waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalLocationRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalLocation.vwPortalLocationDataTable rdt)
+        public bool GetPortalLocationRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalLocation.vwPortalLocationDataTable rdtPortalLocation)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalLocation objDAL = new clsDALPortalLocation();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnReturn = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalLocation);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

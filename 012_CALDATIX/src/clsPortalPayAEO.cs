@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's attachment of earnings orders rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayAEORowByPay(int vintFKPay, ref dstxPortalPayAEO.vwPortalPayAEODataTable rdt)
+        public bool GetPortalPayAEORowByPay(int vintFKPay, ref dstxPortalPayAEO.vwPortalPayAEODataTable rdtPortalPayAEO)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPayAEO objDAL = new clsDALPortalPayAEO();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayAEO);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's additions and deductions rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayAdditionDeductionRowByPay(int vintFKPay, ref dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable rdt)
+        public bool GetPortalPayAdditionDeductionRowByPay(int vintFKPay, ref dstxPortalPayAdditionDeduction.vwPortalPayAdditionDeductionDataTable rdtPortalPayAdditionDeduction)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPayAdditionDeduction objDAL = new clsDALPortalPayAdditionDeduction();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayAdditionDeduction);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's holiday rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayHolidayRowByPay(int vintFKPay, ref dstxPortalPayHoliday.vwPortalPayHolidayDataTable rdt)
+        public bool GetPortalPayHolidayRowByPay(int vintFKPay, ref dstxPortalPayHoliday.vwPortalPayHolidayDataTable rdtPortalPayHoliday)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPayHoliday objDAL = new clsDALPortalPayHoliday();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayHoliday);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's NI rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayNIRowByPay(int vintFKPay, ref dstxPortalPayNI.vwPortalPayNIDataTable rdt)
+        public bool GetPortalPayNIRowByPay(int vintFKPay, ref dstxPortalPayNI.vwPortalPayNIDataTable rdtPortalPayNI)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPayNI objDAL = new clsDALPortalPayNI();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayNI);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

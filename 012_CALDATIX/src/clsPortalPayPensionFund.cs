@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's pension funds rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPayPensionFundRowByPay(int vintFKPay, ref dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable rdt)
+        public bool GetPortalPayPensionFundRowByPay(int vintFKPay, ref dstxPortalPayPensionFund.vwPortalPayPensionFundDataTable rdtPortalPayPensionFund)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPayPensionFund objDAL = new clsDALPortalPayPensionFund();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPayPensionFund);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

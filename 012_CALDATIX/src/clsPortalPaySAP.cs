@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's SAP rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySAPRowByPay(int vintFKPay, ref dstxPortalPaySAP.vwPortalPaySAPDataTable rdt)
+        public bool GetPortalPaySAPRowByPay(int vintFKPay, ref dstxPortalPaySAP.vwPortalPaySAPDataTable rdtPortalPaySAP)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPaySAP objDAL = new clsDALPortalPaySAP();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySAP);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

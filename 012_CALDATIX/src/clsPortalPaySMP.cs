@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's SMP rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySMPRowByPay(int vintFKPay, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdt)
+        public bool GetPortalPaySMPRowByPay(int vintFKPay, ref dstxPortalPaySMP.vwPortalPaySMPDataTable rdtPortalPaySMP)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPaySMP objDAL = new clsDALPortalPaySMP();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySMP);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's SPP rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySPPRowByPay(int vintFKPay, ref dstxPortalPaySPP.vwPortalPaySPPDataTable rdt)
+        public bool GetPortalPaySPPRowByPay(int vintFKPay, ref dstxPortalPaySPP.vwPortalPaySPPDataTable rdtPortalPaySPP)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPaySPP objDAL = new clsDALPortalPaySPP();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySPP);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

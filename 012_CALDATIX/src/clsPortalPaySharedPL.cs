@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's shared parental leave rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySharedPLByPay(int vintFKPay, ref dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable rdt)
+        public bool GetPortalPaySharedPLByPay(int vintFKPay, ref dstxPortalPaySharedPL.vwPortalPaySharedPLDataTable rdtPortalPaySharedPL)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPaySharedPL objDAL = new clsDALPortalPaySharedPL();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySharedPL);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -12,25 +12,25 @@ namespace CALDATIX
         /// <summary>
         /// The pay's sick pay rows for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPaySickRowByPay(int vintFKPay, ref dstxPortalPaySick.vwPortalPaySickDataTable rdt)
+        public bool GetPortalPaySickRowByPay(int vintFKPay, ref dstxPortalPaySick.vwPortalPaySickDataTable rdtPortalPaySick)
         {
-            bool flag = true;
+            bool blnReturn = true;
             clsDALPortalPaySick objDAL = new clsDALPortalPaySick();
             try
             {
-                flag = objDAL.SelectRowByPay(vintFKPay, ref rdt);
+                blnReturn = objDAL.SelectRowByPay(vintFKPay, ref rdtPortalPaySick);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -493,25 +493,25 @@ namespace CALDATIX
         /// <summary>
         /// The company's pension funds waiting for upload to the portal; true when there are any.
         /// </summary>
-        public bool GetPortalPensionFundRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdt)
+        public bool GetPortalPensionFundRowsPendingUploadByCompany(int vlngFKCompany, ref dstxPortalPensionFund.vwPortalPensionFundDataTable rdtPortalPensionFund)
         {
-            bool flag = true;
+            bool blnResult = true;
             clsDALPortalPensionFund objDAL = new clsDALPortalPensionFund();
             try
             {
-                flag = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdt);
+                blnResult = objDAL.SelectRowsPendingUploadByCompany(vlngFKCompany, ref rdtPortalPensionFund);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnResult = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnResult = false;
+                throw exception;
             }
-            return flag;
+            return blnResult;
         }
     }
 }

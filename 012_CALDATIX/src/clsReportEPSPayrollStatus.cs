@@ -16,88 +16,88 @@ namespace CALDATIX
         {
             // Starts true but is only ever replaced by the DAL result; the false set in the catch
             // blocks is never returned because the exception is rethrown.
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectRow(vintPK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 // "throw exception" resets the stack trace to this line, so callers see the
                 // failure as raised here rather than inside the DAL.
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetReportEPSPayrollStatusRows(ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectRows(ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectRows(ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool DeleteReportEPSPayrollStatusRow(int vintPK)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteRow(vintPK);
+                blnReturn = objDALReportEPSPayrollStatus.DeleteRow(vintPK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool DeleteReportEPSPayrollStatusRows()
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteRows();
+                blnReturn = objDALReportEPSPayrollStatus.DeleteRows();
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -106,35 +106,35 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
                 // Validation messages are added to the caller's list, so repeated calls with the
                 // same list accumulate messages.
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
                     // The DAL writes the new key into rintPKRowJustInserted; it keeps its incoming
                     // value when validation fails.
-                    flag = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -143,31 +143,31 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    flag = status2.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -176,31 +176,31 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    flag = status2.UpdateRow(vdrReportEPSPayrollStatus);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -208,31 +208,31 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status2 = new clsDALReportEPSPayrollStatus();
-            clsReportEPSPayrollStatusValidate status = new clsReportEPSPayrollStatusValidate();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
+            clsReportEPSPayrollStatusValidate objReportEPSPayrollStatusValidate = new clsReportEPSPayrollStatusValidate();
             try
             {
-                if (status.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
+                if (objReportEPSPayrollStatusValidate.ValidateReportEPSPayrollStatus(vdrReportEPSPayrollStatus, ref rlsBLLMessage))
                 {
-                    flag = status2.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = false;
+                    blnReturn = false;
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -242,32 +242,32 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
                 // A row that is new but carries a positive key left over from another record would
                 // be sent as an update instead of an insert.
-                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
+                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0)
                 {
-                    flag = status.UpdateRow(vdrReportEPSPayrollStatus);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus);
                 }
                 else
                 {
-                    flag = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted);
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -276,72 +276,72 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(dstReportEPSPayrollStatus.tblReportEPSPayrollStatusRow vdrReportEPSPayrollStatus, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref SqlConnection rcnn, ref SqlTransaction rtrn)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0L)
+                if (vdrReportEPSPayrollStatus.lngPKReportEPSPayrollStatus > 0)
                 {
-                    flag = status.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.UpdateRow(vdrReportEPSPayrollStatus, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    flag = status.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objDALReportEPSPayrollStatus.InsertRow(vdrReportEPSPayrollStatus, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetRowsByFKCompany(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectByFKCompany(vintFK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         public bool GetRowsByFKUser(int vintFK, ref dstReportEPSPayrollStatus.tblReportEPSPayrollStatusDataTable rdtReportEPSPayrollStatus)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
+                blnReturn = objDALReportEPSPayrollStatus.SelectByFKUser(vintFK, ref rdtReportEPSPayrollStatus);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -349,23 +349,23 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKCompany(int vintFK)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteByFKCompany(vintFK);
+                blnReturn = objDALReportEPSPayrollStatus.DeleteByFKCompany(vintFK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
 
         /// <summary>
@@ -373,23 +373,23 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKUser(int vintFK)
         {
-            bool flag = true;
-            clsDALReportEPSPayrollStatus status = new clsDALReportEPSPayrollStatus();
+            bool blnReturn = true;
+            clsDALReportEPSPayrollStatus objDALReportEPSPayrollStatus = new clsDALReportEPSPayrollStatus();
             try
             {
-                flag = status.DeleteByFKUser(vintFK);
+                blnReturn = objDALReportEPSPayrollStatus.DeleteByFKUser(vintFK);
             }
             catch (SqlException exception)
             {
-                flag = false;
+                blnReturn = false;
                 throw exception;
             }
-            catch (Exception exception2)
+            catch (Exception exception)
             {
-                flag = false;
-                throw exception2;
+                blnReturn = false;
+                throw exception;
             }
-            return flag;
+            return blnReturn;
         }
     }
 }

@@ -24,12 +24,12 @@ namespace OBROTOR
             bool blnRetVal = true;
 
             //create reference to DAL object
-            clsDALAccount DAL = new clsDALAccount();
+            clsDALAccount objDALAccount = new clsDALAccount();
 
             try
             {
                 //call DAL select all method
-                blnRetVal = DAL.SelectRows(ref rdtAccount);
+                blnRetVal = objDALAccount.SelectRows(ref rdtAccount);
 
             }
             catch (SqlException Ex)
@@ -52,7 +52,7 @@ namespace OBROTOR
         /// </summary>
         /// <param name="vdrAccount">Row containing data to be inserted</param>
         /// <param name="rintPKRowJustInserted">AutoIncrement value of the row that was just inserted</param>
-        /// <param name="messages">Messages describing results (error or success) of action</param>
+        /// <param name="rlsBLLMessage">Messages describing results (error or success) of action</param>
         /// <returns>Wether insert was successful</returns>
         public bool InsertRow(dstAccount.tblAccountRow vdrAccount, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
@@ -61,7 +61,7 @@ namespace OBROTOR
             bool blnRetVal = true;
 
             //create reference to DAL object
-            clsDALAccount DAL = new clsDALAccount();
+            clsDALAccount objDALAccount = new clsDALAccount();
 
             //create reference to Validation class
             clsAccountValidate oclsAccountValidate = new clsAccountValidate();
@@ -75,7 +75,7 @@ namespace OBROTOR
                 if (oclsAccountValidate.ValidateAccount(vdrAccount, ref rlsBLLMessage))
                 {
                     // validation passed so call DAL insert method
-                    blnRetVal = DAL.InsertRow(vdrAccount, ref rintPKRowJustInserted);
+                    blnRetVal = objDALAccount.InsertRow(vdrAccount, ref rintPKRowJustInserted);
                 }
                 else
                 {

@@ -18,11 +18,11 @@ namespace OBROTOR
         public Boolean GetPlannedResourceRows(ref dstPlannedResource.tblPlannedResourceDataTable rdtPlannedResource)
         {
             Boolean blnRetValue = true;
-            clsDALPlannedResource objPlannedResource = new clsDALPlannedResource();
+            clsDALPlannedResource objDALPlannedResource = new clsDALPlannedResource();
 
             try
             {
-                blnRetValue = objPlannedResource.SelectRows(ref rdtPlannedResource);
+                blnRetValue = objDALPlannedResource.SelectRows(ref rdtPlannedResource);
             }
             catch (SqlException SQLex)
             {
@@ -46,16 +46,16 @@ namespace OBROTOR
         public Boolean InsertRow(dstPlannedResource.tblPlannedResourceRow vdrPlannedResource, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
             Boolean blnRetValue = true;
-            clsDALPlannedResource objPlannedResource = new clsDALPlannedResource();
-            clsPlannedResourceValidate vObj = new clsPlannedResourceValidate();
+            clsDALPlannedResource objDALPlannedResource = new clsDALPlannedResource();
+            clsPlannedResourceValidate objPlannedResourceValidate = new clsPlannedResourceValidate();
 
             try
             {
                 // The same list is passed on, so messages the caller already put in it may affect
                 // the validator's result.
-                if (vObj.ValidatePlannedResource(vdrPlannedResource, ref rlsBLLMessage))
+                if (objPlannedResourceValidate.ValidatePlannedResource(vdrPlannedResource, ref rlsBLLMessage))
                 {
-                    blnRetValue = objPlannedResource.InsertRow(vdrPlannedResource, ref rintPKRowJustInserted);
+                    blnRetValue = objDALPlannedResource.InsertRow(vdrPlannedResource, ref rintPKRowJustInserted);
                 }
                 else
                 {

@@ -17,10 +17,10 @@ namespace SqlServerStandIn
     /// <summary>One scope of execution: a batch, a procedure call, sp_executesql or EXEC('...').</summary>
     sealed class Frame
     {
-        public readonly Session S; public readonly bool Top; public readonly int Depth;
+        public readonly Session Session; public readonly bool Top; public readonly int Depth;
         public readonly Dictionary<string, Var> Vars = new(StringComparer.OrdinalIgnoreCase);
         public object ScopeIdentity; public string ProcName, Text; public int? Return;
-        public Frame(Session s, bool top, int depth) { S = s; Top = top; Depth = depth; }
+        public Frame(Session s, bool top, int depth) { Session = s; Top = top; Depth = depth; }
         public Var Get(string name) => Vars.TryGetValue(name, out var v) ? v : null;
     }
 
@@ -175,7 +175,7 @@ namespace SqlServerStandIn
         public void Raw(string sql) { using var c = Cmd(sql, null); c.ExecuteNonQuery(); }
         public int NonQuery(string sql, Dictionary<string, object> args) { using var c = Cmd(sql, args); return c.ExecuteNonQuery(); }
         public object Scalar(string sql, Dictionary<string, object> args) { using var c = Cmd(sql, args); var v = c.ExecuteScalar(); return v is DBNull ? null : v; }
-        static Dictionary<string, object> A(params object[] kv) { var d = new Dictionary<string, object>(); for (int i = 0; i < kv.Length; i += 2) d[(string)kv[i]] = kv[i + 1]; return d; }
+        static Dictionary<string, object> Args(params object[] kv) { var d = new Dictionary<string, object>(); for (int i = 0; i < kv.Length; i += 2) d[(string)kv[i]] = kv[i + 1]; return d; }
 
         public List<object[]> Rows(string sql, Dictionary<string, object> args, out string[] names, out string[] decls)
         {
@@ -193,7 +193,7 @@ namespace SqlServerStandIn
         {
             if (colCache.TryGetValue(table, out var c)) return c;
             string schema = table.StartsWith('#') ? "temp" : "main";
-            var sql = (string)Scalar($"SELECT sql FROM {schema}.sqlite_master WHERE type IN ('table','view') AND name = @n COLLATE NOCASE", A("@n", table));
+            var sql = (string)Scalar($"SELECT sql FROM {schema}.sqlite_master WHERE type IN ('table','view') AND name = @n COLLATE NOCASE", Args("@n", table));
             if (sql == null) return null;
             c = Rows($"PRAGMA {schema}.table_info([{table}])", null, out _, out _).Select(r => new ColMeta
             {
@@ -232,8 +232,8 @@ namespace SqlServerStandIn
             return Flow.Next;
         }
 
-        object Eval(ScalarExpression e, Frame f) { var tr = new Tr(f); string sql = "SELECT " + tr.Expr(e); return Scalar(sql, tr.Args); }
-        bool Truth(BooleanExpression b, Frame f) { var tr = new Tr(f); string sql = $"SELECT CASE WHEN {tr.Pred(b)} THEN 1 ELSE 0 END"; return (long)Scalar(sql, tr.Args) == 1; }
+        object Eval(ScalarExpression e, Frame f) { var tr = new Translator(f); string sql = "SELECT " + tr.Expr(e); return Scalar(sql, tr.Args); }
+        bool Truth(BooleanExpression b, Frame f) { var tr = new Translator(f); string sql = $"SELECT CASE WHEN {tr.Pred(b)} THEN 1 ELSE 0 END"; return (long)Scalar(sql, tr.Args) == 1; }
 
         void Done(Frame f, ushort curcmd, long count) => Out.Done(f.Top ? (byte)0xFD : (byte)0xFF, (ushort)(NoCount ? 0x01 : 0x11), curcmd, count);
 
@@ -251,7 +251,7 @@ namespace SqlServerStandIn
                     foreach (var el in d.Declarations)
                     {
                         var t = TType.From(el.DataType);
-                        f.Vars[el.VariableName.Value] = new Var { Type = t, Value = el.Value == null ? null : Conv.To(t, Eval(el.Value, f), new Tr(f).TypeOf(el.Value)) };
+                        f.Vars[el.VariableName.Value] = new Var { Type = t, Value = el.Value == null ? null : Conv.To(t, Eval(el.Value, f), new Translator(f).TypeOf(el.Value)) };
                     }
                     return Flow.Next;
                 case SetVariableStatement sv:
@@ -271,7 +271,7 @@ namespace SqlServerStandIn
                                 }
                             }
                         };
-                        v.Value = Conv.To(v.Type, Eval(e, f), new Tr(f).TypeOf(e));
+                        v.Value = Conv.To(v.Type, Eval(e, f), new Translator(f).TypeOf(e));
                         return Flow.Next;
                     }
                 case SelectStatement s: Select(s, f); return Flow.Next;
@@ -296,7 +296,7 @@ namespace SqlServerStandIn
         // ---------- SELECT / INSERT / UPDATE / DELETE ----------
         void Select(SelectStatement s, Frame f)
         {
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             string sql = tr.Query(s.QueryExpression, out var cols);
             if (s.Into != null) throw new TsqlError(40000, "The stand-in does not support SELECT ... INTO.");
             var rows = Rows(sql, tr.Args, out var names, out var decls);
@@ -336,7 +336,7 @@ namespace SqlServerStandIn
             string table = TableName(ins.Target);
             var meta = Meta(table);
             var cols = ins.Columns.Count > 0 ? ins.Columns.Select(c => ColOf(meta, c.MultiPartIdentifier.Identifiers[^1].Value)).ToList() : meta.Where(c => !c.Identity).ToList();
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             var stmts = new List<string>();
             switch (ins.InsertSource)
             {
@@ -374,7 +374,7 @@ namespace SqlServerStandIn
         }
 
         /// <summary>UPDATE and DELETE with a FROM clause: find the target rows first, then change them by rowid.</summary>
-        (string rowid, string real, string from, string where) Target(UpdateDeleteSpecificationBase u, Tr tr, string table)
+        (string rowid, string real, string from, string where) Target(UpdateDeleteSpecificationBase u, Translator tr, string table)
         {
             string from = string.Join(", ", u.FromClause.TableReferences.Select(tr.TableRef));
             var src = tr.Scope.FirstOrDefault(s => s.Alias.Equals(table, StringComparison.OrdinalIgnoreCase));
@@ -391,7 +391,7 @@ namespace SqlServerStandIn
         void Update(UpdateSpecification u, Frame f)
         {
             string table = TableName(u.Target);
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             var sets = u.SetClauses.Select(s => s as AssignmentSetClause ?? throw new TsqlError(40000, "The stand-in does not support this SET clause.")).ToList();
             if (sets.Any(s => s.Column == null)) throw new TsqlError(40000, "The stand-in does not support SET @variable in UPDATE.");
             string Value(AssignmentSetClause s, List<ColMeta> meta)
@@ -437,7 +437,7 @@ namespace SqlServerStandIn
         void Delete(DeleteSpecification d, Frame f)
         {
             string table = TableName(d.Target);
-            var tr = new Tr(f);
+            var tr = new Translator(f);
             string sql;
             if (d.FromClause == null)
             {
@@ -465,10 +465,10 @@ namespace SqlServerStandIn
         void SaveProc(ProcedureStatementBody p, Frame f)
         {
             string name = p.ProcedureReference.Name.BaseIdentifier.Value;
-            bool exists = Scalar("SELECT 1 FROM __procs WHERE name = @n", A("@n", name)) != null;
+            bool exists = Scalar("SELECT 1 FROM __procs WHERE name = @n", Args("@n", name)) != null;
             if (p is CreateProcedureStatement && exists) throw new TsqlError(2714, $"There is already an object named '{name}' in the database.");
             if (p is AlterProcedureStatement && !exists) throw new TsqlError(208, $"Invalid object name '{name}'.");
-            NonQuery("INSERT OR REPLACE INTO __procs (name, body) VALUES (@n, @b)", A("@n", name, "@b", f.Text.Substring(p.StartOffset, p.FragmentLength)));
+            NonQuery("INSERT OR REPLACE INTO __procs (name, body) VALUES (@n, @b)", Args("@n", name, "@b", f.Text.Substring(p.StartOffset, p.FragmentLength)));
         }
 
         /// <summary>Runs a procedure; returns its status and, for each argument passed as OUTPUT, its index, type and value.</summary>
@@ -493,7 +493,7 @@ namespace SqlServerStandIn
                 case "sp_rename": Rename(args.Select(a => Conv.To(TType.NVarChar, a.Value) as string).ToList()); return (0, new());
                 default:
                     {
-                        var src = (string)Scalar("SELECT body FROM __procs WHERE name = @n", A("@n", name)) ?? throw new TsqlError(2812, $"Could not find stored procedure '{name}'.");
+                        var src = (string)Scalar("SELECT body FROM __procs WHERE name = @n", Args("@n", name)) ?? throw new TsqlError(2812, $"Could not find stored procedure '{name}'.");
                         var p = ParseOne<ProcedureStatementBody>(src);
                         ps = p.Parameters; body = p.StatementList;
                         break;
@@ -548,7 +548,7 @@ namespace SqlServerStandIn
                     {
                         var pref = pr.ProcedureReference;
                         string name = pref.ProcedureReference?.Name.BaseIdentifier.Value ?? f.Get(pref.ProcedureVariable.Name)?.Value as string;
-                        var tr = new Tr(f);
+                        var tr = new Translator(f);
                         var args = pr.Parameters.Select(p => new ProcArg
                         {
                             Name = p.Variable?.Name, IsOutput = p.IsOutput, IsDefault = p.ParameterValue is DefaultLiteral,

@@ -14,17 +14,17 @@ namespace SqlServerStandIn
     /// Turns T-SQL expressions and queries (ScriptDom trees) into SQLite SQL. Variables become SQLite parameters
     /// (Args); types are inferred the way SQL Server types them, so comparisons and results convert as it would.
     /// </summary>
-    sealed class Tr
+    sealed class Translator
     {
         readonly Frame f;
-        Session S => f.S;
+        Session Session => f.Session;
         public readonly Dictionary<string, object> Args = new(StringComparer.OrdinalIgnoreCase);
         readonly List<List<Source>> scopes = new();
         int argNo;
 
-        public Tr(Frame f) { this.f = f; }
-        public static string Q(string id) => "[" + id + "]";
-        static bool Eq(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
+        public Translator(Frame f) { this.f = f; }
+        public static string QuoteName(string id) => "[" + id + "]";
+        static bool SameName(string a, string b) => string.Equals(a, b, StringComparison.OrdinalIgnoreCase);
         static string Lit(string s) => "'" + s.Replace("'", "''") + "'";
         public string Arg(object v) { string p = "@a" + argNo++; Args[p] = v; return p; }
         public void PushScope(params Source[] s) => scopes.Add(s.ToList());
@@ -52,7 +52,7 @@ namespace SqlServerStandIn
                 case IdentifierLiteral il: return Lit(il.Value);
                 case DefaultLiteral: throw new TsqlError(40000, "DEFAULT is only supported as a whole INSERT value.");
                 case VariableReference v: return Var(v.Name);
-                case GlobalVariableExpression g: return Arg(S.Global(g.Name));
+                case GlobalVariableExpression g: return Arg(Session.Global(g.Name));
                 case ColumnReferenceExpression c: return Col(c);
                 case ParenthesisExpression p: return "(" + Expr(p.Expression) + ")";
                 case UnaryExpression u:
@@ -79,9 +79,9 @@ namespace SqlServerStandIn
 
         string Col(ColumnReferenceExpression c)
         {
-            if (c.ColumnType == ColumnType.Wildcard) return c.MultiPartIdentifier == null ? "*" : Q(c.MultiPartIdentifier.Identifiers[^1].Value) + ".*";
+            if (c.ColumnType == ColumnType.Wildcard) return c.MultiPartIdentifier == null ? "*" : QuoteName(c.MultiPartIdentifier.Identifiers[^1].Value) + ".*";
             var ids = c.MultiPartIdentifier.Identifiers;
-            return ids.Count == 1 ? Q(ids[0].Value) : Q(ids[^2].Value) + "." + Q(ids[^1].Value);
+            return ids.Count == 1 ? QuoteName(ids[0].Value) : QuoteName(ids[^2].Value) + "." + QuoteName(ids[^1].Value);
         }
 
         string Binary(BinaryExpression b)
@@ -126,7 +126,7 @@ namespace SqlServerStandIn
         {
             string n = fc.FunctionName.Value.ToUpperInvariant();
             var p = fc.Parameters;
-            string A(int i) => Expr(p[i]);
+            string ParamSql(int i) => Expr(p[i]);
             string All() => string.Join(", ", p.Select(Expr));
             string distinct = fc.UniqueRowFilter == UniqueRowFilter.Distinct ? "DISTINCT " : "";
             if (fc.OverClause != null) throw new TsqlError(40000, "The stand-in does not support OVER.");
@@ -136,17 +136,17 @@ namespace SqlServerStandIn
                 case "ISNULL":
                     {
                         var t0 = TypeOf(p[0]); var t1 = TypeOf(p[1]);
-                        string b = t0 != null && t1 != null && t0.IsString != t1.IsString ? $"_conv('{t0.Decl}', {A(1)})" : A(1);
-                        return $"ifnull({A(0)}, {b})";
+                        string b = t0 != null && t1 != null && t0.IsString != t1.IsString ? $"_conv('{t0.Decl}', {ParamSql(1)})" : ParamSql(1);
+                        return $"ifnull({ParamSql(0)}, {b})";
                     }
-                case "DATEADD": return $"_dateadd('{DatePart(p[0])}', {A(1)}, {A(2)})";
+                case "DATEADD": return $"_dateadd('{DatePart(p[0])}', {ParamSql(1)}, {ParamSql(2)})";
                 case "SUBSTRING": return $"substr({All()})";
                 case "REPLACE": return $"replace({All()})";
                 case "CHARINDEX": return $"_charindex({All()})";
                 case "SCOPE_IDENTITY": return Arg(f.ScopeIdentity);
                 case "COUNT":
-                    return p.Count == 1 && p[0] is ColumnReferenceExpression { ColumnType: ColumnType.Wildcard } ? "count(*)" : $"count({distinct}{A(0)})";
-                case "SUM": case "MIN": case "MAX": return $"{n.ToLowerInvariant()}({distinct}{A(0)})";
+                    return p.Count == 1 && p[0] is ColumnReferenceExpression { ColumnType: ColumnType.Wildcard } ? "count(*)" : $"count({distinct}{ParamSql(0)})";
+                case "SUM": case "MIN": case "MAX": return $"{n.ToLowerInvariant()}({distinct}{ParamSql(0)})";
             }
             throw new TsqlError(195, $"'{fc.FunctionName.Value}' is not a recognized built-in function name.", 15);
         }
@@ -186,19 +186,19 @@ namespace SqlServerStandIn
                 case ScalarSubquery sq: { Query(sq.QueryExpression, out var cols); return cols?.FirstOrDefault()?.Type; }
                 case FunctionCall fc:
                     {
-                        var p = fc.Parameters; TType P(int i) => i < p.Count ? TypeOf(p[i]) : null;
+                        var p = fc.Parameters; TType ParamType(int i) => i < p.Count ? TypeOf(p[i]) : null;
                         switch (fc.FunctionName.Value.ToUpperInvariant())
                         {
                             case "GETDATE": return TType.DateTime;
-                            case "ISNULL": return P(0) ?? P(1);
-                            case "DATEADD": return P(2)?.IsDate == true ? P(2) : TType.DateTime;
+                            case "ISNULL": return ParamType(0) ?? ParamType(1);
+                            case "DATEADD": return ParamType(2)?.IsDate == true ? ParamType(2) : TType.DateTime;
                             case "CHARINDEX": case "COUNT": return TType.Int;
-                            case "SUBSTRING": case "REPLACE": return StringOf(P(0));
-                            case "MIN": case "MAX": return P(0);
+                            case "SUBSTRING": case "REPLACE": return StringOf(ParamType(0));
+                            case "MIN": case "MAX": return ParamType(0);
                             case "SCOPE_IDENTITY": return TType.Identity;
                             case "SUM":
                                 {
-                                    var t = P(0);
+                                    var t = ParamType(0);
                                     if (t == null) return null;
                                     if (t.Name is "tinyint" or "smallint" or "bit") return TType.Int;
                                     if (t.Name is "decimal" or "numeric") return new TType("decimal", 0, 38, t.Scale);
@@ -223,8 +223,8 @@ namespace SqlServerStandIn
             for (int i = scopes.Count - 1; i >= 0; i--)
                 foreach (var s in scopes[i])
                 {
-                    if (qual != null && !Eq(s.Alias, qual)) continue;
-                    var ci = s.Cols?.FirstOrDefault(x => Eq(x.Name, col));
+                    if (qual != null && !SameName(s.Alias, qual)) continue;
+                    var ci = s.Cols?.FirstOrDefault(x => SameName(x.Name, col));
                     if (ci != null) return ci.Type;
                 }
             return null;
@@ -330,19 +330,19 @@ namespace SqlServerStandIn
                         case SelectScalarExpression se:
                             {
                                 string name = se.ColumnName?.Value ?? (se.Expression is ColumnReferenceExpression c && c.MultiPartIdentifier != null ? c.MultiPartIdentifier.Identifiers[^1].Value : "");
-                                parts.Add(Expr(se.Expression) + " AS " + Q(name.Length > 0 ? name : "__c" + i));
+                                parts.Add(Expr(se.Expression) + " AS " + QuoteName(name.Length > 0 ? name : "__c" + i));
                                 cols.Add(new ColInfo(name, TypeOf(se.Expression)));
                                 break;
                             }
                         case SelectStarExpression st:
                             {
                                 string qual = st.Qualifier?.Identifiers[^1].Value;
-                                foreach (var s in Scope.Where(s => qual == null || Eq(s.Alias, qual)))
+                                foreach (var s in Scope.Where(s => qual == null || SameName(s.Alias, qual)))
                                 {
-                                    if (s.Cols == null) { unknown = true; parts.Add(Q(s.Alias) + ".*"); continue; }
-                                    foreach (var c in s.Cols) { parts.Add(Q(s.Alias) + "." + Q(c.Name) + " AS " + Q(c.Name)); cols.Add(c); }
+                                    if (s.Cols == null) { unknown = true; parts.Add(QuoteName(s.Alias) + ".*"); continue; }
+                                    foreach (var c in s.Cols) { parts.Add(QuoteName(s.Alias) + "." + QuoteName(c.Name) + " AS " + QuoteName(c.Name)); cols.Add(c); }
                                 }
-                                if (!Scope.Any(s => qual == null || Eq(s.Alias, qual)))
+                                if (!Scope.Any(s => qual == null || SameName(s.Alias, qual)))
                                     throw new TsqlError(qual == null ? 263 : 107, qual == null ? "Must specify table to select from." : $"The column prefix '{qual}' does not match with a table name or alias name used in the query.");
                                 break;
                             }
@@ -350,7 +350,7 @@ namespace SqlServerStandIn
                             {
                                 string e = Expr(sv.Expression);
                                 if (sv.AssignmentKind != AssignmentKind.Equals) e = $"_plus({Var(sv.Variable.Name)}, {e})";
-                                parts.Add(e + " AS " + Q("__v" + i));
+                                parts.Add(e + " AS " + QuoteName("__v" + i));
                                 cols.Add(new ColInfo(sv.Variable.Name, TypeOf(sv.Expression)) { Var = sv.Variable.Name });
                                 break;
                             }
@@ -378,16 +378,16 @@ namespace SqlServerStandIn
                     {
                         var so = n.SchemaObject;
                         string name = so.BaseIdentifier.Value, schema = so.SchemaIdentifier?.Value, alias = n.Alias?.Value;
-                        string key = (schema != null && !Eq(schema, "dbo") ? schema + "." : "") + name;
+                        string key = (schema != null && !SameName(schema, "dbo") ? schema + "." : "") + name;
                         if (Catalog.SysViewCols.TryGetValue(key, out var vcols))
                         {
                             Scope.Add(new Source { Alias = alias ?? name, Table = key, Cols = vcols });
-                            return "temp." + Q(key) + " AS " + Q(alias ?? name);
+                            return "temp." + QuoteName(key) + " AS " + QuoteName(alias ?? name);
                         }
-                        if (schema != null && (Eq(schema, "INFORMATION_SCHEMA") || Eq(schema, "sys")))
+                        if (schema != null && (SameName(schema, "INFORMATION_SCHEMA") || SameName(schema, "sys")))
                             throw new TsqlError(208, $"Invalid object name '{schema}.{name}'.");
-                        Scope.Add(new Source { Alias = alias ?? name, Table = name, Cols = S.Columns(name)?.Select(c => new ColInfo(c.Name, c.Type)).ToList() });
-                        return Q(name) + (alias != null ? " AS " + Q(alias) : "");
+                        Scope.Add(new Source { Alias = alias ?? name, Table = name, Cols = Session.Columns(name)?.Select(c => new ColInfo(c.Name, c.Type)).ToList() });
+                        return QuoteName(name) + (alias != null ? " AS " + QuoteName(alias) : "");
                     }
                 case QualifiedJoin j:
                     {
@@ -403,7 +403,7 @@ namespace SqlServerStandIn
                     {
                         string sql = Query(d.QueryExpression, out var cols);
                         Scope.Add(new Source { Alias = d.Alias.Value, Cols = cols });
-                        return "(" + sql + ") AS " + Q(d.Alias.Value);
+                        return "(" + sql + ") AS " + QuoteName(d.Alias.Value);
                     }
             }
             throw new TsqlError(40000, $"The stand-in does not support the table source {t.GetType().Name}.");

@@ -8,7 +8,7 @@ Partial Module modProcessing
 
         'This procedure will process LastYearPay records for the specified employee
         '************************************************************************
-        'Amended (QTAC-487)    07/09/16    CR002 - Additional fields to cope with the lack of Payroll records for 2015-2016
+        'Amended 07/09/16 - Additional fields to cope with the lack of Payroll records for 2015-2016
         '************************************************************************
 
         Dim objSourcePayNIs As RALNOVEL.clsPayNIs
@@ -26,9 +26,9 @@ Partial Module modProcessing
         Dim blnTargetPay As Boolean
         Dim objCustomAutoEnrolHistorys As RALNOVEL.clsAutoEnrolHistorys
         Dim objCustomAutoEnrolHistory As RALNOVEL.clsAutoEnrolHistory
-        Dim SourcePPF As RALNOVEL.clsPayPensionFunds
-        Dim SourcePPFVal As RALNOVEL.clsPayPensionFund
-        Dim SSPPPF As RALNOVEL.clsPensionFunds
+        Dim objSourcePayPensionFunds As RALNOVEL.clsPayPensionFunds
+        Dim objSourcePayPensionFund As RALNOVEL.clsPayPensionFund
+        Dim objSourcePensionFunds As RALNOVEL.clsPensionFunds
         Dim objCustomLastYearPayAdditionDeductions As RALNOVEL.clsPayAdditionDeductions
         Dim objCustomPayAdditionDeduction As RALNOVEL.clsPayAdditionDeduction
         Dim objSourceCustomAdditionDeduction As RALNOVEL.clsAdditionDeductions
@@ -101,7 +101,7 @@ Partial Module modProcessing
                         ' GrossPay is the sum of NIGrs over every PayNI row of this pay, for
                         ' example 1200.50 + 300.00 = 1500.50. It stays 0 when the select fails or
                         ' returns no rows.
-                        If gobjQTACBLSource.QGoldSelectPayNIs(CInt(.PKPay), objSourcePayNIs) Then
+                        If gobjQTACBLSource.QGoldSelectPayNIs(.PKPay, objSourcePayNIs) Then
 
                             For Each objSourcePayNI In objSourcePayNIs.CollectionObj
                                 dblSumOfNIGrs += objSourcePayNI.NIGrs
@@ -122,13 +122,13 @@ Partial Module modProcessing
                         targetLastYearPay.LastYearsFKEmployee = vlngSourcePKEmployee
 
                         'Deal with LUPayFrequency field
-                        Call IdentifyTargetLUPayFrequencyPK(CInt(objSourcePay.FKLUPayFrequency), gobjGlobalData.SourceLUPayFrequencys, gobjGlobalData.TargetLUPayFrequencys, lngTargetLUPayFrequencyPK)
+                        Call IdentifyTargetLUPayFrequencyPK(objSourcePay.FKLUPayFrequency, gobjGlobalData.SourceLUPayFrequencys, gobjGlobalData.TargetLUPayFrequencys, lngTargetLUPayFrequencyPK)
 
                         targetLastYearPay.FKLUPayFrequency = lngTargetLUPayFrequencyPK
 
                         objSourcePaySicks = New RALNOVEL.clsPaySicks
 
-                        blnTargetPay = gobjQTACBLSource.QGoldSelectEntityByFK("PaySick", "Pay", CInt(.PKPay), objSourcePaySicks, "")
+                        blnTargetPay = gobjQTACBLSource.QGoldSelectEntityByFK("PaySick", "Pay", .PKPay, objSourcePaySicks, "")
                         ' 1 January 1800 is the base date that stands for "no date". It is what
                         ' gets saved when the pay has no sick rows.
                         dtmEndPIWDate = #1/1/1800#
@@ -172,7 +172,7 @@ Partial Module modProcessing
                         dblNumberOfHours = objSourcePay.BasicHrs
 
                         objCustomLastYearPayAdditionDeductions = New RALNOVEL.clsPayAdditionDeductions
-                        If gobjQTACBLSource.QGoldSelectPayAdditionDeductions(CInt(.PKPay), objCustomLastYearPayAdditionDeductions) Then
+                        If gobjQTACBLSource.QGoldSelectPayAdditionDeductions(.PKPay, objCustomLastYearPayAdditionDeductions) Then
 
                             For Each objCustomPayAdditionDeduction In objCustomLastYearPayAdditionDeductions.CollectionObj
 
@@ -182,7 +182,7 @@ Partial Module modProcessing
                                 ' rather than adding to it.
                                 If objCustomPayAdditionDeduction.SalaryExchange = True Then
                                     objSourceCustomAdditionDeduction = New RALNOVEL.clsAdditionDeductions
-                                    If gobjQTACBLSource.QGoldSelectEntity("AdditionDeduction", CInt(objCustomPayAdditionDeduction.FKAdditionDeduction), objSourceCustomAdditionDeduction) Then
+                                    If gobjQTACBLSource.QGoldSelectEntity("AdditionDeduction", objCustomPayAdditionDeduction.FKAdditionDeduction, objSourceCustomAdditionDeduction) Then
 
                                         ' String.Contains is case-sensitive, so a description
                                         ' holding "avc" in lower case does not match.
@@ -206,30 +206,30 @@ Partial Module modProcessing
                         'Pension figures are only picked up when auto enrolment applies
                         If blnAutoEnrolment Then
 
-                            SourcePPF = New RALNOVEL.clsPayPensionFunds
+                            objSourcePayPensionFunds = New RALNOVEL.clsPayPensionFunds
 
-                            If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", CInt(.PKPay), SourcePPF, "") Then
+                            If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", .PKPay, objSourcePayPensionFunds, "") Then
 
                                 ' The contributions are added across all pension fund rows of this
                                 ' pay. For example, MPEE of 40 and 25 gives OptOutEeContributions
                                 ' of 65. The four totals start from whatever the new LastYearPay
                                 ' object holds.
-                                For Each SourcePPFVal In SourcePPF.CollectionObj
+                                For Each objSourcePayPensionFund In objSourcePayPensionFunds.CollectionObj
 
-                                    SSPPPF = New RALNOVEL.clsPensionFunds
+                                    objSourcePensionFunds = New RALNOVEL.clsPensionFunds
 
-                                    If gobjQTACBLSource.QGoldSelectEntity("PensionFund", CInt(SourcePPFVal.FKPensionFund), SSPPPF) Then
+                                    If gobjQTACBLSource.QGoldSelectEntity("PensionFund", objSourcePayPensionFund.FKPensionFund, objSourcePensionFunds) Then
 
-                                        If SourcePPF.Item(1).AEPension Then
+                                        If objSourcePayPensionFunds.Item(1).AEPension Then
                                             'This is an auto enrolment fund, find the pension figures
                                             'The field name is the same as the old one
-                                            targetLastYearPay.OptOutEeContributions = targetLastYearPay.OptOutEeContributions + SourcePPFVal.MPEE
+                                            targetLastYearPay.OptOutEeContributions = targetLastYearPay.OptOutEeContributions + objSourcePayPensionFund.MPEE
                                             'OptOutErContribs is a new field
-                                            targetLastYearPay.OptOutErContribs = targetLastYearPay.OptOutErContribs + SourcePPFVal.MPER
+                                            targetLastYearPay.OptOutErContribs = targetLastYearPay.OptOutErContribs + objSourcePayPensionFund.MPER
                                             'OptOutAVCContributions is a new field
-                                            targetLastYearPay.OptOutAVCContributions = targetLastYearPay.OptOutAVCContributions + SourcePPFVal.EmpAVCValue
+                                            targetLastYearPay.OptOutAVCContributions = targetLastYearPay.OptOutAVCContributions + objSourcePayPensionFund.EmpAVCValue
                                             'OptOutGovContributions is a new field
-                                            targetLastYearPay.OptOutGovContributions = targetLastYearPay.OptOutGovContributions + SourcePPFVal.GovPenContribution
+                                            targetLastYearPay.OptOutGovContributions = targetLastYearPay.OptOutGovContributions + objSourcePayPensionFund.GovPenContribution
                                         Else
                                             'This is a non-Auto enrolment pension. Do NOT pick up any values here...
                                         End If
@@ -254,9 +254,9 @@ Partial Module modProcessing
 
         objCustomAutoEnrolHistorys = Nothing
         objCustomAutoEnrolHistory = Nothing
-        SourcePPF = Nothing
-        SourcePPFVal = Nothing
-        SSPPPF = Nothing
+        objSourcePayPensionFunds = Nothing
+        objSourcePayPensionFund = Nothing
+        objSourcePensionFunds = Nothing
         objSourcePays = Nothing
         targetLastYearPay = Nothing
         objSourcePay = Nothing
@@ -464,7 +464,7 @@ ProcessLUVPDBNames_Error:
 
         'Begin with the addition of the variant record containing the correct setting for PAYE/NIC processing
         objCollVariants = New RALNOVEL.clsVariants
-        blnOK = gobjQTACBLSource.QGoldSelectEntity("Variant", CInt(objSourceConfiguration.FKVariant), objCollVariants)
+        blnOK = gobjQTACBLSource.QGoldSelectEntity("Variant", objSourceConfiguration.FKVariant, objCollVariants)
 
         'From the values obtained assign whether the Target Umbrella Company flag should be set
         gobjGlobalData.UmbrellaCompany = objSourceConfiguration.UmbrellaCompany
@@ -495,8 +495,7 @@ ProcessLUVPDBNames_Error:
                     objTargetVariant.ApplicationTitle = vstrVariantName
                 Else
                     objTargetVariant.ApplicationTitle = objCollVariants.Item(1).ApplicationTitle
-                    'QTAC455
-                    objTargetVariant.ApplicationTitle = objTargetVariant.ApplicationTitle.Replace(CStr(2015) & "-" & CStr(2016), CStr(2016) & "-" & CStr(2017))
+                    objTargetVariant.ApplicationTitle = objTargetVariant.ApplicationTitle.Replace("2015-2016", "2016-2017")
                 End If
                 blnOK = gobjQTACBLTarget.QGoldUpdateEntity("Variant", objTargetVariant)
                 Exit For

@@ -60,7 +60,6 @@ Partial Module modProcessing
 
     WriteToFile("", True, "")
 
-    'Multi Migration Bug
     'set migrated flag
     Dim strSQL As String
     ' On a first migration of a company that already has a recorded pay frequency, every source
@@ -97,7 +96,6 @@ Partial Module modProcessing
       End If
     End If
 
-    'Fix for migration issue 5930 
     'Select the source CompanyMonth records for the company
     SelectSourceCompanyMonths(lngSourceCompaniesPFPK, objSourceCompanyMonths)
 
@@ -201,7 +199,6 @@ Partial Module modProcessing
       Else
         vobjCompany.PayPeriodsAccepted = True
       End If
-      ' 18012012 bug 6270
       vobjCompany.TaxRef = Replace(vobjCompany.TaxRef, " ", "")
 
 
@@ -252,10 +249,8 @@ Partial Module modProcessing
           Next
         End If
 
-        'Fix for migration issue 6312 
-        Dim strNormalHoursWorked As String = .NormalHoursWorked
         ' An empty NormalHoursWorked becomes "D".
-        If strNormalHoursWorked = "" Then
+        If .NormalHoursWorked = "" Then
           .NormalHoursWorked = "D"
         End If
       End With
@@ -353,7 +348,6 @@ Partial Module modProcessing
         InsertCompanyTwoWeekRecord(lngCompanyPK, objSourceCompanyTwoWeek)
 
         'Create CompanyFourWeek records for the company
-        'Fix for migration issue 5929 
         objSourceCompanyFourWeek = objSourceCompanyFourWeeks.Item(13)
         InsertCompanyFourWeekRecord(lngCompanyPK, objSourceCompanyFourWeek)
 
@@ -389,7 +383,6 @@ Partial Module modProcessing
         blnOK = gobjQTACBLTarget.QGoldUpdateEntity("Company", objTargetCompany)
       End If
 
-      'TTP6046
       'Process the AEContact records for the target company
       ProcessCompanyAEContacts(lngSourceCompaniesPFPK, lngCompanyPK, blnFound, objTargetAEContacts, objSourceAEContacts)
 
@@ -402,7 +395,6 @@ Partial Module modProcessing
         ProcessCompanyStandardGLs(lngSourceCompaniesPFPK, lngCompanyPK)
 
         'Process the UserCompany records for the target company
-        'QT-220
         ProcessUserCompanys(lngSourceCompaniesPFPK, lngCompanyPK, objSourceUserCompanys, objTargetUserCompanys, vblnRTIEnabled)
 
         'Process the CompanyIndex record for the target company
