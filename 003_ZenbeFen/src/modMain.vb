@@ -310,9 +310,9 @@ PROC_ERR:
             ' llngOneLength is reused here for the position of the dot, and the target file name
             ' is the configured name up to that dot. Example: "ABC1617.mdf" gives "ABC1617", so
             ' TargetDBFile is "ABC1617.mdf" and TargetDBLockingFile is "ABC1617_log.ldf". With no
-            ' dot, IndexOf returns -1 and Substring raises.
+            ' dot, IndexOf returns -1 and the whole configured name is used.
             llngOneLength = lstrACCTradingName.IndexOf(".")
-            If llngLength = 0 Then
+            If llngOneLength < 0 Then
                 lstrName = lstrACCTradingName
             Else
                 lstrName = lstrACCTradingName.Substring(0, llngOneLength)
@@ -958,7 +958,7 @@ PROC_ERR:
 
                 Next
 
-                .SelectedIndex = 0
+                If .Items.Count > 0 Then .SelectedIndex = 0
 
             End If
 
@@ -1458,9 +1458,9 @@ PROC_ERR:
             lstrLine = "Data source  : " & .SourceAppName & " in " & .SourceFolder
             .ProblemsFileTextStream.WriteLine(lstrLine)
             lstrLine = "             : " & gfrmMainObject.lblCompanyTotalQty.Text & " Company Records"
-            .LogFileTextStream.WriteLine(lstrLine)
+            .ProblemsFileTextStream.WriteLine(lstrLine)
             lstrLine = "             : " & gfrmMainObject.lblCompanySelectionQty.Text & " Companies Selected"
-            .LogFileTextStream.WriteLine(lstrLine)
+            .ProblemsFileTextStream.WriteLine(lstrLine)
             .ProblemsFileTextStream.WriteBlankLines(1)
             lstrLine = "Data target  : " & .TargetAppName & " in " & .TargetFolder
             .ProblemsFileTextStream.WriteLine(lstrLine)
