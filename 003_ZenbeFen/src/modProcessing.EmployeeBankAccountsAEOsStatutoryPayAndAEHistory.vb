@@ -78,15 +78,20 @@ Partial Module modProcessing
                 'Target LUBank (either the newly inserted record or the record previously 
                 'existing on the Target LUBank table
                 lobjBankAccount.FKLUBank = llngLUBankPK
-                lblnOK = InsertBankAccountRecord(lobjBankAccount)
-                ' robjEmployee is passed ByRef, and its FKBankAccount switches from the source key
-                ' to the key assigned in the target. Anything that later saves this employee into
-                ' the target is then linked to the new bank account row. This relies on
-                ' InsertBankAccountRecord filling PKBankAccount.
-                robjEmployee.FKBankAccount = lobjBankAccount.PKBankAccount
+                If lblnOK Then
+                    lblnOK = InsertBankAccountRecord(lobjBankAccount)
+                    ' robjEmployee is passed ByRef, and its FKBankAccount switches from the source key
+                    ' to the key assigned in the target. Anything that later saves this employee into
+                    ' the target is then linked to the new bank account row. This relies on
+                    ' InsertBankAccountRecord filling PKBankAccount.
+                    robjEmployee.FKBankAccount = lobjBankAccount.PKBankAccount
+                End If
                 lobjSourceBankAccount = Nothing
                 lobjBankAccount = Nothing
 
+            Else
+                lblnOK = False
+                robjEmployee.FKBankAccount = gobjGlobalData.BlankBankAccount
             End If
         End If
         lcolSourceBankAccounts = Nothing
@@ -134,6 +139,7 @@ ProcessEmployeeBankAccount_Error:
         Dim lobjEmployeeAEO As RALNOVEL.clsEmployeeAEO
         Dim lobjTargetEmployeeAEO As DRADANIX.clsEmployeeAEO
         Dim llngTargetPKLUAEO As Integer
+        Dim lblnInsertFailed As Boolean
 
         ' One target object is reused for every record in the loop. Each copy overwrites its
         ' fields before the insert, so the insert must happen before the next copy.
@@ -187,6 +193,7 @@ ProcessEmployeeBankAccount_Error:
                         lobjTargetEmployeeAEO.FKLUAEO = llngTargetPKLUAEO
 
                         lblnOK = InsertEmployeeAEORecord(lobjTargetEmployeeAEO)
+                        If Not lblnOK Then lblnInsertFailed = True
 
                     End With
                 End If
@@ -197,9 +204,9 @@ ProcessEmployeeBankAccount_Error:
         lobjTargetEmployeeAEO = Nothing
         lobjEmployeeAEO = Nothing
 
-        ' The result is the last value assigned to lblnOK. That is the last insert, or the target
-        ' select when no record qualified.
-        ProcessEmployeeAEOs = lblnOK
+        ' The result is False when any insert failed. Otherwise it is the last insert, or the
+        ' target select when no record qualified.
+        ProcessEmployeeAEOs = lblnOK And Not lblnInsertFailed
 
 TidyUpAndExit:
 
@@ -411,7 +418,9 @@ ProcessEmployeeSPPs_Error:
 
         Dim lobjTargetEmployeeSharedPL As DRADANIX.clsEmployeeSharedPL
         Dim llngTargetPartnerDetails As Integer
+        Dim lblnPartnerDetailsDone As Boolean
 
+        llngTargetPartnerDetails = -1
         lobjTargetEmployeeSharedPL = New DRADANIX.clsEmployeeSharedPL
         lcolTargetEmployeeSharedPLs = New DRADANIX.clsEmployeeSharedPLs
 
@@ -454,13 +463,15 @@ ProcessEmployeeSPPs_Error:
                         lobjTargetEmployeeSharedPL.FKRTILog = -1
 
                         'Insert all partner details
-                        ProcessPartnerDetails(vlngSourcePKEmployee, vlngTargetPKEmployee, llngTargetPartnerDetails)
+                        If Not lblnPartnerDetailsDone Then
+                            ProcessPartnerDetails(vlngSourcePKEmployee, vlngTargetPKEmployee, llngTargetPartnerDetails)
+                            lblnPartnerDetailsDone = True
+                        End If
                         ' llngTargetPartnerDetails is declared outside the loop and holds the key
                         ' of the last partner row that ProcessPartnerDetails inserted. When the
-                        ' employee has no partner rows, it keeps its previous value, which is 0
-                        ' for the first qualifying record. ProcessPartnerDetails copies every
-                        ' partner row of the employee on each call, once per qualifying leave
-                        ' record.
+                        ' employee has no partner rows, it keeps its previous value, which is -1.
+                        ' ProcessPartnerDetails copies every partner row of the employee, once,
+                        ' for the first qualifying leave record.
                         lobjTargetEmployeeSharedPL.FKPartnerDetails = llngTargetPartnerDetails
 
                         lblnOK = InsertEmployeeSharedPLRecord(lobjTargetEmployeeSharedPL)
