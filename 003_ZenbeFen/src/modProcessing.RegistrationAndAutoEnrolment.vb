@@ -606,6 +606,7 @@ ProcessPaymentSources_ERROR:
 			End If
 		Next
 		If Not blnFound Then
+			objTargetAEGroup = New DRADANIX.clsAEGroup
 			objTargetAEGroup.AEGroup = "(None)"
 			objTargetAEGroup.FKCompany = vlngTargetPKCompany
 
@@ -658,6 +659,7 @@ AddNoneRecordForAEGroup_ERROR:
 			End If
 		Next
 		If Not blnFound Then
+			objTargetPaymentSource = New DRADANIX.clsPaymentSource
 			objTargetPaymentSource.PaymentSource = "(None)"
 			objTargetPaymentSource.FKCompany = vlngTargetPKCompany
 
