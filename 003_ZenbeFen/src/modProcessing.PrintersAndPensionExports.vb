@@ -258,6 +258,8 @@ Err_ProcessPrinters:
 							If gobjQTACBLTarget.QGoldSelectEntityLatest("Printer", DRADANIX.clsQTACBL.QGoldFieldSelectionEnum.QGoldFieldSelectionAll, colTargetPrinters) Then
 								lngTargetPrinterPK = colTargetPrinters(1).PKPrinter
 							End If
+							vcolTargetPrinters = New DRADANIX.clsPrinters
+							gobjQTACBLTarget.QGoldSelectEntities("Printer", DRADANIX.clsQTACBL.QGoldFieldSelectionEnum.QGoldFieldSelectionList, vcolTargetPrinters)
 						End If
 						
 					End If
@@ -362,6 +364,10 @@ Err_ProcessUserReportPrinter:
 					
 					' Each source row's printer and report keys are turned into target keys by way
 					' of DeviceName and ReportNumber.
+					strSourcePrinterDeviceName = ""
+					strSourceReportNumber = ""
+					lngTargetPrinterPK = 0
+					lngTargetReportPK = 0
 					lngFKPrinter = objSourcePrinterReport.FKPrinter
 					
 					For Each objSourcePrinter In vcolSourcePrinters.CollectionObj
@@ -375,7 +381,7 @@ Err_ProcessUserReportPrinter:
 					
 					For Each objTargetPrinter In vcolTargetPrinters.CollectionObj
 						With objTargetPrinter
-							If .DeviceName = strSourcePrinterDeviceName Then
+							If strSourcePrinterDeviceName.Length > 0 AndAlso .DeviceName = strSourcePrinterDeviceName Then
 								lngTargetPrinterPK = .PKPrinter
 								Exit For
 							End If
@@ -395,7 +401,7 @@ Err_ProcessUserReportPrinter:
 					
 					For Each objTargetReport In vcolTargetReports.CollectionObj
 						With objTargetReport
-							If .ReportNumber = CDbl(strSourceReportNumber) Then
+							If strSourceReportNumber.Length > 0 AndAlso .ReportNumber = CDbl(strSourceReportNumber) Then
 								lngTargetReportPK = .PKReport
 								Exit For
 							End If
@@ -409,9 +415,10 @@ Err_ProcessUserReportPrinter:
 						.MarginOffsetLeft = objSourcePrinterReport.MarginOffsetLeft
 						.MarginOffsetTop = objSourcePrinterReport.MarginOffsetTop
 						
-						' Rows whose left and top offsets are both zero are not written. Left 0,
-						' top 0 is skipped, and left 0, top 5 is written.
-						If .MarginOffsetLeft <> 0 Or .MarginOffsetTop <> 0 Then
+						' Rows whose left and top offsets are both zero are not written, nor rows whose
+						' printer or report has no target match. Left 0, top 0 is skipped, and left 0,
+						' top 5 is written.
+						If lngTargetPrinterPK <> 0 And lngTargetReportPK <> 0 And (.MarginOffsetLeft <> 0 Or .MarginOffsetTop <> 0) Then
 							blnOK = InsertPrinterReportRecord(objTargetPrinterReport)
 						End If
 					End With
@@ -487,6 +494,7 @@ Err_ProcessPrinterReports:
 				
 				If Not blnFound Then
 					' - Write the source object to the target object
+					objTargetPensionExportDetail = New DRADANIX.clsPensionExportDetail
 					CopySourceToTargetPensionExportDetail(objSourcePensionExportDetail, objTargetPensionExportDetail)
 					
 					' Source foreign keys are turned into target keys through the global source
@@ -574,6 +582,7 @@ Err_ProcessPensionExportDetail:
 				If Not blnFound Then
 					
 					' - Write the source object to the target object
+					objTargetPensionExport = New DRADANIX.clsPensionExport
 					CopySourceToTargetPensionExport(objSourcePensionExport, objTargetPensionExport)
 					
 					' The beneficiary key is mapped from source to target through the global
