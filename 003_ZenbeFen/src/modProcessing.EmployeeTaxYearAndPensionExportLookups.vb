@@ -328,9 +328,6 @@ Partial Module modProcessing
 				.IRPRNumber = GenerateRandomString(8, True)
 			End If
 
-			'Clear remaining P38(S) statement variables
-			.P38Sdeclaration = False
-
 			'Irregular Payment
 			'On Hold
 			For Each lobjPayrollStatus In gobjGlobalData.TargetLUPayrollStatuss.CollectionObj
@@ -388,11 +385,17 @@ Partial Module modProcessing
                 lobjPAYE1617.PayDate = 200
                 lobjPAYE1617.TaxYear = 2016
                 lobjPAYE1617.Tax()
-				.CurTaxCode = lobjPAYE1617.EmergencyTaxCode
+				' The engine gives no code when it refuses the call (its registration check); NT then stays.
+				If lobjPAYE1617.EmergencyTaxCode <> "" Then
+					.CurTaxCode = lobjPAYE1617.EmergencyTaxCode
 
-				WriteToFile("", True)
-				WriteToFile("Set to " & .CurTaxCode & " from NT", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")
+					WriteToFile("", True)
+					WriteToFile("Set to " & .CurTaxCode & " from NT", False, "[" & MakeSourceEmployeeIdentification(vobjEmployee) & "]")
+				End If
 			End If
+
+			'Clear remaining P38(S) statement variables
+			.P38Sdeclaration = False
 
 		End With
 
