@@ -157,10 +157,10 @@ ErrHandler:
             End With
         Next
 
-        'Get the Bank Account primary key of the 'target' bank account record whose name matches it.
+        'Get the Bank Account primary key of the 'target' bank account record with the same account number.
         For Each objBankAccountTarget In vcolTargetBankAccounts.CollectionObj
             With objBankAccountTarget
-                If .BankAccountName = strBankAccount Then
+                If .BankAccountNo = strBankAccount Then
                     rlngTargetPKBankAccount = .PKBankAccount
                     WriteToFile("Identify Target BankAccount", True, "[PKBankAccount " & .PKBankAccount & "]")
                     Exit For
