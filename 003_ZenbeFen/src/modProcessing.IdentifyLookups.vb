@@ -131,6 +131,8 @@ Partial Module modProcessing
     ' the source-year title table and means nothing in the target year.
     If blnContact = True Then
 
+      objTargetContact = New DRADANIX.clsContact
+
       'Map the Source to the Target.
       IdentifyTargetLUTitlePK(objSourceContact.FKLUTitle,
                             gobjGlobalData.SourceLUTitles,
