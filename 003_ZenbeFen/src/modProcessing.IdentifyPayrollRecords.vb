@@ -447,6 +447,7 @@ PROC_ERR:
 
     Dim lblnOK As Boolean
     Dim lobjSourceLUAEO As RALNOVEL.clsLUAEO
+    Dim lobjTargetLUAEO As DRADANIX.clsLUAEO
     Dim llngReturn As Integer
     Dim lstrDescription As String = ""
 
@@ -467,15 +468,15 @@ PROC_ERR:
     Next lobjSourceLUAEO
 
     'Locate target LUAEO record
-    For Each lobjSourceLUAEO In vcolTargetLUAEOs.CollectionObj
-      With lobjSourceLUAEO
+    For Each lobjTargetLUAEO In vcolTargetLUAEOs.CollectionObj
+      With lobjTargetLUAEO
         If UCase(.Description) = lstrDescription Then
           llngReturn = .PKLUAEO
           WriteToFile("Identify Target LUAEO", True, "[PKLUAEO " & .PKLUAEO & "]")
           Exit For
         End If
       End With
-    Next lobjSourceLUAEO
+    Next lobjTargetLUAEO
 
     If llngReturn <> -1 Then
       lblnOK = True
@@ -642,7 +643,6 @@ PROC_ERR:
           If .Description = "C - (COMP) NI Rebate value only" Or _
           .Description = "D - (COMP) NI Rebate + addl contributions" Or _
           .Description = "E - (COMP) NI Rebate OR addl contributions" Then
-            .PKLUPensionSchemeType = llngNoneID
             ' The target search below goes by lstrDescription alone, so this mapped text, not
             ' any key, decides the target record.
             lstrDescription = "(None)"
