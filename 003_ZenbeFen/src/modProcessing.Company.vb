@@ -91,6 +91,7 @@ Partial Module modProcessing
       If vblnCompanyAlreadyExists Then
         blnFound = True
         lngCompanyPK = vobjCompany.TargetPK
+        objTargetCompany.CompanyName = vobjCompany.CompanyName
       Else
         blnFound = False
       End If
@@ -373,11 +374,11 @@ Partial Module modProcessing
       'Process the CompanyPensionFund records for the target company
       ProcessCompanyPensionFunds(lngSourceCompaniesPFPK, lngCompanyPK, gobjGlobalData.SourceCompanyPensionFunds, blnFound, objTargetCompany.CompanyName)
 
-      ' Once the target pension funds exist, the company's AE pension scheme is pointed at the
-      ' matching target fund. This replaces the lookup mapping set earlier, and the company record
-      ' is saved again.
+      ' On a first migration, once the target pension funds exist, the company's AE pension scheme
+      ' is pointed at the matching target fund. This replaces the lookup mapping set earlier, and
+      ' the company record is saved again.
       objPensionFunds = New DRADANIX.clsPensionFunds
-      If gobjQTACBLTarget.QGoldSelectEntityByFK("PensionFund", "Company", lngCompanyPK, objPensionFunds, "") Then
+      If Not blnFound AndAlso gobjQTACBLTarget.QGoldSelectEntityByFK("PensionFund", "Company", lngCompanyPK, objPensionFunds, "") Then
         IdentifyTargetPensionFundPK(vobjCompany.FKAEPensionSchemeType, gobjGlobalData.SourceCompanyPensionFunds, objPensionFunds, lngTargetPFPK)
         objTargetCompany.FKAEPensionSchemeType = lngTargetPFPK
         blnOK = gobjQTACBLTarget.QGoldUpdateEntity("Company", objTargetCompany)
@@ -437,6 +438,7 @@ Partial Module modProcessing
               lngHalfWithLimitsSet = rsTemp.RecordCount
             End If
           End If
+          If rsTemp.State <> ADODB.ObjectStateEnum.adStateClosed Then rsTemp.Close()
 
           strSQL2 = "SELECT tblEmployeePensionFund.lngPKEmployeePensionFund, tblEmployeePensionFund.lngFKPensionFund, tblEmployee.lngFKCompany, tblEmployeePensionFund.blnLimits " & _
              "FROM tblEmployeePensionFund INNER JOIN tblEmployee ON tblEmployeePensionFund.lngFKEmployee = tblEmployee.lngPKEmployee " & _
@@ -449,6 +451,7 @@ Partial Module modProcessing
               lngHalfWithLimitNotSet = rsTemp.RecordCount
             End If
           End If
+          If rsTemp.State <> ADODB.ObjectStateEnum.adStateClosed Then rsTemp.Close()
 
           ' Only the first true case runs. When both counts are 0, nothing changes.
           Select Case True
@@ -501,6 +504,7 @@ Partial Module modProcessing
               lngHalfWithoutLimitsSet = rsTemp.RecordCount
             End If
           End If
+          If rsTemp.State <> ADODB.ObjectStateEnum.adStateClosed Then rsTemp.Close()
 
           strSQL2 = "SELECT tblEmployeePensionFund.lngPKEmployeePensionFund, tblEmployeePensionFund.lngFKPensionFund, tblEmployee.lngFKCompany, tblEmployeePensionFund.blnLimits " & _
                     "FROM tblEmployeePensionFund INNER JOIN tblEmployee ON tblEmployeePensionFund.lngFKEmployee = tblEmployee.lngPKEmployee " & _
@@ -513,6 +517,7 @@ Partial Module modProcessing
               lngHalfWithoutLimitNotSet = rsTemp.RecordCount
             End If
           End If
+          If rsTemp.State <> ADODB.ObjectStateEnum.adStateClosed Then rsTemp.Close()
 
           Select Case True
             Case lngHalfWithoutLimitsSet > 0 And lngHalfWithoutLimitNotSet > 0

@@ -1,6 +1,6 @@
 // Stand-in for the ADO COM library (ADODB), which is not to be had here and needs COM. Only what the
 // parts call: a Recordset that holds the rows of a query run through SqlClient (on the SQL Server
-// stand-in), read forward or from either end, with its fields read by name; and the Connection type
+// stand-in), read forward or from either end and closed, with its fields read by name; and the Connection type
 // that the entity layers declare.
 using System;
 using System.Data;
@@ -29,7 +29,21 @@ namespace ADODB
                 ladpAdapter.Fill(ltblRows);
                 mtblRows = ltblRows;
                 mintPosition = 0;
+                State = ObjectStateEnum.adStateOpen;
             }
+        }
+
+        public ObjectStateEnum State { get; private set; }
+
+        /// <summary>
+        /// Lets go of the rows; the recordset can be opened again.
+        /// </summary>
+        public void Close()
+        {
+            if (State == ObjectStateEnum.adStateClosed)
+                throw new InvalidOperationException("Operation is not allowed when the object is closed.");
+            mtblRows = new DataTable();
+            State = ObjectStateEnum.adStateClosed;
         }
 
         public bool BOF => mtblRows.Rows.Count == 0 || mintPosition < 0;
@@ -104,6 +118,12 @@ namespace ADODB
         }
 
         public object Value => mrstOwner.CurrentRow[mcolColumn];
+    }
+
+    public enum ObjectStateEnum
+    {
+        adStateClosed = 0,
+        adStateOpen = 1
     }
 
     /// <summary>
