@@ -101,8 +101,7 @@ ReturnCompanyPensionDetails_Error:
         ' including case, so "Half-Yearly" must be stored with that capitalisation.
         strErrorString = objPayFrequencies.Item(1).PayFrequency
 
-        ' Only the company branch sets lngWeekMonthNumber, so the period-table branch searches
-        ' with whatever value it holds at that point.
+        ' Each branch sets lngWeekMonthNumber from the frequency name before searching.
         If vlngTargetPKCompany <> -1 And strErrorString <> "" Then
 
             Select Case strErrorString
@@ -197,6 +196,23 @@ ReturnCompanyPensionDetails_Error:
             End Select
 
         Else
+
+            Select Case strErrorString
+                Case "Weekly"
+                    lngWeekMonthNumber = 1
+                Case "2-weekly"
+                    lngWeekMonthNumber = 2
+                Case "4-weekly"
+                    lngWeekMonthNumber = 4
+                Case "Quarterly"
+                    lngWeekMonthNumber = 3
+                Case "Half-Yearly"
+                    lngWeekMonthNumber = 6
+                Case "Annual"
+                    lngWeekMonthNumber = 12
+                Case Else
+                    lngWeekMonthNumber = 1
+            End Select
 
             Select Case strErrorString
 
@@ -343,7 +359,9 @@ ReturnPayDateFor4Weekly_Error:
                                                            objTargetCompanyAutomatedReports, _
                                                            "")
 
-            If objSourceCompanyAutomatedReports.Count > 0 Then
+            If objSourceCompanyAutomatedReports.Count > 0 AndAlso objTargetCompanyAutomatedReports.Count = 0 Then
+
+                blnInsertedOK = True
 
                 For Each objCompanyAutomatedReport In objSourceCompanyAutomatedReports.CollectionObj
 
@@ -356,7 +374,10 @@ ReturnPayDateFor4Weekly_Error:
                     objTargetCompanyAutomatedReport.FKCompany = vlngTargetPKCompany
 
                     blnOK = InsertCompanyAutomatedReportRecord(objTargetCompanyAutomatedReport)
+                    If blnOK = False Then blnInsertedOK = False
                 Next
+
+                blnOK = blnInsertedOK
 
             End If
 
@@ -366,8 +387,9 @@ ReturnPayDateFor4Weekly_Error:
         objCompanyAutomatedReport = Nothing
         objTargetCompanyAutomatedReport = Nothing
 
-        ' blnOK holds the result of the last insert. When there are no source rows it holds the
-        ' result of the target lookup, and when the metadata read fails it stays False.
+        ' blnOK is False if any insert failed. When there are no source rows, or the reports were
+        ' already imported, it holds the result of the target lookup, and when the metadata read
+        ' fails it stays False.
         ProcessCompanyAutomatedReport = blnOK
 
         Exit Function
