@@ -177,8 +177,8 @@ ProcessCompanyTaxDistrict_Error:
 	
 	
 	''' <summary>
-	''' A new contact is always inserted for the company. Unlike the bureau contact, no existing
-	''' target contact is reused.
+	''' A new contact is inserted for the company whenever its source contact is found. Unlike the
+	''' bureau contact, no existing target contact is reused.
 	''' </summary>
 	Public Function ProcessCompanyContact(ByRef robjCompany As RALNOVEL.clsCompany) As Boolean
 		
@@ -195,6 +195,7 @@ ProcessCompanyTaxDistrict_Error:
 		
 		lobjSourceContacts = New RALNOVEL.clsContacts
 		lblnOK = gobjQTACBLSource.QGoldSelectEntity("Contact", robjCompany.FKContact, lobjSourceContacts)
+		If lblnOK = False Then GoTo ProcessCompanyContact_Exit
 		
 		Call IdentifyTargetLUTitlePK(lobjSourceContacts.Item(1).FKLUTitle, gobjGlobalData.SourceLUTitles, gobjGlobalData.TargetLUTitles, llngTargetPKLUTitle)
 		
