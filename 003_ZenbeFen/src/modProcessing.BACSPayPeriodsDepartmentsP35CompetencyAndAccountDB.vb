@@ -42,6 +42,7 @@ Partial Module modProcessing
 		
 		' If no target format has that name, llngTargetPK is still 0 when assigned.
 		robjCompany.FKLUBACSFileFormat = llngTargetPK
+		ProcessCompanyBACSFileFormat = True
 		
 		objTargetLUBACSFileFormat = Nothing
 		objLUBACSFileFormat = Nothing
@@ -354,6 +355,7 @@ ProcessCompanyWeeks_Error:
                 End If
                 'insert the department if it doesnt exist
                 If Not lblnDeptExists Then
+                    lobjTargetDepartment = New DRADANIX.clsDepartment
                     Call CopySourceToTargetDepartment(lobjSourceDepartment, lobjTargetDepartment)
                     lobjTargetDepartment.FKCompany = vlngTargetPKCompany
                     ProcessCompanyDepartments = InsertDepartmentRecord(lobjTargetDepartment)
