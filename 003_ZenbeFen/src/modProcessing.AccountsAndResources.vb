@@ -380,9 +380,9 @@ ErrHandler:
                 Call WriteToFile("Planned Resource Insert failed " & tblMessages(0).MessageDescription, , "[ for Source lngFKUser = " & objSourceUser.PKUser & "]")
                 ProcessPlannedResource = False
               Else
-                ' This overwrites the flag with the planned-period result, so the return value
-                ' reflects the last row's child copy as well as earlier insert failures.
-                ProcessPlannedResource = ProcessPlannedPeriod(rowSource.lngPKPlannedResource, lngNewPK)
+                ' A failed planned-period copy clears the flag, so the return value reflects
+                ' every row's child copy as well as earlier insert failures.
+                If Not ProcessPlannedPeriod(rowSource.lngPKPlannedResource, lngNewPK) Then ProcessPlannedResource = False
               End If
             Next
           End If
