@@ -62,15 +62,15 @@ Partial Module modProcessing
             'Insert the PlannedPeriod row into the target table
             objTarget.InsertRow(recTarget, lngReturnValue, colMessages)
 
-            ' colMessages is shared by every row and never emptied. Once any insert has added a
-            ' message, this test stays true for the remaining rows and the log repeats the first
-            ' message.
+            ' colMessages is shared by every row and is emptied after a failure is logged, so
+            ' each row is judged by the messages of its own insert.
             If colMessages.Count > 0 Then
 
               ' The tag carries the source planned resource key, so a failure can be traced to the
               ' row set it came from.
               WriteToFile("Planned Period Insert Failed " & colMessages(0).MessageDescription, False, "[ for Source lngFKPlannedPeriod = " & vlngPKPlannedResourceSource & "]")
               ProcessPlannedPeriod = False
+              colMessages.Clear()
 
             End If
 
@@ -186,6 +186,7 @@ ProcessPlannedPeriod_Error:
 
               WriteToFile("Insert AccountBureau failed " & colMessages(0).MessageDescription, False, "[ for Source lngPKAccount = " & vlngSourcePKAccount & "]")
               ProcessAccountBureau = False
+              colMessages.Clear()
 
             End If
 
@@ -292,6 +293,7 @@ ProcessAccountBureau_Error:
 
                 WriteToFile("SectionActivity failed " & colMessages(0).MessageDescription, False, "[ for Source lngPKSection = " & vlngSourcePKSection & "]")
                 ProcessSectionActivity = False
+                colMessages.Clear()
 
               End If
 
@@ -418,15 +420,19 @@ ProcessSectionActivity_Error:
 
               ProcessActivity = objTarget.InsertRow(recTarget, lngReturnValue, colMessages)
 
-              ' The key returned by the insert becomes the new activity's key, both for the caller
-              ' and for linking its details below.
-              rlngPKTargetActivity = lngReturnValue
+              If ProcessActivity Then
 
-              ProcessActivity = True
+                ' The key returned by the insert becomes the new activity's key, both for the caller
+                ' and for linking its details below.
+                rlngPKTargetActivity = lngReturnValue
 
-              ' Details are read by the source activity key and attached to the new one. They must
-              ' follow the activity insert, because the target key is only known after it.
-              ProcessActivityDetail(vlngFKActivity, rlngPKTargetActivity)
+                ProcessActivity = True
+
+                ' Details are read by the source activity key and attached to the new one. They must
+                ' follow the activity insert, because the target key is only known after it.
+                ProcessActivityDetail(vlngFKActivity, rlngPKTargetActivity)
+
+              End If
 
             End If
 
@@ -477,6 +483,7 @@ ProcessActivity_Error:
 
     Dim objSource As New CALDATIX.clsActivityDetail
     Dim objTarget As New OBROTOR.clsActivityDetail
+    Dim blnInsertFailed As Boolean = False
 
     colMessages = New List(Of OBROTOR.clsBLLMessage)
 
@@ -515,9 +522,11 @@ ProcessActivity_Error:
 
             ProcessActivityDetail = objTarget.InsertRow(recTarget, lngReturnValue, colMessages)
 
-            ProcessActivityDetail = True
+            If Not ProcessActivityDetail Then blnInsertFailed = True
 
           Next
+
+          ProcessActivityDetail = Not blnInsertFailed
 
         End If
       End If
@@ -626,6 +635,7 @@ ProcessContactType_Error:
     Dim clsSource As RALNOVEL.clsDivisions
     Dim recSource As RALNOVEL.clsDivision
     Dim recTarget As New DRADANIX.clsDivision
+    Dim blnInsertFailed As Boolean = False
 
     Dim blnAlreadyMigrated As Boolean
 
@@ -643,7 +653,7 @@ ProcessContactType_Error:
 
 
     ' Each later select or insert overwrites this result, so the value returned reflects only the
-    ' last of them.
+    ' last of them, except that any failed division insert makes it False.
     ProcessCompanyDivisions = gobjQTACBLSource.QGoldSelectDivisionsForCompany(vlngSourcePKCompany, clsSource)
 
     ' On a rerun, the divisions already in the target company are loaded first so they can be
@@ -679,6 +689,7 @@ ProcessContactType_Error:
 
         End If
         If blnAlreadyMigrated = False Then
+          recTarget = New DRADANIX.clsDivision
           'Copy the fields values from the source Division to the target
           CopySourceToTargetDivision(recSource, recTarget)
           ' The division is attached to the company in the new database, whose key differs from
@@ -686,6 +697,8 @@ ProcessContactType_Error:
           recTarget.FKCompany = vlngTargetPKCompany
 
           ProcessCompanyDivisions = InsertDivisionRecord(recTarget)
+
+          If Not ProcessCompanyDivisions Then blnInsertFailed = True
 
         End If
 
@@ -697,6 +710,8 @@ ProcessContactType_Error:
       gobjGlobalData.TargetDivisions.Clear()
 
       ProcessCompanyDivisions = gobjQTACBLTarget.QGoldSelectDivisionsForCompany(vlngTargetPKCompany, gobjGlobalData.TargetDivisions)
+
+      If blnInsertFailed Then ProcessCompanyDivisions = False
 
     End If
 
@@ -730,6 +745,7 @@ ProcessCompanyDivisions_Error:
     Dim clsSource As RALNOVEL.clsLocations
     Dim recSource As RALNOVEL.clsLocation
     Dim recTarget As New DRADANIX.clsLocation
+    Dim blnInsertFailed As Boolean = False
 
     Dim blnAlreadyMigrated As Boolean
 
@@ -778,11 +794,14 @@ ProcessCompanyDivisions_Error:
 
         End If
         If blnAlreadyMigrated = False Then
+          recTarget = New DRADANIX.clsLocation
           'Copy the fields values from the source Location to the target
           CopySourceToTargetLocation(recSource, recTarget)
           recTarget.FKCompany = vlngTargetPKCompany
 
           ProcessCompanyLocations = InsertLocationRecord(recTarget)
+
+          If Not ProcessCompanyLocations Then blnInsertFailed = True
 
         End If
 
@@ -793,6 +812,8 @@ ProcessCompanyDivisions_Error:
       gobjGlobalData.TargetLocations.Clear()
 
       ProcessCompanyLocations = gobjQTACBLTarget.QGoldSelectLocationsForCompany(vlngTargetPKCompany, gobjGlobalData.TargetLocations)
+
+      If blnInsertFailed Then ProcessCompanyLocations = False
 
     End If
 
