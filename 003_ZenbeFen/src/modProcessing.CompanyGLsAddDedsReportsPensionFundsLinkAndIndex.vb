@@ -66,7 +66,7 @@ Partial Module modProcessing
           ' PKGLCodeNone is read by ProcessCompanyPensionFunds when a fund's GL is not found; if
           ' several GLs are non-modifiable, the last one in the loop wins, and if none is, the
           ' value set by an earlier run stays.
-          gobjGlobalData.PKGLCodeNone = lclsTargetGL.PKGeneralLedger
+          gobjGlobalData.PKGLCodeNone = IIf(lblnAddRecord, lclsExistingGL.PKGeneralLedger, lclsTargetGL.PKGeneralLedger)
         End If
 
       Next lclsSourceGL
@@ -257,6 +257,7 @@ ErrHandler:
         If lblnAddRecord = False Then
           'Add / Ded was not previously Migrated
           'Do the migration of the AddDed
+          lclsTargetAddDed = New DRADANIX.clsAdditionDeduction
           CopySourceToTargetAdditionDeduction(lclsSourceAddDed, lclsTargetAddDed)
 
           'Migrate the Add/Ded record
@@ -429,6 +430,7 @@ ErrHandler:
 
         If lblnAddRecord = False Then
           'Copy the source company pension to a target company pension
+          lclsTargetPensionFund = New DRADANIX.clsPensionFund
           CopySourceToTargetPensionFund(lclsSourcePensionFund, lclsTargetPensionFund)
 
           'Set the fks to the correct migrated values
