@@ -2885,9 +2885,9 @@ ErrLabel:
 
         blnOK = gobjQTACBLTarget.QGoldInsertEntity("PayHistory", robjPayHistory, lngPKValue)
 
-        WriteToFile("Insert Pay History record", True)
+        WriteToFile("Insert Pay History record", blnOK)
 
-        robjPayHistory.PKPayHistory = lngPKValue
+        If blnOK Then robjPayHistory.PKPayHistory = lngPKValue
 
         ' exit gracefully
         InsertPayHistoryRecord = blnOK
