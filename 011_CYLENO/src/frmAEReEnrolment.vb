@@ -265,7 +265,7 @@ Friend Class frmAEReEnrolment
                 If objCalendar.lstSelectedDates.Count > 0 And gobjGlobalData.CurrentCompany.ReEnrolmentDate = dtm_DEFAULT_VALUE Then
                     ' This only defaults when the company has no stored re-enrolment date, so
                     ' Initialise can show the saved date instead.
-                    mdtmThreeYearAnniversary = objCalendar.lstSelectedDates(1).dtmDate
+                    mdtmThreeYearAnniversary = objCalendar.lstSelectedDates(Math.Min(1, objCalendar.lstSelectedDates.Count - 1)).dtmDate
                     lblSelectedDate.Text = "Selected Date is " & Format(mdtmThreeYearAnniversary.Day, "00") & "/" & Format(mdtmThreeYearAnniversary.Month, "00") & "/" & mdtmThreeYearAnniversary.Year
                 End If
 
