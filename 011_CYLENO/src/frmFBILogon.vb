@@ -201,6 +201,7 @@ PROC_ERR:
         ' FBILogon.
         If KeyAscii = 22 Then
             txtRetypePassword.Text = ""
+            KeyAscii = 0
             DisplayValidationMessage("You can not copy your password into this field.")
         End If
 
