@@ -217,8 +217,8 @@ Public Class frmHMRCIntermediaryReport
             For Each lobjRow In dgv.Rows
 
                 'get company for current row.
-                If lobjRow.Cells("colSelect").Value IsNot Nothing Then
-                    ' A row counts whenever its colSelect cell holds any value. If a selected row
+                If lobjRow.Cells("colSelect").Value IsNot Nothing AndAlso CBool(lobjRow.Cells("colSelect").Value) Then
+                    ' A row counts whenever its colSelect cell is ticked. If a selected row
                     ' has no key, the exception is shown and the keys and count gathered so far
                     ' are still returned.
                     lstrPKCompanies = lstrPKCompanies & lobjRow.Cells("lngPKCompany").Value.ToString & ","
@@ -321,6 +321,7 @@ Public Class frmHMRCIntermediaryReport
 
         Catch lobjException As Exception
             gobjMessage.DisplayExceptionError(lobjException)
+            lblnCorrect = False
         End Try
 
 
@@ -409,8 +410,9 @@ Public Class frmHMRCIntermediaryReport
     Private Sub btnSelectFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectFile.Click
 
         Try
-            ' Cancelling the dialog returns "", which clears any path already in the box.
-            txtExportFile.Text = GetExportFilename()
+            ' Cancelling the dialog returns "", which leaves any path already in the box.
+            Dim lstrFilename As String = GetExportFilename()
+            If lstrFilename <> "" Then txtExportFile.Text = lstrFilename
 
         Catch lobjException As Exception
             gobjMessage.DisplayExceptionError(lobjException)
