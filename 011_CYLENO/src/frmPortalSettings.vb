@@ -90,6 +90,7 @@ Friend Class frmPortalSettings
                 ' Modal: this window waits until the link dialog is closed, and its result is not
                 ' read here.
                 .ShowDialog()
+                .Dispose()
             End With
 
         Catch ex As Exception
