@@ -142,6 +142,8 @@ Module modMain
 
         Finally
 
+            fsoStream.Close()
+
         End Try
 
     End Function
@@ -180,6 +182,8 @@ Module modMain
                     End If
 
                 End While
+
+                fsoStream.Close()
 
             End If
 
