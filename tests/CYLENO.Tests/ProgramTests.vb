@@ -264,3 +264,62 @@ Public Class ProgramTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The re-enrolment date's default pick and the intermediary report's tick boxes, on plain input.
+''' </summary>
+<Collection("stand-in")>
+Public Class ReEnrolmentAndIntermediaryReportTests
+
+    Private ReadOnly mobjDb As StandInFixture
+
+    Public Sub New(ByVal vobjDb As StandInFixture)
+        mobjDb = vobjDb
+    End Sub
+
+    <Fact>
+    Public Sub AReEnrolmentWindowWithOneAlignedDateOffersAndSelectsThatDate()
+        Dim llngPKCompany = mobjDb.NewCompany("One Date Co", #6/15/2017#)
+        mobjDb.Exec("UPDATE tblCompany SET blnPRPalignedToTaxperiod = 1, dtmReEnrolmentDate = '19000101' WHERE lngPKCompany = @p0", llngPKCompany)
+        mobjDb.NewEmployee(llngPKCompany, "Monthly")
+        mobjDb.Exec("INSERT INTO tblEmployee (lngFKCompany, lngFKLUPayFrequency, strStaffNo, strForenames, strSurname, strNINumber, dtmDOB) VALUES (@p0, 2, '2', 'Kim', 'Weekly', 'AB123456D', '19800101')", llngPKCompany)
+        mobjDb.UseCompany(llngPKCompany)
+        Using lobjWatcher As New DialogWatcher(), lfrmAE As New frmAEReEnrolment
+            lfrmAE.Show()
+            DialogWatcher.Pump()
+
+            ' Tax months and tax weeks both start on Thursday 6 July 2017, and on no other day of
+            ' the window.
+            Assert.Equal({#7/6/2017#}, lfrmAE.Controls.OfType(Of LORVAFEN.clsCalendar)().Single().BoldedDates)
+            Assert.Equal("Selected Date is 06/07/2017", lfrmAE.lblSelectedDate.Text)
+            Assert.Empty(lobjWatcher.Messages)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACompanyTickedAndThenUntickedIsLeftOutOfTheIntermediaryReport()
+        Dim llngPKKept = mobjDb.NewCompany("Untick Kept")
+        Dim llngPKDropped = mobjDb.NewCompany("Untick Dropped")
+        mobjDb.NewPay(mobjDb.NewEmployee(llngPKKept, "Elm"), 1, #4/28/2016#, 900)
+        mobjDb.NewPay(mobjDb.NewEmployee(llngPKDropped, "Fir"), 1, #4/28/2016#, 700)
+        mobjDb.UseCompany(llngPKKept)
+        Dim lstrFile = Path.Combine(Path.GetTempPath(), "hmrc-intermediary-" & Guid.NewGuid().ToString("N") & ".csv")
+        Using lobjWatcher As New DialogWatcher(), lfrmReport As New frmHMRCIntermediaryReport
+            lfrmReport.Show()
+            DialogWatcher.Pump()
+            For Each lobjRow As DataGridViewRow In lfrmReport.dgv.Rows
+                If CInt(lobjRow.Cells("lngPKCompany").Value) = llngPKKept Then lobjRow.Cells("colSelect").Value = True
+                If CInt(lobjRow.Cells("lngPKCompany").Value) = llngPKDropped Then lobjRow.Cells("colSelect").Value = False
+            Next
+            lfrmReport.mecPayDateFrom.Text = "06/04/2016"
+            lfrmReport.mecPayDateTo.Text = "05/05/2016"
+            lfrmReport.txtExportFile.Text = lstrFile
+            CType(lfrmReport.Controls.Find("btnExport", True).Single(), Button).PerformClick()
+        End Using
+        Dim lastrLines = File.ReadAllLines(lstrFile)
+        File.Delete(lstrFile)
+        Assert.Equal(1, lastrLines.Length - 1)
+        Assert.StartsWith("Untick Kept,1,Sam,Elm,", lastrLines(1))
+    End Sub
+
+End Class
