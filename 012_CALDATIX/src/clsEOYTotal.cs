@@ -19,7 +19,7 @@ namespace CALDATIX
         /// </summary>
         public bool CreateDefaultEOYTotalRowsForCompany(int vintPKCompany, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrnCompany)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             // A fresh instance is used so each row goes through the validating InsertRow overload
             // below.
@@ -46,12 +46,12 @@ namespace CALDATIX
                     // Validation messages accumulate in the shared list across all thirteen calls;
                     // once one message is present, every later row in this call is also rejected
                     // by validation.
-                    bln = objEOYTotal.InsertRow(drEOYTotal, ref intPK, ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
+                    blnReturn = objEOYTotal.InsertRow(drEOYTotal, ref intPK, ref rlsBLLMessage, ref rcnn, ref rtrnCompany);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 // A bare throw keeps the original stack trace; committing or rolling back the
                 // transaction is left to the caller.
@@ -59,7 +59,7 @@ namespace CALDATIX
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
@@ -67,7 +67,7 @@ namespace CALDATIX
             {
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -76,17 +76,17 @@ namespace CALDATIX
         /// </summary>
         public Boolean GetRowsByFKCompanyAndMonthNumber(int vintFK, int vintMonthPeriod, ref BELNETIX.dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.SelectByFKCompanyAndMonthNumber(vintFK, vintMonthPeriod, ref rdtEOYTotal);
+                blnReturn = objEOYTotal.SelectByFKCompanyAndMonthNumber(vintFK, vintMonthPeriod, ref rdtEOYTotal);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 // Rethrowing the caught variable resets the stack trace to this method, unlike the
                 // bare throw used in the methods just below.
@@ -94,12 +94,12 @@ namespace CALDATIX
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -108,28 +108,28 @@ namespace CALDATIX
         /// </summary>
         public bool ExecuteUpdateEmploymentAllowanceToZeroWhereUnsettingSubmittedInEPS(int vintFKUser, ref int rintRecordsUpdated)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.UpdateEmploymentAllowanceToZeroWhereUnsettingSubmittedInEPS(vintFKUser, ref rintRecordsUpdated);
+                blnReturn = objEOYTotal.UpdateEmploymentAllowanceToZeroWhereUnsettingSubmittedInEPS(vintFKUser, ref rintRecordsUpdated);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -138,28 +138,28 @@ namespace CALDATIX
         /// </summary>
         public bool ExecuteUpdateCalculatedIRReturnsToZeroWhereUnsettingSubmittedInEPS(int vintFKUser, ref int rintRecordsUpdated)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.UpdateCalculatedIRReturnsToZeroWhereUnsettingSubmittedInEPS(vintFKUser, ref rintRecordsUpdated);
+                blnReturn = objEOYTotal.UpdateCalculatedIRReturnsToZeroWhereUnsettingSubmittedInEPS(vintFKUser, ref rintRecordsUpdated);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -168,26 +168,26 @@ namespace CALDATIX
         /// </summary>
         public bool ExecuteUpdateClearEmploymentAllowanceForProceedingPeriods(int vlngPeriod, int vlngFKCompany, ref int rintRecordsUpdated)
         {
-            bool bln = true;
+            bool blnReturn = true;
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
             try
             {
-                bln = objEOYTotal.UpdateClearEmploymentAllowanceForProceedingPeriods(vlngPeriod, vlngFKCompany, ref rintRecordsUpdated);
+                blnReturn = objEOYTotal.UpdateClearEmploymentAllowanceForProceedingPeriods(vlngPeriod, vlngFKCompany, ref rintRecordsUpdated);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -196,28 +196,28 @@ namespace CALDATIX
         /// </summary>
         public bool GetIRPaymentsTotalsUsingtblSelectionKey(ref  BELNETIX.dstxSelectIRPaymentsTotalsUsingtblSelectionKey.spxSelectIRPaymentsTotalsUsingtblSelectionKeyDataTable rdtSelectSubContractorTotalsUsingtblSelectionKey, DraleRix.Payroll.clsSelectionIRRemittance vobjSelection)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             CALDATIX.clsCompany objCompany = new CALDATIX.clsCompany();
 
             try
             {
-                bln = objCompany.GetIRPaymentsTotalsUsingtblSelectionKey(ref rdtSelectSubContractorTotalsUsingtblSelectionKey, vobjSelection);
+                blnReturn = objCompany.GetIRPaymentsTotalsUsingtblSelectionKey(ref rdtSelectSubContractorTotalsUsingtblSelectionKey, vobjSelection);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -226,28 +226,28 @@ namespace CALDATIX
         /// </summary>
         public bool GetSubContractorTotalsUsingtblSelectionKey(ref  BELNETIX.dstxSelectSubContractorTotalsUsingtblSelectionKey.spxSelectSubContractorTotalsUsingtblSelectionKeyDataTable rdtSelectSubContractorTotalsUsingtblSelectionKey, int vintStartPeriod, int vintEndPeriod, int vintFKUser)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             CALDATIX.clsCompany objCompany = new CALDATIX.clsCompany();
 
             try
             {
-                bln = objCompany.GetSubContractorTotalsUsingtblSelectionKey(ref rdtSelectSubContractorTotalsUsingtblSelectionKey, vintStartPeriod, vintEndPeriod, vintFKUser);
+                blnReturn = objCompany.GetSubContractorTotalsUsingtblSelectionKey(ref rdtSelectSubContractorTotalsUsingtblSelectionKey, vintStartPeriod, vintEndPeriod, vintFKUser);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -255,132 +255,132 @@ namespace CALDATIX
         /// </summary>
         public bool GetEmploymentAllowanceTotals(ref  BELNETIX.dstxSelectEmploymentAllowanceTotals.spxSelectEmploymentAllowanceTotalsDataTable rdtEmploymentAllowanceTotals, int vintStartPeriod, int vintEndPeriod, int vintFKUser)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             CALDATIX.clsCompany objCompany = new CALDATIX.clsCompany();
 
             try
             {
-                bln = objCompany.GetEmploymentAllowanceTotals(ref rdtEmploymentAllowanceTotals, vintStartPeriod, vintEndPeriod,  vintFKUser);
+                blnReturn = objCompany.GetEmploymentAllowanceTotals(ref rdtEmploymentAllowanceTotals, vintStartPeriod, vintEndPeriod,  vintFKUser);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public Boolean GetEOYTotalRow(int vintPK, ref BELNETIX.dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.SelectRow(vintPK, ref rdtEOYTotal);
+                blnReturn = objEOYTotal.SelectRow(vintPK, ref rdtEOYTotal);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public Boolean GetEOYTotalRows(ref BELNETIX.dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.SelectRows(ref rdtEOYTotal);
+                blnReturn = objEOYTotal.SelectRows(ref rdtEOYTotal);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool DeleteEOYTotalRow(int vintPK)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.DeleteRow(vintPK);
+                blnReturn = objEOYTotal.DeleteRow(vintPK);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool DeleteEOYTotalRows()
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.DeleteRows( );
+                blnReturn = objEOYTotal.DeleteRows( );
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -389,7 +389,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(BELNETIX.dstEOYTotal.tblEOYTotalRow vdrEOYTotal, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
             CALDATIX.clsEOYTotalValidate objEOYTotalValidate = new clsEOYTotalValidate();
@@ -398,27 +398,27 @@ namespace CALDATIX
             {
                 if (objEOYTotalValidate.ValidateEOYTotal(vdrEOYTotal, ref rlsBLLMessage))
                 {
-                    bln = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted);
+                    blnReturn = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -427,7 +427,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(BELNETIX.dstEOYTotal.tblEOYTotalRow vdrEOYTotal, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
             CALDATIX.clsEOYTotalValidate objEOYTotalValidate = new clsEOYTotalValidate();
@@ -436,27 +436,27 @@ namespace CALDATIX
             {
                 if (objEOYTotalValidate.ValidateEOYTotal(vdrEOYTotal, ref rlsBLLMessage))
                 {
-                    bln = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -465,7 +465,7 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(BELNETIX.dstEOYTotal.tblEOYTotalRow vdrEOYTotal, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
             CALDATIX.clsEOYTotalValidate objEOYTotalValidate = new clsEOYTotalValidate();
@@ -474,32 +474,32 @@ namespace CALDATIX
             {
                 if (objEOYTotalValidate.ValidateEOYTotal(vdrEOYTotal, ref rlsBLLMessage))
                 {
-                    bln = objEOYTotal.UpdateRow(vdrEOYTotal);
+                    blnReturn = objEOYTotal.UpdateRow(vdrEOYTotal);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool UpdateRow(BELNETIX.dstEOYTotal.tblEOYTotalRow vdrEOYTotal, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
             CALDATIX.clsEOYTotalValidate objEOYTotalValidate = new clsEOYTotalValidate();
@@ -508,27 +508,27 @@ namespace CALDATIX
             {
                 if (objEOYTotalValidate.ValidateEOYTotal(vdrEOYTotal, ref rlsBLLMessage))
                 {
-                    bln = objEOYTotal.UpdateRow(vdrEOYTotal, ref rcnn, ref rtrn);
+                    blnReturn = objEOYTotal.UpdateRow(vdrEOYTotal, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -538,7 +538,7 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(BELNETIX.dstEOYTotal.tblEOYTotalRow vdrEOYTotal, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
@@ -546,27 +546,27 @@ namespace CALDATIX
             {
                 if (vdrEOYTotal.lngPKEOYTotal > 0)
                 {
-                    bln = objEOYTotal.UpdateRow(vdrEOYTotal);
+                    blnReturn = objEOYTotal.UpdateRow(vdrEOYTotal);
                 }
                 else
                 {
-                    bln = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted);
+                    blnReturn = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -574,7 +574,7 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(BELNETIX.dstEOYTotal.tblEOYTotalRow vdrEOYTotal, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
@@ -582,131 +582,131 @@ namespace CALDATIX
             {
                 if (vdrEOYTotal.lngPKEOYTotal > 0)
                 {
-                    bln = objEOYTotal.UpdateRow(vdrEOYTotal, ref rcnn, ref rtrn);
+                    blnReturn = objEOYTotal.UpdateRow(vdrEOYTotal, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    bln = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objEOYTotal.InsertRow(vdrEOYTotal, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool GetRowsByFKCompany(int vintFK, ref BELNETIX.dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.SelectByFKCompany(vintFK, ref rdtEOYTotal);
+                blnReturn = objEOYTotal.SelectByFKCompany(vintFK, ref rdtEOYTotal);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool GetRowsByFKRTILog(int vintFK, ref BELNETIX.dstEOYTotal.tblEOYTotalDataTable rdtEOYTotal)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.SelectByFKRTILog(vintFK, ref rdtEOYTotal);
+                blnReturn = objEOYTotal.SelectByFKRTILog(vintFK, ref rdtEOYTotal);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool DeleteRowsByFKCompany(int vintFK)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.DeleteByFKCompany(vintFK);
+                blnReturn = objEOYTotal.DeleteByFKCompany(vintFK);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool DeleteRowsByFKRTILog(int vintFK)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEOYTotal objEOYTotal = new BELNETIX.clsDALEOYTotal();
 
             try
             {
-                bln = objEOYTotal.DeleteByFKRTILog(vintFK);
+                blnReturn = objEOYTotal.DeleteByFKRTILog(vintFK);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         #endregion public Methods

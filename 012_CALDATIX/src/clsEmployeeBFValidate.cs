@@ -14,30 +14,30 @@ namespace CALDATIX
 
         public bool ValidateEmployeeBF(BELNETIX.dstEmployeeBF.tblEmployeeBFRow vdrEmployeeBF, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             try
             {
                 // A non-empty message list coming in causes validation to return false.
                 if (rlsBLLMessage.Count > 0)
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         #endregion public Methods

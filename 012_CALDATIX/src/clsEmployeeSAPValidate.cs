@@ -14,30 +14,30 @@ namespace CALDATIX
 
         public bool ValidateEmployeeSAP(BELNETIX.dstEmployeeSAP.tblEmployeeSAPRow vdrEmployeeSAP, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             try
             {
                 // Messages carried over from earlier validation make this row fail as well.
                 if (rlsBLLMessage.Count > 0)
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         #endregion public Methods

@@ -14,106 +14,106 @@ namespace CALDATIX
 
         public Boolean GetEmployeeSMPRow(int vintPK, ref BELNETIX.dstEmployeeSMP.tblEmployeeSMPDataTable rdtEmployeeSMP)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
             try
             {
-                bln = objEmployeeSMP.SelectRow(vintPK, ref rdtEmployeeSMP);
+                blnReturn = objEmployeeSMP.SelectRow(vintPK, ref rdtEmployeeSMP);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public Boolean GetEmployeeSMPRows(ref BELNETIX.dstEmployeeSMP.tblEmployeeSMPDataTable rdtEmployeeSMP)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
             try
             {
-                bln = objEmployeeSMP.SelectRows(ref rdtEmployeeSMP);
+                blnReturn = objEmployeeSMP.SelectRows(ref rdtEmployeeSMP);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool DeleteEmployeeSMPRow(int vintPK)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
             try
             {
-                bln = objEmployeeSMP.DeleteRow(vintPK);
+                blnReturn = objEmployeeSMP.DeleteRow(vintPK);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         public bool DeleteEmployeeSMPRows()
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
             try
             {
-                bln = objEmployeeSMP.DeleteRows( );
+                blnReturn = objEmployeeSMP.DeleteRows( );
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -122,7 +122,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
             CALDATIX.clsEmployeeSMPValidate objEmployeeSMPValidate = new clsEmployeeSMPValidate();
@@ -131,27 +131,27 @@ namespace CALDATIX
             {
                 if (objEmployeeSMPValidate.ValidateEmployeeSMP(vdrEmployeeSMP, ref rlsBLLMessage))
                 {
-                    bln = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted);
+                    blnReturn = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -160,7 +160,7 @@ namespace CALDATIX
         /// </summary>
         public bool InsertRow(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
             CALDATIX.clsEmployeeSMPValidate objEmployeeSMPValidate = new clsEmployeeSMPValidate();
@@ -169,27 +169,27 @@ namespace CALDATIX
             {
                 if (objEmployeeSMPValidate.ValidateEmployeeSMP(vdrEmployeeSMP, ref rlsBLLMessage))
                 {
-                    bln = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -198,7 +198,7 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
             CALDATIX.clsEmployeeSMPValidate objEmployeeSMPValidate = new clsEmployeeSMPValidate();
@@ -207,27 +207,27 @@ namespace CALDATIX
             {
                 if (objEmployeeSMPValidate.ValidateEmployeeSMP(vdrEmployeeSMP, ref rlsBLLMessage))
                 {
-                    bln = objEmployeeSMP.UpdateRow(vdrEmployeeSMP);
+                    blnReturn = objEmployeeSMP.UpdateRow(vdrEmployeeSMP);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -235,7 +235,7 @@ namespace CALDATIX
         /// </summary>
         public bool UpdateRow(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
             CALDATIX.clsEmployeeSMPValidate objEmployeeSMPValidate = new clsEmployeeSMPValidate();
@@ -244,27 +244,27 @@ namespace CALDATIX
             {
                 if (objEmployeeSMPValidate.ValidateEmployeeSMP(vdrEmployeeSMP, ref rlsBLLMessage))
                 {
-                    bln = objEmployeeSMP.UpdateRow(vdrEmployeeSMP, ref rcnn, ref rtrn);
+                    blnReturn = objEmployeeSMP.UpdateRow(vdrEmployeeSMP, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -273,7 +273,7 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
@@ -281,27 +281,27 @@ namespace CALDATIX
             {
                 if (vdrEmployeeSMP.lngPKEmployeeSMP > 0)
                 {
-                    bln = objEmployeeSMP.UpdateRow(vdrEmployeeSMP);
+                    blnReturn = objEmployeeSMP.UpdateRow(vdrEmployeeSMP);
                 }
                 else
                 {
-                    bln = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted);
+                    blnReturn = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -309,7 +309,7 @@ namespace CALDATIX
         /// </summary>
         public bool SaveRow(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref int rintPKRowJustInserted, ref List<clsBLLMessage> rlsBLLMessage, ref System.Data.SqlClient.SqlConnection rcnn, ref System.Data.SqlClient.SqlTransaction rtrn)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
@@ -317,27 +317,27 @@ namespace CALDATIX
             {
                 if (vdrEmployeeSMP.lngPKEmployeeSMP > 0)
                 {
-                    bln = objEmployeeSMP.UpdateRow(vdrEmployeeSMP, ref rcnn, ref rtrn);
+                    blnReturn = objEmployeeSMP.UpdateRow(vdrEmployeeSMP, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    bln = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+                    blnReturn = objEmployeeSMP.InsertRow(vdrEmployeeSMP, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
        
@@ -347,28 +347,28 @@ namespace CALDATIX
         /// </summary>
         public bool GetRowsByFKEmployee(int vintFK, ref BELNETIX.dstEmployeeSMP.tblEmployeeSMPDataTable rdtEmployeeSMP)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
             try
             {
-                bln = objEmployeeSMP.SelectByFKEmployee(vintFK, ref rdtEmployeeSMP);
+                blnReturn = objEmployeeSMP.SelectByFKEmployee(vintFK, ref rdtEmployeeSMP);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         /// <summary>
@@ -376,28 +376,28 @@ namespace CALDATIX
         /// </summary>
         public bool DeleteRowsByFKEmployee(int vintFK)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             BELNETIX.clsDALEmployeeSMP objEmployeeSMP = new BELNETIX.clsDALEmployeeSMP();
 
             try
             {
-                bln = objEmployeeSMP.DeleteByFKEmployee(vintFK);
+                blnReturn = objEmployeeSMP.DeleteByFKEmployee(vintFK);
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         #endregion public Methods

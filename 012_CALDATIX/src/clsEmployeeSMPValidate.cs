@@ -14,7 +14,7 @@ namespace CALDATIX
 
         public bool ValidateEmployeeSMP(BELNETIX.dstEmployeeSMP.tblEmployeeSMPRow vdrEmployeeSMP, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             try
             {
@@ -22,23 +22,23 @@ namespace CALDATIX
                 // row itself is fine.
                 if (rlsBLLMessage.Count > 0)
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         #endregion public Methods

@@ -14,7 +14,7 @@ namespace CALDATIX
 
         public bool ValidateEmployeeSPP(BELNETIX.dstEmployeeSPP.tblEmployeeSPPRow vdrEmployeeSPP, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool bln = true;
+            bool blnReturn = true;
 
             try
             {
@@ -22,23 +22,23 @@ namespace CALDATIX
                 // calls, causes this row to be rejected.
                 if (rlsBLLMessage.Count > 0)
                 {
-                    bln = false;
+                    blnReturn = false;
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
             catch (Exception exc)
             {
-                bln = false;
+                blnReturn = false;
 
                 throw exc;
             }
 
-            return bln;
+            return blnReturn;
         }
 
         #endregion public Methods
