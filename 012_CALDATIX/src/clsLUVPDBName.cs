@@ -30,11 +30,11 @@ namespace CALDATIX
             // rlngPKLUVPDBName is written only on success. When the name is not found, it keeps
             // whatever value the caller passed in.
             bool rblnReturn = true;
-            clsDALLUVPDBName rclsDALctblLUVPDBName = new clsDALLUVPDBName();
+            clsDALLUVPDBName rclsDALLUVPDBName = new clsDALLUVPDBName();
             try
             {
 
-                rblnReturn = rclsDALctblLUVPDBName.SelectPKFromLUVPDBName(ref rdtLUVPDBName,
+                rblnReturn = rclsDALLUVPDBName.SelectPKFromLUVPDBName(ref rdtLUVPDBName,
                                                                               vstrVPDBName);
                 // This depends on the DAL returning true only when at least one row was loaded.
                 // Rows[0] would throw on an empty table. If several rows match, only the first
