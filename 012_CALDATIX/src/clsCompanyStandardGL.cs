@@ -182,7 +182,7 @@ namespace CALDATIX
             //CompanyStandardGL standard gl DataAccess Layer Function
             clsDALCompanyStandardGL clsDALCompanyStandardGLActions = new clsDALCompanyStandardGL();
             //standard gl Validation Class
-            clsCompanyStandardGLValidate clsdalCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
+            clsCompanyStandardGLValidate clsCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
 
             // The data layer is reached only when ValidateCompanyStandardGL returns true.
             // Otherwise nothing is written and false comes back with rlsBLLMessage as the
@@ -191,7 +191,7 @@ namespace CALDATIX
             try
             {
                 //Validate the Company standard gl
-                if (clsdalCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
+                if (clsCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
                 {
                     //Insert Row
                     blnActionOK = clsDALCompanyStandardGLActions.InsertRow(vdrCompanyStandardGL, ref rintPKRowJustInserted);
@@ -237,7 +237,7 @@ namespace CALDATIX
             //Company standardGL DataAccess Layer Function
             clsDALCompanyStandardGL clsDALCompanyStandardGLActions = new clsDALCompanyStandardGL();
             //standardGL Validation Class
-            clsCompanyStandardGLValidate clsdalCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
+            clsCompanyStandardGLValidate clsCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
 
             // Validation runs before any database work, so a row that fails it never reaches the
             // caller's connection or transaction. On failure the method returns false with
@@ -246,7 +246,7 @@ namespace CALDATIX
             try
             {
                 //Validate the Company standardGL
-                if (clsdalCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
+                if (clsCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
                 {
                     //Insert Row
                     blnActionOK = clsDALCompanyStandardGLActions.InsertRow(vdrCompanyStandardGL, ref rintPKRowJustInserted, ref  rcnn, ref  rtrn);
@@ -288,14 +288,14 @@ namespace CALDATIX
             //Company standardGL DataAccess Layer Function
             clsDALCompanyStandardGL clsDALCompanyStandardGLActions = new clsDALCompanyStandardGL();
             //standardGL Validation Class
-            clsCompanyStandardGLValidate clsdalCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
+            clsCompanyStandardGLValidate clsCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
 
             // The update is sent only after ValidateCompanyStandardGL returns true. An invalid row
             // leaves the stored row as it was and returns false.
             try
             {
                 //Validate the Company standardGL
-                if (clsdalCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
+                if (clsCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
                 {
                     //Update Row
                     blnActionOK = clsDALCompanyStandardGLActions.UpdateRow(vdrCompanyStandardGL);
@@ -339,7 +339,7 @@ namespace CALDATIX
             //Company standardGL DataAccess Layer Function
             clsDALCompanyStandardGL clsDALCompanyStandardGLActions = new clsDALCompanyStandardGL();
             //standardGL Validation Class
-            clsCompanyStandardGLValidate clsdalCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
+            clsCompanyStandardGLValidate clsCompanyStandardGLValidateActions = new clsCompanyStandardGLValidate();
 
             // The update reaches the data layer only when ValidateCompanyStandardGL returns true.
             // rcnn and rtrn are passed by ref, so any reassignment made in the data layer reaches
@@ -347,7 +347,7 @@ namespace CALDATIX
             try
             {
                 //Validate the Company standardGL
-                if (clsdalCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
+                if (clsCompanyStandardGLValidateActions.ValidateCompanyStandardGL(vdrCompanyStandardGL, ref rlsBLLMessage))
                 {
                     //Update Row
                     blnActionOK = clsDALCompanyStandardGLActions.UpdateRow(vdrCompanyStandardGL, ref rcnn, ref  rtrn);
