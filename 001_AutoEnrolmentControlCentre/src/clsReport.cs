@@ -571,7 +571,6 @@ namespace AutoEnrolmentControlCentre
                             // be the same length.
                             if (vobjSelectionGlobalReport.intEmployeePKs.Length > 1)
                             {
-                                String strAutoEnrolHistoryPKsIn = "";
                                 StringBuilder objAutoEnrolHistoryPK = new StringBuilder();
 
                                 // The first key is written without a leading comma and the rest
@@ -581,8 +580,7 @@ namespace AutoEnrolmentControlCentre
                                 {
                                     objAutoEnrolHistoryPK.Append("," + vobjSelectionGlobalReport.intAutoEnrolHistoryPKs[intCount].ToString());
                                 }
-                                strAutoEnrolHistoryPKsIn = objAutoEnrolHistoryPK.ToString();
-                                blnReturn = objPensionFund.GetAutoEnrolmentLetterByAutoEnrolHistoryPKs(strAutoEnrolHistoryPKsIn, ref rdtAELetters);
+                                blnReturn = objPensionFund.GetAutoEnrolmentLetterByAutoEnrolHistoryPKs(objAutoEnrolHistoryPK.ToString(), ref rdtAELetters);
                             }
                             else
                             {
