@@ -207,7 +207,6 @@ namespace CALDATIX
             SqlTransaction trnDB = null;
             SqlConnection cnnUpdate = null;
             int rintPKRowJustInserted = 0;
-            int intPK = 0;
             bool blnInsert = false;
 
             
@@ -226,8 +225,7 @@ namespace CALDATIX
                 // trnDB, and a missing key throws at Rows[0], which rolls back and rethrows.
                 if (vdrPortalAEContact.lngPKAEContact > 0)
                 {
-                    intPK = vdrPortalAEContact.lngPKAEContact;
-                    objAEContact.GetAEContactRow(intPK, ref dtAEContact);
+                    objAEContact.GetAEContactRow(vdrPortalAEContact.lngPKAEContact, ref dtAEContact);
                     drAEContact = (dstAEContact.tblAEContactRow)dtAEContact.Rows[0];
 
                     blnResult = TransferPortalAEContactToAEContact(ref vdrPortalAEContact, ref drAEContact);

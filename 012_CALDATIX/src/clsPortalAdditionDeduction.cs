@@ -159,7 +159,6 @@ namespace CALDATIX
 
             // Message identifiers
             int intMessageNumber = 0;
-            int intPK = 0;
             bool blnInsert = false;
 
             try
@@ -177,10 +176,9 @@ namespace CALDATIX
                 // Create a new or update accessed AdditionDeduction
                 if (vdrPortalAdditionDeduction.lngPKAdditionDeduction > 0)
                 {
-                    intPK = vdrPortalAdditionDeduction.lngPKAdditionDeduction;
                     // This read happens outside the transaction. If no row exists for the key,
                     // Rows[0] throws and the catch rolls back.
-                    clsAdditionDeduction.GetAdditionDeductionRow(intPK, ref dtbAdditionDeduction);
+                    clsAdditionDeduction.GetAdditionDeductionRow(vdrPortalAdditionDeduction.lngPKAdditionDeduction, ref dtbAdditionDeduction);
                     drwAdditionDeduction = (dstAdditionDeduction.tblAdditionDeductionRow)dtbAdditionDeduction.Rows[0];
                     // A stored key of 0 or less means the record is not yet linked, so any
                     // incoming key is accepted. For example, stored 0 with incoming 7 is accepted,

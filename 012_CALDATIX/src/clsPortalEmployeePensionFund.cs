@@ -108,7 +108,6 @@ namespace CALDATIX
 
             // Message identifiers
             int intMessageNumber = 0;
-            int intPK = 0;
             bool blnInsert = false;
 
             try
@@ -127,10 +126,9 @@ namespace CALDATIX
                 // Create a new or update accessed EmployeePensionFund
                 if (vdrPortalEmployeePensionFund.lngPKEmployeePensionFund > 0)
                 {
-                    intPK = vdrPortalEmployeePensionFund.lngPKEmployeePensionFund;
                     // This read happens outside the transaction. If no row exists for the key,
                     // Rows[0] throws, which lands in the catch and triggers a rollback.
-                    clsEmployeePensionFund.GetEmployeePensionFundRow(intPK, ref dtbEmployeePensionFund);
+                    clsEmployeePensionFund.GetEmployeePensionFundRow(vdrPortalEmployeePensionFund.lngPKEmployeePensionFund, ref dtbEmployeePensionFund);
                     drwEmployeePensionFund = (dstEmployeePensionFund.tblEmployeePensionFundRow)dtbEmployeePensionFund.Rows[0];
                     blnRtn = TransferPortalEmployeePensionFundToEmployeePensionFund(ref vdrPortalEmployeePensionFund, ref drwEmployeePensionFund);
                 }

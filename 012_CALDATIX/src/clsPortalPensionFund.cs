@@ -369,7 +369,6 @@ namespace CALDATIX
             SqlTransaction trnDB = null;
             SqlConnection cnnUpdate = null;
             int rintPKRowJustInserted = 0;
-            int intPK = 0;
             bool blnInsert = false;
 
             
@@ -390,11 +389,10 @@ namespace CALDATIX
                 // or less means a new fund.
                 if (vdrPortalPensionFund.lngPKPensionFund > 0)
                 {
-                    intPK = vdrPortalPensionFund.lngPKPensionFund;
                     // This lookup runs outside trnDB. If the key is not found, Rows[0] throws
                     // IndexOutOfRangeException, which the catch below turns into a rollback and
                     // rethrow.
-                    objPensionFund.GetPensionFundRow(intPK, ref dtPensionFund);
+                    objPensionFund.GetPensionFundRow(vdrPortalPensionFund.lngPKPensionFund, ref dtPensionFund);
                     drPensionFund = (dstPensionFund.tblPensionFundRow)dtPensionFund.Rows[0];
 
                     blnResult = TransferPortalPensionFundToPensionFund(ref vdrPortalPensionFund, ref drPensionFund);
