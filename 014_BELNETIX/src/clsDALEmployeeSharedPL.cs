@@ -389,7 +389,7 @@ namespace BELNETIX
                 clsDALEmployeeSharedPLParameter.SetParameter(ref cmd, vdrEmployeeSharedPL, clsEnum.enmSQLOperation.Update);
                 cmd.Connection = rcnn;
                 cmd.Transaction = rtrn;
-                intRowsEffected = (int)cmd.ExecuteNonQuery();
+                intRowsEffected = cmd.ExecuteNonQuery();
                 // False means no row matched the key; the caller's transaction is left as it is
                 // either way.
                 if (intRowsEffected == 0)
