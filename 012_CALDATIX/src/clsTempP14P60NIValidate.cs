@@ -13,29 +13,29 @@ namespace CALDATIX
         /// </summary>
         public bool ValidateTempP14P60NI(dstTempP14P60NI.tblTempP14P60NIRow vdrTempP14P60NI, ref List<clsBLLMessage> rlsBLLMessage)
         {
-            bool weConitnue = true;
+            bool blnReturn = true;
 
             try
             {
                 if (rlsBLLMessage.Count > 0)
                 {
-                    weConitnue = false;
+                    blnReturn = false;
                 }
             }
 
 
             catch (SqlException ex)
             {
-                weConitnue = false;
+                blnReturn = false;
                 throw (ex);
             }
             catch (Exception ex)
             {
-                weConitnue = false;
+                blnReturn = false;
                 throw (ex);
             }
 
-            return weConitnue;
+            return blnReturn;
         }
     }
 }
