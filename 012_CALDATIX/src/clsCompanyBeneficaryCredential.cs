@@ -163,11 +163,11 @@ namespace CALDATIX
 			bool lblnReturnValue = true;
 			try
 			{
-				clsDALCompanyBeneficaryCredential lobjRegistration = new clsDALCompanyBeneficaryCredential();
+				clsDALCompanyBeneficaryCredential lobjCompanyBeneficaryCredential = new clsDALCompanyBeneficaryCredential();
 				clsCompanyBeneficaryCredentialValidate lobjValidate = new clsCompanyBeneficaryCredentialValidate();
 				if (lobjValidate.ValidateCompanyBeneficaryCredential(vdrCompanyBeneficaryCredential, ref rlsBLLError))
 				{
-					lblnReturnValue = lobjRegistration.InsertRow(vdrCompanyBeneficaryCredential, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
+					lblnReturnValue = lobjCompanyBeneficaryCredential.InsertRow(vdrCompanyBeneficaryCredential, ref rintPKRowJustInserted, ref rcnn, ref rtrn);
 				}
 				else
 				{
