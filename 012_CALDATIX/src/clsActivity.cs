@@ -23,11 +23,11 @@ namespace CALDATIX
         public Boolean GetActivityCompanyLinkRows(ref dstxActivityCompanyLink.vwActivityWithCompanyNameDataTable rdtActivity, clsDALActivityFilters vobjDALActivityFilters)
         {
             Boolean blnRetVal = true;
-            clsDALActivity objDALCompany = new clsDALActivity();
+            clsDALActivity objDALActivity = new clsDALActivity();
 
             try
             {
-                blnRetVal = objDALCompany.SelectRows(ref rdtActivity, 
+                blnRetVal = objDALActivity.SelectRows(ref rdtActivity, 
                                                      vobjDALActivityFilters);
             }
             catch (SqlException)
@@ -56,11 +56,11 @@ namespace CALDATIX
         public Boolean GetUserActivityCompanyLinkRows(ref dstxActivityCompanyLink.vwActivityWithCompanyNameDataTable rdtActivity, clsDALActivityFilters vobjDALActivityFilters)
         {
             Boolean blnRetVal = true;
-            clsDALActivity objDALCompany = new clsDALActivity();
+            clsDALActivity objDALActivity = new clsDALActivity();
 
             try
             {
-                blnRetVal = objDALCompany.SelectUserActivityRows(ref rdtActivity,
+                blnRetVal = objDALActivity.SelectUserActivityRows(ref rdtActivity,
                                                                  vobjDALActivityFilters);
             }
             catch (SqlException)
@@ -89,11 +89,11 @@ namespace CALDATIX
         public Boolean GetLastActivityCompanyLinkRow(ref dstxActivityCompanyLink.vwActivityWithCompanyNameDataTable rdtActivity, clsDALActivityFilters vobjDALActivityFilters)
         {
             Boolean blnRetVal = true;
-            clsDALActivity objDALCompany = new clsDALActivity();
+            clsDALActivity objDALActivity = new clsDALActivity();
 
             try
             {
-                blnRetVal = objDALCompany.SelectLastRow(ref rdtActivity,
+                blnRetVal = objDALActivity.SelectLastRow(ref rdtActivity,
                                                         vobjDALActivityFilters);
             }
             catch (SqlException)
