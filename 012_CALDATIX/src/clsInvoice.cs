@@ -23,11 +23,11 @@ namespace CALDATIX
                                       ref dstInvoice.tblInvoiceDataTable rdtInvoice)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
-                blnReturn = objDALMArea.SelectRow(vintPK, ref rdtInvoice);
+                blnReturn = objDALInvoice.SelectRow(vintPK, ref rdtInvoice);
             }
             catch (SqlException sqlEx)
             {
@@ -55,11 +55,11 @@ namespace CALDATIX
         public bool GetInvoiceRows(ref dstInvoice.tblInvoiceDataTable rdtInvoice)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
-                blnReturn = objDALMArea.SelectRows(ref rdtInvoice);
+                blnReturn = objDALInvoice.SelectRows(ref rdtInvoice);
             }
             catch (SqlException sqlEx)
             {
@@ -90,11 +90,11 @@ namespace CALDATIX
         public bool DeleteInvoiceRow(int vintPK)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
-                blnReturn = objDALMArea.DeleteRow(vintPK);
+                blnReturn = objDALInvoice.DeleteRow(vintPK);
             }
             catch (SqlException sqlEx)
             {
@@ -118,11 +118,11 @@ namespace CALDATIX
         public bool DeleteInvoiceRows()
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
-                blnReturn = objDALMArea.DeleteRows();
+                blnReturn = objDALInvoice.DeleteRows();
             }
             catch (SqlException sqlEx)
             {
@@ -157,17 +157,17 @@ namespace CALDATIX
             // Validation runs before the insert, and when it fails the data layer is never called.
             // The reasons are added to rlsBLLMessage and false is returned.
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
-            clsInvoiceValidate objBLLMAreaValidate = new clsInvoiceValidate();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
+            clsInvoiceValidate objInvoiceValidate = new clsInvoiceValidate();
 
             try
             {
-                if (objBLLMAreaValidate.ValidateInvoice(vdrInvoice,
+                if (objInvoiceValidate.ValidateInvoice(vdrInvoice,
                                                                ref rlsBLLMessage))
                 {
                     // rintPKRowJustInserted is only written by the data layer on this path, so
                     // after a validation failure it keeps whatever value the caller passed in.
-                    blnReturn = objDALMArea.InsertRow(vdrInvoice, ref rintPKRowJustInserted);
+                    blnReturn = objDALInvoice.InsertRow(vdrInvoice, ref rintPKRowJustInserted);
                 }
                 else
                 {
@@ -200,18 +200,18 @@ namespace CALDATIX
                                   ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
-            clsInvoiceValidate objBLLMAreaValidate = new clsInvoiceValidate();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
+            clsInvoiceValidate objInvoiceValidate = new clsInvoiceValidate();
 
             try
             {
-                if (objBLLMAreaValidate.ValidateInvoice(vdrInvoice,
+                if (objInvoiceValidate.ValidateInvoice(vdrInvoice,
                                                                ref rlsBLLMessage))
                 {
                     // The caller's connection and transaction go through to the data layer so this
                     // insert can commit or roll back together with the other work in the same
                     // transaction.
-                    blnReturn = objDALMArea.InsertRow(vdrInvoice,
+                    blnReturn = objDALInvoice.InsertRow(vdrInvoice,
                                                               ref rintPKRowJustInserted,
                                                               ref rcnn,
                                                               ref rtrn);
@@ -252,15 +252,15 @@ namespace CALDATIX
         {
             // Same flow as InsertRow: the update runs only after ValidateInvoice succeeds.
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
-            clsInvoiceValidate objBLLMAreaValidate = new clsInvoiceValidate();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
+            clsInvoiceValidate objInvoiceValidate = new clsInvoiceValidate();
 
             try
             {
-                if (objBLLMAreaValidate.ValidateInvoice(vdrInvoice,
+                if (objInvoiceValidate.ValidateInvoice(vdrInvoice,
                     ref rlsBLLMessage))
                 {
-                    blnReturn = objDALMArea.UpdateRow(vdrInvoice);
+                    blnReturn = objDALInvoice.UpdateRow(vdrInvoice);
                 }
                 else
                 {
@@ -292,15 +292,15 @@ namespace CALDATIX
                                   ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
-            clsInvoiceValidate objBLLMAreaValidate = new clsInvoiceValidate();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
+            clsInvoiceValidate objInvoiceValidate = new clsInvoiceValidate();
 
             try
             {
-                if (objBLLMAreaValidate.ValidateInvoice(
+                if (objInvoiceValidate.ValidateInvoice(
                     vdrInvoice, ref rlsBLLMessage))
                 {
-                    blnReturn = objDALMArea.UpdateRow(vdrInvoice, ref rcnn, ref rtrn);
+                    blnReturn = objDALInvoice.UpdateRow(vdrInvoice, ref rcnn, ref rtrn);
                 }
                 else
                 {
@@ -350,7 +350,7 @@ namespace CALDATIX
             // rlsBLLMessage is never written here. Callers wanting validation must run it first or
             // call InsertRow or UpdateRow.
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
@@ -359,11 +359,11 @@ namespace CALDATIX
                 // insert path.
                 if (vdrInvoice.lngPKInvoice > 0)
                 {
-                    blnReturn = objDALMArea.UpdateRow(vdrInvoice);
+                    blnReturn = objDALInvoice.UpdateRow(vdrInvoice);
                 }
                 else
                 {
-                    blnReturn = objDALMArea.InsertRow(vdrInvoice,
+                    blnReturn = objDALInvoice.InsertRow(vdrInvoice,
                                                               ref rintPKRowJustInserted);
                 }
             }
@@ -393,7 +393,7 @@ namespace CALDATIX
                                 ref SqlTransaction rtrn)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
@@ -401,11 +401,11 @@ namespace CALDATIX
                 // through, so either one joins the same unit of work.
                 if (vdrInvoice.lngPKInvoice > 0)
                 {
-                    blnReturn = objDALMArea.UpdateRow(vdrInvoice, ref rcnn, ref rtrn);
+                    blnReturn = objDALInvoice.UpdateRow(vdrInvoice, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnReturn = objDALMArea.InsertRow(vdrInvoice,
+                    blnReturn = objDALInvoice.InsertRow(vdrInvoice,
                                                               ref rintPKRowJustInserted,
                                                               ref rcnn,
                                                               ref rtrn);
@@ -441,14 +441,14 @@ namespace CALDATIX
                                            ref dstInvoice.tblInvoiceDataTable rdtInvoice)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
                 // Fills rdtInvoice with the invoices whose company key equals vintFK. Whether the
                 // table ends up empty or unchanged when there are no matches is up to the data
                 // layer.
-                blnReturn = objDALMArea.SelectByFKCompany(vintFK, ref rdtInvoice);
+                blnReturn = objDALInvoice.SelectByFKCompany(vintFK, ref rdtInvoice);
             }
             catch (SqlException sqlEx)
             {
@@ -469,12 +469,12 @@ namespace CALDATIX
                                             ref dstInvoice.tblInvoiceDataTable rdtInvoice)
         {
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
                 // Same as above, filtered by customer key.
-                blnReturn = objDALMArea.SelectByFKCustomer(vintFK, ref rdtInvoice);
+                blnReturn = objDALInvoice.SelectByFKCustomer(vintFK, ref rdtInvoice);
             }
             catch (SqlException sqlEx)
             {
@@ -506,11 +506,11 @@ namespace CALDATIX
             // Removes every invoice for the given company in one data-layer call, with no per-row
             // validation.
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
-                blnReturn = objDALMArea.DeleteByFKCompany(vintFK);
+                blnReturn = objDALInvoice.DeleteByFKCompany(vintFK);
             }
             catch (SqlException sqlEx)
             {
@@ -531,11 +531,11 @@ namespace CALDATIX
         {
             // Removes every invoice for the given customer in one data-layer call.
             bool blnReturn = true;
-            clsDALInvoice objDALMArea = new clsDALInvoice();
+            clsDALInvoice objDALInvoice = new clsDALInvoice();
 
             try
             {
-                blnReturn = objDALMArea.DeleteByFKCustomer(vintFK);
+                blnReturn = objDALInvoice.DeleteByFKCustomer(vintFK);
             }
             catch (SqlException sqlEx)
             {
