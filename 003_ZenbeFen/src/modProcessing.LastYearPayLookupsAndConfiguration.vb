@@ -330,6 +330,7 @@ ProcessLastYearPay_Error:
             If blnFound = False Then
                 'Because the Title was not found, create a new record, as there is now a new title in the Target database
                 objSourceLUTitle.SortOrder = lngNewTitleSortOrder
+                objTargetLUTitle = New DRADANIX.clsLUTitle
                 Call CopySourceToTargetLUTitle(objSourceLUTitle, objTargetLUTitle)
                 Call InsertLUTitleRecord(objTargetLUTitle)
 
@@ -405,6 +406,7 @@ ProcessLUTitles_Error:
             If blnFound = False Then
                 'Because the VPDBName was not found, create a new record, as there is now a new title in the Target database
                 objSourceLUVPDBName.SortOrder = lngNewVPDBNameSortOrder
+                objTargetLUVPDBName = New DRADANIX.clsLUVPDBName
                 Call CopySourceToTargetLUVPDBName(objSourceLUVPDBName, objTargetLUVPDBName)
                 Call InsertLUVPDBNameRecord(objTargetLUVPDBName)
 
