@@ -190,6 +190,7 @@ ProcessRegistration_ERROR:
 		Dim colTargetErrorLogs As DRADANIX.clsErrorLogs
 		Dim colSourceErrorLogs As RALNOVEL.clsErrorLogs
 		Dim objTargetErrorLog As DRADANIX.clsErrorLog
+		Dim objSourceErrorLog As RALNOVEL.clsErrorLog
 		Dim routine_name As String
 		Dim source_nameFORUPDATE As String
 
@@ -213,7 +214,8 @@ ProcessRegistration_ERROR:
 			blnOK = gobjQTACBLSource.QGoldSelectEntities(source_nameFORUPDATE, RALNOVEL.clsQTACBL.QGoldFieldSelectionEnum.gintGOLD_ALL, colSourceErrorLogs, Nothing, RALNOVEL.clsQTACBL.QGoldSortOrderEnum.gintGOLD_SORT_NONE)
 			If colSourceErrorLogs.Count > 0 Then
 
-				For Each objTargetErrorLog In colSourceErrorLogs.CollectionObj
+				For Each objSourceErrorLog In colSourceErrorLogs.CollectionObj
+					objTargetErrorLog = New DRADANIX.clsErrorLog
 					' blnOK keeps only the last insert's result. An earlier failure is not
 					' reported unless it raises.
 					blnOK = InsertErrorLogRecord(objTargetErrorLog)

@@ -181,6 +181,7 @@ Public Class SystemWideTests
     <Fact>
     Public Sub TheSystemWideAndWorkManagementRecordsReachTheTargetOnce()
         Target("INSERT INTO tblCredential (strUsername, strPassword) VALUES ('gateway', 'secret')")
+        mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblErrorLog (strErrorMessage) VALUES ('Missing look-up')")
 
         For intRun = 1 To 2
             Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", True, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
@@ -193,6 +194,7 @@ Public Class SystemWideTests
         Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblResourceSchedule WHERE lngFKUser = (SELECT lngPKUser FROM tblUser WHERE strUserName = 'JOE')")))
         Assert.Equal("Demonstration", Target("SELECT strRegistrationName FROM tblRegistration"))
         Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblRegistration")))
+        Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblErrorLog")))
     End Sub
 
 End Class
