@@ -3,7 +3,8 @@ Imports Xunit
 ''' <summary>
 ''' The system-wide look-ups that a target may already hold in part (titles, pension export
 ''' definitions and their details, report printers), and an employee's shared parental leave with
-''' its partner details: each reaches the target once.
+''' its partner details: each reaches the target once. An employee's bank account whose bank is
+''' missing leaves the employee on the target's blank account.
 ''' </summary>
 <Collection("migration")>
 Public Class SystemWideLookUpTests
@@ -69,6 +70,31 @@ Public Class SharedParentalLeaveTests
         Dim intPartner As Integer = CInt(Target("SELECT lngPKPartnerDetails FROM tblPartnerDetails INNER JOIN tblEmployee ON lngPKEmployee = lngFKEmployee WHERE strSurname = 'Smith1'"))
         Assert.Equal(2, CInt(Target("SELECT COUNT(*) FROM tblEmployeeSharedPL INNER JOIN tblEmployee ON lngPKEmployee = lngFKEmployee WHERE strSurname = 'Smith1' AND lngFKPartnerDetails = " & intPartner)))
         Assert.Equal(-1, CInt(Target("SELECT lngFKPartnerDetails FROM tblEmployeeSharedPL INNER JOIN tblEmployee ON lngPKEmployee = lngFKEmployee WHERE strSurname = 'Smith2'")))
+    End Sub
+
+End Class
+
+<Collection("migration")>
+Public Class EmployeeBankAccountTests
+    Implements IClassFixture(Of MigrationFixture)
+
+    Private ReadOnly mobjDatabases As MigrationFixture
+
+    Public Sub New(ByVal vobjDatabases As MigrationFixture)
+        mobjDatabases = vobjDatabases
+    End Sub
+
+    <Fact>
+    Public Sub AnAccountWhoseBankIsMissingLeavesTheEmployeeOnTheBlankAccount()
+        ' The source account 1 names a bank that is not there; the target's account 1 is someone else's.
+        mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblBankAccount (lngFKLUBank, strBankAccountName) VALUES (99, 'Smith1');
+            UPDATE tblEmployee SET lngFKBankAccount = 1 WHERE strSurname = 'Smith1'")
+        Dim intBlank As Integer = CInt(mobjDatabases.Execute("PAYROLL1617", "INSERT INTO tblBankAccount (strBankAccountName) VALUES ('Other person');
+            INSERT INTO tblBankAccount (blnBlank) VALUES (1); SELECT lngPKBankAccount FROM tblBankAccount WHERE blnBlank = 1"))
+
+        mobjDatabases.Run(New MigrateCompanies("MONTHLY", False, "Alpha"))
+
+        Assert.Equal(intBlank, CInt(mobjDatabases.Execute("PAYROLL1617", "SELECT lngFKBankAccount FROM tblEmployee WHERE strSurname = 'Smith1'")))
     End Sub
 
 End Class
