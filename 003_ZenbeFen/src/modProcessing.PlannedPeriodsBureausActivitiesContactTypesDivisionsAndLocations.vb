@@ -426,8 +426,6 @@ ProcessSectionActivity_Error:
                 ' and for linking its details below.
                 rlngPKTargetActivity = lngReturnValue
 
-                ProcessActivity = True
-
                 ' Details are read by the source activity key and attached to the new one. They must
                 ' follow the activity insert, because the target key is only known after it.
                 ProcessActivityDetail(vlngFKActivity, rlngPKTargetActivity)
