@@ -187,9 +187,9 @@ Partial Module modProcessing
                                         ' String.Contains is case-sensitive, so a description
                                         ' holding "avc" in lower case does not match.
                                         If objSourceCustomAdditionDeduction.Item(1).Description.Contains("AVC") Then
-                                            targetLastYearPay.OptOutEeSalSac = objCustomPayAdditionDeduction.Amount
-                                        Else
                                             targetLastYearPay.OptOutSalSacAVC = objCustomPayAdditionDeduction.Amount
+                                        Else
+                                            targetLastYearPay.OptOutEeSalSac = objCustomPayAdditionDeduction.Amount
                                         End If
 
                                     End If
