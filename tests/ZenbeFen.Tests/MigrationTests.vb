@@ -288,3 +288,26 @@ Public Class CultureTests
     End Sub
 
 End Class
+
+<Collection("migration")>
+Public Class LastYearPayTests
+    Implements IClassFixture(Of MigrationFixture)
+
+    Private ReadOnly mobjDatabases As MigrationFixture
+
+    Public Sub New(ByVal vobjDatabases As MigrationFixture)
+        mobjDatabases = vobjDatabases
+    End Sub
+
+    <Fact>
+    Public Sub TheSalaryExchangeAVCAndTheOtherSalaryExchangeKeepTheirOwnFields()
+        mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblAdditionDeduction (lngFKCompany, strDescription, blnSalaryExchange) VALUES (1, 'Sal sac AVC', 1), (1, 'Sal sac pension', 1);
+            INSERT INTO tblPayAdditionDeduction (lngFKPay, lngFKAdditionDeduction, dblAmount, blnSalaryExchange) VALUES (1, 1, 20, 1), (1, 2, 50, 1)")
+
+        Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", False, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
+
+        Assert.Equal(20.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutSalSacAVC FROM tblLastYearPay")))
+        Assert.Equal(50.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeSalSac FROM tblLastYearPay")))
+    End Sub
+
+End Class
