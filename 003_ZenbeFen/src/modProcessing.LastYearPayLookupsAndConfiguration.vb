@@ -210,8 +210,8 @@ Partial Module modProcessing
 
                             If gobjQTACBLSource.QGoldSelectEntityByFK("PayPensionFund", "Pay", .PKPay, objSourcePayPensionFunds, "") Then
 
-                                ' The contributions are added across all pension fund rows of this
-                                ' pay. For example, MPEE of 40 and 25 gives OptOutEeContributions
+                                ' The contributions are added across the auto enrolment pension fund
+                                ' rows of this pay. For example, MPEE of 40 and 25 gives OptOutEeContributions
                                 ' of 65. The four totals start from whatever the new LastYearPay
                                 ' object holds.
                                 For Each objSourcePayPensionFund In objSourcePayPensionFunds.CollectionObj
@@ -220,7 +220,7 @@ Partial Module modProcessing
 
                                     If gobjQTACBLSource.QGoldSelectEntity("PensionFund", objSourcePayPensionFund.FKPensionFund, objSourcePensionFunds) Then
 
-                                        If objSourcePayPensionFunds.Item(1).AEPension Then
+                                        If objSourcePayPensionFund.AEPension Then
                                             'This is an auto enrolment fund, find the pension figures
                                             'The field name is the same as the old one
                                             targetLastYearPay.OptOutEeContributions = targetLastYearPay.OptOutEeContributions + objSourcePayPensionFund.MPEE
