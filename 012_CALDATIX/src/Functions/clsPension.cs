@@ -66,11 +66,11 @@ namespace CALDATIX.Functions
                         // Unaligned weeks count from the tax-year start. Example: period 4 at two
                         // weeks gives start 6/4 + (28-14) days and end 6/4 + 27 days.
                         intDays = (vintTaxPeriod * 7) - (intNumber * 7);
-                        // 6 April 2015 is built from numbers, so it does not depend on the current
-                        // culture.
-                        rdtmStartPRP = new DateTime(2015, 4, 6).AddDays(intDays);
+                        // The current tax year's 6 April is built from numbers, so it does not
+                        // depend on the current culture.
+                        rdtmStartPRP = clsConstTaxYear.dtmTaxYearStart.AddDays(intDays);
                         intDays = (vintTaxPeriod * 7) - 1;
-                        rdtmEndPRP = new DateTime(2015, 4, 6).AddDays(intDays);
+                        rdtmEndPRP = clsConstTaxYear.dtmTaxYearStart.AddDays(intDays);
 
                     }
 
@@ -114,10 +114,10 @@ namespace CALDATIX.Functions
                     else
                     {
 
-                        // Tax-year dates are fixed to the year beginning 6 April 2015, whatever
-                        // the company or pay date.
-                        strYear1 = Convert.ToDateTime("06/04/2015").Year.ToString();
-                        strYear2 = Convert.ToDateTime("06/04/2015").AddYears(1).Year.ToString();
+                        // Tax-year dates are those of the current tax year, whatever the company
+                        // or pay date.
+                        strYear1 = clsConstTaxYear.dtmTaxYearStart.Year.ToString();
+                        strYear2 = clsConstTaxYear.dtmTaxYearStart.AddYears(1).Year.ToString();
                         /*Builds Tax Dates End Date */
                         if (vintTaxPeriod < 9)
                         {
