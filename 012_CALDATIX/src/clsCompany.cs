@@ -385,7 +385,7 @@ namespace CALDATIX
             {
                 #region Current Tax Year
                 // Get the current tax year and the tax year PK
-                strTaxYear = "2015-2016";
+                strTaxYear = DraleRix.Payroll.clsConstTaxYear.strTaxYear;
 
                 // intPKTaxYear stays 0 if the name is not found; it is passed on to the monthly
                 // step below unchecked.
