@@ -157,7 +157,7 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
-        public void Pay_reference_period_from_the_company_calendar_or_the_2015_tax_year()
+        public void Pay_reference_period_from_the_company_calendar_or_the_current_tax_year()
         {
             int intCompany = Company(new DateTime(2015, 4, 1));
             Insert(new clsCompanyWeek(), Row<dstCompanyWeek.tblCompanyWeekDataTable>(r => { r["lngFKCompany"] = intCompany; r["lngWeekNumber"] = 8; r["dtmPayDate"] = new DateTime(2015, 5, 29); }));
@@ -171,14 +171,14 @@ namespace CALDATIX.Tests
                 (Enums.PayFrequency.Quarterly, 3, true, new DateTime(2015, 3, 16), new DateTime(2015, 6, 15)),
                 // Paid on the last day of May, the quarter is March to May.
                 (Enums.PayFrequency.Quarterly, 2, true, new DateTime(2015, 3, 1), new DateTime(2015, 5, 31)),
-                (Enums.PayFrequency.FortNightly, 4, false, new DateTime(2015, 4, 20), new DateTime(2015, 5, 3)),
-                (Enums.PayFrequency.Monthly, 2, false, new DateTime(2015, 5, 6), new DateTime(2015, 6, 5)),
-                (Enums.PayFrequency.Monthly, 9, false, new DateTime(2015, 12, 6), new DateTime(2016, 1, 5)),
-                (Enums.PayFrequency.Monthly, 11, false, new DateTime(2016, 2, 6), new DateTime(2016, 3, 5)),
-                (Enums.PayFrequency.Annual, 12, false, new DateTime(2015, 4, 6), new DateTime(2016, 4, 5)),
+                (Enums.PayFrequency.FortNightly, 4, false, new DateTime(2016, 4, 20), new DateTime(2016, 5, 3)),
+                (Enums.PayFrequency.Monthly, 2, false, new DateTime(2016, 5, 6), new DateTime(2016, 6, 5)),
+                (Enums.PayFrequency.Monthly, 9, false, new DateTime(2016, 12, 6), new DateTime(2017, 1, 5)),
+                (Enums.PayFrequency.Monthly, 11, false, new DateTime(2017, 2, 6), new DateTime(2017, 3, 5)),
+                (Enums.PayFrequency.Annual, 12, false, new DateTime(2016, 4, 6), new DateTime(2017, 4, 5)),
                 // A start before the first month of the calendar year falls in the year before.
-                (Enums.PayFrequency.Quarterly, 10, false, new DateTime(2015, 11, 6), new DateTime(2016, 2, 5)),
-                (Enums.PayFrequency.HalfYearly, 1, false, new DateTime(2014, 11, 6), new DateTime(2015, 5, 5)),
+                (Enums.PayFrequency.Quarterly, 10, false, new DateTime(2016, 11, 6), new DateTime(2017, 2, 5)),
+                (Enums.PayFrequency.HalfYearly, 1, false, new DateTime(2015, 11, 6), new DateTime(2016, 5, 5)),
             };
             foreach (var (enmFrequency, intPeriod, blnAligned, dtmExpectedStart, dtmExpectedEnd) in aCases)
             {
