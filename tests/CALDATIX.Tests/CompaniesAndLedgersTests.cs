@@ -134,18 +134,18 @@ namespace CALDATIX.Tests
             clsLUTaxYear objTaxYear = new clsLUTaxYear();
             dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
             int intPKTaxYear = 0;
-            if (!objTaxYear.GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPKTaxYear))
+            if (!objTaxYear.GetPKFromTaxYearName(ref dtTaxYear, "2016-2017", ref intPKTaxYear))
             {
-                intPKTaxYear = NewLookup(objTaxYear, dtTaxYear, "strTaxYear", "2015-2016");
+                intPKTaxYear = NewLookup(objTaxYear, dtTaxYear, "strTaxYear", "2016-2017");
             }
             for (int intMonth = 1; intMonth <= 2; intMonth++)
             {
                 dstPeriodMonth.tblPeriodMonthRow drPeriodMonth = new dstPeriodMonth.tblPeriodMonthDataTable().NewtblPeriodMonthRow();
                 drPeriodMonth.lngFKLUTaxYear = intPKTaxYear;
                 drPeriodMonth.lngMonthNumber = intMonth;
-                drPeriodMonth.dtmMonthStartDate = new DateTime(2015, 3 + intMonth, 6);
-                drPeriodMonth.dtmMonthEndDate = new DateTime(2015, 4 + intMonth, 5);
-                drPeriodMonth.dtmPayDate = new DateTime(2015, 3 + intMonth, 28);
+                drPeriodMonth.dtmMonthStartDate = new DateTime(2016, 3 + intMonth, 6);
+                drPeriodMonth.dtmMonthEndDate = new DateTime(2016, 4 + intMonth, 5);
+                drPeriodMonth.dtmPayDate = new DateTime(2016, 3 + intMonth, 28);
                 int intPKPeriodMonth = 0;
                 Assert.True(new clsPeriodMonth().InsertRow(drPeriodMonth, ref intPKPeriodMonth, ref mlsMessages));
             }
@@ -177,7 +177,7 @@ namespace CALDATIX.Tests
             Assert.Equal(new[] { Tuple.Create(53, new DateTime(2016, 4, 8)), Tuple.Create(27, new DateTime(2016, 4, 15)), Tuple.Create(14, new DateTime(2016, 4, 29)) },
                 new[] { Tuple.Create(dtWeeks.Count, dtWeeks.Min(r => r.dtmPayDate)), Tuple.Create(dtTwoWeeks.Count, dtTwoWeeks.Min(r => r.dtmPayDate)), Tuple.Create(dtFourWeeks.Count, dtFourWeeks.Min(r => r.dtmPayDate)) });
 
-            // The tax months are copies of the period months of the tax year.
+            // The tax months are copies of the period months of the current tax year.
             dstPeriodMonth.tblPeriodMonthDataTable dtPeriodMonths = new dstPeriodMonth.tblPeriodMonthDataTable();
             new clsPeriodMonth().GetRowsByFKLUTaxYear(intPKTaxYear, ref dtPeriodMonths);
             dstCompanyMonth.tblCompanyMonthDataTable dtMonths = new dstCompanyMonth.tblCompanyMonthDataTable();

@@ -291,7 +291,7 @@ namespace CALDATIX.Tests
             DefaultCompany();
             dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
             int intPKTaxYear = 0;
-            Assert.True(new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPKTaxYear));
+            Assert.True(new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2016-2017", ref intPKTaxYear));
             new clsPeriodMonth().DeleteRowsByFKLUTaxYear(intPKTaxYear);
             drPortal.lngPKCompany = 0;
             Assert.False(objPortalCompany.SavePortalCompany(drPortal, ref mlsMessages));
@@ -481,10 +481,10 @@ namespace CALDATIX.Tests
                 Insert(new clsLUTitle(), drTitle);
             }
             dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
-            if (!new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPK))
+            if (!new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2016-2017", ref intPK))
             {
                 dstLUTaxYear.tblLUTaxYearRow drTaxYear = dtTaxYear.NewtblLUTaxYearRow();
-                drTaxYear.strTaxYear = "2015-2016";
+                drTaxYear.strTaxYear = "2016-2017";
                 intPK = Insert(new clsLUTaxYear(), drTaxYear);
             }
             dstPeriodMonth.tblPeriodMonthDataTable dtPeriodMonth = new dstPeriodMonth.tblPeriodMonthDataTable();
