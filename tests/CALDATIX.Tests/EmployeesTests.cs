@@ -198,6 +198,7 @@ namespace CALDATIX.Tests
         [InlineData("1954-10-06", true, 68)]
         [InlineData("1953-12-05", false, 60)]
         [InlineData("1953-12-15", false, 65)]
+        [InlineData("1954-03-20", false, 65)]
         [InlineData("1954-08-10", false, 65)]
         [InlineData("1968-04-05", false, 68)]
         public void State_pension_age_follows_the_tables_for_women_from_1950_and_men_from_December_1953(string vstrDOB, bool vblnFemale, int vintAge)
@@ -233,6 +234,7 @@ namespace CALDATIX.Tests
         [InlineData("1952-02-29", "2017-03-02", false, true)]
         [InlineData("1953-12-15", "2019-03-05", false, false)]
         [InlineData("1953-12-15", "2019-03-06", false, true)]
+        [InlineData("1954-03-20", "2019-09-06", false, true)]
         [InlineData("1968-04-05", "2060-01-01", false, false)]
         public void An_employee_is_retired_from_the_state_pension_date_or_after_a_mans_65th_birthday(string vstrDOB, string vstrPayDate, bool vblnFemale, bool vblnRetired)
         {
