@@ -430,8 +430,8 @@ namespace CALDATIX
                 ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
-                // Credential and Account are saved inside this transaction; an insert failure
-                // after that rolls both back.
+                // Credential, Account and, on an insert, the AccountCompany link are saved inside
+                // this transaction; a failure rolls them all back.
                 otrn = ocnn.BeginTransaction();
                 ocmd.Transaction = otrn;
 
@@ -465,10 +465,9 @@ namespace CALDATIX
                             drowAccountCompany.lngFKCompany = vintPKCompany;
                             drowAccountCompany.lngFKAccount = intPKAccount;
 
-                            // This save gets neither the connection nor the transaction, so it
-                            // runs outside the transaction that holds the Credential and Account
-                            // writes.
-                            if (oclsAccountCompany.SaveRow(drowAccountCompany, ref intPKAccountCompany, ref rlsBLLMessage))
+                            // This save joins the connection and transaction that hold the
+                            // Credential and Account writes.
+                            if (oclsAccountCompany.SaveRow(drowAccountCompany, ref intPKAccountCompany, ref rlsBLLMessage, ref ocnn, ref otrn))
                             {
                                 otrn.Commit();
                             }
