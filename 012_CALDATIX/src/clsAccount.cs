@@ -559,8 +559,8 @@ namespace CALDATIX
                 ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
-                // Credential and Account writes share this transaction; the AccountBureau save
-                // below is not passed it.
+                // Credential and Account writes share this transaction, and so does the
+                // AccountBureau save below.
                 otrn = ocnn.BeginTransaction();
                 ocmd.Transaction = otrn;
 
@@ -592,9 +592,9 @@ namespace CALDATIX
                             drowAccountBureau.lngFKBureau = vintFKBureau;
                             drowAccountBureau.lngFKAccount = intPKAccount;
 
-                            // Called without the shared connection or transaction, so it is not
-                            // part of the commit or rollback around it.
-                            if (oclsAccountBureau.SaveRow(drowAccountBureau, ref intPKAccountBureau, ref rlsBLLMessage))
+                            // Called with the shared connection and transaction, so it is part of
+                            // the commit or rollback around it.
+                            if (oclsAccountBureau.SaveRow(drowAccountBureau, ref intPKAccountBureau, ref rlsBLLMessage, ref ocnn, ref otrn))
                             {
                                 otrn.Commit();
                             }
@@ -681,8 +681,8 @@ namespace CALDATIX
                 ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
-                // Credential and Account share this transaction; the AccountDB save below runs
-                // outside it.
+                // Credential and Account share this transaction, and so does the AccountDB save
+                // below.
                 otrn = ocnn.BeginTransaction();
                 ocmd.Transaction = otrn;
 
@@ -711,9 +711,8 @@ namespace CALDATIX
 
                             drowAccountDB.lngFKAccount = intPKAccount;
 
-                            // This insert does not take part in the commit or rollback that
-                            // follows.
-                            if (oclsAccountDB.SaveRow(drowAccountDB, ref intPKAccountDB, ref rlsBLLMessage))
+                            // This insert takes part in the commit or rollback that follows.
+                            if (oclsAccountDB.SaveRow(drowAccountDB, ref intPKAccountDB, ref rlsBLLMessage, ref ocnn, ref otrn))
                             {
                                 otrn.Commit();
                             }
