@@ -113,9 +113,9 @@ namespace CALDATIX
                 //Start a local transaction.
                 sqltrnMyTSQLTrans = sqlcnMyTSQLConnection.BeginTransaction();
 
-                // Only this command is bound to the transaction. The inserts below go through
-                // their own business-layer calls and receive neither the connection nor the
-                // transaction.
+                // The inserts below go through their own business-layer calls, which receive this
+                // connection and transaction, so the person and its contact type commit or roll
+                // back together.
                 sqlcmdMyTSQLCommandSel.Transaction = sqltrnMyTSQLTrans;
 
                 // The person must be inserted first, because the contact-type row needs the
@@ -124,7 +124,9 @@ namespace CALDATIX
                 if (clsBLLPerson.InsertRow(
                     drPerson,
                        ref intPKCompanyTimeBand,
-                       ref rlsBLLMessage))
+                       ref rlsBLLMessage,
+                       ref sqlcnMyTSQLConnection,
+                       ref sqltrnMyTSQLTrans))
                 {
 
                     // For example, if the person is inserted with key 57, the contact type is
@@ -140,7 +142,9 @@ namespace CALDATIX
                     if (clsBLLContactType.SaveRow(
                         drContactType,
                         ref intPKCTJustInserted,
-                        ref rlsBLLMessage))
+                        ref rlsBLLMessage,
+                        ref sqlcnMyTSQLConnection,
+                        ref sqltrnMyTSQLTrans))
                     {
                         //Commit the transaction
 
@@ -151,7 +155,8 @@ namespace CALDATIX
                         //Roll back the transaction. 
                         sqltrnMyTSQLTrans.Rollback();
                         // A false return here means the person step succeeded and the contact-type
-                        // step did not. The caller should read rlsBLLMessage for the reasons.
+                        // step did not; the person insert is rolled back with it. The caller
+                        // should read rlsBLLMessage for the reasons.
                         blnRetVal = false;
 
                     }
