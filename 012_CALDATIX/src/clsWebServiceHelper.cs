@@ -199,7 +199,7 @@ namespace CALDATIX
             return strReturn;
         }
 
-        public Boolean DeserialiseXMLString(string vstrStringToDeserialise, Type vobjTargetType, object robjReturn)
+        public Boolean DeserialiseXMLString(string vstrStringToDeserialise, Type vobjTargetType, ref object robjReturn)
         {
             Boolean booReturn = true;
 
