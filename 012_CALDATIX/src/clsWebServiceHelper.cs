@@ -229,7 +229,7 @@ namespace CALDATIX
             return booReturn;
         }
 
-        public Boolean DeserialiseJSONString(string vstrStringToDeserialise, object robjReturn)
+        public Boolean DeserialiseJSONString(string vstrStringToDeserialise, ref object robjReturn)
         {
             Boolean booReturn = true;
 
