@@ -235,8 +235,8 @@ namespace CALDATIX
                     //insert
                     blnInsert = true;
 
-                    // A new detached row has no values yet, so the null-driven transfer fills
-                    // defaults where columns are DBNull.
+                    // A new detached row has no values yet; the transfer fills each column from
+                    // the portal row, with a default where the portal field is null.
                     drAEContact = (dstAEContact.tblAEContactRow)dtAEContact.NewRow();
                     this.SetDefaultsForNewAEContact(ref drAEContact);
                     
