@@ -403,8 +403,8 @@ namespace CALDATIX
                     blnInsert = true;
 
                     // NewRow gives a detached row whose columns hold their column defaults or
-                    // DBNull. For such columns the transfer writes defaults instead of portal
-                    // values.
+                    // DBNull. The transfer sets each column from the portal row, with a default
+                    // where the portal field is null.
                     drPensionFund = (dstPensionFund.tblPensionFundRow)dtPensionFund.NewRow();
                     this.SetDefaultsForNewPensionFund(ref drPensionFund);
                     
