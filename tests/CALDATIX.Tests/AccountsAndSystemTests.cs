@@ -345,6 +345,16 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void Web_service_answer_is_deserialised_into_the_callers_object()
+        {
+            clsWebServiceHelper objHelper = new clsWebServiceHelper();
+            object objXML = null, objJSON = null;
+            Assert.True(objHelper.DeserialiseXMLString("<int>42</int>", typeof(int), ref objXML));
+            Assert.True(objHelper.DeserialiseJSONString("42", ref objJSON));
+            Assert.Equal(new object[] { 42, 42L }, new[] { objXML, objJSON });
+        }
+
+        [Fact]
         public void Web_service_request_posts_its_content_and_returns_the_XML_or_JSON_answer()
         {
             TcpListener objPort = new TcpListener(IPAddress.Loopback, 0);
