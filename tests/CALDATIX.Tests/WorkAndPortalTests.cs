@@ -362,6 +362,27 @@ namespace CALDATIX.Tests
             Assert.Equal(vobjDefault, dtSaved.Rows[0][vstrColumn]);
         }
 
+        [Theory]
+        [InlineData("AEContact", "strSurname")]
+        [InlineData("Beneficiary", "strBeneficiary")]
+        [InlineData("PensionFund", "strPensionFundName")]
+        public void New_portal_row_is_saved_with_the_values_submitted(string vstrEntity, string vstrColumn)
+        {
+            Assembly asmBLL = typeof(clsBLLMessage).Assembly, asmDAL = typeof(BELNETIX.clsConnection).Assembly;
+            object objPortal = Activator.CreateInstance(asmBLL.GetType("CALDATIX.clsPortal" + vstrEntity, true));
+            Type typPortal = asmDAL.GetType("BELNETIX.dstxPortal" + vstrEntity + "+vwPortal" + vstrEntity + "DataTable", true);
+            DataRow drPortal = ((DataTable)Activator.CreateInstance(typPortal)).NewRow();
+            Fill(drPortal, "");
+            drPortal["lngPK" + vstrEntity] = 0;
+            drPortal["lngWPK" + vstrEntity] = 811;
+            drPortal[vstrColumn] = "Submitted";
+            Assert.True((bool)Call(objPortal, "SavePortal" + vstrEntity, drPortal, mlsMessages));
+            DataTable dtAll = (DataTable)Activator.CreateInstance(typPortal);
+            Assert.True((bool)Call(objPortal, "GetPortal" + vstrEntity + "Rows", dtAll));
+            DataRow drSaved = Assert.Single(dtAll.Select("lngWPK" + vstrEntity + " = 811"));
+            Assert.Equal("Submitted", drSaved[vstrColumn]);
+        }
+
         // ---- the rows the jobs above start from ----
 
         private static object Call(object vobjBLL, string vstrMethod, params object[] args)
