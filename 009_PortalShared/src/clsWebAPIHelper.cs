@@ -361,11 +361,11 @@ namespace PortalShared
 
             //Local
             string strEnvironment = "";
-            string strProdURI = "http://p1.portal.example/"; // PUBLIC
+            string strProdURI = "https://p1.portal.example/"; // PUBLIC
             string strProdAPI = "api/v0.2/";
-            string strStageURI = "http://s1.portal.example/"; // STAGING
+            string strStageURI = "https://s1.portal.example/"; // STAGING
             string strStageAPI = "api/v0.2/";
-            string strTestURI = "http://t1.portal.example/"; // TEST
+            string strTestURI = "https://t1.portal.example/"; // TEST
             string strTestAPI = "api/v0.2/";
             string strLocalURI = "http://localhost:55038/"; // LOCAL
             string strLocalAPI = "api/v0.2/";
