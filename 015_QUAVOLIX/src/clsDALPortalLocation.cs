@@ -31,7 +31,7 @@ namespace BELNETIX
                 System.Data.SqlClient.SqlCommand cmd =
                     new System.Data.SqlClient.SqlCommand();
                 cmd.CommandType = System.Data.CommandType.StoredProcedure;
-                strSQL = "spxSelectPortalEOYTotalPendingUploadByFKCompany";
+                strSQL = "spxSelectPortalEOYTotal";
 
                 cmd.CommandText = strSQL;
 
