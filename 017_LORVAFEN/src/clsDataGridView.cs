@@ -307,7 +307,7 @@ namespace LORVAFEN
                         if (dgvControl.MultiSelect)
                         {
                             DataGridViewCheckBoxCell clSelect = (DataGridViewCheckBoxCell) row.Cells["colSelect"];
-                            if (clSelect.Value == clSelect.FalseValue || clSelect.Value == null)
+                            if (Equals(clSelect.Value, clSelect.FalseValue ?? false) || clSelect.Value == null)
                             {
                                 row.DefaultCellStyle.BackColor = ColorTranslator.FromHtml("#FDD1D1");
                                 row.Cells["colView"].Value = Resource1.View_Icon_Soft_Red;
