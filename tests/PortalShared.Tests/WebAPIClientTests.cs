@@ -1,9 +1,11 @@
+using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Web;
 using System.Web.SessionState;
 using DraleRix.Generic;
+using Microsoft.Win32;
 using IxneRex.Datasets.Standard;
 using Newtonsoft.Json;
 using PortalShared.General;
@@ -101,6 +103,34 @@ namespace PortalShared.Tests
             clsMessage objMessage = Assert.Single(mlsMessages);
             Assert.Equal("BAD TOKEN", objMessage.MessageTitle);
             Assert.Equal("The session token is stale or unknown; sign in again.", objMessage.MessageDescription);
+        }
+
+        [Fact]
+        public void The_public_staging_and_test_portals_are_reached_over_https()
+        {
+            // Mono keeps HKLM in files; this points it at a folder of the test's own.
+            string strStore = Path.Combine(Path.GetTempPath(), "PortalSharedRegistry" + Guid.NewGuid().ToString("N"));
+            Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", strStore);
+            try
+            {
+                foreach (string strEnvironment in new[] { "3", "2", "1" })
+                {
+                    using (RegistryKey objKey = Registry.LocalMachine.CreateSubKey(@"SOFTWARE\TALMEVIK"))
+                    {
+                        objKey.SetValue("Environment", strEnvironment);
+                    }
+                    Assert.StartsWith("https://", clsWebAPIHelper.GetAPIURI());
+                }
+            }
+            finally
+            {
+                Registry.LocalMachine.DeleteSubKeyTree(@"SOFTWARE\TALMEVIK", false);
+                Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", null);
+                if (Directory.Exists(strStore))
+                {
+                    Directory.Delete(strStore, true);
+                }
+            }
         }
     }
 }
