@@ -383,6 +383,23 @@ namespace CALDATIX.Tests
             Assert.Equal("Submitted", drSaved[vstrColumn]);
         }
 
+        [Fact]
+        public void Portal_location_reader_gives_the_year_end_total_of_its_key()
+        {
+            int[] aintPK = new int[2];
+            for (int intRow = 0; intRow < 2; intRow++)
+            {
+                dstEOYTotal.tblEOYTotalRow drTotal = new dstEOYTotal.tblEOYTotalDataTable().NewtblEOYTotalRow();
+                Fill(drTotal, "lngPKEOYTotal");
+                drTotal.lngWPKEOYTotal = 81 + intRow;
+                aintPK[intRow] = Insert(new clsEOYTotal(), drTotal);
+            }
+
+            dstxPortalEOYTotal.vwPortalEOYTotalDataTable dtTotal = new dstxPortalEOYTotal.vwPortalEOYTotalDataTable();
+            Assert.True(new clsDALPortalLocation().SelectRow(aintPK[1], ref dtTotal));
+            Assert.Equal(new object[] { aintPK[1], 82 }, new object[] { Assert.Single(dtTotal).lngPKEOYTotal, dtTotal[0].lngWPKEOYTotal });
+        }
+
         // ---- the rows the jobs above start from ----
 
         private static object Call(object vobjBLL, string vstrMethod, params object[] args)
