@@ -1,5 +1,7 @@
 using System;
 using System.Collections.Generic;
+using System.Drawing;
+using System.Reflection;
 using System.Windows.Forms;
 using BELNETIX;
 using DraleRix.Payroll.Enums;
@@ -71,6 +73,28 @@ namespace LORVAFEN.Tests
 
                 Assert.Equal(new object[] { 0, 40, 360, false, 2 }, new object[] { dgv.Columns["colSelect"].DisplayIndex,
                     dgv.Columns["colSelect"].Width, dgv.Columns["strCompanyName"].Width, dgv.Columns["lngPKCompany"].Visible, dgv.Rows.Count - (dgv.AllowUserToAddRows ? 1 : 0) });
+            }
+        }
+
+        [Fact]
+        public void Unticked_warning_row_of_a_multi_select_grid_is_drawn_red_with_its_warning()
+        {
+            using (Form frmHost = new Form())
+            {
+                DataGridView dgv = new DataGridView { MultiSelect = true, AllowUserToAddRows = false };
+                frmHost.Controls.Add(dgv);
+                dgv.Columns.Add(new DataGridViewCheckBoxColumn { Name = "colSelect" });
+                dgv.Columns.Add("strWarning", "Warning");
+                dgv.Columns.Add(new DataGridViewImageColumn { Name = "colView" });
+                dgv.Rows.Add(false, "No pension scheme", null);
+                dgv.Rows.Add(true, "No pension scheme", null);
+
+                typeof(clsDataGridView).GetMethod("SetWarningDataGridRowColor", BindingFlags.NonPublic | BindingFlags.Instance, null, new[] { typeof(DataGridView) }, null)
+                    .Invoke(new clsDataGridView(), new object[] { dgv });
+
+                Assert.Equal(ColorTranslator.FromHtml("#FDD1D1"), dgv.Rows[0].DefaultCellStyle.BackColor);
+                Assert.Equal("Warning:" + Environment.NewLine + "No pension scheme", dgv.Rows[0].Cells["strWarning"].ToolTipText);
+                Assert.Equal(SystemColors.ControlDark, dgv.Rows[1].DefaultCellStyle.BackColor);
             }
         }
     }
