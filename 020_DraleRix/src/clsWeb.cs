@@ -71,15 +71,15 @@ namespace DraleRix
             string strEnvironment = "";
 
             // live info
-            string strLiveWebServerAPIAddress = "http://p1.api.example/";
+            string strLiveWebServerAPIAddress = "https://p1.api.example/";
             string strLiveAPIAddressPath = @"api/v0.2/";
 
             // test info
-            string strTestWebServerAPIAddress = "http://s1.api.example/";
+            string strTestWebServerAPIAddress = "https://s1.api.example/";
             string strTestAPIAddressPath = @"api/v0.2/";
 
             // development info
-            string strDevelopmentWebServerAPIAddress = "http://t1.api.example/";
+            string strDevelopmentWebServerAPIAddress = "https://t1.api.example/";
             string strDevelopmentAPIAddressPath = @"api/v0.2/";
 
             // localhost info
