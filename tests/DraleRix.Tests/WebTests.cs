@@ -22,9 +22,9 @@ namespace DraleRix.Tests
 
                 string[,] astrCases =
                 {
-                    { "3", "http://p1.api.example/api/v0.2/" },
-                    { "2", "http://s1.api.example/api/v0.2/" },
-                    { "1", "http://t1.api.example/api/v0.2/" },
+                    { "3", "https://p1.api.example/api/v0.2/" },
+                    { "2", "https://s1.api.example/api/v0.2/" },
+                    { "1", "https://t1.api.example/api/v0.2/" },
                     { "0", "http://localhost:55038/api/v0.2/" },
                     { "live", "http://localhost:55038/api/v0.2/" }
                 };
