@@ -84,8 +84,9 @@ namespace AutoEnrolmentControlCentre
                         Console.WriteLine("The PAYE engine gave no auto enrolment thresholds: its registration check does not pass with the placeholder PIN.");
                     }
                 }
-                // Builds the report of all the letters due; an empty selection gives its message.
-                objReport.RunReport(dtLetters, dtLetters.GetType(), (ReportID)mintAE_LETTER_REPORT_ID, enmAction, ref lsBLLMessage, lsParameters);
+                // Builds the report of all the letters due, with no action (the action runs per employee
+                // below); an empty selection gives its message.
+                objReport.RunReport(dtLetters, dtLetters.GetType(), (ReportID)mintAE_LETTER_REPORT_ID, ReportAction.None, ref lsBLLMessage, lsParameters);
 
                 if (enmAction != ReportAction.None)
                 {

@@ -69,6 +69,8 @@ namespace AutoEnrolmentControlCentre
                     if (vReportParamaters != null) {
                         SetLocalReportParameters(ref rptLocal, vReportParamaters);
                     }
+
+                    DetermineReportActionAndExecute(rptLocal, venmAction, ref lsBLLMessage, "", "", vReportParamaters);
                 }
                 else
                 {
