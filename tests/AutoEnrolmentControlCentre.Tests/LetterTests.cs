@@ -116,6 +116,31 @@ namespace AutoEnrolmentControlCentre.Tests
         }
 
         [Fact]
+        public void Printing_letters_without_an_export_path_renders_their_pages_for_the_printer()
+        {
+            var objCompany = Company("Print Letter Ltd", 67, 0);
+            dstxAutoEnrolmentLetters.vwAutoEnrolmentLettersDataTable dtLetters = Due(new clsSelectionGlobalAutoEnrolmentReport { enmGlobalSelectionType = GlobalSelectionType.SelectedCompanies, intCompanyPKs = new[] { objCompany.intCompany } });
+            List<clsBLLMessage> lsBLLMessage = new List<clsBLLMessage>();
+            string strFolder = Path.Combine(Path.GetTempPath(), "aeprint" + Guid.NewGuid().ToString("N"));
+            string strDirectory = Environment.CurrentDirectory;
+            Directory.CreateDirectory(Path.Combine(strFolder, "Datafiles"));
+
+            try
+            {
+                // Print pages are written under Datafiles\ of the working folder before they go to the printer.
+                Environment.CurrentDirectory = strFolder;
+                Assert.True(new clsReport().RunReport(dtLetters, dtLetters.GetType(), (ReportID)mintLETTER_REPORT_ID, ReportAction.Print, ref lsBLLMessage));
+            }
+            finally
+            {
+                Environment.CurrentDirectory = strDirectory;
+            }
+
+            Assert.True(File.Exists(Path.Combine(strFolder, "Datafiles", "rpt1_1.emf")));
+            Directory.Delete(strFolder, true);
+        }
+
+        [Fact]
         public void Exporting_two_employees_letters_from_the_start_archives_their_history_rows_and_none_is_due_again()
         {
             var objCompany = Company("Archived Letters Ltd", 66, 0, 0);
