@@ -87,12 +87,11 @@ Err_Add:
 	End Sub
 
 	Private Sub Class_Terminate_Renamed()
-		Clear()
 		'UPGRADE_NOTE: Object mcolInvoice may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
 		mcolInvoice = Nothing
 	End Sub
 	''' <summary>
-	''' Clearing happens only when the finalizer runs.
+	''' Drops the collection without clearing it: a caller may still hold it through CollectionObj.
 	''' </summary>
 	Protected Overrides Sub Finalize()
 		Class_Terminate_Renamed()
