@@ -88,7 +88,6 @@ Err_Add:
 	End Sub
 
 	Private Sub Class_Terminate_Renamed()
-		Call Clear()
 		'UPGRADE_NOTE: Object mcolInvoiceDetails may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
 		mcolInvoiceDetails = Nothing
 	End Sub
