@@ -87,7 +87,6 @@ Err_Add:
 	End Sub
 
 	Private Sub Class_Terminate_Renamed()
-		Clear()
 		'UPGRADE_NOTE: Object mcolLastYearPay may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
 		mcolLastYearPay = Nothing
 	End Sub
