@@ -91,12 +91,12 @@ Err_Add:
 	End Sub
 
 	Private Sub Class_Terminate_Renamed()
-		Clear()
 		'UPGRADE_NOTE: Object mcolIRRemittanceExcludeCT may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
 		mcolIRRemittanceExcludeCT = Nothing
 	End Sub
 	''' <summary>
-	''' The finalizer clears the collection when the GC runs it, at no fixed time.
+	''' The finalizer drops the collection when the GC runs it, at no fixed time, without clearing it:
+	''' a caller may still hold it through CollectionObj.
 	''' </summary>
 	Protected Overrides Sub Finalize()
 		Class_Terminate_Renamed()
