@@ -1,3 +1,5 @@
+Imports System.Data.SqlClient
+Imports System.Runtime.CompilerServices
 Imports Xunit
 
 ''' <summary>
@@ -64,6 +66,30 @@ Public Class SourceEntityTests
         Dim colPays As New clsPays
         Assert.False(mobjQTACBL.QGoldSelectEntityByFK("Pay", "Employee", mobjDB.Keys("Employee"), colPays, ""))
     End Sub
+
+    <Fact>
+    Public Sub InvoicesKeptFromTheirCollectionOutliveTheCollectionObject()
+        Using cnn As New SqlConnection(mobjDB.StandIn.ConnectionString("payroll1516"))
+            cnn.Open()
+            Using cmd As New SqlCommand("INSERT INTO tblInvoice (lngFKCompany, lngFKCustomer) VALUES (@P0, 1); INSERT INTO tblInvoice (lngFKCompany, lngFKCustomer) VALUES (@P0, 2)", cnn)
+                cmd.Parameters.AddWithValue("@P0", mobjDB.Keys("Other"))
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+
+        Dim colInvoice As Collection = InvoicesOfCompany(mobjDB.Keys("Other"))
+        ' The clsInvoices that held them is gone; its finalizer runs and leaves them be.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Assert.Equal({1, 2}, colInvoice.Cast(Of clsInvoice).Select(Function(i) i.FKCustomer))
+    End Sub
+
+    <MethodImpl(MethodImplOptions.NoInlining)>
+    Private Function InvoicesOfCompany(ByVal vlngPKCompany As Integer) As Collection
+        Dim colInvoices As clsInvoices = Nothing
+        Assert.True(mobjQTACBL.QGoldSelectEntityByFK("Invoice", "Company", vlngPKCompany, colInvoices, ""))
+        Return colInvoices.CollectionObj
+    End Function
 
     <Fact>
     Public Sub ListsHoldEveryRowOfTheSystemWideEntities()
