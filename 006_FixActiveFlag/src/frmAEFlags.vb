@@ -455,9 +455,9 @@ Public Class frmAEFlags
                                 ' button clicks be handled mid-run.
                                 System.Windows.Forms.Application.DoEvents()
 
-                                ' Per-record state. blnChangeDate, blnBackToWork and
-                                ' blnEnrolmentRecordRemains must not carry over from the previous
-                                ' history row.
+                                ' Per-record state. blnChangeDate, blnBackToWork,
+                                ' blnEnrolmentRecordRemains and dtmTypeDate must not carry over
+                                ' from the previous history row.
                                 lngCount = 0
                                 blnChangeDate = False
                                 blnBackToWork = False
@@ -467,6 +467,7 @@ Public Class frmAEFlags
                                 End If
                                 dtmPensionStartDate = CDate("01/01/1800")
                                 dtmPensionEndDate = CDate("01/01/1800")
+                                dtmTypeDate = recsAutoEnrolHistory.Fields("dtmTypeDate").Value
 
 
                                 ' Type 8 and type 9 rows are deleted outright. A replacement dated
@@ -609,7 +610,8 @@ Public Class frmAEFlags
                                                 ' months. Otherwise it is the join date plus
                                                 ' lngMonthlyPostponementNewEmp + 1 months. A
                                                 ' postponement of 2 adds 3 months. Both rules apply
-                                                ' only to "Monthly" pay frequency.
+                                                ' only to "Monthly" pay frequency; otherwise the date
+                                                ' of the row being replaced stands.
                                                 If recsAutoEnrolHistory.Fields("dtmDutyStart").Value > recsAutoEnrolHistory.Fields("dtmJoinDate").Value Then
                                                     If recsAutoEnrolHistory.Fields("blnPostponeAssessonStaging").Value = True And recsAutoEnrolHistory.Fields("strPayFrequency").Value = "Monthly" Then
 
