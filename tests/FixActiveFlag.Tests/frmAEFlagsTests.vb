@@ -123,6 +123,27 @@ Public Class frmAEFlagsTests
     End Sub
 
     <Fact>
+    Public Sub AEHistoryFixDatesARebuiltRowByItsOwnCompanyNotThePreviousOne()
+        Dim lngPostco = Company("Postco", "20160401")
+        Dim lngSteadco = Company("Steadco", "20160401")
+        mobjFixture.Execute($"UPDATE tblCompany SET blnPostponeAssessonStaging = 0 WHERE lngPKCompany = {lngSteadco}")
+        Dim lngKerr = Employee(lngPostco, "Kerr", "0:20160401")
+        Dim lngLamb = Employee(lngSteadco, "Lamb", "0:20160401")
+        mobjFixture.Execute($"INSERT INTO tblLastYearPay (lngFKEmployee, lngTaxWM) VALUES ({lngKerr}, 12), ({lngLamb}, 12)")
+        Dim astrLogsBefore = Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "AE History changes *.txt")
+
+        Assert.True(mfrmAEFlags.AEHistoryFix())
+
+        ' Kerr's company postpones two months; Lamb's does not, so Lamb's row keeps its date.
+        Dim Enrolled = Function(lngEmployee As Integer) CDate(mobjFixture.Execute(
+            $"SELECT dtmTypeDate FROM tblAutoEnrolHistory WHERE lngFKEmployee = {lngEmployee} AND lngAutoEnrolType = 0"))
+        Assert.Equal({#7/1/2016#, #4/1/2016#}, {Enrolled(lngKerr), Enrolled(lngLamb)})
+        For Each strLog In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "AE History changes *.txt").Except(astrLogsBefore)
+            File.Delete(strLog)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub WithoutPayrollIniTheProgramSaysSoAndStops()
         Dim strIni = mobjFixture.IniFile
         File.Move(strIni, strIni & ".away")
