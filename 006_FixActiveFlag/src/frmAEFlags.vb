@@ -658,7 +658,7 @@ Public Class frmAEFlags
                                                     End If
                                                 End If
 
-                                                If recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value < clsConstTaxYear.dtmTaxYearStart Then
+                                                If recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value > clsDefaultColumnValues.dtm_DEFAULT_VALUE And recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value < clsConstTaxYear.dtmTaxYearStart Then
 
                                                     If AutoEnrolHistoryTypeExistForEmployee(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 10) = False Then
                                                         If CreateAutoEnrolHistory(recsAutoEnrolHistory.Fields("lngFKEmployee").Value, 10, recsAutoEnrolHistory.Fields("dtmContractualEnrolment").Value) = True Then
