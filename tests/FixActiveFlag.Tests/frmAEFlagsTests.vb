@@ -104,8 +104,9 @@ Public Class frmAEFlagsTests
         Dim lngHall = Employee(lngCompany, "Hall", "0:20160401")
         Dim lngIves = Employee(lngCompany, "Ives", "8:20160401")
         Dim lngJones = Employee(lngCompany, "Jones", "0:20160401")
+        Dim lngMoss = Employee(lngCompany, "Moss", "10:20160401", "dtmContractualEnrolment = '20151001'")
         mobjFixture.Execute($"INSERT INTO tblEmployeePensionFund (lngFKEmployee, blnAEPension, dtmPensionEndDate) VALUES ({lngJones}, 1, '20160630')")
-        mobjFixture.Execute($"INSERT INTO tblLastYearPay (lngFKEmployee, lngTaxWM) VALUES ({lngHall}, 12), ({lngIves}, 12), ({lngJones}, 12)")
+        mobjFixture.Execute($"INSERT INTO tblLastYearPay (lngFKEmployee, lngTaxWM) VALUES ({lngHall}, 12), ({lngIves}, 12), ({lngJones}, 12), ({lngMoss}, 12)")
         Dim strFolder = AppDomain.CurrentDomain.BaseDirectory
         Dim astrLogsBefore = Directory.GetFiles(strFolder, "AE History changes *.txt")
 
@@ -114,7 +115,7 @@ Public Class frmAEFlagsTests
         Dim History = Function(lngEmployee As Integer) String.Join(" ", mobjFixture.Rows(
             $"SELECT lngAutoEnrolType, dtmTypeDate FROM tblAutoEnrolHistory WHERE lngFKEmployee = {lngEmployee} ORDER BY lngPKAutoEnrolHistory").
             Select(Function(r) $"{r(0)}:{CDate(r(1)):yyyyMMdd}"))
-        Assert.Equal({"0:20160701 10:19000101", "8:20160401", "0:20160401"}, {History(lngHall), History(lngIves), History(lngJones)})
+        Assert.Equal({"0:20160701", "8:20160401", "0:20160401", "10:20151001"}, {History(lngHall), History(lngIves), History(lngJones), History(lngMoss)})
         Assert.Equal({True, False, False}, {Active(lngHall), Active(lngIves), Active(lngJones)})
         Dim strLog = Directory.GetFiles(strFolder, "AE History changes *.txt").Except(astrLogsBefore).Single()
         Assert.Contains("Histco - HIS01 - Hall , Ann delete month 1 Employee Auto Enrolled Record in AutoEnrol History and create historic record.", File.ReadAllText(strLog))
