@@ -632,8 +632,8 @@ PROC_ERR:
                             Else
                                 pstrMessage = "An EYU will be created for each employee containing their YTD figures - OK?"
                                 If MsgBox(pstrMessage, MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                                    ' Evaluates to "2015-2016".
-                                    gobjGlobalData.EYUTaxYear = "2015-" & (Val("2015") + 1).ToString
+                                    ' The tax year the program works in, e.g. "2016-2017".
+                                    gobjGlobalData.EYUTaxYear = gobjGlobalData.TaxYear
                                     If SubmitRTIDocument(qgRTISubmissionTypeEnum.qgRTISubmissionTypeEYU, gobjGlobalData.CurrentCompany, gobjGlobalData.CurrentCompany.FKLUPayFrequency, 12, 12, False, False, pobjEmployees, plngRTILogPKID, True, False, False, True, -1) Then
                                         pstrMessage = "An EPS will now be created for each employee with EOY declarations."
                                         DisplayInformationMessage(pstrMessage)
