@@ -88,6 +88,21 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub ABulkEYUOfACompanyNotYetOnboardedIsForTheProgramsTaxYear()
+        mobjDb.UseCompany(mobjDb.NewCompany("EYU Co"))
+        Using lobjWatcher As New DialogWatcher() With {.Answer = DialogResult.Yes}, lfrmFBILogon As New frmFBILogon
+            lfrmFBILogon.Show()
+            DialogWatcher.Pump()
+
+            lfrmFBILogon.optRTIEYU.Checked = True
+            lfrmFBILogon.cmdOK.PerformClick()
+            DialogWatcher.Pump()
+            Assert.Equal("An EYU will be created for each employee containing their YTD figures - OK?", lobjWatcher.Messages.First())
+            Assert.Equal("2016-2017", gobjGlobalData.EYUTaxYear)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ACompanyOf250EmployeesNotYetOnboardedIsOfferedTheEASOnly()
         Dim llngPKCompany = mobjDb.NewCompany("Large Co")
         For lintEmployee = 1 To 250
