@@ -430,8 +430,8 @@ namespace CALDATIX
                 ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
-                // Credential and Account are saved inside this transaction; an insert failure
-                // after that rolls both back.
+                // Credential, Account and, on an insert, the AccountCompany link are saved inside
+                // this transaction; a failure rolls them all back.
                 otrn = ocnn.BeginTransaction();
                 ocmd.Transaction = otrn;
 
@@ -465,10 +465,9 @@ namespace CALDATIX
                             drowAccountCompany.lngFKCompany = vintPKCompany;
                             drowAccountCompany.lngFKAccount = intPKAccount;
 
-                            // This save gets neither the connection nor the transaction, so it
-                            // runs outside the transaction that holds the Credential and Account
-                            // writes.
-                            if (oclsAccountCompany.SaveRow(drowAccountCompany, ref intPKAccountCompany, ref rlsBLLMessage))
+                            // This save joins the connection and transaction that hold the
+                            // Credential and Account writes.
+                            if (oclsAccountCompany.SaveRow(drowAccountCompany, ref intPKAccountCompany, ref rlsBLLMessage, ref ocnn, ref otrn))
                             {
                                 otrn.Commit();
                             }
@@ -560,8 +559,8 @@ namespace CALDATIX
                 ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
-                // Credential and Account writes share this transaction; the AccountBureau save
-                // below is not passed it.
+                // Credential and Account writes share this transaction, and so does the
+                // AccountBureau save below.
                 otrn = ocnn.BeginTransaction();
                 ocmd.Transaction = otrn;
 
@@ -593,9 +592,9 @@ namespace CALDATIX
                             drowAccountBureau.lngFKBureau = vintFKBureau;
                             drowAccountBureau.lngFKAccount = intPKAccount;
 
-                            // Called without the shared connection or transaction, so it is not
-                            // part of the commit or rollback around it.
-                            if (oclsAccountBureau.SaveRow(drowAccountBureau, ref intPKAccountBureau, ref rlsBLLMessage))
+                            // Called with the shared connection and transaction, so it is part of
+                            // the commit or rollback around it.
+                            if (oclsAccountBureau.SaveRow(drowAccountBureau, ref intPKAccountBureau, ref rlsBLLMessage, ref ocnn, ref otrn))
                             {
                                 otrn.Commit();
                             }
@@ -682,8 +681,8 @@ namespace CALDATIX
                 ocnn = new SqlConnection(strConnection);
                 SqlCommand ocmd = ocnn.CreateCommand();
                 ocnn.Open();
-                // Credential and Account share this transaction; the AccountDB save below runs
-                // outside it.
+                // Credential and Account share this transaction, and so does the AccountDB save
+                // below.
                 otrn = ocnn.BeginTransaction();
                 ocmd.Transaction = otrn;
 
@@ -712,9 +711,8 @@ namespace CALDATIX
 
                             drowAccountDB.lngFKAccount = intPKAccount;
 
-                            // This insert does not take part in the commit or rollback that
-                            // follows.
-                            if (oclsAccountDB.SaveRow(drowAccountDB, ref intPKAccountDB, ref rlsBLLMessage))
+                            // This insert takes part in the commit or rollback that follows.
+                            if (oclsAccountDB.SaveRow(drowAccountDB, ref intPKAccountDB, ref rlsBLLMessage, ref ocnn, ref otrn))
                             {
                                 otrn.Commit();
                             }

@@ -199,7 +199,7 @@ namespace CALDATIX
             return strReturn;
         }
 
-        public Boolean DeserialiseXMLString(string vstrStringToDeserialise, Type vobjTargetType, object robjReturn)
+        public Boolean DeserialiseXMLString(string vstrStringToDeserialise, Type vobjTargetType, ref object robjReturn)
         {
             Boolean booReturn = true;
 
@@ -229,7 +229,7 @@ namespace CALDATIX
             return booReturn;
         }
 
-        public Boolean DeserialiseJSONString(string vstrStringToDeserialise, object robjReturn)
+        public Boolean DeserialiseJSONString(string vstrStringToDeserialise, ref object robjReturn)
         {
             Boolean booReturn = true;
 

@@ -291,7 +291,7 @@ namespace CALDATIX.Tests
             DefaultCompany();
             dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
             int intPKTaxYear = 0;
-            Assert.True(new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPKTaxYear));
+            Assert.True(new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2016-2017", ref intPKTaxYear));
             new clsPeriodMonth().DeleteRowsByFKLUTaxYear(intPKTaxYear);
             drPortal.lngPKCompany = 0;
             Assert.False(objPortalCompany.SavePortalCompany(drPortal, ref mlsMessages));
@@ -360,6 +360,44 @@ namespace CALDATIX.Tests
             DataTable dtSaved = (DataTable)Activator.CreateInstance(typTable);
             Assert.True((bool)Call(objPayroll, "Get" + vstrEntity + "Row", intPK, dtSaved));
             Assert.Equal(vobjDefault, dtSaved.Rows[0][vstrColumn]);
+        }
+
+        [Theory]
+        [InlineData("AEContact", "strSurname")]
+        [InlineData("Beneficiary", "strBeneficiary")]
+        [InlineData("PensionFund", "strPensionFundName")]
+        public void New_portal_row_is_saved_with_the_values_submitted(string vstrEntity, string vstrColumn)
+        {
+            Assembly asmBLL = typeof(clsBLLMessage).Assembly, asmDAL = typeof(BELNETIX.clsConnection).Assembly;
+            object objPortal = Activator.CreateInstance(asmBLL.GetType("CALDATIX.clsPortal" + vstrEntity, true));
+            Type typPortal = asmDAL.GetType("BELNETIX.dstxPortal" + vstrEntity + "+vwPortal" + vstrEntity + "DataTable", true);
+            DataRow drPortal = ((DataTable)Activator.CreateInstance(typPortal)).NewRow();
+            Fill(drPortal, "");
+            drPortal["lngPK" + vstrEntity] = 0;
+            drPortal["lngWPK" + vstrEntity] = 811;
+            drPortal[vstrColumn] = "Submitted";
+            Assert.True((bool)Call(objPortal, "SavePortal" + vstrEntity, drPortal, mlsMessages));
+            DataTable dtAll = (DataTable)Activator.CreateInstance(typPortal);
+            Assert.True((bool)Call(objPortal, "GetPortal" + vstrEntity + "Rows", dtAll));
+            DataRow drSaved = Assert.Single(dtAll.Select("lngWPK" + vstrEntity + " = 811"));
+            Assert.Equal("Submitted", drSaved[vstrColumn]);
+        }
+
+        [Fact]
+        public void Portal_location_reader_gives_the_year_end_total_of_its_key()
+        {
+            int[] aintPK = new int[2];
+            for (int intRow = 0; intRow < 2; intRow++)
+            {
+                dstEOYTotal.tblEOYTotalRow drTotal = new dstEOYTotal.tblEOYTotalDataTable().NewtblEOYTotalRow();
+                Fill(drTotal, "lngPKEOYTotal");
+                drTotal.lngWPKEOYTotal = 81 + intRow;
+                aintPK[intRow] = Insert(new clsEOYTotal(), drTotal);
+            }
+
+            dstxPortalEOYTotal.vwPortalEOYTotalDataTable dtTotal = new dstxPortalEOYTotal.vwPortalEOYTotalDataTable();
+            Assert.True(new clsDALPortalLocation().SelectRow(aintPK[1], ref dtTotal));
+            Assert.Equal(new object[] { aintPK[1], 82 }, new object[] { Assert.Single(dtTotal).lngPKEOYTotal, dtTotal[0].lngWPKEOYTotal });
         }
 
         // ---- the rows the jobs above start from ----
@@ -481,10 +519,10 @@ namespace CALDATIX.Tests
                 Insert(new clsLUTitle(), drTitle);
             }
             dstLUTaxYear.tblLUTaxYearDataTable dtTaxYear = new dstLUTaxYear.tblLUTaxYearDataTable();
-            if (!new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2015-2016", ref intPK))
+            if (!new clsLUTaxYear().GetPKFromTaxYearName(ref dtTaxYear, "2016-2017", ref intPK))
             {
                 dstLUTaxYear.tblLUTaxYearRow drTaxYear = dtTaxYear.NewtblLUTaxYearRow();
-                drTaxYear.strTaxYear = "2015-2016";
+                drTaxYear.strTaxYear = "2016-2017";
                 intPK = Insert(new clsLUTaxYear(), drTaxYear);
             }
             dstPeriodMonth.tblPeriodMonthDataTable dtPeriodMonth = new dstPeriodMonth.tblPeriodMonthDataTable();
