@@ -300,35 +300,17 @@ Public Class LastYearPayTests
     End Sub
 
     <Fact>
-    Public Sub TheSalaryExchangeAVCAndTheOtherSalaryExchangeKeepTheirOwnFields()
+    Public Sub TheSalaryExchangeAndTheAutoEnrolmentPensionRowsOfAPayReachTheirOwnOptOutFields()
+        ' Smith1's pay has a salary-exchange AVC and another salary exchange, and a non-auto-enrolment
+        ' pension row after its auto-enrolment one.
         mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblAdditionDeduction (lngFKCompany, strDescription, blnSalaryExchange) VALUES (1, 'Sal sac AVC', 1), (1, 'Sal sac pension', 1);
-            INSERT INTO tblPayAdditionDeduction (lngFKPay, lngFKAdditionDeduction, dblAmount, blnSalaryExchange) VALUES (1, 1, 20, 1), (1, 2, 50, 1)")
+            INSERT INTO tblPayAdditionDeduction (lngFKPay, lngFKAdditionDeduction, dblAmount, blnSalaryExchange) VALUES (1, 1, 20, 1), (1, 2, 50, 1);
+            INSERT INTO tblPayPensionFund (lngFKPay, lngFKPensionFund, blnAEPension, dblMPEE, dblMPER) VALUES (1, 1, 1, 40, 24), (1, 1, 0, 25, 15)")
 
         Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", False, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
 
         Assert.Equal(20.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutSalSacAVC FROM tblLastYearPay")))
         Assert.Equal(50.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeSalSac FROM tblLastYearPay")))
-    End Sub
-
-End Class
-
-<Collection("migration")>
-Public Class LastYearPayPensionTests
-    Implements IClassFixture(Of MigrationFixture)
-
-    Private ReadOnly mobjDatabases As MigrationFixture
-
-    Public Sub New(ByVal vobjDatabases As MigrationFixture)
-        mobjDatabases = vobjDatabases
-    End Sub
-
-    <Fact>
-    Public Sub OnlyTheAutoEnrolmentPensionRowsOfThePayAddToTheOptOutContributions()
-        ' Smith1's pay has a non-auto-enrolment pension row after its auto-enrolment one.
-        mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblPayPensionFund (lngFKPay, lngFKPensionFund, blnAEPension, dblMPEE, dblMPER) VALUES (1, 1, 1, 40, 24), (1, 1, 0, 25, 15)")
-
-        Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", False, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
-
         Assert.Equal(40.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeContributions FROM tblLastYearPay")))
         Assert.Equal(24.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutErContribs FROM tblLastYearPay")))
     End Sub
