@@ -646,7 +646,7 @@ ProcessLUVPDBNames_Error:
             .PasswordEmployeePayslips = objSourceConfiguration.PasswordP32Reports
 
             'Deal with the P32 archive
-            .P32FolderPath = CStr(objSourceConfiguration.PasswordP32Reports)
+            .P32FolderPath = objSourceConfiguration.P32FolderPath
 
             ' End-of-year declarations are always switched on in the new year.
             .IncludeEOYDeclarations = True
