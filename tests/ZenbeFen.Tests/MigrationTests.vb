@@ -182,6 +182,7 @@ Public Class SystemWideTests
     Public Sub TheSystemWideAndWorkManagementRecordsReachTheTargetOnce()
         Target("INSERT INTO tblCredential (strUsername, strPassword) VALUES ('gateway', 'secret')")
         mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblErrorLog (strErrorMessage) VALUES ('Missing look-up')")
+        mobjDatabases.Execute("PAYROLL1516", "UPDATE tblConfiguration SET strP32FolderPath = 'C:\P32 archive'")
 
         For intRun = 1 To 2
             Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", True, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
@@ -195,6 +196,7 @@ Public Class SystemWideTests
         Assert.Equal("Demonstration", Target("SELECT strRegistrationName FROM tblRegistration"))
         Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblRegistration")))
         Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblErrorLog")))
+        Assert.Equal("C:\P32 archive", Target("SELECT strP32FolderPath FROM tblConfiguration"))
     End Sub
 
 End Class
