@@ -644,8 +644,6 @@ namespace CALDATIX
         {
             bool blnRetVal = true;
 
-            clsActivity objActivity = new clsActivity();
-            clsCompanyActivity objCompanyActivity = new clsCompanyActivity();
             clsConnection objConnection = new clsConnection();
 
               
@@ -668,9 +666,16 @@ namespace CALDATIX
                 cmd.Transaction = sqlTransaction;
 
 
-                if (objCompanyActivity.DeleteCompanyActivityRow(intPKCompanyActivity) == true)
+                // Both deletes run through cmd, on this connection and transaction, so the
+                // rollback below also undoes the link delete when the activity delete fails.
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
+                cmd.CommandText = "spDelete1CompanyActivity";
+                cmd.Parameters.Add("@lngPK", System.Data.SqlDbType.Int).Value = intPKCompanyActivity;
+                if (cmd.ExecuteNonQuery() != 0)
                 {
-                    if (objActivity.DeleteActivityRow(intPKActivity) == true)
+                    cmd.CommandText = "spDelete1Activity";
+                    cmd.Parameters["@lngPK"].Value = intPKActivity;
+                    if (cmd.ExecuteNonQuery() != 0)
                     {
                         sqlTransaction.Commit();
                         blnRetVal = true;
