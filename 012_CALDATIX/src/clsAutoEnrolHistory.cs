@@ -672,23 +672,20 @@ namespace CALDATIX
         {
             bool blnReturn = true;
 
-            // Connect to database via business laywer, table adapter
-            BELNETIX.clsDALAutoEnrolHistory d = new BELNETIX.clsDALAutoEnrolHistory();
-
             try
             {
                 // A positive key means the row already exists and is updated. A key of zero or
-                // below means a new row is inserted. Unlike InsertRow and UpdateRow, SaveRow calls
-                // no validation, and rlsBLLMessage is not touched.
+                // below means a new row is inserted. Both go through UpdateRow and InsertRow, so
+                // the row is validated first and rlsBLLMessage gets the reasons for a refusal.
                 if (vdrAutoEnrolHistory.lngPKAutoEnrolHistory > 0)
                 {
-                    blnReturn = d.UpdateRow(vdrAutoEnrolHistory);
+                    blnReturn = UpdateRow(vdrAutoEnrolHistory, ref rlsBLLMessage);
                 }
                 else
                 {
                     // rintPKRowJustInserted is only set on the insert path. After an update it
                     // keeps the caller's value.
-                    blnReturn = d.InsertRow(vdrAutoEnrolHistory, ref rintPKRowJustInserted);
+                    blnReturn = InsertRow(vdrAutoEnrolHistory, ref rintPKRowJustInserted, ref rlsBLLMessage);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
@@ -718,20 +715,17 @@ namespace CALDATIX
         {
             bool blnReturn = true;
 
-            // Connect to database via business laywer, table adapter
-            BELNETIX.clsDALAutoEnrolHistory d = new BELNETIX.clsDALAutoEnrolHistory();
-
             try
             {
                 // This uses the same update-or-insert rule on the key as the overload above, but
-                // on the caller's connection and transaction, again with no validation.
+                // on the caller's connection and transaction, again with validation first.
                 if (vdrAutoEnrolHistory.lngPKAutoEnrolHistory > 0)
                 {
-                    blnReturn = d.UpdateRow(vdrAutoEnrolHistory,ref rcnn,ref rtrn);
+                    blnReturn = UpdateRow(vdrAutoEnrolHistory, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
                 else
                 {
-                    blnReturn = d.InsertRow(vdrAutoEnrolHistory,ref rintPKRowJustInserted,ref rcnn,ref rtrn);
+                    blnReturn = InsertRow(vdrAutoEnrolHistory, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (System.Data.SqlClient.SqlException exc)
