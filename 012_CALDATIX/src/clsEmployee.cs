@@ -1636,9 +1636,12 @@ namespace CALDATIX
                     blnRetVal = objAutoEnrolHistory.GetMostRecentAutoEnrolHistoryRowByFKEmployeeAndType(vdrEmployee.lngPKEmployee,
                         ref dtAutoEnrolHistory, Activities.Postponement);
 
-                    // Row 0 is read whatever the lookup returned, so an employee with no
-                    // postponement history row throws here.
-                    rdtmStartOfPostponementPeriod = dtAutoEnrolHistory[0].dtmTypeDate;
+                    // An employee with no postponement history row has no start date: it is
+                    // left as passed and false is returned.
+                    if (blnRetVal)
+                    {
+                        rdtmStartOfPostponementPeriod = dtAutoEnrolHistory[0].dtmTypeDate;
+                    }
                 }
             }
             catch (SqlException SQLex)
