@@ -78,10 +78,10 @@ namespace CALDATIX
         /// <summary>
         /// Copies each portal column onto the payroll employee row. A null portal column becomes a
         /// fixed default: 0 for numeric keys and amounts, "" for text, false for flags, and
-        /// clsDefaultColumnValues.dtm_DEFAULT_VALUE for dates. This way no typed property is read
-        /// while it holds DBNull. Typed DataSet getters throw on null, so the IsNull check has to
-        /// come before each read. The method only fills the row in memory and writes nothing to the
-        /// database.
+        /// clsDefaultColumnValues.dtm_DEFAULT_VALUE for dates; only a null tax code leaves the
+        /// row's own. This way no typed property is read while it holds DBNull. Typed DataSet
+        /// getters throw on null, so the IsNull check has to come before each read. The method only
+        /// fills the row in memory and writes nothing to the database.
         /// </summary>
         public bool TransferPortalEmployeeValuesToEmployee(ref dstxPortalEmployee.vwPortalEmployeeRow rdrEmployeePortal, ref dstEmployee.tblEmployeeRow rdrEmployee)
         {
@@ -311,11 +311,9 @@ namespace CALDATIX
                 {
                     rdrEmployee.blnApplyDirectorNIRules = rdrEmployeePortal.blnApplyDirectorNIRules;
                 }
-                if (rdrEmployeePortal.IsNull("strCurTaxCode"))
-                {
-                    rdrEmployee.strCurTaxCode = "";
-                }
-                else
+                // A portal with no tax code leaves the row's own: the stored one, or a new
+                // starter's default.
+                if (!rdrEmployeePortal.IsNull("strCurTaxCode"))
                 {
                     rdrEmployee.strCurTaxCode = rdrEmployeePortal.strCurTaxCode;
                 }
@@ -918,9 +916,10 @@ namespace CALDATIX
                         }
                         else
                         {
-                            // Every mapped column on the loaded row is overwritten, including with
-                            // 0, "" or the default date where the portal holds null. Payroll
-                            // values in those columns are not kept when the portal has nothing.
+                            // Every mapped column on the loaded row but the tax code is
+                            // overwritten, including with 0, "" or the default date where the
+                            // portal holds null. Payroll values in those columns are not kept when
+                            // the portal has nothing.
                             retValue = TransferPortalEmployeeValuesToEmployee(ref vdrPortalEmployee, ref drEmployee);
                         }
                     }
@@ -956,7 +955,8 @@ namespace CALDATIX
 
                     // SetDefaultsForNewEmployee runs first, so any column that both it and the
                     // transfer write ends with the portal's value. For example, strCurTaxCode
-                    // leaves the transfer as the portal tax code, or "" when the portal has none.
+                    // leaves the transfer as the portal tax code, or the default when the portal
+                    // has none.
                     retValue = TransferPortalEmployeeValuesToEmployee(ref vdrPortalEmployee, ref drEmployee);
 
                     // Foreign keys are set after the transfer, so they work on the company,
