@@ -228,6 +228,24 @@ namespace CALDATIX.Tests
         }
 
         [Fact]
+        public void Auto_enrol_history_save_refuses_a_row_that_fails_validation_as_insert_does()
+        {
+            int intEmployee = Employee(Company(new DateTime(2016, 4, 1)), 0, null);
+            var drHistory = (dstAutoEnrolHistory.tblAutoEnrolHistoryRow)Row<dstAutoEnrolHistory.tblAutoEnrolHistoryDataTable>(r =>
+            {
+                r["lngFKEmployee"] = intEmployee; r["lngFKpay"] = 0; r["lngAutoEnrolType"] = (int)Activities.Postponement;
+                r["dtmTypeDate"] = new DateTime(2016, 5, 1); r["lngenmLetterStatus"] = 0;
+            });
+            List<clsBLLMessage> lsMessages = new List<clsBLLMessage> { new clsBLLMessage("Earlier check failed", clsEnum.enmMessageType.Critical) };
+            int intPK = 0;
+
+            Assert.False(new clsAutoEnrolHistory().SaveRow(drHistory, ref intPK, ref lsMessages));
+            var dtHistory = new dstAutoEnrolHistory.tblAutoEnrolHistoryDataTable();
+            new clsAutoEnrolHistory().GetRowsByFKEmployee(intEmployee, ref dtHistory);
+            Assert.Empty(dtHistory);
+        }
+
+        [Fact]
         public void Potential_scheme_join_date_is_after_postponement_else_the_later_of_join_and_staging()
         {
             clsEmployeePensionFund objEmployeePensionFund = new clsEmployeePensionFund();
