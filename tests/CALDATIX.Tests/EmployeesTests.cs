@@ -145,6 +145,11 @@ namespace CALDATIX.Tests
             Assert.Equal(new[] { D(2016, 6, 1), D(2016, 7, 1), D(2016, 8, 8), D(2000, 1, 1) },
                 new[] { Start(StagingPostponement), Start(NewEmployeePostponement), Start(EarningsTriggerPostponement), Start(None) });
 
+            // An earnings-trigger postponement with no history row yet has no start: false, date untouched.
+            DateTime dtmNoStart = D(2000, 1, 1);
+            Assert.False(mobjEmployee.GetPostponementStartDate(EmployeeRow(8004, intCompany, D(2016, 7, 1), D(1900, 1, 1), D(2016, 11, 30)), EarningsTriggerPostponement, ref dtmNoStart));
+            Assert.Equal(D(2000, 1, 1), dtmNoStart);
+
             // The worker's date wins over the earnings-trigger date; with neither there is no date.
             Assert.Equal(D(2016, 10, 31), mobjEmployee.GetPostponementEndDate(drEmployee));
             Assert.Equal(D(2016, 11, 1), mobjEmployee.GetDeferralDate(drEmployee));
