@@ -317,7 +317,8 @@ namespace CALDATIX.Tests
             Assert.False(objPortalEmployee.SavePortalEmployee(drPortal, ref mlsMessages));
             Assert.Equal(clsEnum.enmMessageType.Critical, Assert.Single(mlsMessages).MessageType);
 
-            // A new starter: the defaults of a new employee, then the portal's values, nulls as defaults.
+            // A new starter: the defaults of a new employee, then the portal's values, nulls as defaults;
+            // with no portal tax code the new starter keeps the default one.
             drPortal.lngPKEmployee = 0;
             drPortal.lngWPKEmployee = 603;
             drPortal.strSurname = "Starter";
@@ -328,7 +329,7 @@ namespace CALDATIX.Tests
             Assert.True(objPortalEmployee.GetPortalEmployeeRowsByCompany(intCompany, ref dtCompany));
             dstEmployee.tblEmployeeDataTable dtEmployee = new dstEmployee.tblEmployeeDataTable();
             Assert.True(new clsEmployee().GetEmployeeRow(Assert.Single(dtCompany, r => r.lngWPKEmployee == 603).lngPKEmployee, ref dtEmployee));
-            Assert.Equal(new object[] { "Starter", "", true }, new object[] { dtEmployee[0].strSurname, dtEmployee[0].strCurTaxCode, dtEmployee[0].blnQPayMode });
+            Assert.Equal(new object[] { "Starter", "1060L", true }, new object[] { dtEmployee[0].strSurname, dtEmployee[0].strCurTaxCode, dtEmployee[0].blnQPayMode });
         }
 
         [Theory]
