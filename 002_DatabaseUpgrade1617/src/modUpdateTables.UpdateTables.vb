@@ -2374,9 +2374,9 @@ Partial Module modUpdateTables
       rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
-      strQuery = "if (select count(*) from tblReport where strReportName = 'Automated Payment List' ) = 0 " &
+      strQuery = "if (select count(*) from tblReport where strReportName = 'Automated Payment List' ) > 0 " &
            " UPDATE tblReport" &
-           " SET lngEnumReportType = '2', blnAutomatedReport = '1', lngenmReportCategory = '3' "
+           " SET lngEnumReportType = '2', blnAutomatedReport = '1', lngenmReportCategory = '3' WHERE strReportName = 'Automated Payment List'"
       rcmd.CommandText = strQuery
       rcmd.ExecuteNonQuery()
 
