@@ -100,10 +100,13 @@ Public Class UpgradeTests
         ' the regular charges that the upgrade inserts under the old names are removed again
         Assert.Equal({"0"}, Values("SELECT COUNT(*) FROM tblLURegularCharge WHERE strName LIKE 'Payroll Processing (%'"))
 
+        Execute("INSERT INTO tblReport (strReportName) VALUES ('Automated Payment List')")
         Dim lstLayout = Layout()
         Assert.Equal(0, Start(lstMessages))
         Dim lstAfter = Layout()
         Assert.Equal(lstLayout, lstAfter)
+        ' an automated payment list, once there, is made a type 2 report of category 3; the P32 report (no list on the first run) keeps its own
+        Assert.Equal({"2 2", "2 3"}, Values("SELECT CONVERT(varchar, lngEnumReportType) + ' ' + CONVERT(varchar, lngenmReportCategory) FROM tblReport WHERE strReportName IN ('HMRC P32 Report', 'Automated Payment List') ORDER BY lngPKReport"))
     End Sub
 
     <Fact>
