@@ -1654,9 +1654,8 @@ PROC_ERR:
     On Error GoTo PROC_ERR
 
     CalcLastYearPayAvgWeeklyEarning = False
-    ' The irregular flag is cleared on entry, so a value set by the caller before this call does
-    ' not survive it.
-    rblnEmployeePaidIrregulaly = False
+    ' The irregular flag is only ever raised here, so one raised by the caller from the current pays
+    ' survives this call.
     objLastYearPays = New clsLastYearPays
 
     If gobjDRADANIX.QGoldSelectLastYearPaysLatestbyEmployee(gobjGlobalData.CurrentEmployee.PKEmployee, objLastYearPays) Then
