@@ -415,16 +415,15 @@ namespace DraleRix.Payroll
                     // Get the submission type
                     if (objEnumConversion.GetPensionSyncSubmissionTypeFromEnum(venmPensionSyncSubmissionType, ref strSubmissionType))
                     {
-                        // Unlike StoreNESTXML, the incoming venmSubmissionStatus is never looked
-                        // at. Only vblnResponse decides between Response and Successful.
+                        // if it is a response then flag as a response
                         if (vblnResponse)
                         {
                             enmSubmissionStatus = SubmissionStatus.Response;
                         }
                         else
                         {
-                            // otherwise flag as successful
-                            enmSubmissionStatus = SubmissionStatus.Successful;
+                            // otherwise keep the submission status passed in
+                            enmSubmissionStatus = venmSubmissionStatus;
                         }
 
                         // store the actual submission
