@@ -25,14 +25,14 @@ Public Class AbsenceTests
     End Function
 
     <Fact>
-    Public Sub AverageWeeklyEarningsOfAMonthlyPaidEmployeeAreThePaysOfTheEightWeeksScaledToAWeek()
+    Public Sub AverageWeeklyEarningsOfAMonthlyPaidEmployeeAreThePaysOfTheEightWeeksScaledToAWeekAndNoneWhenTheirFrequenciesDiffer()
         Dim llngPKEmployee = UseEmployee("AWE Co")
         Dim ldblAverage As Double
         Dim lintDivisor As Integer
 
         mobjDb.NewPay(llngPKEmployee, 1, #4/28/2016#, 2000)
         mobjDb.NewPay(llngPKEmployee, 2, #5/27/2016#, 2600)
-        mobjDb.NewPay(llngPKEmployee, 3, #6/28/2016#, 2600)
+        Dim llngPKLastPay = mobjDb.NewPay(llngPKEmployee, 3, #6/28/2016#, 2600)
         ' The sickness dates are left blank on the pay form: the pay period's are taken.
         CYLENO.My.MyProject.Forms.frmPayAdditionDeductions.mecStartDate.Text = ""
         CYLENO.My.MyProject.Forms.frmPayAdditionDeductions.mecEndDate.Text = ""
@@ -42,6 +42,10 @@ Public Class AbsenceTests
         ' The pays after 28 April up to 28 June: 5200 over 2 months, times 12 / 52.
         Assert.Equal(600.0, ldblAverage)
         Assert.Equal(2, lintDivisor)
+
+        ' Once one of those pays is weekly, the employee is paid irregularly: no average.
+        mobjDb.Exec("UPDATE tblPay SET lngFKLUPayFrequency = 2 WHERE lngPKPay = @p0", llngPKLastPay)
+        Assert.False(CalculateAverageWeeklyEarnings(ldblAverage, #6/28/2016#, llngPKEmployee, 3, lintDivisor))
     End Sub
 
     <Fact>
