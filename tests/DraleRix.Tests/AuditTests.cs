@@ -44,7 +44,7 @@ namespace DraleRix.Tests
         }
 
         [Fact]
-        public void PensionSyncResponseIsFiledAsAResponse()
+        public void PensionSyncXmlIsFiledUnderItsStatusOrAsAResponse()
         {
             string strFileName = "";
             var lsMessage = new List<clsMessage>();
@@ -54,6 +54,11 @@ namespace DraleRix.Tests
 
             Assert.Equal("Response_Acme_Pension_PensionSync_W12_ID7", strFileName);
             Assert.True(File.Exists(Path.Combine(mstrDirectory, "XML", "Acme", "Pension", "PensionSync", "New_Members", strFileName + ".xml")));
+
+            Assert.True(new clsAudit().StorePensionSyncXML("Acme", PensionSyncSubmissionType.New_Members, "Weekly", 12, SubmissionStatus.Unsubmitted,
+                false, 7, "<s/>", ref strFileName, ref lsMessage));
+
+            Assert.Equal("Unsubmitted_Acme_Pension_PensionSync_W12_ID7", strFileName);
         }
 
         [Fact]
