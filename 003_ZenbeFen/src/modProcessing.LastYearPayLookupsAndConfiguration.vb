@@ -642,8 +642,8 @@ ProcessLUVPDBNames_Error:
             .P32EmailSubject = objSourceConfiguration.P32EmailSubject
 
             .CustomerTypeEnum = objSourceConfiguration.CustomerTypeEnum
-            'Deal with change of field name and its content. Note this is the ACR field
-            .PasswordEmployeePayslips = objSourceConfiguration.PasswordP32Reports
+            'The target has no P32 reports password flag; the payslip one keeps the source's own setting
+            .PasswordEmployeePayslips = objSourceConfiguration.PasswordEmployeePayslips
 
             'Deal with the P32 archive
             .P32FolderPath = objSourceConfiguration.P32FolderPath
