@@ -130,10 +130,14 @@ Partial Module modProcessing
 
                         blnTargetPay = gobjQTACBLSource.QGoldSelectEntityByFK("PaySick", "Pay", .PKPay, objSourcePaySicks, "")
                         ' 1 January 1800 is the base date that stands for "no date". It is what
-                        ' gets saved when the pay has no sick rows.
+                        ' gets saved when the pay has no sick rows, with the other sick figures 0.
                         dtmEndPIWDate = #1/1/1800#
                         dtmStartPIWDate = #1/1/1800#
                         lngWaitingDays = -1
+                        dblTotalNumberOfWeeks = 0
+                        lngWaitingDays1516 = 0
+                        blnSSPNotDue = False
+                        dblAverageWeeklyEarnings = 0
 
                         strSSPNotDueReason = ""
 
@@ -148,7 +152,9 @@ Partial Module modProcessing
                                 dtmStartPIWDate = objSourcePaySick.StartPIW
                             End If
 
+                            ' The other sick figures come from the sick row with the highest key.
                             If objSourcePaySick.PKPaySick > lngWaitingDays Then
+                                lngWaitingDays = objSourcePaySick.PKPaySick
                                 dblTotalNumberOfWeeks = objSourcePaySick.TotalNumberOfWeeks
                                 lngWaitingDays1516 = objSourcePaySick.WaitingDays
                                 blnSSPNotDue = objSourcePaySick.SSPNotDue
