@@ -182,7 +182,7 @@ Public Class SystemWideTests
     Public Sub TheSystemWideAndWorkManagementRecordsReachTheTargetOnce()
         Target("INSERT INTO tblCredential (strUsername, strPassword) VALUES ('gateway', 'secret')")
         mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblErrorLog (strErrorMessage) VALUES ('Missing look-up')")
-        mobjDatabases.Execute("PAYROLL1516", "UPDATE tblConfiguration SET strP32FolderPath = 'C:\P32 archive'")
+        mobjDatabases.Execute("PAYROLL1516", "UPDATE tblConfiguration SET strP32FolderPath = 'C:\P32 archive', blnPasswordEmployeePayslips = 1, blnPasswordP32Reports = 0")
 
         For intRun = 1 To 2
             Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", True, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
@@ -197,6 +197,7 @@ Public Class SystemWideTests
         Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblRegistration")))
         Assert.Equal(1, CInt(Target("SELECT COUNT(*) FROM tblErrorLog")))
         Assert.Equal("C:\P32 archive", Target("SELECT strP32FolderPath FROM tblConfiguration"))
+        Assert.True(CBool(Target("SELECT blnPasswordEmployeePayslips FROM tblConfiguration")))
     End Sub
 
 End Class
@@ -302,19 +303,26 @@ Public Class LastYearPayTests
     End Sub
 
     <Fact>
-    Public Sub TheSalaryExchangeAndTheAutoEnrolmentPensionRowsOfAPayReachTheirOwnOptOutFields()
-        ' Smith1's pay has a salary-exchange AVC and another salary exchange, and a non-auto-enrolment
-        ' pension row after its auto-enrolment one.
+    Public Sub TheSalaryExchangeAutoEnrolmentPensionAndSickRowsOfAPayReachItsOwnLastYearPay()
+        ' Smith1's pay has a salary-exchange AVC and another salary exchange, a non-auto-enrolment
+        ' pension row after its auto-enrolment one, and a sick row; his later pay has no sick row.
         mobjDatabases.Execute("PAYROLL1516", "INSERT INTO tblAdditionDeduction (lngFKCompany, strDescription, blnSalaryExchange) VALUES (1, 'Sal sac AVC', 1), (1, 'Sal sac pension', 1);
             INSERT INTO tblPayAdditionDeduction (lngFKPay, lngFKAdditionDeduction, dblAmount, blnSalaryExchange) VALUES (1, 1, 20, 1), (1, 2, 50, 1);
-            INSERT INTO tblPayPensionFund (lngFKPay, lngFKPensionFund, blnAEPension, dblMPEE, dblMPER) VALUES (1, 1, 1, 40, 24), (1, 1, 0, 25, 15)")
+            INSERT INTO tblPayPensionFund (lngFKPay, lngFKPensionFund, blnAEPension, dblMPEE, dblMPER) VALUES (1, 1, 1, 40, 24), (1, 1, 0, 25, 15);
+            INSERT INTO tblPaySick (lngFKPay, lngTotalNumberOfWeeks, lngWaitingDays, blnSSPNotDue, dblAverageWeeklyEarnings) VALUES (1, 3, 3, 1, 300);
+            INSERT INTO tblPay (lngFKEmployee, lngFKCompany, lngFKLUPayFrequency, lngFKLUTaxYear, lngTaxWM, lngPayWM, dblGrossPay, dtmPayDate) VALUES (1, 1, 1, 1, 13, 13, 1500, '20160405')")
 
         Assert.All(mobjDatabases.Run(New MigrateCompanies("MONTHLY", False, "Alpha")).Messages, Sub(strMessage) Assert.DoesNotContain("Error", strMessage))
 
-        Assert.Equal(20.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutSalSacAVC FROM tblLastYearPay")))
-        Assert.Equal(50.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeSalSac FROM tblLastYearPay")))
-        Assert.Equal(40.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeContributions FROM tblLastYearPay")))
-        Assert.Equal(24.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutErContribs FROM tblLastYearPay")))
+        Assert.Equal(20.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutSalSacAVC FROM tblLastYearPay WHERE lngTaxWM = 12")))
+        Assert.Equal(50.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeSalSac FROM tblLastYearPay WHERE lngTaxWM = 12")))
+        Assert.Equal(40.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutEeContributions FROM tblLastYearPay WHERE lngTaxWM = 12")))
+        Assert.Equal(24.0, CDbl(mobjDatabases.Execute("PAYROLL1617", "SELECT dblOptOutErContribs FROM tblLastYearPay WHERE lngTaxWM = 12")))
+        For Each strColumn In {"dblTotalNumberOfWeeks", "lngWaitingDays", "blnSSPNotDue", "dblAverageWeeklyEarnings"}
+            Dim strSQL As String = "SELECT " & strColumn & " FROM tblLastYearPay WHERE lngTaxWM = "
+            Assert.NotEqual(0.0, Convert.ToDouble(mobjDatabases.Execute("PAYROLL1617", strSQL & "12")))
+            Assert.Equal(strColumn & " 0", strColumn & " " & Convert.ToDouble(mobjDatabases.Execute("PAYROLL1617", strSQL & "13")))
+        Next
     End Sub
 
 End Class
