@@ -1737,9 +1737,9 @@ PROC_ERR:
     On Error GoTo PROC_ERR
 
     objPaySicks = New clsPaySicks
+    vobjPaySick.StartPIW = vobjPaySick.SickStartDate
+    vobjPaySick.EndPIW = vobjPaySick.SickEndDate
     If gobjDRADANIX.QGoldSelectPaySickForEmployee(gobjGlobalData.CurrentEmployee.PKEmployee, objPaySicks) Then
-      vobjPaySick.StartPIW = vobjPaySick.SickStartDate
-      vobjPaySick.EndPIW = vobjPaySick.SickEndDate
       For Each objPaySick In objPaySicks.CollectionObj
         With objPaySick
           ' Any earlier record ending 57 days or less before the start pulls StartPIW back to that
