@@ -393,7 +393,7 @@ namespace LORVAFEN
                 } // From date
 
                 // To date
-                if (vobjInvoiceFilters.dtmInvoiceDateTo > clsDefaultColumnValues.dtm_DEFAULT_VALUE && vobjInvoiceFilters.dtmInvoiceDateFrom != vobjInvoiceFilters.dtmInvoiceDateTo)
+                if (vobjInvoiceFilters.dtmInvoiceDateTo > clsDefaultColumnValues.dtm_DEFAULT_VALUE)
                 {
                     CheckAndAddAndStatementToRowFilter(ref strFilter, blnFiltered);
                     strFilter = strFilter + dtInvFiltered.dtmInvoiceDateColumn.ColumnName + " <= '" + vobjInvoiceFilters.dtmInvoiceDateTo + "'";
