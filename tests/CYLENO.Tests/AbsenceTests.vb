@@ -95,6 +95,16 @@ Public Class AbsenceTests
     End Sub
 
     <Fact>
+    Public Sub AnEmployeesFirstSicknessIsAPeriodOfIncapacityOfItsOwn()
+        UseEmployee("First PIW Co")
+        Dim lobjSickness As New DRADANIX.clsPaySick With {.SickStartDate = #7/4/2016#, .SickEndDate = #7/8/2016#}
+
+        Assert.True(SetPIWForPaySick(lobjSickness))
+        Assert.Equal(#7/4/2016#, lobjSickness.StartPIW)
+        Assert.Equal(#7/8/2016#, lobjSickness.EndPIW)
+    End Sub
+
+    <Fact>
     Public Sub ASicknessAfterThe162DaysOfAnSMPExpectedBeforeApril2007IsNotWithinItUnderUSSettings()
         Dim llngPKEmployee = UseEmployee("SMP Co")
         Dim lobjCulture = Thread.CurrentThread.CurrentCulture
