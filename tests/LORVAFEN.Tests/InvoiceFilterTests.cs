@@ -59,6 +59,7 @@ namespace LORVAFEN.Tests
             Assert.Equal(new[] { "INV-001", "INV-003", "INV-004" }, Filter(new clsDALInvoiceFilters { intInvoiceTotal = 100 }));
             Assert.Equal(new[] { "INV-002", "INV-003", "INV-004" }, Filter(new clsDALInvoiceFilters { dtmInvoiceDateFrom = new DateTime(2016, 5, 4) }));
             Assert.Equal(new[] { "INV-002", "INV-003" }, Filter(new clsDALInvoiceFilters { dtmInvoiceDateFrom = new DateTime(2016, 5, 4), dtmInvoiceDateTo = new DateTime(2016, 5, 5) }));
+            Assert.Equal(new[] { "INV-002", "INV-003" }, Filter(new clsDALInvoiceFilters { dtmInvoiceDateFrom = new DateTime(2016, 5, 4), dtmInvoiceDateTo = new DateTime(2016, 5, 4) }));
             Assert.Same(mdtFiltered, mobjGrid.dgvControl.DataSource);
         }
 
