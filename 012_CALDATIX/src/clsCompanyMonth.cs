@@ -37,8 +37,8 @@ namespace CALDATIX
 
             try
             {
-                // If this read fails, blnRes becomes false, but the loop still runs over whatever
-                // rows the table holds.
+                // If this read fails, blnRes becomes false and stays false whatever the saves
+                // below return.
                 blnRes = objPeriodMonth.GetRowsByFKLUTaxYear(vintPKLUTaxYear, ref vdtPeriodMonth);
                 dtCompanyMonth.Clear();
 
@@ -55,10 +55,9 @@ namespace CALDATIX
                     dr.dtmMonthEndDate = drPeriodMonth.dtmMonthEndDate;
                     dr.dtmPayDate = drPeriodMonth.dtmPayDate;
 
-                    // Each save overwrites blnRes, so only the last row's result is returned. An
-                    // earlier failure is lost unless it throws. This SaveRow overload does not
-                    // call the validator.
-                    blnRes = objCompanyMonth.SaveRow(dr, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
+                    // A failed save makes the method return false; later rows are still saved.
+                    // This SaveRow overload does not call the validator.
+                    blnRes &= objCompanyMonth.SaveRow(dr, ref rintPKRowJustInserted, ref rlsBLLMessage, ref rcnn, ref rtrn);
                 }
             }
             catch (SqlException)
