@@ -5238,10 +5238,10 @@ namespace CALDATIX
 
             try
             {
-                // The current-year path ignores the lookup result and always returns true.
+                // The current-year path returns the calendar lookup's result.
                 if (blnNextTaxYear == false)
                 {
-                    GetStartAndEndOfPayPeriod(vintPKCompany, vintPeriodNumber, strPayFrequency,
+                    retValue = GetStartAndEndOfPayPeriod(vintPKCompany, vintPeriodNumber, strPayFrequency,
                                               ref rdtmStartDate, ref rdtmEndDate, 
                                               ref rdtmPayslipDateStart, ref rdtmPayslipDate);
 
