@@ -203,6 +203,8 @@ namespace CALDATIX.Tests
             Assert.Equal(Dates("06/05/2017", "05/06/2017", "01/05/2017", "31/05/2017"), new[] { dtmStart, dtmEnd, dtmPayslipStart, dtmPayslip });
             Assert.True(mobjPay.GetStartAndEndOfPayPeriodMultiTaxYear(false, intCompany, 2, "Weekly", ref dtmStart, ref dtmEnd, ref dtmPayslipStart, ref dtmPayslip));
             Assert.Equal(Dates("13/04/2016", "19/04/2016", "09/04/2016", "15/04/2016"), new[] { dtmStart, dtmEnd, dtmPayslipStart, dtmPayslip });
+            // A current-year week with no calendar row is not found.
+            Assert.False(mobjPay.GetStartAndEndOfPayPeriodMultiTaxYear(false, intCompany, 9, "Weekly", ref dtmStart, ref dtmEnd, ref dtmPayslipStart, ref dtmPayslip));
 
             // Past the last calendar row (week 52, paid 31/03/2017) a date in next year's week 3 is paid three weeks on.
             Assert.True(mobjPay.GetNextPayslipDate(intCompany, "Weekly", D("20/04/2017"), ref dtmPayslip));
