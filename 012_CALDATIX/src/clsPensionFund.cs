@@ -1398,11 +1398,15 @@ namespace CALDATIX
                         {
                             if (venmPayPeriodPRPType == PayPeriodPRPType.RTI_BASED)
                             {
-                                // The end date is set only when the company month row is found.
-                                // The start calculation below still runs either way.
+                                // The period ends on the company month's pay date. Without that
+                                // row there is no period: false is returned, the dates untouched.
                                 if (objCompanyMonth.GetCompanyMonthByCompanyMonthNumber(ref dtCompanyMonth, vlngFKCompany, vlngTaxPeriod))
                                 {
                                     rdtmPayReferencePeriodEnd = dtCompanyMonth[0].dtmPayDate;
+                                }
+                                else
+                                {
+                                    break;
                                 }
 
                                 switch (strPayFrequencyDescription)
