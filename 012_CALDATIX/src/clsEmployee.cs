@@ -1989,8 +1989,8 @@ namespace CALDATIX
         }
 
         /// <summary>
-        /// Gives a whole-year pension age. Women born before 06/04/1950 and men born before
-        /// 06/12/1953 get 60. Dates inside a table row get the years up to that row's pension date.
+        /// Gives a whole-year pension age. Women born before 06/04/1950 get 60 and men born before
+        /// 06/12/1953 get 65. Dates inside a table row get the years up to that row's pension date.
         /// Any other date gets 68.
         /// </summary>
         public int GetRetirementAge(DateTime vdtmDOB, bool vblnFemale)
@@ -2029,7 +2029,7 @@ namespace CALDATIX
                     // Men born from 05/04/1968 onward skip the table and get 68.
                     if (vdtmDOB < new DateTime(1953, 12, 6))
                     {
-                        intRetVal = 60;
+                        intRetVal = 65;
                     }
                     else if (vdtmDOB >= new DateTime(1953, 12, 6) &&
                         vdtmDOB < new DateTime(1968, 4, 5))
