@@ -125,6 +125,9 @@ namespace CALDATIX.Tests
             Assert.Equal((new DateTime(2016, 4, 1), new DateTime(2016, 9, 30)), (dtmStart, dtmEnd));
             Assert.True(objPensionFund.GetPayReferencePeriod(ref dtmStart, ref dtmEnd, intMonthly, 2, 0, 1, PayPeriodPRPType.UsePayPeriodEndDate, intCompany));
             Assert.Equal((new DateTime(2016, 5, 6), new DateTime(2016, 6, 5)), (dtmStart, dtmEnd));
+            // Month 3 has no company month row: no period, the dates stay.
+            Assert.False(objPensionFund.GetPayReferencePeriod(ref dtmStart, ref dtmEnd, intMonthly, 3, 0, 1, PayPeriodPRPType.RTI_BASED, intCompany));
+            Assert.Equal((new DateTime(2016, 5, 6), new DateTime(2016, 6, 5)), (dtmStart, dtmEnd));
         }
 
         [Fact]
