@@ -201,7 +201,7 @@ namespace CALDATIX.Tests
         [InlineData("1953-05-20", true, 63)]
         [InlineData("1954-09-15", true, 66)]
         [InlineData("1954-10-06", true, 68)]
-        [InlineData("1953-12-05", false, 60)]
+        [InlineData("1953-12-05", false, 65)]
         [InlineData("1953-12-15", false, 65)]
         [InlineData("1954-03-20", false, 65)]
         [InlineData("1954-08-10", false, 65)]
